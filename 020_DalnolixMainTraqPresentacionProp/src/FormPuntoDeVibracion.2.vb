@@ -1,0 +1,130 @@
+Option Strict Off
+Option Explicit On 
+Imports Dalnolix.MainTraq.Service
+
+Partial Public Class FormPuntoDeVibracion
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart5()
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(FormPuntoDeVibracion))
+        Me.L_UnidadDHH.Visible = CType(resources.GetObject("L_UnidadDHH.Visible"), Boolean)
+        Me.L_UnidadDH.AccessibleDescription = resources.GetString("L_UnidadDH.AccessibleDescription")
+        Me.L_UnidadDH.AccessibleName = resources.GetString("L_UnidadDH.AccessibleName")
+        Me.L_UnidadDH.Anchor = CType(resources.GetObject("L_UnidadDH.Anchor"), System.Windows.Forms.AnchorStyles)
+        Me.L_UnidadDH.AutoSize = CType(resources.GetObject("L_UnidadDH.AutoSize"), Boolean)
+        Me.L_UnidadDH.Dock = CType(resources.GetObject("L_UnidadDH.Dock"), System.Windows.Forms.DockStyle)
+        Me.L_UnidadDH.Enabled = CType(resources.GetObject("L_UnidadDH.Enabled"), Boolean)
+        Me.L_UnidadDH.Font = CType(resources.GetObject("L_UnidadDH.Font"), System.Drawing.Font)
+        Me.L_UnidadDH.Image = CType(resources.GetObject("L_UnidadDH.Image"), System.Drawing.Image)
+        Me.L_UnidadDH.ImageAlign = CType(resources.GetObject("L_UnidadDH.ImageAlign"), System.Drawing.ContentAlignment)
+        Me.L_UnidadDH.ImageIndex = CType(resources.GetObject("L_UnidadDH.ImageIndex"), Integer)
+        Me.L_UnidadDH.ImeMode = CType(resources.GetObject("L_UnidadDH.ImeMode"), System.Windows.Forms.ImeMode)
+        Me.L_UnidadDH.Location = CType(resources.GetObject("L_UnidadDH.Location"), System.Drawing.Point)
+        Me.L_UnidadDH.Name = "L_UnidadDH"
+        Me.L_UnidadDH.RightToLeft = CType(resources.GetObject("L_UnidadDH.RightToLeft"), System.Windows.Forms.RightToLeft)
+        Me.L_UnidadDH.Size = CType(resources.GetObject("L_UnidadDH.Size"), System.Drawing.Size)
+        Me.L_UnidadDH.TabIndex = CType(resources.GetObject("L_UnidadDH.TabIndex"), Integer)
+        Me.L_UnidadDH.Text = resources.GetString("L_UnidadDH.Text")
+        Me.L_UnidadDH.TextAlign = CType(resources.GetObject("L_UnidadDH.TextAlign"), System.Drawing.ContentAlignment)
+        Me.L_UnidadDH.Visible = CType(resources.GetObject("L_UnidadDH.Visible"), Boolean)
+        Me.ChB_Desplazamiento.AccessibleDescription = resources.GetString("ChB_Desplazamiento.AccessibleDescription")
+        Me.ChB_Desplazamiento.AccessibleName = resources.GetString("ChB_Desplazamiento.AccessibleName")
+        Me.ChB_Desplazamiento.Anchor = CType(resources.GetObject("ChB_Desplazamiento.Anchor"), System.Windows.Forms.AnchorStyles)
+        Me.ChB_Desplazamiento.Appearance = CType(resources.GetObject("ChB_Desplazamiento.Appearance"), System.Windows.Forms.Appearance)
+        Me.ChB_Desplazamiento.BackgroundImage = CType(resources.GetObject("ChB_Desplazamiento.BackgroundImage"), System.Drawing.Image)
+        Me.ChB_Desplazamiento.CheckAlign = CType(resources.GetObject("ChB_Desplazamiento.CheckAlign"), System.Drawing.ContentAlignment)
+        Me.ChB_Desplazamiento.Checked = True
+        Me.ChB_Desplazamiento.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ChB_Desplazamiento.Dock = CType(resources.GetObject("ChB_Desplazamiento.Dock"), System.Windows.Forms.DockStyle)
+        Me.ChB_Desplazamiento.Enabled = CType(resources.GetObject("ChB_Desplazamiento.Enabled"), Boolean)
+        Me.ChB_Desplazamiento.FlatStyle = CType(resources.GetObject("ChB_Desplazamiento.FlatStyle"), System.Windows.Forms.FlatStyle)
+        Me.ChB_Desplazamiento.Font = CType(resources.GetObject("ChB_Desplazamiento.Font"), System.Drawing.Font)
+        Me.ChB_Desplazamiento.Image = CType(resources.GetObject("ChB_Desplazamiento.Image"), System.Drawing.Image)
+        Me.ChB_Desplazamiento.ImageAlign = CType(resources.GetObject("ChB_Desplazamiento.ImageAlign"), System.Drawing.ContentAlignment)
+        Me.ChB_Desplazamiento.ImageIndex = CType(resources.GetObject("ChB_Desplazamiento.ImageIndex"), Integer)
+        Me.ChB_Desplazamiento.ImeMode = CType(resources.GetObject("ChB_Desplazamiento.ImeMode"), System.Windows.Forms.ImeMode)
+        Me.ChB_Desplazamiento.Location = CType(resources.GetObject("ChB_Desplazamiento.Location"), System.Drawing.Point)
+        Me.ChB_Desplazamiento.Name = "ChB_Desplazamiento"
+        Me.ChB_Desplazamiento.RightToLeft = CType(resources.GetObject("ChB_Desplazamiento.RightToLeft"), System.Windows.Forms.RightToLeft)
+        Me.ChB_Desplazamiento.Size = CType(resources.GetObject("ChB_Desplazamiento.Size"), System.Drawing.Size)
+        Me.ChB_Desplazamiento.TabIndex = CType(resources.GetObject("ChB_Desplazamiento.TabIndex"), Integer)
+        Me.ChB_Desplazamiento.Text = resources.GetString("ChB_Desplazamiento.Text")
+        Me.ChB_Desplazamiento.TextAlign = CType(resources.GetObject("ChB_Desplazamiento.TextAlign"), System.Drawing.ContentAlignment)
+        Me.ChB_Desplazamiento.Visible = CType(resources.GetObject("ChB_Desplazamiento.Visible"), Boolean)
+        Me.TC_Punto.AccessibleDescription = resources.GetString("TC_Punto.AccessibleDescription")
+        Me.TC_Punto.AccessibleName = resources.GetString("TC_Punto.AccessibleName")
+        Me.TC_Punto.Alignment = CType(resources.GetObject("TC_Punto.Alignment"), System.Windows.Forms.TabAlignment)
+        Me.TC_Punto.Anchor = CType(resources.GetObject("TC_Punto.Anchor"), System.Windows.Forms.AnchorStyles)
+        Me.TC_Punto.Appearance = CType(resources.GetObject("TC_Punto.Appearance"), System.Windows.Forms.TabAppearance)
+        Me.TC_Punto.BackgroundImage = CType(resources.GetObject("TC_Punto.BackgroundImage"), System.Drawing.Image)
+        Me.TC_Punto.Controls.Add(Me.TP_General)
+        Me.TC_Punto.Controls.Add(Me.TP_Variables)
+        Me.TC_Punto.Dock = CType(resources.GetObject("TC_Punto.Dock"), System.Windows.Forms.DockStyle)
+        Me.TC_Punto.Enabled = CType(resources.GetObject("TC_Punto.Enabled"), Boolean)
+        Me.TC_Punto.Font = CType(resources.GetObject("TC_Punto.Font"), System.Drawing.Font)
+        Me.TC_Punto.ImeMode = CType(resources.GetObject("TC_Punto.ImeMode"), System.Windows.Forms.ImeMode)
+        Me.TC_Punto.ItemSize = CType(resources.GetObject("TC_Punto.ItemSize"), System.Drawing.Size)
+        Me.TC_Punto.Location = CType(resources.GetObject("TC_Punto.Location"), System.Drawing.Point)
+        Me.TC_Punto.Name = "TC_Punto"
+        Me.TC_Punto.Padding = CType(resources.GetObject("TC_Punto.Padding"), System.Drawing.Point)
+        Me.TC_Punto.RightToLeft = CType(resources.GetObject("TC_Punto.RightToLeft"), System.Windows.Forms.RightToLeft)
+        Me.TC_Punto.SelectedIndex = 0
+        Me.TC_Punto.ShowToolTips = CType(resources.GetObject("TC_Punto.ShowToolTips"), Boolean)
+        Me.TC_Punto.Size = CType(resources.GetObject("TC_Punto.Size"), System.Drawing.Size)
+        Me.TC_Punto.TabIndex = CType(resources.GetObject("TC_Punto.TabIndex"), Integer)
+        Me.TC_Punto.Text = resources.GetString("TC_Punto.Text")
+        Me.TC_Punto.Visible = CType(resources.GetObject("TC_Punto.Visible"), Boolean)
+        Me.AccessibleDescription = resources.GetString("$this.AccessibleDescription")
+        Me.AccessibleName = resources.GetString("$this.AccessibleName")
+        Me.AutoScaleBaseSize = CType(resources.GetObject("$this.AutoScaleBaseSize"), System.Drawing.Size)
+        Me.AutoScroll = CType(resources.GetObject("$this.AutoScroll"), Boolean)
+        Me.AutoScrollMargin = CType(resources.GetObject("$this.AutoScrollMargin"), System.Drawing.Size)
+        Me.AutoScrollMinSize = CType(resources.GetObject("$this.AutoScrollMinSize"), System.Drawing.Size)
+        Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
+        Me.ClientSize = CType(resources.GetObject("$this.ClientSize"), System.Drawing.Size)
+        Me.Controls.Add(Me.TC_Punto)
+        Me.Controls.Add(Me.B_Cancelar)
+        Me.Controls.Add(Me.B_Aceptar)
+        Me.Enabled = CType(resources.GetObject("$this.Enabled"), Boolean)
+        Me.Font = CType(resources.GetObject("$this.Font"), System.Drawing.Font)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.ImeMode = CType(resources.GetObject("$this.ImeMode"), System.Windows.Forms.ImeMode)
+        Me.Location = CType(resources.GetObject("$this.Location"), System.Drawing.Point)
+        Me.MaximizeBox = False
+        Me.MaximumSize = CType(resources.GetObject("$this.MaximumSize"), System.Drawing.Size)
+        Me.MinimizeBox = False
+        Me.MinimumSize = CType(resources.GetObject("$this.MinimumSize"), System.Drawing.Size)
+        Me.Name = "FormPuntoDeVibracion"
+        Me.RightToLeft = CType(resources.GetObject("$this.RightToLeft"), System.Windows.Forms.RightToLeft)
+        Me.ShowInTaskbar = False
+        Me.StartPosition = CType(resources.GetObject("$this.StartPosition"), System.Windows.Forms.FormStartPosition)
+        Me.Text = resources.GetString("$this.Text")
+        Me.TP_General.ResumeLayout(False)
+        Me.GB_Rodamiento.ResumeLayout(False)
+        Me.GB_Apoyo.ResumeLayout(False)
+        Me.GB_Rpm.ResumeLayout(False)
+        CType(Me.NB_Numero, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TP_Variables.ResumeLayout(False)
+        Me.GB_Tobs.ResumeLayout(False)
+        Me.GB_Velocidad.ResumeLayout(False)
+        CType(Me.NB_VelocidadH, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NB_VelocidadHH, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GB_Aceleracion.ResumeLayout(False)
+        CType(Me.NB_AceleracionH, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NB_AceleracionHH, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GB_Envolvente.ResumeLayout(False)
+        CType(Me.NB_EnvolventeH, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NB_EnvolventeHH, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GB_Desplazamiento.ResumeLayout(False)
+        CType(Me.NB_DesplazamientoH, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NB_DesplazamientoHH, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TC_Punto.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+#End Region
+
+End Class
