@@ -20,7 +20,7 @@ Public Class FormConfigurar
         Public Sub New(ByVal F As Falla)
             Me.F = F
             Text = F.Codigo
-            SubItems.Add(F.Descripcion)
+            SubItems.Add(F.Falla)
             SetearColor()
         End Sub
 
