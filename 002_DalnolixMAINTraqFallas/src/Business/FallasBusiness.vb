@@ -84,11 +84,12 @@ Namespace Business
 
             ValidateNew(F)
 
-            ' A False from the data layer becomes an exception, so callers get a message rather
-            ' than a return value.
+            ' A False from the data layer becomes an exception, so callers get a message; a Falla
+            ' created returns True.
             If Not mFallaData.Insert(F) Then
                 Throw New Exception("No se pudo crear esta Falla, puede ser" + ControlChars.CrLf + "que ya exista una con el mismo código.")
             End If
+            Return True
 
         End Function
 
