@@ -146,7 +146,8 @@ namespace Dalnolix.VibraCHECK.Entity
             Aceleracion,
             Proximidad,
             Corriente,
-            Temperatura
+            Temperatura,
+            Velocidad
         }
         internal string m_nombre;
         internal short m_maquina;
@@ -228,6 +229,14 @@ namespace Dalnolix.VibraCHECK.Entity
         {
             get { return ((m_tiempo == 0 ? false : true)); }
         }
+        /// <summary>
+        /// When the measurement was taken: m_tiempo counts seconds from 1970-01-01 UTC, given here
+        /// in local time.
+        /// </summary>
+        public System.DateTime Fecha
+        {
+            get { return VckAnalisis.Epoca.AddSeconds(m_tiempo).ToLocalTime(); }
+        }
         public int Clave
         {
             get { return m_clave; }
@@ -298,7 +307,9 @@ namespace Dalnolix.VibraCHECK.Entity
         public enum ETipoDeAnalisis
         {
             Espectro,
-            FormaDeOnda
+            FormaDeOnda,
+            FFT = Espectro,
+            WAV = FormaDeOnda
         }
         public enum EVariable
         {
@@ -361,6 +372,14 @@ namespace Dalnolix.VibraCHECK.Entity
         public short Rpm
         {
             get { return m_rpm; }
+        }
+        internal static readonly System.DateTime Epoca = new System.DateTime(1970, 1, 1, 0, 0, 0, System.DateTimeKind.Utc);
+        /// <summary>
+        /// When the analysis was taken, from m_tiempo as VckPunto.Fecha.
+        /// </summary>
+        public System.DateTime Fecha
+        {
+            get { return Epoca.AddSeconds(m_tiempo).ToLocalTime(); }
         }
         /// <summary>
         /// Byte size of the sample data at 3 bytes per sample, matching the 24-bit samples

@@ -1,6 +1,7 @@
 using System;
 using System.Runtime.InteropServices;
 using System.Security;
+using System.Threading;
 using Dalnolix.VibraCHECK.Entity;
 namespace Dalnolix.VibraCHECK.Service
 {
@@ -128,7 +129,7 @@ namespace Dalnolix.VibraCHECK.Service
 		/// </summary>
 		public static unsafe void InitMtrStrEvent()
 		{
-			Module.m_VckMtrStrEvent = Module.CreateEventA(null, 0, 0, null);
+			Module.m_VckMtrStrEvent = new AutoResetEvent(false);
 		}
 		/// <summary>
 		/// Auto-reset event that starts out signaled, so the motor thread reads as idle before its
@@ -136,7 +137,7 @@ namespace Dalnolix.VibraCHECK.Service
 		/// </summary>
 		public static unsafe void InitMtrEndEvent()
 		{
-			Module.m_VckMtrEndEvent = Module.CreateEventA(null, 0, 1, null);
+			Module.m_VckMtrEndEvent = new AutoResetEvent(true);
 		}
 		/// <summary>
 		/// Auto-reset event that starts out non-signaled. It releases the service thread for one
@@ -144,14 +145,14 @@ namespace Dalnolix.VibraCHECK.Service
 		/// </summary>
 		public static unsafe void InitSrvStrEvent()
 		{
-			Module.m_VckSrvStrEvent = Module.CreateEventA(null, 0, 0, null);
+			Module.m_VckSrvStrEvent = new AutoResetEvent(false);
 		}
 		/// <summary>
 		/// Starts out signaled, so the service thread reads as idle before any job is started.
 		/// </summary>
 		public static unsafe void InitSrvEndEvent()
 		{
-			Module.m_VckSrvEndEvent = Module.CreateEventA(null, 0, 1, null);
+			Module.m_VckSrvEndEvent = new AutoResetEvent(true);
 		}
 		/// <summary>
 		/// Copies at most Len-1 ANSI bytes and always writes a terminator at Dest[Len-1]. Len must
@@ -190,10 +191,12 @@ namespace Dalnolix.VibraCHECK.Service
 						int num = 0;
 						while (Module.m_DoMotor && num < 25)
 						{
-							Module.Sleep(10u);
+							Thread.Sleep(10);
 							num++;
 						}
 					}
+					// The run is over: the collector is closed and OnDisconnected raised.
+					Module.VCKMtrFin();
 				}
 				while (Module.SignalObjectAndWait(Module.m_VckMtrEndEvent, Module.m_VckMtrStrEvent, uint.MaxValue, 0) == 0u);
 			}
@@ -283,25 +286,25 @@ namespace Dalnolix.VibraCHECK.Service
 			{
 				// The result is stored before the event is raised, so handlers can read it.
 				Module.m_VckDLResultado = Module.VCKSrvDownLoad();
-				VCKService.RaiseOnDLFinish();
+				VCKService.raise_OnDLFinish();
 				return;
 			}
 			if (Module.m_VckSrvFunction == 3)
 			{
 				Module.m_VckDLResultado = Module.VCKSrvDownLoadToFile();
-				VCKService.RaiseOnDLFinish();
+				VCKService.raise_OnDLFinish();
 				return;
 			}
 			if (Module.m_VckSrvFunction == 2)
 			{
 				Module.m_VckULResultado = Module.VCKSrvUpLoad();
-				VCKService.RaiseOnULFinish();
+				VCKService.raise_OnULFinish();
 				return;
 			}
 			if (Module.m_VckSrvFunction == 4)
 			{
                 Module.m_VckULResultado = Module.VCKSrvUpLoadFromFile();
-                VCKService.RaiseOnULFinish();
+                VCKService.raise_OnULFinish();
                 return;
 			}
 		}
@@ -323,22 +326,22 @@ namespace Dalnolix.VibraCHECK.Service
 						// Each result is written before its finish event is raised, so handlers
 						// see the value for the job that just ended.
 						Module.m_VckDLResultado = Module.VCKSrvDownLoad();
-						VCKService.RaiseOnDLFinish();
+						VCKService.raise_OnDLFinish();
 					}
 					else if (Module.m_VckSrvFunction == 3)
 					{
 						Module.m_VckDLResultado = Module.VCKSrvDownLoadToFile();
-						VCKService.RaiseOnDLFinish();
+						VCKService.raise_OnDLFinish();
 					}
 					else if (Module.m_VckSrvFunction == 2)
 					{
 						Module.m_VckULResultado = Module.VCKSrvUpLoad();
-						VCKService.RaiseOnULFinish();
+						VCKService.raise_OnULFinish();
 					}
 					else if (Module.m_VckSrvFunction == 4)
 					{
 						Module.m_VckULResultado = Module.VCKSrvUpLoadFromFile();
-						VCKService.RaiseOnULFinish();
+						VCKService.raise_OnULFinish();
 					}
 				}
 				while (Module.SignalObjectAndWait(Module.m_VckSrvEndEvent, Module.m_VckSrvStrEvent, uint.MaxValue, 0) == 0u);

@@ -21,7 +21,9 @@ namespace Dalnolix.VibraCHECK.Service
 			OK,
 			Cancel,
 			Error,
-			FileError
+			FileError,
+			Error_GeneralError = Error,
+			Error_InvalidFile = FileError
 		}
 
 		public enum ULResult
@@ -31,7 +33,12 @@ namespace Dalnolix.VibraCHECK.Service
 			Error,
 			FileError,
 			FileType,
-			DataBaseError
+			DataBaseError,
+			SinError = OK,
+			ErrorInetrno = Error,
+			ErrorAlLeerArchivo = FileError,
+			ErrorArchivoInvalido = FileType,
+			ErrorIdentificador = DataBaseError
 		}
 		#endregion
 
@@ -53,7 +60,7 @@ namespace Dalnolix.VibraCHECK.Service
 		/// at a time and a slow handler blocks the service thread raising the next event.
 		/// </summary>
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnULProgress(Int32 Value) {
+		protected internal static void raise_OnULProgress(Int32 Value) {
 			if (OnULProgress != null) {
 				OnULProgress(Value);
 			}
@@ -61,7 +68,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnDLFinish();
 		public static event __Delegate_OnDLFinish OnDLFinish;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnDLFinish() {
+		protected internal static void raise_OnDLFinish() {
 			if (OnDLFinish != null) {
 				OnDLFinish();
 			}
@@ -69,7 +76,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnDLProgress(Int32 Value);
 		public static event __Delegate_OnDLProgress OnDLProgress;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnDLProgress(Int32 Value) {
+		protected internal static void raise_OnDLProgress(Int32 Value) {
 			if (OnDLProgress != null) {
 				OnDLProgress(Value);
 			}
@@ -77,7 +84,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnDisconnected();
 		public static event __Delegate_OnDisconnected OnDisconnected;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnDisconnected() {
+		protected internal static void raise_OnDisconnected() {
 			if (OnDisconnected != null) {
 				OnDisconnected();
 			}
@@ -85,7 +92,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnConnected();
 		public static event __Delegate_OnConnected OnConnected;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnConnected() {
+		protected internal static void raise_OnConnected() {
 			if (OnConnected != null) {
 				OnConnected();
 			}
@@ -93,7 +100,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnULFinish();
 		public static event __Delegate_OnULFinish OnULFinish;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnULFinish() {
+		protected internal static void raise_OnULFinish() {
 			if (OnULFinish != null) {
 				OnULFinish();
 			}
@@ -101,7 +108,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnULAnalisisInit(Int32 AnlIdx);
 		public static event __Delegate_OnULAnalisisInit OnULAnalisisInit;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnULAnalisisInit(Int32 AnlIdx) {
+		protected internal static void raise_OnULAnalisisInit(Int32 AnlIdx) {
 			if (OnULAnalisisInit != null) {
 				OnULAnalisisInit(AnlIdx);
 			}
@@ -109,7 +116,7 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnULAnalisisFinish(Int32 AnlIdx, Single[] Valores);
 		public static event __Delegate_OnULAnalisisFinish OnULAnalisisFinish;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnULAnalisisFinish(Int32 AnlIdx, Single[] Valores) {
+		protected internal static void raise_OnULAnalisisFinish(Int32 AnlIdx, Single[] Valores) {
 			if (OnULAnalisisFinish != null) {
 				OnULAnalisisFinish(AnlIdx, Valores);
 			}
@@ -117,14 +124,13 @@ namespace Dalnolix.VibraCHECK.Service
 		public delegate void __Delegate_OnULValoresFinish();
 		public static event __Delegate_OnULValoresFinish OnULValoresFinish;
 		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-		protected static void raise_OnULValoresFinish() {
+		protected internal static void raise_OnULValoresFinish() {
 			if (OnULValoresFinish != null) {
 				OnULValoresFinish();
 			}
 		}
 		/// <summary>
-		/// Handlers may clear UpLoad through the ref argument to veto uploading this analysis; no
-		/// raise method is shown for it.
+		/// Handlers may clear UpLoad through the ref argument to veto uploading this analysis.
 		/// </summary>
 		public delegate void __Delegate_OnULAnalisisEval(Int32 AnlIdx, Boolean Error, ref Boolean UpLoad);
 		public static event __Delegate_OnULAnalisisEval OnULAnalisisEval;
