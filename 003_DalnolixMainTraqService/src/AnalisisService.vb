@@ -49,7 +49,7 @@ Public Class AnalisisService
 	Public Shared Function EvaluarAnalisisDePunto(ByVal Punto As Integer) As Dalnolix.MainTraq.Entity.Enu.Estado
 		Dim EstadoOut As Enu.Estado = Nothing
 		For Each Anl As Analisis In mAnalisisBusiness.GetAnalisisDePunto(Punto)
-			If Anl.Tipo = Enu.TipoDeAnalisis.Espectros Then
+			If Anl.Tipo = Enu.TipoDeAnalisis.Espectro Then
 				Dim Esp As Espectro = EspectroService.GetLastEspectro(Punto, Anl.Variable)
 				If Not Esp Is Nothing Then
 					Dim Memo As EspectroMemo = EspectroService.GetEspectroMemo(Esp, Nothing)

@@ -34,7 +34,7 @@ Public Class CarpetaService
 		Else
 			Dim lst As New ArrayList
 			For Each CarpetaRaiz As Dalnolix.MainTraq.Entity.Carpeta In mCarpetaBusiness.GetRaiz()
-				If CarpetasHabilitadas.Contains(CarpetaRaiz.Carpeta) Then
+				If CarpetasHabilitadas.Contains(CarpetaRaiz.IdCarpeta) Then
 					lst.Add(CarpetaRaiz)
 				End If
 			Next

@@ -44,7 +44,7 @@ Public Class DataBaseService
         For Each Directorio As String In System.IO.Directory.GetDirectories(DataPath)
             If System.IO.File.Exists(Directorio & "\" & "MAINTraq.mdb") Then
                 DB = New DataBase
-                DB.Nombre = Directorio.Substring(Directorio.LastIndexOf("\") + 1)
+                DB.Nombre = Directorio.Substring(Directorio.LastIndexOfAny({"\"c, "/"c}) + 1)
                 DB.Path = Directorio
                 lst.Add(DB)
             End If

@@ -124,9 +124,9 @@ Public Class MaquinaService
 		If M Is Nothing Then Return Entity.Enu.Estado.NoDefinido
 
 		' E starts at the enum's default value. With no points, that value is returned and
-		' stored. After any point, E is Alarma, Observacion or Bien.
+		' stored. After any point, E is Peligro, Alarma or Normal.
 		For Each P In PuntoService.GetPuntosDeMaquina(Maquina)
-			E = GetHighEstado(E, PuntoService.EvaluarPunto(P.Punto))
+			E = GetHighEstado(E, PuntoService.EvaluarPunto(P.IdPunto))
 		Next
 
 		' The machine is saved only when its state changes, so a repeat run with the same
@@ -198,15 +198,15 @@ Public Class MaquinaService
 
 	End Function
 	''' <summary>
-	''' Severity order is Alarma, then Observacion, then Bien. Any other value, such as
-	''' NoDefinido, counts as Bien. For example, (Observacion, NoDefinido) gives Observacion,
-	''' and (NoDefinido, NoDefinido) gives Bien.
+	''' Severity order is Peligro, then Alarma, then Normal. Any other value, such as
+	''' NoDefinido, counts as Normal. For example, (Alarma, NoDefinido) gives Alarma,
+	''' and (NoDefinido, NoDefinido) gives Normal.
 	''' </summary>
 	Private Shared Function GetHighEstado(ByVal Estado1 As Entity.Enu.Estado, ByVal Estado2 As Entity.Enu.Estado) As Entity.Enu.Estado
 
+		If Estado1 = Entity.Enu.Estado.Peligro OrElse Estado2 = Entity.Enu.Estado.Peligro Then Return Entity.Enu.Estado.Peligro
 		If Estado1 = Entity.Enu.Estado.Alarma OrElse Estado2 = Entity.Enu.Estado.Alarma Then Return Entity.Enu.Estado.Alarma
-		If Estado1 = Entity.Enu.Estado.Observacion OrElse Estado2 = Entity.Enu.Estado.Observacion Then Return Entity.Enu.Estado.Observacion
-		Return Entity.Enu.Estado.Bien
+		Return Entity.Enu.Estado.Normal
 
 	End Function
        Public Shared Function GetIdMaquina(ByVal Nombre As String, ByVal Carpeta As Integer, ByRef ExisteMaquina As Boolean) As Integer

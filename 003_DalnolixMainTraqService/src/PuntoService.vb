@@ -101,25 +101,25 @@ Public Class PuntoService
 
 		' The point's state is written only when it changes, so repeat evaluations of
 		' unchanged data do no writes.
-		If P.Estado <> E Then UpdatePunto(P.Punto, E)
+		If P.Estado <> E Then UpdatePunto(P.IdPunto, E)
 
 		Return E
 
 	End Function
 	''' <summary>
-	''' Below CorrienteHigh is Bien, below CorrienteHighHigh is Observacion, otherwise Alarma.
+	''' Below CorrienteHigh is Normal, below CorrienteHighHigh is Alarma, otherwise Peligro.
 	''' The comparisons are strict, so a reading equal to a limit falls into the higher band.
-	''' For example, with High 10 and HighHigh 15, a reading of 12 gives Observacion. The
+	''' For example, with High 10 and HighHigh 15, a reading of 12 gives Alarma. The
 	''' analysis state can raise the result but never lower it.
 	''' </summary>
 	Private Shared Function EvaluarMedicion(ByVal P As PuntoDeCorriente, ByVal M As Medicion) As Entity.Enu.Estado
 
-		' With no reading, a current point is Bien and its analyses are not consulted, unlike
+		' With no reading, a current point is Normal and its analyses are not consulted, unlike
 		' a vibration point.
-		If M Is Nothing Then Return Entity.Enu.Estado.Bien
-		If M.Corriente < P.CorrienteHigh Then Return GetHighEstado(Entity.Enu.Estado.Bien, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto))
-		If M.Corriente < P.CorrienteHighHigh Then Return GetHighEstado(Entity.Enu.Estado.Observacion, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto))
-		Return GetHighEstado(Entity.Enu.Estado.Alarma, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto))
+		If M Is Nothing Then Return Entity.Enu.Estado.Normal
+		If M.Corriente < P.CorrienteHigh Then Return GetHighEstado(Entity.Enu.Estado.Normal, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto))
+		If M.Corriente < P.CorrienteHighHigh Then Return GetHighEstado(Entity.Enu.Estado.Alarma, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto))
+		Return GetHighEstado(Entity.Enu.Estado.Peligro, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto))
 
 	End Function
 	''' <summary>
@@ -127,31 +127,31 @@ Public Class PuntoService
 	''' </summary>
 	Private Shared Function EvaluarMedicion(ByVal P As PuntoDeTemperatura, ByVal M As Medicion) As Entity.Enu.Estado
 
-		If M Is Nothing Then Return Entity.Enu.Estado.Bien
-		If M.Temperatura < P.TemperaturaHigh Then Return Entity.Enu.Estado.Bien
-		If M.Temperatura < P.TemperaturaHighHigh Then Return Entity.Enu.Estado.Observacion
-		Return Entity.Enu.Estado.Alarma
+		If M Is Nothing Then Return Entity.Enu.Estado.Normal
+		If M.Temperatura < P.TemperaturaHigh Then Return Entity.Enu.Estado.Normal
+		If M.Temperatura < P.TemperaturaHighHigh Then Return Entity.Enu.Estado.Alarma
+		Return Entity.Enu.Estado.Peligro
 
 	End Function
 	''' <summary>
-	''' Only magnitudes whose flag is enabled are compared. Bien needs every enabled magnitude
-	''' below its High limit. Any enabled magnitude at or above its HighHigh limit gives Alarma.
-	''' With no magnitude enabled, the result is Bien combined with the analysis state.
+	''' Only magnitudes whose flag is enabled are compared. Normal needs every enabled magnitude
+	''' below its High limit. Any enabled magnitude at or above its HighHigh limit gives Peligro.
+	''' With no magnitude enabled, the result is Normal combined with the analysis state.
 	''' </summary>
 	Private Shared Function EvaluarMedicion(ByVal P As PuntoDeVibracion, ByVal M As Medicion) As Entity.Enu.Estado
 
 		' With no reading, the point's state is the analysis state alone.
-		If M Is Nothing Then Return AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto)
+		If M Is Nothing Then Return AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto)
 
 		If (Not P.Aceleracion OrElse M.Aceleracion < P.AceleracionHigh) AndAlso _
 		(Not P.Velocidad OrElse M.Velocidad < P.VelocidadHigh) AndAlso _
 		(Not P.Desplazamiento OrElse M.Desplazamiento < P.DesplazamientoHigh) AndAlso _
-		(Not P.Envolvente OrElse M.Envolvente < P.EnvolventeHigh) Then Return GetHighEstado(Entity.Enu.Estado.Bien, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto))
+		(Not P.Envolvente OrElse M.Envolvente < P.EnvolventeHigh) Then Return GetHighEstado(Entity.Enu.Estado.Normal, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto))
 		If (Not P.Aceleracion OrElse M.Aceleracion < P.AceleracionHighHigh) AndAlso _
 		(Not P.Velocidad OrElse M.Velocidad < P.VelocidadHighHigh) AndAlso _
 		(Not P.Desplazamiento OrElse M.Desplazamiento < P.DesplazamientoHighHigh) AndAlso _
-		(Not P.Envolvente OrElse M.Envolvente < P.EnvolventeHighHigh) Then Return GetHighEstado(Entity.Enu.Estado.Observacion, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto))
-		Return GetHighEstado(Entity.Enu.Estado.Alarma, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).Punto))
+		(Not P.Envolvente OrElse M.Envolvente < P.EnvolventeHighHigh) Then Return GetHighEstado(Entity.Enu.Estado.Alarma, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto))
+		Return GetHighEstado(Entity.Enu.Estado.Peligro, AnalisisService.EvaluarAnalisisDePunto(CType(P, Punto).IdPunto))
 
 	End Function
 	''' <summary>
@@ -160,9 +160,9 @@ Public Class PuntoService
 	''' </summary>
 	Private Shared Function GetHighEstado(ByVal Estado1 As Entity.Enu.Estado, ByVal Estado2 As Entity.Enu.Estado) As Entity.Enu.Estado
 
+		If Estado1 = Entity.Enu.Estado.Peligro OrElse Estado2 = Entity.Enu.Estado.Peligro Then Return Entity.Enu.Estado.Peligro
 		If Estado1 = Entity.Enu.Estado.Alarma OrElse Estado2 = Entity.Enu.Estado.Alarma Then Return Entity.Enu.Estado.Alarma
-		If Estado1 = Entity.Enu.Estado.Observacion OrElse Estado2 = Entity.Enu.Estado.Observacion Then Return Entity.Enu.Estado.Observacion
-		Return Entity.Enu.Estado.Bien
+		Return Entity.Enu.Estado.Normal
 
        End Function
        Public Shared Function GetIDPunto(ByVal P As Punto, ByRef ExistePunto As Boolean) As Integer

@@ -35,9 +35,9 @@ Public Class AnalisisBusinessBase
 	Public Sub DeleteAnalisis(ByVal entity As Entity.Analisis)
 		If mAnalisisData.DeleteAnalisis(entity) = False Then
 			Select Case entity.Tipo
-				Case Entity.Enu.TipoDeAnalisis.Espectro
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.Espectro
 					Throw New Exception("No se encontró el Espectro que desea borrar en la Base de Datos.")
-				Case Entity.Enu.TipoDeAnalisis.FormaDeOnda
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.FormaDeOnda
 					Throw New Exception("No se encontró la Forma de Onda que desea borrar en la Base de Datos.")
 				Case Else
 					Throw New Exception("No se encontró el Análisis que desea borrar en la Base de Datos.")
@@ -72,10 +72,10 @@ Public Class AnalisisBusinessBase
 		ValidateNew(entity)
 		If mAnalisisData.SetAnalisis(entity) = False Then
 			Select Case entity.Tipo
-				Case Entity.Enu.TipoDeAnalisis.Espectro
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.Espectro
 					Throw New Exception("No se pudo crear este Espectro, puede ser" & Chr(13) & Chr(10) & _
 			  			"que ya exista uno con la misma configuración.")
-				Case Entity.Enu.TipoDeAnalisis.FormaDeOnda
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.FormaDeOnda
 					Throw New Exception("No se pudo crear esta Forma de Onda, puede ser" & Chr(13) & Chr(10) & _
 			  			"que ya exista una con la misma configuración.")
 				Case Else
@@ -95,10 +95,10 @@ Public Class AnalisisBusinessBase
 		Validate(entity)
 		If mAnalisisData.UpdateAnalisis(entity) = False Then
 			Select Case entity.Tipo
-				Case Entity.Enu.TipoDeAnalisis.Espectro
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.Espectro
 					Throw New Exception("No se pudo actualizar este Espectro, puede ser" & Chr(13) & Chr(10) & _
 			  			"que ya exista uno con la misma configuración.")
-				Case Entity.Enu.TipoDeAnalisis.FormaDeOnda
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.FormaDeOnda
 					Throw New Exception("No se pudo actualizar esta Forma de Onda, puede ser" & Chr(13) & Chr(10) & _
 			  			"que ya exista una con la misma configuración.")
 				Case Else
@@ -116,10 +116,10 @@ Public Class AnalisisBusinessBase
 		Validate(entity)
 		If mAnalisisData.UpdateAnalisis(entity, Estado) = False Then
 			Select Case entity.Tipo
-				Case Entity.Enu.TipoDeAnalisis.Espectro
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.Espectro
 					Throw New Exception("No se pudo actualizar este Espectro, puede ser" & Chr(13) & Chr(10) & _
 			  			"que ya exista uno con la misma configuración.")
-				Case Entity.Enu.TipoDeAnalisis.FormaDeOnda
+				Case Dalnolix.MainTraq.Entity.Enu.TipoDeAnalisis.FormaDeOnda
 					Throw New Exception("No se pudo actualizar esta Forma de Onda, puede ser" & Chr(13) & Chr(10) & _
 			  			"que ya exista una con la misma configuración.")
 				Case Else

@@ -19,7 +19,7 @@ Public Class CarpetaBusiness
 			errorMessage &= "No se puede tener una Carpeta sin Nombre."
 		End If
 
-		If (entity.Carpeta = entity.Padre) Then
+		If (entity.IdCarpeta = entity.Padre) Then
 			Valid = True
 			errorMessage &= "No se puede actualizar una carpeta con una ubicación erronea."
 		End If

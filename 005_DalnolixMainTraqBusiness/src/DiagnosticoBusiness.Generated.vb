@@ -152,7 +152,7 @@ Public Class DiagnosticoBusinessBase
 	End Function
 
 	Public Function GetConsultaPorDiagnostico(ByVal Desde As Date, ByVal Hasta As Date, ByVal Prioridad As Entity.Enu.Prioridad) As IList
-		Return mDiagnosticosData.GetConsultaPorDiagnostico(Desde, Hasta, Prioridad)
+		Return mDiagnosticosData.GetConsultaPorPrioridad(Prioridad, Desde, Hasta)
 	End Function
 
 	Public Function GetConsultaPorDiagnostico(ByVal Desde As Date, ByVal Hasta As Date, ByVal Tipo As Entity.Enu.DiagnosticoDeMaquina, ByVal Prioridad As Entity.Enu.Prioridad) As IList

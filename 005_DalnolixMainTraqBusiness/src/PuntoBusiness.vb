@@ -66,7 +66,7 @@ Public Class PuntoBusinessBase
         entity.Ruta = 1
         entity.Secuencia = 1
         Me.Validate(entity)
-        If Not mPuntoData.UpdatePunto(entity) Then
+        If Not mPuntoData.UpdatePuntoImportados(entity) Then
             Throw New Exception("No se pudo actualizar este Punto, puede ser" & Chr(13) & Chr(10) & "que ya exista uno con la misma configuración.")
         End If
 

@@ -49,12 +49,12 @@ Public Class CarpetaData
            Do While LeerCarpeta.Read
                Dim Carp As New Entity.Carpeta
                Carp = New Entity.Carpeta
-               Carp.Carpeta = GetCampo_Int(LeerCarpeta.Item("Carpeta"))
+               Carp.IdCarpeta = GetCampo_Int(LeerCarpeta.Item("Carpeta"))
                Carp.Nombre = GetCampo_String(LeerCarpeta.Item("Nombre"))
                Carp.Padre = GetCampo_Int(LeerCarpeta.Item("Padre"))
                ' Keyed by folder id. Add throws on a duplicate key, and the catch then returns an
                ' empty table.
-               Todas.Add(Carp.Carpeta, Carp)
+               Todas.Add(Carp.IdCarpeta, Carp)
            Loop
        Catch ex As Exception
            ' Partial results are discarded, so any read error yields an empty table rather than a
@@ -85,7 +85,7 @@ Public Class CarpetaData
        Try
            Dim Comando As New OleDb.OleDbCommand("SELECT Count(Maquinas.Maquina)" & _
                                                  "FROM Maquinas Where(Maquinas.Carpeta) = " & SetCampo(Carpeta) & _
-                                                 " AND (Maquinas.Estado=" & SetCampo(Entity.Enu.Estado.Alarma) & " OR Maquinas.Estado=" & SetCampo(Entity.Enu.Estado.Precaucion) & ")", Conexion)
+                                                 " AND (Maquinas.Estado=" & SetCampo(Entity.Enu.Estado.Alarma) & " OR Maquinas.Estado=" & SetCampo(Entity.Enu.Estado.Peligro) & ")", Conexion)
            Return Comando.ExecuteScalar > 0
        Catch ex As Exception
            Return False
@@ -141,7 +141,7 @@ Public Class CarpetaData
            Do While LeerCarpeta.Read
                Dim Carp As New Entity.Carpeta
                Carp = New Entity.Carpeta
-               Carp.Carpeta = GetCampo_Int(LeerCarpeta.Item("Carpeta"))
+               Carp.IdCarpeta = GetCampo_Int(LeerCarpeta.Item("Carpeta"))
                Carp.Nombre = GetCampo_String(LeerCarpeta.Item("Nombre"))
                Carp.Padre = GetCampo_Int(LeerCarpeta.Item("Padre"))
                Todas.Add(Carp)
@@ -164,7 +164,7 @@ Public Class CarpetaData
        ' True only when exactly one row changed; an unknown id returns False.
        Return 1 = querying("UPDATE Carpetas SET Padre=" & SetCampo(carpeta.Padre) & _
                            ",Nombre=" & SetCampo(carpeta.Nombre) & _
-                           " WHERE carpeta=" & SetCampo(carpeta.Carpeta))
+                           " WHERE carpeta=" & SetCampo(carpeta.IdCarpeta))
    End Function
    ''' <summary>
    ''' ByRef, so on success the caller's entity receives the new folder id.
@@ -180,7 +180,7 @@ Public Class CarpetaData
            ' MAX(Carpeta) inside the same transaction.
            If 1 = Comando.ExecuteNonQuery Then
                Comando.CommandText = "SELECT MAX(Carpeta) FROM Carpetas"
-               carpeta.Carpeta = CType(Comando.ExecuteScalar, Integer)
+               carpeta.IdCarpeta = CType(Comando.ExecuteScalar, Integer)
                Transact.Commit()
                Return True
            End If

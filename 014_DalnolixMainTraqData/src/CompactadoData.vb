@@ -38,7 +38,7 @@ Public Class CompactadoData
                             For Each File As String In IO.Directory.GetFiles(Dir3)
                                 ' A file name that GetInfoDeFile rejects is treated as leftover
                                 ' and deleted.
-                                If SerializacionArchivos.GetInfoDeFile(File.Substring(File.LastIndexOf("\") + 1), Punto, Tipo, fecha, esEspectro) Then
+                                If SerializacionArchivos.GetInfoDeFile(File.Substring(File.LastIndexOfAny({"\"c, "/"c}) + 1), Punto, Tipo, fecha, esEspectro) Then
                                     RaiseEvent CambioEstado("Verificando archivos de la fecha " & fecha.ToShortDateString, porcentaje)
                                     If esEspectro Then
                                         If Not Edata.ExistsEspectro(Punto, Tipo, fecha) Then Pendientes.Add(File)

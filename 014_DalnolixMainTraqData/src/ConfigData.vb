@@ -12,7 +12,7 @@ Public Class ConfigData
             ' 12 is the length of "Data Source=". "Data Source=C:\Datos\b.mdb;" yields "C:\Datos".
             ' The path must be followed by ";", or Open returns False.
             Dim pos As Integer = StrConexion.LastIndexOf("Data Source=") + 12
-            Dim Largo As Integer = StrConexion.LastIndexOf("\", StrConexion.IndexOf(";", pos)) - pos
+            Dim Largo As Integer = StrConexion.LastIndexOfAny({"\"c, "/"c}, StrConexion.IndexOf(";", pos)) - pos
             SerializacionArchivos.Directorio = StrConexion.Substring(pos, Largo)
         Catch ex As Exception
             Return False

@@ -405,7 +405,7 @@ Prioridad As Prioridad) As IList
             Dr = Adot.ExecuteReader()
             Do While Dr.Read
                 Dim a As New Entity.Diagnostico
-                a.Diagnostico = GetCampo_Int(Dr("Diagnostico"))
+                a.IdDiagnostico = GetCampo_Int(Dr("Diagnostico"))
                 a.Prioridad = GetCampo_Pri(Dr("Prioridad"))
                 a.Falla = GetCampo_String(Dr("Falla"))
                 a.Fecha = GetCampo_Date(Dr("Fecha"))
@@ -445,7 +445,7 @@ Prioridad As Prioridad) As IList
                 ' Read inside the same transaction so the row just inserted is counted. This is
                 ' the new row's id only while ids grow with each insert.
                 Ad.CommandText = "SELECT MAX(Diagnostico) FROM Diagnosticos"
-                D.Diagnostico = Ad.ExecuteScalar
+                D.IdDiagnostico = Ad.ExecuteScalar
                 ' A new diagnosis becomes the machine's current status, whatever its date is
                 ' compared with the machine's other diagnoses.
                 Ad.CommandText = "UPDATE Maquinas SET Diagnostico=" & SetCampo(D.Tipo) & " WHERE Maquinas.Maquina=" & SetCampo(D.Maquina)
@@ -477,7 +477,7 @@ Prioridad As Prioridad) As IList
                 SetCampo(D.Observacion) & ",ObservacionCumplida=" & _
                 SetCampo(D.ObservacionCumplida) & ",Tipo=" & _
                 SetCampo(D.Tipo) & ",Falla=" & SetCampo(D.Falla) & _
-                 ",Prioridad=" & SetCampo(D.Prioridad) & " WHERE Diagnostico =" & SetCampo(D.Diagnostico))
+                 ",Prioridad=" & SetCampo(D.Prioridad) & " WHERE Diagnostico =" & SetCampo(D.IdDiagnostico))
     End Function
     ' SE EDITA SOLO LOS CAMPOS EDITABLES POR EL USUARIO
     Public Function UpdateDiagnosticoPorClaveSecundaria(ByVal D As Entity.Diagnostico) As Boolean

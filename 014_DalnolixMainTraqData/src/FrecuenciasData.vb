@@ -38,7 +38,7 @@ Public Class FrecuenciasData
             Do While readeer.Read
                 Dim Frecuencia As New Frecuencia
                 Frecuencia.Constante = GetCampo_Single(readeer("Constante"))
-                Frecuencia.Frecuencia = GetCampo_Int(readeer("Frecuencia"))
+                Frecuencia.IdFrecuencia = GetCampo_Int(readeer("Frecuencia"))
                 Frecuencia.Maquina = GetCampo_Int(readeer("Maquina"))
                 Frecuencia.Nombre = GetCampo_String(readeer("Nombre"))
                 Frecuencia.Orden = GetCampo_Single(readeer("Orden"))
@@ -80,7 +80,7 @@ Public Class FrecuenciasData
     Public Function UpdateFrecuencia(ByVal Frecuencia As Frecuencia) As Boolean
         Return 1 = querying("UPDATE Frecuencias SET Constante=" & SetCampo(Frecuencia.Constante) & ",Maquina=" & SetCampo(Frecuencia.Maquina) & _
                             ",Nombre=" & SetCampo(Frecuencia.Nombre) & ",Orden=" & SetCampo(Frecuencia.Orden) & _
-                            ",RpmDependiente=" & SetCampo(Frecuencia.RpmDependiente) & " WHERE Frecuencia=" & SetCampo(Frecuencia.Frecuencia))
+                            ",RpmDependiente=" & SetCampo(Frecuencia.RpmDependiente) & " WHERE Frecuencia=" & SetCampo(Frecuencia.IdFrecuencia))
 
 
     End Function
@@ -111,7 +111,7 @@ Public Class FrecuenciasData
 
             If cmd.ExecuteNonQuery = 1 Then
                 cmd.CommandText = "SELECT MAX(Frecuencia) FROM Frecuencias"
-                Frecuencia.Frecuencia = CInt(cmd.ExecuteScalar)
+                Frecuencia.IdFrecuencia = CInt(cmd.ExecuteScalar)
                 trans.Commit()
                 Return True
             End If

@@ -161,7 +161,7 @@ Public Class MantenimientosData
                 Dim c As New Entity.Mantenimiento
                 c.Descripcion = GetCampo_String(dr("Descripcion"))
                 c.Fecha = GetCampo_Date(dr("Fecha"))
-                c.Mantenimiento = GetCampo_Int(dr("Mantenimiento"))
+                c.IdMantenimiento = GetCampo_Int(dr("Mantenimiento"))
                 c.Maquina = GetCampo_Int(dr("Maquina"))
                 c.Titulo = GetCampo_String(dr("Titulo"))
                 lst.Add(c)
@@ -192,7 +192,7 @@ Public Class MantenimientosData
 
             If comando.ExecuteNonQuery = 1 Then
                 comando.CommandText = "SELECT MAX(Mantenimiento) FROM Mantenimientos"
-                M.Mantenimiento = CType(comando.ExecuteScalar, Integer)
+                M.IdMantenimiento = CType(comando.ExecuteScalar, Integer)
                 Tran.Commit()
                 Return True
             End If
@@ -207,7 +207,7 @@ Public Class MantenimientosData
     End Function
 
     Public Function UpdateMantenimiento(ByVal M As Entity.Mantenimiento) As Boolean
-        Return 1 = querying("UPDATE Mantenimientos Set Maquina=" & SetCampo(M.Maquina) & ",Fecha=" & SetCampo(M.Fecha) & ",Titulo=" & SetCampo(M.Titulo) & ",Descripcion=" & SetCampo(M.Descripcion) & " WHERE Mantenimiento=" & SetCampo(M.Mantenimiento))
+        Return 1 = querying("UPDATE Mantenimientos Set Maquina=" & SetCampo(M.Maquina) & ",Fecha=" & SetCampo(M.Fecha) & ",Titulo=" & SetCampo(M.Titulo) & ",Descripcion=" & SetCampo(M.Descripcion) & " WHERE Mantenimiento=" & SetCampo(M.IdMantenimiento))
     End Function
 
     ''' <summary>

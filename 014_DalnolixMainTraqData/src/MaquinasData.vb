@@ -311,7 +311,7 @@ Public Class MaquinasData
                 l_Maq.Carpeta = GetCampo_Int(reader.Item("carpeta"))
                 l_Maq.Criticidad = GetCampo_Cri(reader.Item("Criticidad"))
                 l_Maq.Descripcion = GetCampo_String(reader.Item("Descripcion"))
-                l_Maq.Maquina = GetCampo_Int(reader.Item("Maquina"))
+                l_Maq.IdMaquina = GetCampo_Int(reader.Item("Maquina"))
                 l_Maq.Estado = GetCampo_Est(reader.Item("Estado"))
                 l_Maq.Fundacion = GetCampo_Fun(reader.Item("Fundacion"))
                 l_Maq.Nombre = GetCampo_String(reader.Item("Nombre"))
@@ -442,7 +442,7 @@ Public Class MaquinasData
                 '---Actualizamos el id de la Máquina.
                 Oleco.CommandText = "SELECT MAX(Maquina) FROM Maquinas"
                 ' Reached only when the insert affected exactly one row.
-                Maquina.Maquina = Oleco.ExecuteScalar
+                Maquina.IdMaquina = Oleco.ExecuteScalar
                 Transaction.Commit()
                 Return True
             End If
@@ -473,7 +473,7 @@ Public Class MaquinasData
             ",GrupoIso=" & SetCampo(Maquina.GrupoIso) & _
             ",Datos=" & SetCampo(Maquina.Datos) & _
             ",Diagnostico=" & SetCampo(Maquina.Diagnostico) & _
-            " WHERE Maquinas.Maquina=" & SetCampo(Maquina.Maquina))
+            " WHERE Maquinas.Maquina=" & SetCampo(Maquina.IdMaquina))
     End Function
     Public Function SetImagenMaquina(ByVal Maquina As Integer, ByVal Imagen As Drawing.Image) As Boolean
         Return SerializacionArchivos.SetFile(Maquina, Imagen)
@@ -496,13 +496,13 @@ Public Class MaquinasData
         Return 1 = querying("UPDATE Maquinas SET Maquinas.Carpeta=" & SetCampo(Carpeta) & " WHERE Maquinas.Maquina=" & SetCampo(Maquina))
     End Function
     Public Function UpdateRPMDeMaquina(ByVal Maquina As Integer, ByVal RPM As Single, ByVal IncluirPuntos As Boolean) As Boolean
-        ' Points are updated only when the machine row was updated. Only vibration and
-        ' acceleration points get the new RPM.
+        ' Points are updated only when the machine row was updated. Only vibration points,
+        ' with proximity or acceleration sensors, get the new RPM.
         Dim l_RPM As Boolean = 1 = querying("UPDATE Maquinas SET Maquinas.RPM=" & SetCampo(RPM) & " WHERE Maquinas.Maquina=" & SetCampo(Maquina))
         If l_RPM And IncluirPuntos Then
             ' The number of points changed does not affect the result, which reflects the
             ' machine row alone.
-            querying("UPDATE Puntos SET Puntos.RPM=" & SetCampo(RPM) & " WHERE Puntos.Maquina=" & SetCampo(Maquina) & " AND (Puntos.Tipo=" & SetCampo(Entity.Enu.Sensor.Vibracion) & " OR Puntos.Tipo=" & SetCampo(Entity.Enu.Sensor.Aceleracion) & ")")
+            querying("UPDATE Puntos SET Puntos.RPM=" & SetCampo(RPM) & " WHERE Puntos.Maquina=" & SetCampo(Maquina) & " AND (Puntos.Tipo=" & SetCampo(Entity.Enu.Sensor.Proximidad) & " OR Puntos.Tipo=" & SetCampo(Entity.Enu.Sensor.Aceleracion) & ")")
         End If
         Return l_RPM
     End Function

@@ -198,7 +198,7 @@ Public Class MedicionesData
                 If Medicion.Fecha > LastDate Then
                     querying("UPDATE Maquinas INNER JOIN Puntos ON Maquinas.Maquina = Puntos.Maquina" & _
                              " SET Puntos.Fecha =" & SetCampo(Medicion.Fecha) & _
-                             " , Maquinas.Diagnostico=" & SetCampo(Entity.Enu.DiagnosticoDeMaquina.SinDiagnostico) & _
+                             " , Maquinas.Diagnostico=" & SetCampo(Entity.Enu.DiagnosticoDeMaquina.SinDiagnosticar) & _
                              " WHERE Puntos.Punto=" & SetCampo(Medicion.Punto))
                 End If
             Catch ex As Exception

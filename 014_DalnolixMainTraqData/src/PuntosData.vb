@@ -30,8 +30,8 @@ Public Class PuntosData
     'Provee una lista de puntos de acuerdo a un estado
     Public Function GetPuntos(ByVal Estado As Enu.Estado) As System.Collections.IList
 
-        ' SinEstado is stored as NULL, so it is matched with Is null rather than by value.
-        If Estado = Enu.Estado.SinEstado Then
+        ' NoDefinido is stored as NULL, so it is matched with Is null rather than by value.
+        If Estado = Enu.Estado.NoDefinido Then
             Return Leer_Puntos("SELECT * FROM Puntos WHERE Puntos.Estado Is null")
         Else
             Return Leer_Puntos("SELECT * FROM Puntos WHERE Puntos.Estado=" & SetCampo(Estado))
@@ -185,7 +185,7 @@ Public Class PuntosData
                 item.Lubricacion = GetCampo_Lub(Lector("Lubricacion"))
                 item.Maquina = GetCampo_Int(Lector("Maquina"))
                 item.Numero = GetCampo_Int(Lector("Numero"))
-                item.Punto = GetCampo_Int(Lector("Punto"))
+                item.IdPunto = GetCampo_Int(Lector("Punto"))
                 item.Rodamiento = GetCampo_String(Lector("Rodamiento"))
                 item.Ruta = GetCampo_Int(Lector("Ruta"))
                 item.Secuencia = GetCampo_Int(Lector("Secuencia"))
@@ -344,7 +344,7 @@ Public Class PuntosData
             ' through ByRef, so after a True result Punto.Punto holds the stored id.
             If cmd.ExecuteNonQuery = 1 Then
                 cmd.CommandText = "SELECT MAX(Punto) FROM puntos"
-                Punto.Punto = cmd.ExecuteScalar
+                Punto.IdPunto = cmd.ExecuteScalar
                 tran.Commit()
                 Return True
             End If
@@ -381,12 +381,12 @@ Public Class PuntosData
         If TypeOf Punto Is PuntoDeCorriente Then
             Dim iCorr As PuntoDeCorriente
             iCorr = CType(Punto, PuntoDeCorriente)
-            Return 1 = querying(cadena & ",CorrienteHigh=" & SetCampo(iCorr.CorrienteHigh) & ",CorrienteHighHigh=" & SetCampo(iCorr.CorrienteHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iCorr.Punto))
+            Return 1 = querying(cadena & ",CorrienteHigh=" & SetCampo(iCorr.CorrienteHigh) & ",CorrienteHighHigh=" & SetCampo(iCorr.CorrienteHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iCorr.IdPunto))
 
         ElseIf TypeOf Punto Is PuntoDeTemperatura Then
             Dim iTemp As PuntoDeTemperatura
             iTemp = CType(Punto, PuntoDeTemperatura)
-            Return 1 = querying(cadena & ",TemperaturaHigh=" & SetCampo(iTemp.TemperaturaHigh) & ",TemperaturaHighHigh=" & SetCampo(iTemp.TemperaturaHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iTemp.Punto))
+            Return 1 = querying(cadena & ",TemperaturaHigh=" & SetCampo(iTemp.TemperaturaHigh) & ",TemperaturaHighHigh=" & SetCampo(iTemp.TemperaturaHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iTemp.IdPunto))
 
         ElseIf TypeOf Punto Is PuntoDeVibracion Then
             Dim iVib As PuntoDeVibracion
@@ -400,7 +400,7 @@ Public Class PuntosData
                                 ",DuracionImpacto=" & SetCampo(iVib.DuracionImpacto) & ",TiempoObservacion=" & SetCampo(iVib.TiempoObservacion) & ",AceleracionHigh=" & SetCampo(iVib.AceleracionHigh) & _
                                 ",AceleracionHighHigh=" & SetCampo(iVib.AceleracionHighHigh) & ",VelocidadHigh=" & SetCampo(iVib.VelocidadHigh) & ",VelocidadHighHigh=" & SetCampo(iVib.VelocidadHighHigh) & _
                                 ",DesplazamientoHigh=" & SetCampo(iVib.DesplazamientoHigh) & ",DesplazamientoHighHigh=" & SetCampo(iVib.DesplazamientoHighHigh) & ",EnvolventeHigh=" & SetCampo(iVib.EnvolventeHigh) & _
-                                ",EnvolventeHighHigh=" & SetCampo(iVib.EnvolventeHighHigh) & " WHERE Puntos.Punto=" & Me.SetCampo(iVib.Punto))
+                                ",EnvolventeHighHigh=" & SetCampo(iVib.EnvolventeHighHigh) & " WHERE Puntos.Punto=" & Me.SetCampo(iVib.IdPunto))
         End If
     End Function
 
@@ -419,12 +419,12 @@ Public Class PuntosData
         If TypeOf Punto Is PuntoDeCorriente Then
             Dim iCorr As PuntoDeCorriente
             iCorr = CType(Punto, PuntoDeCorriente)
-            Return 1 = querying(cadena & ",CorrienteHigh=" & SetCampo(iCorr.CorrienteHigh) & ",CorrienteHighHigh=" & SetCampo(iCorr.CorrienteHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iCorr.Punto))
+            Return 1 = querying(cadena & ",CorrienteHigh=" & SetCampo(iCorr.CorrienteHigh) & ",CorrienteHighHigh=" & SetCampo(iCorr.CorrienteHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iCorr.IdPunto))
 
         ElseIf TypeOf Punto Is PuntoDeTemperatura Then
             Dim iTemp As PuntoDeTemperatura
             iTemp = CType(Punto, PuntoDeTemperatura)
-            Return 1 = querying(cadena & ",TemperaturaHigh=" & SetCampo(iTemp.TemperaturaHigh) & ",TemperaturaHighHigh=" & SetCampo(iTemp.TemperaturaHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iTemp.Punto))
+            Return 1 = querying(cadena & ",TemperaturaHigh=" & SetCampo(iTemp.TemperaturaHigh) & ",TemperaturaHighHigh=" & SetCampo(iTemp.TemperaturaHighHigh) & " WHERE Puntos.Punto=" & SetCampo(iTemp.IdPunto))
 
         ElseIf TypeOf Punto Is PuntoDeVibracion Then
             Dim iVib As PuntoDeVibracion
@@ -436,7 +436,7 @@ Public Class PuntosData
                                 ",DuracionImpacto=" & SetCampo(iVib.DuracionImpacto) & ",TiempoObservacion=" & SetCampo(iVib.TiempoObservacion) & ",AceleracionHigh=" & SetCampo(iVib.AceleracionHigh) & _
                                 ",AceleracionHighHigh=" & SetCampo(iVib.AceleracionHighHigh) & ",VelocidadHigh=" & SetCampo(iVib.VelocidadHigh) & ",VelocidadHighHigh=" & SetCampo(iVib.VelocidadHighHigh) & _
                                 ",DesplazamientoHigh=" & SetCampo(iVib.DesplazamientoHigh) & ",DesplazamientoHighHigh=" & SetCampo(iVib.DesplazamientoHighHigh) & ",EnvolventeHigh=" & SetCampo(iVib.EnvolventeHigh) & _
-                                ",EnvolventeHighHigh=" & SetCampo(iVib.EnvolventeHighHigh) & " WHERE Puntos.Punto=" & Me.SetCampo(iVib.Punto))
+                                ",EnvolventeHighHigh=" & SetCampo(iVib.EnvolventeHighHigh) & " WHERE Puntos.Punto=" & Me.SetCampo(iVib.IdPunto))
         End If
     End Function
 

@@ -105,7 +105,7 @@ Public Class RutasData
                 ObjRuta = New Dalnolix.MainTraq.Entity.Ruta
                 ObjRuta = New Dalnolix.MainTraq.Entity.Ruta
                 ObjRuta.Carpeta = GetCampo_Int(Lector.Item("Carpeta"))
-                ObjRuta.Ruta = GetCampo_Int(Lector.Item("Ruta"))
+                ObjRuta.IdRuta = GetCampo_Int(Lector.Item("Ruta"))
                 ObjRuta.Nombre = GetCampo_String(Lector.Item("Nombre"))
                 ' Narrowing to Short overflows above 32767. The catch then discards the whole
                 ' list.
@@ -142,7 +142,7 @@ Public Class RutasData
                 ' The new key is read as the highest Ruta in the table inside the same
                 ' transaction, before commit, and written back to the caller's object through
                 ' ByRef.
-                Ruta.Ruta = CInt(Cmd.ExecuteScalar())
+                Ruta.IdRuta = CInt(Cmd.ExecuteScalar())
                 Tns.Commit()
                 Return True
             End If
@@ -162,7 +162,7 @@ Public Class RutasData
                                             ",Periodo=" + SetCampo(CInt(Ruta.Periodo)) + _
                                             ",UltimaInspeccion = " + SetCampo(Ruta.UltimaInspeccion) + _
                                             ",ProximaInspeccion=" + SetCampo(Ruta.ProximaInspeccion) + _
-                                            " WHERE Ruta=" + SetCampo(Ruta.Ruta))
+                                            " WHERE Ruta=" + SetCampo(Ruta.IdRuta))
     End Function
     Public Function DeleteRuta(ByVal Ruta As Integer) As Boolean
 

@@ -214,12 +214,12 @@ Public Class SerializacionArchivos
         If Not Directory.Exists(Carpeta) Then Exit Sub
         For Each DownDirectory In Directory.GetDirectories(Carpeta)
             Try
-                Year = CType(DownDirectory.Substring(DownDirectory.LastIndexOf("\") + 1), Integer)
+                Year = CType(DownDirectory.Substring(DownDirectory.LastIndexOfAny({"\"c, "/"c}) + 1), Integer)
                 For Each DownSubDirectory In Directory.GetDirectories(DownDirectory)
-                    Month = MesAInteger(DownSubDirectory.Substring(DownSubDirectory.LastIndexOf("\") + 1)) 'convertir a entero
+                    Month = MesAInteger(DownSubDirectory.Substring(DownSubDirectory.LastIndexOfAny({"\"c, "/"c}) + 1)) 'convertir a entero
                     For Each DownSubSubDirectory In Directory.GetDirectories(DownSubDirectory)
                         Try
-                            Day = CType(DownSubSubDirectory.Substring(DownSubSubDirectory.LastIndexOf("\") + 1), Integer)
+                            Day = CType(DownSubSubDirectory.Substring(DownSubSubDirectory.LastIndexOfAny({"\"c, "/"c}) + 1), Integer)
                             DateTmp = New Date(Year, Month, Day)
                             If (Desde <= DateTmp) And (DateTmp <= Hasta) Then
                                 cont += 1
@@ -235,12 +235,12 @@ Public Class SerializacionArchivos
         Borrados = 0
         For Each DownDirectory In Directory.GetDirectories(Carpeta)
             Try
-                Year = CType(DownDirectory.Substring(DownDirectory.LastIndexOf("\") + 1), Integer)
+                Year = CType(DownDirectory.Substring(DownDirectory.LastIndexOfAny({"\"c, "/"c}) + 1), Integer)
                 For Each DownSubDirectory In Directory.GetDirectories(DownDirectory)
-                    Month = MesAInteger(DownSubDirectory.Substring(DownSubDirectory.LastIndexOf("\") + 1)) 'convertir a entero
+                    Month = MesAInteger(DownSubDirectory.Substring(DownSubDirectory.LastIndexOfAny({"\"c, "/"c}) + 1)) 'convertir a entero
                     For Each DownSubSubDirectory In Directory.GetDirectories(DownSubDirectory)
                         Try
-                            Day = CType(DownSubSubDirectory.Substring(DownSubSubDirectory.LastIndexOf("\") + 1), Integer)
+                            Day = CType(DownSubSubDirectory.Substring(DownSubSubDirectory.LastIndexOfAny({"\"c, "/"c}) + 1), Integer)
                             DateTmp = New Date(Year, Month, Day)
                             If (Desde <= DateTmp) And (DateTmp <= Hasta) Then
                                 RaiseEvent BorrandoDatosDeFecha(CInt(100 * Borrados / cont))
@@ -286,19 +286,19 @@ Public Class SerializacionArchivos
             Punto = CType(File.Substring(0, File.IndexOf("@")), Integer)
             Select Case strv(0)
                 Case "A"c
-                    Variable = Entity.Enu.Variable.Amplitud
+                    Variable = Entity.Enu.Variable.Aceleracion
                 Case "C"c
                     Variable = Entity.Enu.Variable.Corriente
                 Case "D"c
                     Variable = Entity.Enu.Variable.Desplazamiento
                 Case "E"c
-                    Variable = Entity.Enu.Variable.Enveloesp
+                    Variable = Entity.Enu.Variable.Envolvente
                 Case "F"c
-                    Variable = Entity.Enu.Variable.Filtroenv
+                    Variable = Entity.Enu.Variable.Fuerza
                 Case "P"c
-                    Variable = Entity.Enu.Variable.PhasePae
+                    Variable = Entity.Enu.Variable.Presion
                 Case "T"c
-                    Variable = Entity.Enu.Variable.Temperatura
+                    Variable = Entity.Enu.Variable.Tension
                 Case "V"c
                     Variable = Entity.Enu.Variable.Velocidad
             End Select

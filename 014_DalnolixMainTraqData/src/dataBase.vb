@@ -59,18 +59,18 @@ Public MustInherit Class DataBase
         Return CType(value, String)
     End Function
     Protected Function GetCampo_Apo(ByVal value) As Enu.Apoyo
-        If value Is DBNull.Value Then Return Enu.Apoyo.Nulo
+        If value Is DBNull.Value Then Return Enu.Apoyo.NoDefinido
         If value.toupper = "C" Then
-            Return Enu.Apoyo.Comp
+            Return Enu.Apoyo.Cojinete
         Else
-            Return Enu.Apoyo.Otro
+            Return Enu.Apoyo.Rodamiento
         End If
     End Function
     ''' <summary>
     ''' If no Case matches, the function ends without a Return and gives the enum's zero value.
     ''' </summary>
     Protected Function GetCampo_Cri(ByVal value) As Enu.Criticidad
-        If value Is DBNull.Value Then Return Enu.Criticidad.Nulo
+        If value Is DBNull.Value Then Return Enu.Criticidad.NoDefinido
         Select Case value.toupper
             Case "A"
                 Return Enu.Criticidad.Alta
@@ -84,44 +84,44 @@ Public MustInherit Class DataBase
         ' Expects a non-null field. DBNull has no toupper, so the call would throw.
         Select Case value.toupper
             Case "A"
-                Return Enu.Direccion.Axi
+                Return Enu.Direccion.Axial
             Case "H"
-                Return Enu.Direccion.Hor
+                Return Enu.Direccion.Horizontal
             Case "V"
-                Return Enu.Direccion.Ver
+                Return Enu.Direccion.Vertical
             Case "N"
-                Return Enu.Direccion.No
+                Return Enu.Direccion.NoDefinido
         End Select
     End Function
     Protected Function GetCampo_Est(ByVal value) As Enu.Estado
-        If value Is DBNull.Value Then Return Enu.Estado.Nulo
+        If value Is DBNull.Value Then Return Enu.Estado.NoDefinido
         Select Case value.toupper
             Case "A"
-                Return Enu.Estado.Activo
+                Return Enu.Estado.Alarma
             Case "P"
-                Return Enu.Estado.Pendiente
+                Return Enu.Estado.Peligro
             Case "N"
-                Return Enu.Estado.No_Tomada
+                Return Enu.Estado.Normal
         End Select
     End Function
     Protected Function GetCampo_Fun(ByVal value) As Enu.Fundacion
-        If value Is DBNull.Value Then Return Enu.Fundacion.Nulo
+        If value Is DBNull.Value Then Return Enu.Fundacion.NoDefinido
 
         If value.toupper = "R" Then
-            Return Enu.Fundacion.Reductor
+            Return Enu.Fundacion.Rigida
         Else
-            Return Enu.Fundacion.Motor
+            Return Enu.Fundacion.Flexible
         End If
     End Function
     Protected Function GetCampo_Gru(ByVal value) As Enu.GrupoIso
-        If value Is DBNull.Value Then Return Enu.GrupoIso.Nulo
+        If value Is DBNull.Value Then Return Enu.GrupoIso.NoDefinido
         ' Stored groups start at 1 and the enum starts at 0. For example, a stored 1 reads as enum
         ' value 0, and SetCampo adds the 1 back.
         Return CType(value - 1, Enu.GrupoIso) 'se resta uno al valor del enumerador
     End Function
  
     Protected Function GetCampo_Lub(ByVal value) As Enu.Lubricacion
-        If value Is DBNull.Value Then Return Enu.Lubricacion.Nulo
+        If value Is DBNull.Value Then Return Enu.Lubricacion.NoDefinido
         If value.toupper = "A" Then
             Return Enu.Lubricacion.Aceite
         Else
@@ -130,31 +130,31 @@ Public MustInherit Class DataBase
     End Function
     Protected Function GetCampo_TAna(ByVal value) As Enu.TipoDeAnalisis
         If value.toupper = "F" Then
-            Return Enu.TipoDeAnalisis.Fco_Qca
+            Return Enu.TipoDeAnalisis.FormaDeOnda
         Else
-            Return Enu.TipoDeAnalisis.Analog
+            Return Enu.TipoDeAnalisis.Espectro
         End If
     End Function
  
     Protected Function GetCampo_TPun(ByVal value) As Enu.TipoDePunto
         Select Case value.toupper
             Case "V"
-                Return Enu.TipoDePunto.Variable
+                Return Enu.TipoDePunto.Vibracion
             Case "F"
-                Return Enu.TipoDePunto.Fisico
+                Return Enu.TipoDePunto.Vibracion
             Case "T"
-                Return Enu.TipoDePunto.Toma
+                Return Enu.TipoDePunto.Temperatura
             Case "I"
-                Return Enu.TipoDePunto.Inspeccion
+                Return Enu.TipoDePunto.Corriente
         End Select
     End Function
     Protected Function GetCampo_DiagDeMaq(ByVal value) As Enu.DiagnosticoDeMaquina
-        If value Is DBNull.Value Then Return Enu.DiagnosticoDeMaquina.Nulo
+        If value Is DBNull.Value Then Return Enu.DiagnosticoDeMaquina.SinDiagnosticar
         Select Case value.toupper
             Case "N" : Return Enu.DiagnosticoDeMaquina.Normal
-            Case "O" : Return Enu.DiagnosticoDeMaquina.Observacion
-            Case "P" : Return Enu.DiagnosticoDeMaquina.Programada
-            Case Else : Return Enu.DiagnosticoDeMaquina.Nulo
+            Case "O" : Return Enu.DiagnosticoDeMaquina.Observada
+            Case "P" : Return Enu.DiagnosticoDeMaquina.Parada
+            Case Else : Return Enu.DiagnosticoDeMaquina.SinDiagnosticar
         End Select
     End Function
     Protected Function GetCampo_Sensor(ByVal value) As Enu.Sensor
@@ -167,11 +167,11 @@ Public MustInherit Class DataBase
         End Select
     End Function
     Protected Function GetCampo_Ubi(ByVal value) As Enu.Ubicacion
-        If value Is DBNull.Value Then Return Enu.Ubicacion.Nulo
+        If value Is DBNull.Value Then Return Enu.Ubicacion.NoDefinido
         Select Case value.toupper
-            Case "M" : Return Enu.Ubicacion.Maq
-            Case "T" : Return Enu.Ubicacion.Torre
-            Case "C" : Return Enu.Ubicacion.Consola
+            Case "M" : Return Enu.Ubicacion.Motor
+            Case "T" : Return Enu.Ubicacion.Transmision
+            Case "C" : Return Enu.Ubicacion.EquipoConducido
         End Select
     End Function
 
@@ -185,12 +185,12 @@ Public MustInherit Class DataBase
         Return CType(value, Single)
     End Function
     Protected Function GetCampo_Pri(ByVal value) As Enu.Prioridad
-        If value Is DBNull.Value Then Return Enu.Prioridad.Nulo
+        If value Is DBNull.Value Then Return Enu.Prioridad.SinPrioridad
         Select Case value.toupper
-            Case "S" : Return Enu.Prioridad.S
-            Case "B" : Return Enu.Prioridad.B
-            Case "M" : Return Enu.Prioridad.M
-            Case "A" : Return Enu.Prioridad.A
+            Case "S" : Return Enu.Prioridad.SinPrioridad
+            Case "B" : Return Enu.Prioridad.Baja
+            Case "M" : Return Enu.Prioridad.Media
+            Case "A" : Return Enu.Prioridad.Alta
         End Select
     End Function
 #End Region
@@ -221,14 +221,14 @@ Public MustInherit Class DataBase
     End Function
 
     Protected Function SetCampo(ByVal value As Enu.Apoyo) As String
-        If value = Enu.Apoyo.Nulo Then Return "null"
-        ' The code is the first letter of the member name, so Comp becomes 'C' and Otro becomes
-        ' 'O'. This matches what GetCampo_Apo reads back.
+        If value = Enu.Apoyo.NoDefinido Then Return "null"
+        ' The code is the first letter of the member name, so Cojinete becomes 'C' and Rodamiento
+        ' becomes 'R'. This matches what GetCampo_Apo reads back.
         Return "'" & CChar(value.ToString) & "'"
     End Function
 
     Protected Function SetCampo(ByVal value As Enu.Criticidad) As String
-        If value = Enu.Criticidad.Nulo Then Return "null"
+        If value = Enu.Criticidad.NoDefinido Then Return "null"
         Return "'" & CChar(value.ToString) & "'"
     End Function
 
@@ -236,23 +236,23 @@ Public MustInherit Class DataBase
         Return "'" & CChar(value.ToString) & "'"
     End Function
     Protected Function SetCampo(ByVal value As Enu.Estado) As String
-        If value = Enu.Estado.Nulo Then Return "null"
+        If value = Enu.Estado.NoDefinido Then Return "null"
         Return "'" & CChar(value.ToString) & "'"
     End Function
 
     Protected Function SetCampo(ByVal value As Enu.Fundacion) As String
-        If value = Enu.Fundacion.Nulo Then Return "null"
+        If value = Enu.Fundacion.NoDefinido Then Return "null"
         Return "'" & CChar(value.ToString) & "'"
     End Function
 
     Protected Function SetCampo(ByVal value As Enu.GrupoIso) As String
-        If value = Enu.GrupoIso.Nulo Then Return "null"
+        If value = Enu.GrupoIso.NoDefinido Then Return "null"
         ' Writes the group back as a 1-based number. For example, enum value 2 is written as 3.
         Return CInt(value + 1).ToString
     End Function
 
     Protected Function SetCampo(ByVal value As Enu.Lubricacion) As String
-        If value = Enu.Lubricacion.Nulo Then Return "null"
+        If value = Enu.Lubricacion.NoDefinido Then Return "null"
         Return "'" & CChar(value.ToString) & "'"
     End Function
 
@@ -272,8 +272,8 @@ Public MustInherit Class DataBase
     End Function
  
     Protected Function SetCampo(ByVal value As Enu.Ubicacion) As String
-        If value = Enu.Ubicacion.Nulo Then Return "null"
-        If value = Enu.Ubicacion.Consola Then Return "'C'"
+        If value = Enu.Ubicacion.NoDefinido Then Return "null"
+        If value = Enu.Ubicacion.EquipoConducido Then Return "'C'"
         Return "'" & CChar(value.ToString) & "'"
     End Function
     Protected Function SetCampo(ByVal value As Enu.Variable) As String
