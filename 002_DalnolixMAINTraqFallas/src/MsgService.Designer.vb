@@ -32,6 +32,11 @@ Public Class MsgService
         Public dwTimeout As Integer
     End Structure
 
+    'Estilos de mensaje que los llamadores nombran por MsgService
+    Public Enum MsgType
+        INFO_ASTERISC = MsgBoxStyle.Information
+    End Enum
+
     Private Shared AppName As String = "MAINTraq Predictive"
 
     Private Shared resources As New ResourceManager(GetType(MsgService))

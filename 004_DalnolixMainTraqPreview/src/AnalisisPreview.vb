@@ -1,6 +1,6 @@
 Imports System.Drawing.Drawing2D
 Imports Dalnolix.MainTraq.Layer.Mantenimiento
-Imports Cursores = VI_Cursor.Cursores
+Imports Cursores = Dalnolix.Cursores
 
 Partial Public Class AnalisisPreview
     Inherits System.Windows.Forms.UserControl

@@ -30,19 +30,19 @@ Public Class SeguridadPresentacion
                         objCarpetaPresentacion = New CarpetaPresentacion
 
                         objCarpetaPresentacion.Nombre = objCarpetaMT.Nombre
-                        objCarpetaPresentacion.CodigoMT = objCarpetaMT.Carpeta
-                        If CarpetasSeguridad.Contains(objCarpetaMT.Carpeta) Then
-                            objCarpetaPresentacion.Id = CType(CarpetasSeguridad.Item(objCarpetaMT.Carpeta), Seguridad.Entity.Carpeta).Carpeta
+                        objCarpetaPresentacion.CodigoMT = objCarpetaMT.IdCarpeta
+                        If CarpetasSeguridad.Contains(objCarpetaMT.IdCarpeta) Then
+                            objCarpetaPresentacion.Id = CType(CarpetasSeguridad.Item(objCarpetaMT.IdCarpeta), Seguridad.Entity.Carpeta).IdCarpeta
                             ' Removing matched entries leaves only stale records in the table
                             ' for the delete loop below.
-                            CarpetasSeguridad.Remove(objCarpetaMT.Carpeta)
+                            CarpetasSeguridad.Remove(objCarpetaMT.IdCarpeta)
                         Else
                             Dim objNuevoSer As New Seguridad.Entity.Carpeta
-                            objNuevoSer.Codigo = objCarpetaMT.Carpeta
+                            objNuevoSer.Codigo = objCarpetaMT.IdCarpeta
                             objNuevoSer.DataBase = DB.Nombre
                             Seguridad.Service.CarpetaService.InsertCarpeta(objNuevoSer)
-                            ' Id takes whatever Carpeta holds once InsertCarpeta returns.
-                            objCarpetaPresentacion.Id = objNuevoSer.Carpeta
+                            ' Id takes whatever IdCarpeta holds once InsertCarpeta returns.
+                            objCarpetaPresentacion.Id = objNuevoSer.IdCarpeta
                         End If
 
                         objDataPresentacion.Carpetas.Add(objCarpetaPresentacion)

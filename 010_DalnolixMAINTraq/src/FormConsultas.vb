@@ -1,6 +1,7 @@
 Imports Dalnolix.MainTraq.Service
 Imports Dalnolix.MainTraq.Entity
 Imports Dalnolix.MAINTraq.Fallas
+Imports MsgService = Dalnolix.MAINTraq.Fallas.MsgService
 
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
@@ -39,7 +40,7 @@ Friend Class FormConsultas
             Nothing, _
             Nothing, _
             False, _
-            Entity.Enu.Estado.Todas, _
+            Entity.Enu.Estado.Normal, _
             True, _
             0))
     End Sub
@@ -51,9 +52,9 @@ Friend Class FormConsultas
             Nothing, _
             Nothing, _
             False, _
-            Entity.Enu.Estado.Todas, _
+            Entity.Enu.Estado.Normal, _
             True, _
-            Entity.Enu.DiagnosticoDeMaquina.Observacion))
+            Entity.Enu.DiagnosticoDeMaquina.Observada))
     End Sub
 
     Private Sub MI_MaquinasParadas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_MaquinasParadas.Click
@@ -63,7 +64,7 @@ Friend Class FormConsultas
             Nothing, _
             Nothing, _
             False, _
-            Entity.Enu.Estado.Todas, _
+            Entity.Enu.Estado.Normal, _
             True, _
             Entity.Enu.DiagnosticoDeMaquina.Parada))
     End Sub
@@ -76,7 +77,7 @@ Friend Class FormConsultas
             Now.AddDays(-8), _
             Now, _
             False, _
-            Entity.Enu.Estado.Todas, _
+            Entity.Enu.Estado.Normal, _
             False, _
             0))
     End Sub
@@ -90,7 +91,7 @@ Friend Class FormConsultas
             New Date(1900, 1, 1), _
             Now.AddDays(-30), _
             False, _
-            Entity.Enu.Estado.Todas, _
+            Entity.Enu.Estado.Normal, _
             False, _
             0))
     End Sub
@@ -107,13 +108,13 @@ Friend Class FormConsultas
             If FMP.PorDiagnostico Then
                 If FMP.PorEstado Then S &= ", "
                 Select Case FMP.Diagnostico
-                    Case Entity.Enu.DiagnosticoDeMaquina.FueraDeServicio
+                    Case Entity.Enu.DiagnosticoDeMaquina.Normal
                         S &= MsgService.GetMsg("Consultas9")
-                    Case Entity.Enu.DiagnosticoDeMaquina.Observacion
+                    Case Entity.Enu.DiagnosticoDeMaquina.Observada
                         S &= MsgService.GetMsg("Consultas10")
                     Case Entity.Enu.DiagnosticoDeMaquina.Parada
                         S &= MsgService.GetMsg("Consultas11")
-                    Case Entity.Enu.DiagnosticoDeMaquina.Todas
+                    Case Entity.Enu.DiagnosticoDeMaquina.SinDiagnosticar
                         S &= MsgService.GetMsg("Consultas12")
                 End Select
             End If
@@ -147,7 +148,7 @@ Friend Class FormConsultas
 
     Private Sub MI_DiagSinCumplir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_DiagSinCumplir.Click
         SB.Text = MsgService.GetMsg("Consultas16")
-        CargarLVConDiagnosticos(DiagnosticoService.GetConsultaPorDiagnostico(Entity.Enu.DiagnosticoDeMaquina.Observacion, False))
+        CargarLVConDiagnosticos(DiagnosticoService.GetConsultaPorDiagnostico(Entity.Enu.DiagnosticoDeMaquina.Observada, False))
     End Sub
 
     Private Sub MI_DiagUltSem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_DiagUltSem.Click
@@ -158,7 +159,7 @@ Friend Class FormConsultas
 
     Private Sub MI_DiagDeMaqObs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_DiagDeMaqObs.Click
         SB.Text = MsgService.GetMsg("Consultas18")
-        CargarLVConDiagnosticos(DiagnosticoService.GetConsultaPorDiagnostico(Entity.Enu.DiagnosticoDeMaquina.Observacion))
+        CargarLVConDiagnosticos(DiagnosticoService.GetConsultaPorDiagnostico(Entity.Enu.DiagnosticoDeMaquina.Observada))
     End Sub
 
     Private Sub MI_DiagDeMaq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_DiagDeMaq.Click
@@ -208,10 +209,10 @@ Friend Class FormConsultas
             ' This text also becomes the printed title.
             Dim S As String = MsgService.GetMsg("Consultas27")
             If FC.PorDiagnostico Then
-                If FC.Diagnostico = Entity.Enu.DiagnosticoDeMaquina.FueraDeServicio Then
+                If FC.Diagnostico = Entity.Enu.DiagnosticoDeMaquina.Normal Then
                     S &= (" " + MsgService.GetMsg("Consultas9"))
                 End If
-                If FC.Diagnostico = Entity.Enu.DiagnosticoDeMaquina.Observacion Then
+                If FC.Diagnostico = Entity.Enu.DiagnosticoDeMaquina.Observada Then
                     S &= (" " + MsgService.GetMsg("Consultas10"))
                     If FC.PorObservacionCumplida Then
                         If FC.ObservacionCumplida Then S &= (" " + MsgService.GetMsg("Consultas28"))
@@ -368,16 +369,16 @@ Friend Class FormConsultas
             End If
             LVI.SubItems.Add(GetStr(info.Diagnostico))
             Select Case info.Estado
-                Case Entity.Enu.Estado.Ocupada
+                Case Entity.Enu.Estado.Alarma
                     LVI.ImageIndex = 2
                     LVI.SubItems.Add(MsgService.GetMsg("Consultas37"))
-                Case Entity.Enu.Estado.Libre
+                Case Entity.Enu.Estado.Peligro
                     LVI.ImageIndex = 3
                     LVI.SubItems.Add(MsgService.GetMsg("Consultas38"))
-                Case Entity.Enu.Estado.Todas
+                Case Entity.Enu.Estado.Normal
                     LVI.ImageIndex = 0
                     LVI.SubItems.Add("-")
-                Case Entity.Enu.Estado.SinDato
+                Case Entity.Enu.Estado.NoDefinido
                     LVI.ImageIndex = 1
                     LVI.SubItems.Add(MsgService.GetMsg("Consultas39"))
             End Select
@@ -411,12 +412,12 @@ Friend Class FormConsultas
             LVI = New ListViewItem(StrDB + "\" + info.Path)
             LVI.SubItems.Add(info.NombreDeMaquina)
             Select Case info.Tipo
-                Case Entity.Enu.DiagnosticoDeMaquina.FueraDeServicio
+                Case Entity.Enu.DiagnosticoDeMaquina.Normal
                     LVI.SubItems.Add(MsgService.GetMsg("Consultas45"))
                     ' The empty priority cell keeps Fecha and Falla in the same columns as
                     ' observation rows.
                     LVI.SubItems.Add("")
-                Case Entity.Enu.DiagnosticoDeMaquina.Observacion
+                Case Entity.Enu.DiagnosticoDeMaquina.Observada
                     LVI.SubItems.Add(info.Observacion)
                     Select Case info.Prioridad
                         Case Entity.Enu.Prioridad.Alta
@@ -540,13 +541,13 @@ Friend Class FormConsultas
 
     Private Function GetStr(ByVal D As Entity.Enu.DiagnosticoDeMaquina) As String
         Select Case D
-            Case Entity.Enu.DiagnosticoDeMaquina.FueraDeServicio
+            Case Entity.Enu.DiagnosticoDeMaquina.Normal
                 Return MsgService.GetMsg("Consultas45")
-            Case Entity.Enu.DiagnosticoDeMaquina.Observacion
+            Case Entity.Enu.DiagnosticoDeMaquina.Observada
                 Return MsgService.GetMsg("Consultas46")
             Case Entity.Enu.DiagnosticoDeMaquina.Parada
                 Return MsgService.GetMsg("Consultas44")
-            Case Entity.Enu.DiagnosticoDeMaquina.Todas
+            Case Entity.Enu.DiagnosticoDeMaquina.SinDiagnosticar
                 Return "-"
         End Select
     End Function

@@ -21,9 +21,9 @@ Friend Class FormDetalleDiagnostico
         ' priority.
         Me.L_PrioridadDelDiag.Text = ""
         Select Case Info.Tipo
-            Case Enu.DiagnosticoDeMaquina.IngresoAlMantenimiento
+            Case Enu.DiagnosticoDeMaquina.Parada
                 Me.L_Observacion.Text = MsgService.GetMsg("DetalleDiagnostico1")
-            Case Enu.DiagnosticoDeMaquina.ObservacionDeFuncionamiento
+            Case Enu.DiagnosticoDeMaquina.Observada
                 Me.L_Observacion.Text = Info.Observacion
                 Me.CB_ObservacionCumplida.Checked = Info.ObservacionCumplida
                 Dim itemFalla As Dalnolix.MAINTraq.Fallas.Entity.Falla
@@ -35,16 +35,16 @@ Friend Class FormDetalleDiagnostico
                     End If
                 Next
                 Select Case Info.Prioridad
-                    Case Enu.Prioridad.Agendar
+                    Case Enu.Prioridad.Baja
                         Me.L_PrioridadDelDiag.Text = MsgService.GetMsg("DetalleDiagnostico2")
-                    Case Enu.Prioridad.Inmediata
+                    Case Enu.Prioridad.SinPrioridad
                         Me.L_PrioridadDelDiag.Text = MsgService.GetMsg("DetalleDiagnostico3")
-                    Case Enu.Prioridad.Urgente
+                    Case Enu.Prioridad.Alta
                         Me.L_PrioridadDelDiag.Text = MsgService.GetMsg("DetalleDiagnostico4")
-                    Case Enu.Prioridad.TieneCbioTecnico
+                    Case Enu.Prioridad.Media
                         Me.L_PrioridadDelDiag.Text = MsgService.GetMsg("DetalleDiagnostico5")
                 End Select
-            Case Enu.DiagnosticoDeMaquina.ConclusionDeFuncionamiento
+            Case Enu.DiagnosticoDeMaquina.Normal
                 Me.L_Observacion.Text = MsgService.GetMsg("DetalleDiagnostico6")
         End Select
     End Sub

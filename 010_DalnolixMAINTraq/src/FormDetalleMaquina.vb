@@ -23,25 +23,25 @@ Friend Class FormDetalleMaquina
 
     ' A value not listed here keeps the label's designer text.
     Select Case Info.Diagnostico
-      Case Enu.DiagnosticoDeMaquina.MB
+      Case Enu.DiagnosticoDeMaquina.Normal
         L_Diagnostico.Text = MsgService.GetMsg("DetalleMaquina1") & " "
-      Case Enu.DiagnosticoDeMaquina.M
+      Case Enu.DiagnosticoDeMaquina.Observada
         L_Diagnostico.Text = MsgService.GetMsg("DetalleMaquina2") & " "
-      Case Enu.DiagnosticoDeMaquina.B
+      Case Enu.DiagnosticoDeMaquina.Parada
         L_Diagnostico.Text = MsgService.GetMsg("DetalleMaquina3") & " "
-      Case Enu.DiagnosticoDeMaquina.Null
+      Case Enu.DiagnosticoDeMaquina.SinDiagnosticar
         L_Diagnostico.Text = " - "
     End Select
 
-    ' Inactivo shows a dash instead of a message; any value not listed keeps the designer text.
+    ' Normal shows a dash instead of a message; any value not listed keeps the designer text.
     Select Case Info.Estado
-      Case Enu.Estado.Activo
+      Case Enu.Estado.Alarma
         L_Estado.Text = MsgService.GetMsg("DetalleMaquina4")
-      Case Enu.Estado.Inactivo
+      Case Enu.Estado.Normal
         L_Estado.Text = "-"
-      Case Enu.Estado.debaja
+      Case Enu.Estado.NoDefinido
         L_Estado.Text = MsgService.GetMsg("DetalleMaquina6")
-      Case Enu.Estado.Baja
+      Case Enu.Estado.Peligro
         L_Estado.Text = MsgService.GetMsg("DetalleMaquina5")
 
     End Select

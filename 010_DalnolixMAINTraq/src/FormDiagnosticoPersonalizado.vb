@@ -37,11 +37,11 @@ Class FormDiagnosticoPersonalizado
             ' The index order must match the designer's item order. With no selection, the enum's
             ' default value is returned.
             If Me.ComboDiagnostico.SelectedIndex = 0 Then
-                Return Entity.Enu.DiagnosticoDeMaquina.Correctivo
+                Return Entity.Enu.DiagnosticoDeMaquina.Parada
             ElseIf Me.ComboDiagnostico.SelectedIndex = 1 Then
-                Return Entity.Enu.DiagnosticoDeMaquina.Predictivo
+                Return Entity.Enu.DiagnosticoDeMaquina.Observada
             ElseIf Me.ComboDiagnostico.SelectedIndex = 2 Then
-                Return Entity.Enu.DiagnosticoDeMaquina.Preventivo
+                Return Entity.Enu.DiagnosticoDeMaquina.Normal
             End If
         End Get
     End Property
@@ -76,7 +76,7 @@ Class FormDiagnosticoPersonalizado
             ElseIf Me.ComboPrioridad.SelectedIndex = 2 Then
                 Return Entity.Enu.Prioridad.Alta
             ElseIf Me.ComboPrioridad.SelectedIndex = 3 Then
-                Return Entity.Enu.Prioridad.Inmediata
+                Return Entity.Enu.Prioridad.SinPrioridad
             End If
         End Get
     End Property

@@ -45,11 +45,11 @@ Friend Class FormMaquinaPersonalizada
             ' The index follows the order of the resource items, so reordering those items changes
             ' which state is returned.
             If ComboEstado.SelectedIndex = 0 Then
-                Return Enu.Estado.Reparada
+                Return Enu.Estado.Normal
             ElseIf ComboEstado.SelectedIndex = 1 Then
-                Return Enu.Estado.Notificada
+                Return Enu.Estado.Alarma
             ElseIf ComboEstado.SelectedIndex = 2 Then
-                Return Enu.Estado.Abierta
+                Return Enu.Estado.Peligro
             End If
         End Get
     End Property
@@ -63,13 +63,13 @@ Friend Class FormMaquinaPersonalizada
     Public ReadOnly Property Diagnostico() As Enu.DiagnosticoDeMaquina
         Get
             If ComboDiagnostico.SelectedIndex = 0 Then
-                Return Enu.DiagnosticoDeMaquina.Planificado
+                Return Enu.DiagnosticoDeMaquina.Parada
             ElseIf ComboDiagnostico.SelectedIndex = 1 Then
-                Return Enu.DiagnosticoDeMaquina.MarchaCorrecta
+                Return Enu.DiagnosticoDeMaquina.Normal
             ElseIf ComboDiagnostico.SelectedIndex = 2 Then
-                Return Enu.DiagnosticoDeMaquina.Problema
+                Return Enu.DiagnosticoDeMaquina.Observada
             ElseIf ComboDiagnostico.SelectedIndex = 3 Then
-                Return Enu.DiagnosticoDeMaquina.Ninguno
+                Return Enu.DiagnosticoDeMaquina.SinDiagnosticar
             End If
         End Get
     End Property

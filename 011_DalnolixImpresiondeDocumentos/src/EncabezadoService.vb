@@ -177,7 +177,7 @@ Public Class EncabezadoService
             Return Ret
         End Function
 
-        Public Property DejarEspacio() As Boolean
+        Public Property DejarEspacio() As Boolean Implements I_Region.DejarEspacio
             Get
                 Return m_DejarEspacio
             End Get
@@ -283,7 +283,7 @@ Public Class EncabezadoService
 
         End Sub
 
-        Public Property Pagina() As Integer
+        Public Property Pagina() As Integer Implements I_Region.Pagina
             Get
                 Return m_Pagina
             End Get
@@ -292,7 +292,7 @@ Public Class EncabezadoService
             End Set
         End Property
 
-        Public Property RegionDeImpresion() As System.Drawing.RectangleF
+        Public Property RegionDeImpresion() As System.Drawing.RectangleF Implements I_Region.RegionDeImpresion
             Get
                 Return m_R
             End Get

@@ -225,7 +225,7 @@ Public Class RegionEncabezado
     ''' <summary>
     ''' Must be set before Imprimir. The default empty rectangle clips away all drawing.
     ''' </summary>
-    Public Property RegionDeImpresion() As System.Drawing.RectangleF
+    Public Property RegionDeImpresion() As System.Drawing.RectangleF Implements I_Region.RegionDeImpresion
         Get
             Return _R
         End Get
@@ -240,7 +240,7 @@ Public Class RegionEncabezado
         Return New Size(TamañoMaximo.Width, ALTO_ENCABEZADO)
     End Function
 
-    Public Property DejarEspacio() As Boolean
+    Public Property DejarEspacio() As Boolean Implements I_Region.DejarEspacio
         Get
 
         End Get
@@ -249,7 +249,7 @@ Public Class RegionEncabezado
         End Set
     End Property
 
-    Public Property Pagina() As Integer
+    Public Property Pagina() As Integer Implements I_Region.Pagina
         Get
         End Get
         Set(ByVal Value As Integer)

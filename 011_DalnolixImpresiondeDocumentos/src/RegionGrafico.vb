@@ -273,7 +273,7 @@ Public Class RegionGrafico
 
 #Region " PROPIEDADES "
     Private _Pagina As Int32
-    Public Property Pagina() As Int32
+    Public Property Pagina() As Int32 Implements I_Region.Pagina
         Get
             Return Me._Pagina
         End Get
@@ -282,7 +282,7 @@ Public Class RegionGrafico
         End Set
     End Property
     Private _R As RectangleF
-    Public Property RegionDeImpresion() As System.Drawing.RectangleF
+    Public Property RegionDeImpresion() As System.Drawing.RectangleF Implements I_Region.RegionDeImpresion
         Get
             Return Me._R
         End Get
@@ -761,7 +761,7 @@ Public Class RegionGrafico
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
     End Sub
 
-    Public Property DejarEspacio() As Boolean
+    Public Property DejarEspacio() As Boolean Implements I_Region.DejarEspacio
         Get
             Return Me._DejarEspacio
         End Get

@@ -123,7 +123,7 @@ Public Class RegionImagen
 
     End Sub
 
-    Public Property Pagina() As Integer
+    Public Property Pagina() As Integer Implements I_Region.Pagina
         Get
             Return _Pagina
         End Get
@@ -132,7 +132,7 @@ Public Class RegionImagen
         End Set
     End Property
 
-    Public Property RegionDeImpresion() As System.Drawing.RectangleF
+    Public Property RegionDeImpresion() As System.Drawing.RectangleF Implements I_Region.RegionDeImpresion
         Get
             Return _R
         End Get
@@ -141,7 +141,7 @@ Public Class RegionImagen
         End Set
     End Property
 
-    Public Property DejarEspacio() As Boolean
+    Public Property DejarEspacio() As Boolean Implements I_Region.DejarEspacio
         Get
             Return _DejarEspacio
         End Get

@@ -340,7 +340,7 @@ Public Class RegionLista
     End Sub
 
 
-    Public Property Pagina() As Integer
+    Public Property Pagina() As Integer Implements I_Region.Pagina
         Get
             Return _Pagina
         End Get
@@ -349,7 +349,7 @@ Public Class RegionLista
         End Set
     End Property
 
-    Public Property DejarEspacio() As Boolean
+    Public Property DejarEspacio() As Boolean Implements I_Region.DejarEspacio
         Get
             Return _DejarEspacio
         End Get
@@ -358,7 +358,7 @@ Public Class RegionLista
         End Set
     End Property
 
-    Public Property RegionDeImpresion() As System.Drawing.RectangleF
+    Public Property RegionDeImpresion() As System.Drawing.RectangleF Implements I_Region.RegionDeImpresion
         Get
             Return _R
         End Get

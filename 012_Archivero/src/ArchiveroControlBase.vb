@@ -373,7 +373,7 @@ Partial Public Class ArchiveroControlBase
             If e.KeyValue = Keys.Delete And HayArchivosSeleccionados() Then
                 Eliminar(Lista.SelectedItems)
             End If
-            If e.Modifiers = Keys.Control And e.KeyValue = Keys.V Then
+            If e.Modifiers = Keys.Control And e.KeyCode = Keys.V Then
                 If Not ValidacionPegarEnabled() Then Exit Sub
                 Pegar()
             End If
@@ -381,7 +381,7 @@ Partial Public Class ArchiveroControlBase
         If e.KeyValue = Keys.Enter And HayArchivosSeleccionados() Then
             Ejecutar(Lista.SelectedItems(0))
         End If
-        If e.Modifiers = Keys.Control And e.KeyValue = Keys.C Then
+        If e.Modifiers = Keys.Control And e.KeyCode = Keys.C Then
             If HayArchivosSeleccionados() Then
                 Copiar()
             End If

@@ -30,8 +30,9 @@ Public Class FormBorrarFabricante
             MAINTraq.Rodamientos.Service.FabricanteService.Delete(F.Fabricante)
             ' Reached only if Delete returns, so a failed deletion leaves the entry listed and
             ' selected.
-            CB_Fabricantes.Items.Remove(Me.Fabricante)
+            ' Marked before the entry goes: removing the selected entry may select another one.
             F.Fabricante = Nothing
+            CB_Fabricantes.Items.Remove(Me.Fabricante)
             B_Eliminar.Enabled = False
         Catch ex As Exception
             MsgService.ShowMsg("ErrorBorrarFabricante", MsgBoxStyle.Critical)

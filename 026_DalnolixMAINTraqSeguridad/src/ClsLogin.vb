@@ -58,30 +58,30 @@ Public Class ClsLogin
             Public ESPyFDO As ModuloDeUsuario.EnumPermisos = 0
 
             Friend Sub SetearAdministrador()
-                DByCarpetas = ModuloDeUsuario.EnumPermisos.Todos
-                Maquinas = ModuloDeUsuario.EnumPermisos.Todos
-                Inspecciones = ModuloDeUsuario.EnumPermisos.Todos
-                Rutas = ModuloDeUsuario.EnumPermisos.Todos
-                Rodamientos = ModuloDeUsuario.EnumPermisos.Todos
-                Diagnósticos = ModuloDeUsuario.EnumPermisos.Todos
-                Mantenimientos = ModuloDeUsuario.EnumPermisos.Todos
-                Eventos = ModuloDeUsuario.EnumPermisos.Todos
-                Fallas = ModuloDeUsuario.EnumPermisos.Todos
-                Balanceo = ModuloDeUsuario.EnumPermisos.Todos
-                ESPyFDO = ModuloDeUsuario.EnumPermisos.Todos
+                DByCarpetas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Maquinas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Inspecciones = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Rutas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Rodamientos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Diagnósticos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Mantenimientos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Eventos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Fallas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Balanceo = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                ESPyFDO = ModuloDeUsuario.EnumPermisos.LecturaEscritura
             End Sub
             Friend Sub SetearAnalista()
                 DByCarpetas = ModuloDeUsuario.EnumPermisos.Lectura
-                Maquinas = ModuloDeUsuario.EnumPermisos.Todos
-                Inspecciones = ModuloDeUsuario.EnumPermisos.Todos
-                Rutas = ModuloDeUsuario.EnumPermisos.Todos
-                Rodamientos = ModuloDeUsuario.EnumPermisos.Todos
-                Diagnósticos = ModuloDeUsuario.EnumPermisos.Todos
-                Mantenimientos = ModuloDeUsuario.EnumPermisos.Todos
-                Eventos = ModuloDeUsuario.EnumPermisos.Todos
-                Fallas = ModuloDeUsuario.EnumPermisos.Todos
-                Balanceo = ModuloDeUsuario.EnumPermisos.Todos
-                ESPyFDO = ModuloDeUsuario.EnumPermisos.Todos
+                Maquinas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Inspecciones = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Rutas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Rodamientos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Diagnósticos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Mantenimientos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Eventos = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Fallas = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                Balanceo = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                ESPyFDO = ModuloDeUsuario.EnumPermisos.LecturaEscritura
             End Sub
             Friend Sub SetearInvitado()
                 DByCarpetas = ModuloDeUsuario.EnumPermisos.Lectura
@@ -99,7 +99,7 @@ Public Class ClsLogin
             Friend Sub SetearInspector()
                 DByCarpetas = ModuloDeUsuario.EnumPermisos.Lectura
                 Maquinas = ModuloDeUsuario.EnumPermisos.Lectura
-                Inspecciones = ModuloDeUsuario.EnumPermisos.Todos
+                Inspecciones = ModuloDeUsuario.EnumPermisos.LecturaEscritura
                 Rutas = ModuloDeUsuario.EnumPermisos.Lectura
                 Rodamientos = ModuloDeUsuario.EnumPermisos.Lectura
                 Diagnósticos = ModuloDeUsuario.EnumPermisos.Lectura
@@ -133,7 +133,7 @@ Public Class ClsLogin
                     If FLogin.Entity.Tipo = Usuario.TipoUsuario.Administrador Then
                         oRet.DByCarpetasHabilitadas = Nothing
                     Else
-                        oRet.DByCarpetasHabilitadas = SeguridadPresentacion.GetDByCarpetasDeUsuario(oRet.Entity.Usuario)
+                        oRet.DByCarpetasHabilitadas = SeguridadPresentacion.GetDByCarpetasDeUsuario(oRet.Entity.IdUsuario)
                     End If
 
                     'Modulos
@@ -144,11 +144,11 @@ Public Class ClsLogin
                             oRet.ModulosHabilitados.SetearAnalista()
                         Case Usuario.TipoUsuario.Inspector
                             oRet.ModulosHabilitados.SetearInspector()
-                        Case Usuario.TipoUsuario.Personalizado_Invitado
+                        Case Usuario.TipoUsuario.Invitado
                             oRet.ModulosHabilitados.SetearInvitado()
-                        Case Usuario.TipoUsuario.Personalizado_Ingeniería
+                        Case Usuario.TipoUsuario.Personalizado
                             oRet.ModulosHabilitados.DByCarpetas = ModuloDeUsuario.EnumPermisos.Lectura
-                            For Each oModuloDeUsuario In SeguridadPresentacion.GetModulosDeUsuario(oRet.Entity.Usuario)
+                            For Each oModuloDeUsuario In SeguridadPresentacion.GetModulosDeUsuario(oRet.Entity.IdUsuario)
                                 Select Case oModuloDeUsuario.Modulo
                                     Case ModuloDeUsuario.EnumModulos.Balanceo
                                         oRet.ModulosHabilitados.Balanceo = oModuloDeUsuario.Permiso

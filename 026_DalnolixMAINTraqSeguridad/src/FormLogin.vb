@@ -54,7 +54,7 @@ Partial Friend Class FormLogin
             UsuarioEntity.NombreCompleto = USUARIOEMERGENCIA
             UsuarioEntity.Password = PASSWORDEMERGENCIA
             UsuarioEntity.Tipo = Global.Dalnolix.MAINTraq.Seguridad.Entity.Usuario.TipoUsuario.Administrador
-            UsuarioEntity.Usuario = 0
+            UsuarioEntity.IdUsuario = 0
             DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
             Exit Sub

@@ -499,7 +499,7 @@ Partial Class FormPropUsuario
         '
         'AC_Fallas
         '
-        Me.AC_Fallas.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.NoAcceder
+        Me.AC_Fallas.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
         Me.AC_Fallas.AccessibleDescription = resources.GetString("AC_Fallas.AccessibleDescription")
         Me.AC_Fallas.AccessibleName = resources.GetString("AC_Fallas.AccessibleName")
         Me.AC_Fallas.Anchor = CType(resources.GetObject("AC_Fallas.Anchor"), System.Windows.Forms.AnchorStyles)
@@ -521,7 +521,7 @@ Partial Class FormPropUsuario
         '
         'AC_Rodamientos
         '
-        Me.AC_Rodamientos.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.NoAcceder
+        Me.AC_Rodamientos.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
         Me.AC_Rodamientos.AccessibleDescription = resources.GetString("AC_Rodamientos.AccessibleDescription")
         Me.AC_Rodamientos.AccessibleName = resources.GetString("AC_Rodamientos.AccessibleName")
         Me.AC_Rodamientos.Anchor = CType(resources.GetObject("AC_Rodamientos.Anchor"), System.Windows.Forms.AnchorStyles)
@@ -543,7 +543,7 @@ Partial Class FormPropUsuario
         '
         'AC_ESPyFDO
         '
-        Me.AC_ESPyFDO.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.NoAcceder
+        Me.AC_ESPyFDO.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
         Me.AC_ESPyFDO.AccessibleDescription = resources.GetString("AC_ESPyFDO.AccessibleDescription")
         Me.AC_ESPyFDO.AccessibleName = resources.GetString("AC_ESPyFDO.AccessibleName")
         Me.AC_ESPyFDO.Anchor = CType(resources.GetObject("AC_ESPyFDO.Anchor"), System.Windows.Forms.AnchorStyles)
@@ -565,7 +565,7 @@ Partial Class FormPropUsuario
         '
         'AC_Inspecciones
         '
-        Me.AC_Inspecciones.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.NoAcceder
+        Me.AC_Inspecciones.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
         Me.AC_Inspecciones.AccessibleDescription = resources.GetString("AC_Inspecciones.AccessibleDescription")
         Me.AC_Inspecciones.AccessibleName = resources.GetString("AC_Inspecciones.AccessibleName")
         Me.AC_Inspecciones.Anchor = CType(resources.GetObject("AC_Inspecciones.Anchor"), System.Windows.Forms.AnchorStyles)
@@ -587,7 +587,7 @@ Partial Class FormPropUsuario
         '
         'AC_Rutas
         '
-        Me.AC_Rutas.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.NoAcceder
+        Me.AC_Rutas.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
         Me.AC_Rutas.AccessibleDescription = resources.GetString("AC_Rutas.AccessibleDescription")
         Me.AC_Rutas.AccessibleName = resources.GetString("AC_Rutas.AccessibleName")
         Me.AC_Rutas.Anchor = CType(resources.GetObject("AC_Rutas.Anchor"), System.Windows.Forms.AnchorStyles)
@@ -609,7 +609,7 @@ Partial Class FormPropUsuario
         '
         'AC_Maquinas
         '
-        Me.AC_Maquinas.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.NoAcceder
+        Me.AC_Maquinas.Acceso = Dalnolix.MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
         Me.AC_Maquinas.AccessibleDescription = resources.GetString("AC_Maquinas.AccessibleDescription")
         Me.AC_Maquinas.AccessibleName = resources.GetString("AC_Maquinas.AccessibleName")
         Me.AC_Maquinas.Anchor = CType(resources.GetObject("AC_Maquinas.Anchor"), System.Windows.Forms.AnchorStyles)

@@ -16,7 +16,7 @@ Public Class FormPropUsuario
     ''' </summary>
     Private CambiosGeneral As Boolean = False
     ''' <summary>
-    ''' This holds the Administrador's stored module entries, passed as the old list when saving.
+    ''' This holds the Personalizado user's stored module entries, passed as the old list when saving.
     ''' </summary>
     Private ModulosDeUsuario As New ArrayList
     Private CambiosModulos As Boolean = False
@@ -121,9 +121,9 @@ Public Class FormPropUsuario
         CambiosGeneral = True
         CambiosModulos = True
 
-        ' The old type must be read before it is overwritten below. A Super user's folders are all
-        ' shown checked without reading stored permissions, so leaving Super must save folders.
-        If Usuario.Tipo = Entity.Usuario.TipoUsuario.Super Then CambiosCarpetas = True
+        ' The old type must be read before it is overwritten below. An Administrador's folders are all
+        ' shown checked without reading stored permissions, so leaving Administrador must save folders.
+        If Usuario.Tipo = Entity.Usuario.TipoUsuario.Administrador Then CambiosCarpetas = True
 
         ' This relies on each item's position in the combo equalling its TipoUsuario value.
         Usuario.Tipo = CB_Tipo.SelectedIndex
@@ -131,8 +131,8 @@ Public Class FormPropUsuario
 
     End Sub
     ''' <summary>
-    ''' This sets the module controls from the user type. Super also checks every folder and locks
-    ''' the folder tab. Only Administrador gets an editable module tab and takes values from stored
+    ''' This sets the module controls from the user type. Administrador also checks every folder and locks
+    ''' the folder tab. Only Personalizado gets an editable module tab and takes values from stored
     ''' entries. A module with no stored entry keeps what its control already shows.
     ''' </summary>
     Private Sub CargarModulosDeUsuario()
@@ -141,46 +141,46 @@ Public Class FormPropUsuario
         TP_Modulos.Enabled = False
 
         Select Case Usuario.Tipo
-            Case Entity.Usuario.TipoUsuario.Super
+            Case Entity.Usuario.TipoUsuario.Administrador
                 For Each nodo As TreeNode In TV_Seguridad.ArregloNodos
                     nodo.Checked = True
                 Next
-                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.Admin
+                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
 
                 TP_Carpetas.Enabled = False
 
-            Case Entity.Usuario.TipoUsuario.Admin
-                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.Admin
             Case Entity.Usuario.TipoUsuario.Analista
-                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.Admin
-                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.Leer
+                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+            Case Entity.Usuario.TipoUsuario.Inspector
+                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.LecturaEscritura
+                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
 
-            Case Entity.Usuario.TipoUsuario.Operador
-                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.Leer
-                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.Leer
+            Case Entity.Usuario.TipoUsuario.Invitado
+                AC_ESPyFDO.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Inspecciones.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Maquinas.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Rodamientos.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Rutas.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
+                AC_Fallas.Acceso = ModuloDeUsuario.EnumPermisos.Lectura
 
-            Case Entity.Usuario.TipoUsuario.Administrador
+            Case Entity.Usuario.TipoUsuario.Personalizado
                 For Each Modulo As Entity.ModuloDeUsuario In ModulosDeUsuario
                     Select Case Modulo.Modulo
-                        Case ModuloDeUsuario.EnumModulos.ESP_FDO
+                        Case ModuloDeUsuario.EnumModulos.ESPyFDO
                             AC_ESPyFDO.Acceso = Modulo.Permiso
                         Case ModuloDeUsuario.EnumModulos.Inspecciones
                             AC_Inspecciones.Acceso = Modulo.Permiso
@@ -199,61 +199,61 @@ Public Class FormPropUsuario
         End Select
     End Sub
     ''' <summary>
-    ''' Only Administrador stores explicit per-module permissions, and modules at NoAcceder are left
+    ''' Only Personalizado stores explicit per-module permissions, and modules at Denegado are left
     ''' out of the new list. For any other type the access comes from the type, so stored module
     ''' entries are removed.
     ''' </summary>
     Private Sub ActualizarModulosDeUsuario()
-        If Usuario.Tipo = Entity.Usuario.TipoUsuario.Administrador Then
+        If Usuario.Tipo = Entity.Usuario.TipoUsuario.Personalizado Then
 
             Dim AddModulosDeUsuario As New ArrayList
-            If AC_ESPyFDO.Acceso <> ModuloDeUsuario.EnumPermisos.NoAcceder Then
+            If AC_ESPyFDO.Acceso <> ModuloDeUsuario.EnumPermisos.Denegado Then
                 Dim Modulo As New Entity.ModuloDeUsuario
-                Modulo.Modulo = ModuloDeUsuario.EnumModulos.ESP_FDO
+                Modulo.Modulo = ModuloDeUsuario.EnumModulos.ESPyFDO
                 Modulo.Permiso = AC_ESPyFDO.Acceso
                 AddModulosDeUsuario.Add(Modulo)
             End If
 
-            If AC_Inspecciones.Acceso <> ModuloDeUsuario.EnumPermisos.NoAcceder Then
+            If AC_Inspecciones.Acceso <> ModuloDeUsuario.EnumPermisos.Denegado Then
                 Dim Modulo As New Entity.ModuloDeUsuario
                 Modulo.Modulo = ModuloDeUsuario.EnumModulos.Inspecciones
                 Modulo.Permiso = AC_Inspecciones.Acceso
                 AddModulosDeUsuario.Add(Modulo)
             End If
 
-            If AC_Maquinas.Acceso <> ModuloDeUsuario.EnumPermisos.NoAcceder Then
+            If AC_Maquinas.Acceso <> ModuloDeUsuario.EnumPermisos.Denegado Then
                 Dim Modulo As New Entity.ModuloDeUsuario
                 Modulo.Modulo = ModuloDeUsuario.EnumModulos.Maquinas
                 Modulo.Permiso = AC_Maquinas.Acceso
                 AddModulosDeUsuario.Add(Modulo)
             End If
 
-            If AC_Rodamientos.Acceso <> ModuloDeUsuario.EnumPermisos.NoAcceder Then
+            If AC_Rodamientos.Acceso <> ModuloDeUsuario.EnumPermisos.Denegado Then
                 Dim Modulo As New Entity.ModuloDeUsuario
                 Modulo.Modulo = ModuloDeUsuario.EnumModulos.Rodamientos
                 Modulo.Permiso = AC_Rodamientos.Acceso
                 AddModulosDeUsuario.Add(Modulo)
             End If
 
-            If AC_Rutas.Acceso <> ModuloDeUsuario.EnumPermisos.NoAcceder Then
+            If AC_Rutas.Acceso <> ModuloDeUsuario.EnumPermisos.Denegado Then
                 Dim Modulo As New Entity.ModuloDeUsuario
                 Modulo.Modulo = ModuloDeUsuario.EnumModulos.Rutas
                 Modulo.Permiso = AC_Rutas.Acceso
                 AddModulosDeUsuario.Add(Modulo)
             End If
 
-            If AC_Fallas.Acceso <> ModuloDeUsuario.EnumPermisos.NoAcceder Then
+            If AC_Fallas.Acceso <> ModuloDeUsuario.EnumPermisos.Denegado Then
                 Dim Modulo As New Entity.ModuloDeUsuario
                 Modulo.Modulo = ModuloDeUsuario.EnumModulos.Fallas
                 Modulo.Permiso = AC_Fallas.Acceso
                 AddModulosDeUsuario.Add(Modulo)
             End If
 
-            SeguridadPresentacion.SetearModulos(Usuario.Usuario, AddModulosDeUsuario, ModulosDeUsuario)
+            SeguridadPresentacion.SetearModulos(Usuario.IdUsuario, AddModulosDeUsuario, ModulosDeUsuario)
 
         Else
             If Not ModulosDeUsuario Is Nothing Then
-                SeguridadPresentacion.EliminarModulos(Usuario.Usuario)
+                SeguridadPresentacion.EliminarModulos(Usuario.IdUsuario)
             End If
         End If
 
@@ -299,8 +299,8 @@ Public Class FormPropUsuario
     ''' </summary>
     Private Sub CargarCarpetasDeUsuario()
         Dim HashCarpetas As New Collections.Hashtable
-        If Usuario.Tipo <> Entity.Usuario.TipoUsuario.Super Then
-            HashCarpetas = SeguridadPresentacion.GetDByCarpetasDeUsuario(Usuario.Usuario)
+        If Usuario.Tipo <> Entity.Usuario.TipoUsuario.Administrador Then
+            HashCarpetas = SeguridadPresentacion.GetDByCarpetasDeUsuario(Usuario.IdUsuario)
         End If
 
         Dim HijoCarpeta As SeguridadPresentacion.CarpetaPresentacion
@@ -316,7 +316,7 @@ Public Class FormPropUsuario
             For Each HijoCarpeta In DataBaseInfo.Carpetas
 
                 Hijo = New TreeNode(HijoCarpeta.Nombre)
-                If Usuario.Tipo <> Entity.Usuario.TipoUsuario.Super Then
+                If Usuario.Tipo <> Entity.Usuario.TipoUsuario.Administrador Then
                     If HashCarpetas.Contains(DataBaseInfo.Nombre) Then
                         If DirectCast(HashCarpetas(DataBaseInfo.Nombre), ArrayList).Contains(HijoCarpeta.CodigoMT) Then
                             Hijo.Checked = True
@@ -361,11 +361,11 @@ Public Class FormPropUsuario
         Next
 
         For Each Id As Integer In IdNuevos
-            SeguridadPresentacion.InsertPermisoCarpeta(Usuario.Usuario, Id)
+            SeguridadPresentacion.InsertPermisoCarpeta(Usuario.IdUsuario, Id)
         Next
 
         For Each Id As Integer In CarpetasDeUsuario
-            SeguridadPresentacion.DeletePermisoCarpeta(Usuario.Usuario, Id)
+            SeguridadPresentacion.DeletePermisoCarpeta(Usuario.IdUsuario, Id)
         Next
     End Sub
 #End Region
@@ -376,10 +376,10 @@ Public Class FormPropUsuario
 
         'Acceso que posee
         CB_Tipo.SelectedIndex = Usuario.Tipo
-        If Usuario.Tipo = Entity.Usuario.TipoUsuario.Administrador Then ModulosDeUsuario = SeguridadPresentacion.GetModulosDeUsuario(Usuario.Usuario)
+        If Usuario.Tipo = Entity.Usuario.TipoUsuario.Personalizado Then ModulosDeUsuario = SeguridadPresentacion.GetModulosDeUsuario(Usuario.IdUsuario)
 
         ' This runs again because the call fired by setting SelectedIndex ran before the
-        ' Administrador's modules were fetched.
+        ' Personalizado user's modules were fetched.
         CargarModulosDeUsuario()
 
         CargarCarpetasDeUsuario()

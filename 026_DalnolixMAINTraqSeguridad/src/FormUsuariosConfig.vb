@@ -110,7 +110,7 @@ Public Class FormUsuariosConfig
         U.Nombre = Cadena & i.ToString
         U.NombreCompleto = Cadena & i.ToString
         U.Password = Cadena & i.ToString
-        U.Tipo = Usuario.TipoUsuario.Quality
+        U.Tipo = Usuario.TipoUsuario.Inspector
 
         Dim F As New FormPropUsuario
         F.UsuarioNuevo = True
@@ -140,7 +140,7 @@ Public Class FormUsuariosConfig
         End If
         For Each Lvi As ListViewItem In LV_Usuarios.SelectedItems
             Try
-                SeguridadPresentacion.DeleteUsuario(CType(Lvi.Tag, Usuario).Usuario)
+                SeguridadPresentacion.DeleteUsuario(CType(Lvi.Tag, Usuario).IdUsuario)
                 Lvi.Remove()
             Catch Err As Exception
                 MsgService.ShowMsg("ErrorBorrarUsuario", 16)
@@ -151,7 +151,7 @@ Public Class FormUsuariosConfig
     Private Sub Copiar()
         Dim UP As New UsuarioPack
         UP.Usuario = CType(LV_Usuarios.SelectedItems.Item(0).Tag, Usuario)
-        Clipboard.SetDataObject(UP)
+        Clipboard.SetDataObject(New DataObject(UP))
         DatosClipBoard = True
     End Sub
 
@@ -161,9 +161,9 @@ Public Class FormUsuariosConfig
             Try
                 Dim U As Usuario = CopiarUsuario(UP.Usuario)
                 If U Is Nothing Then Exit Sub
-                Dim Original As Integer = U.Usuario
+                Dim Original As Integer = U.IdUsuario
                 SeguridadPresentacion.InsertUsuario(U)
-                SeguridadPresentacion.CopiarDatosDeUsuario(Original, U.Usuario)
+                SeguridadPresentacion.CopiarDatosDeUsuario(Original, U.IdUsuario)
                 Dim Lvi As New ListViewItem(U.Nombre)
                 Lvi.Tag = U
                 Lvi.ImageIndex = U.Tipo
@@ -230,7 +230,7 @@ Public Class FormUsuariosConfig
             Dim U1 As New Usuario
             U1.Tipo = U.Tipo
             U1.Password = U.Password
-            U1.Usuario = U.Usuario
+            U1.IdUsuario = U.IdUsuario
             U1.Nombre = NombreCandidato & "(" & i.ToString & ")"
             U1.NombreCompleto = NombreCompletoCandidato & "(" & i.ToString & ")"
             Return U1

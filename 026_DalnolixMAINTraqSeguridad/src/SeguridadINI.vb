@@ -38,7 +38,7 @@ Friend Class SeguridadINI
             msg = New String(1) {}
             msg(0) = Seccion
             msg(1) = Entrada
-            MsgService.ShowMsg("ErrorINIPropiedad", msg, MSGBOXLib.EnumTipoIcono.stpCritical)
+            MsgService.ShowMsg("ErrorINIPropiedad", msg, MsgBoxStyle.Critical)
         End If
     End Sub
 

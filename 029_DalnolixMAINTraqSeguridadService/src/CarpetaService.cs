@@ -43,8 +43,7 @@ namespace Dalnolix.MAINTraq.Seguridad.Service
 		}
 		public static Carpeta GetCarpeta( int Carpeta )
 		{
-			mCarpetaBusiness.GetCarpeta( Carpeta );
-			return default( Dalnolix.MAINTraq.Seguridad.Entity.Carpeta );
+			return mCarpetaBusiness.GetCarpeta( Carpeta );
 		}
         public static IList GetCarpetasDeDataBase( string DataBase )
         {

@@ -62,11 +62,11 @@ Public MustInherit Class DB
             Case "ANL"
                 Return Usuario.TipoUsuario.Analista
             Case "INS"
-                Return Usuario.TipoUsuario.Instructor
+                Return Usuario.TipoUsuario.Inspector
             Case "INV"
                 Return Usuario.TipoUsuario.Invitado
             Case "PER"
-                Return Usuario.TipoUsuario.Permisos
+                Return Usuario.TipoUsuario.Personalizado
         End Select
 
     End Function
@@ -91,11 +91,11 @@ Public MustInherit Class DB
                 Return "'ADM'"
             Case Usuario.TipoUsuario.Analista
                 Return "'ANL'"
-            Case Usuario.TipoUsuario.Instructor
+            Case Usuario.TipoUsuario.Inspector
                 Return "'INS'"
             Case Usuario.TipoUsuario.Invitado
                 Return "'INV'"
-            Case Usuario.TipoUsuario.Permisos
+            Case Usuario.TipoUsuario.Personalizado
                 Return "'PER'"
         End Select
 
@@ -134,7 +134,7 @@ Public Class UsuariosData : Inherits DB
                 NewUsuario.Nombre = GetCampo_String(DataReader.Item("Nombre"))
                 NewUsuario.NombreCompleto = GetCampo_String(DataReader.Item("NombreCompleto"))
                 NewUsuario.Password = GetCampo_String(DataReader.Item("Password"))
-                NewUsuario.Usuario = GetCampo_Int(DataReader.Item("Usuario"))
+                NewUsuario.IdUsuario = GetCampo_Int(DataReader.Item("Usuario"))
                 NewUsuario.Tipo = GetCampo_Tipo(DataReader.Item("Tipo"))
                 U.Add(NewUsuario)
             End While
@@ -155,7 +155,7 @@ Public Class UsuariosData : Inherits DB
             If comand.ExecuteNonQuery() = 1 Then
                 comand.CommandText = "SELECT MAX(Usuario) FROM Usuarios"
 
-                U.Usuario = comand.ExecuteScalar()
+                U.IdUsuario = comand.ExecuteScalar()
                 Transaction.Commit()
                 Return True
             End If
@@ -171,7 +171,7 @@ Public Class UsuariosData : Inherits DB
         Return 1 = querying("UPDATE Usuarios" & _
                             " SET Nombre=" + Me.SetCampo(U.Nombre) & _
                             ",NombreCompleto=" & Me.SetCampo(U.NombreCompleto) & ",[Password]=" & Me.SetCampo(U.Password) & ",Tipo=" & Me.SetCampo(U.Tipo) & _
-                            " WHERE Usuario=" + Me.SetCampo(U.Usuario))
+                            " WHERE Usuario=" + Me.SetCampo(U.IdUsuario))
     End Function
     Public Function UpdateUsuario(ByVal U As Integer, ByVal Password As String) As Boolean
         Return 1 = querying("UPDATE Usuarios" & _
@@ -330,7 +330,7 @@ Public Class CarpetasData : Inherits DB
             DataReader = Select_Comand.ExecuteReader
             While DataReader.Read
                 Dim NewCarpeta As New Carpeta
-                NewCarpeta.Carpeta = Me.GetCampo_Int(DataReader.Item("Carpeta"))
+                NewCarpeta.IdCarpeta = Me.GetCampo_Int(DataReader.Item("Carpeta"))
                 NewCarpeta.Codigo = Me.GetCampo_Int(DataReader.Item("Codigo"))
                 NewCarpeta.DataBase = Me.GetCampo_String(DataReader.Item("DataBase"))
                 C.Add(NewCarpeta)
@@ -351,7 +351,7 @@ Public Class CarpetasData : Inherits DB
                                     Me.SetCampo(C.DataBase) & "," & Me.SetCampo(C.Codigo) & ")"
             If comand.ExecuteNonQuery() = 1 Then
                 comand.CommandText = "SELECT MAX(Carpeta) FROM Carpetas"
-                C.Carpeta = comand.ExecuteScalar()
+                C.IdCarpeta = comand.ExecuteScalar()
                 Transaction.Commit()
                 Return True
             End If

@@ -108,6 +108,14 @@ Public Class Cascada
         Dim F As Font
         Dim C() As Color
         Dim _R As Rectangle
+        ''' <summary>
+        ''' Starts with no rows, the table font and a title bar as tall as the bar image.
+        ''' </summary>
+        Sub New()
+            T = New ArrayList
+            F = New Font("arial", 8)
+            ImagenBarra = New RectangleF(0, 0, _ImagenBarra.Width, _ImagenBarra.Height)
+        End Sub
 
         Property Rec() As Rectangle
             Get

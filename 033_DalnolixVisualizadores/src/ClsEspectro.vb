@@ -196,7 +196,7 @@ Public Class ClsEspectro
         End Get
     End Property
 
-    Public ReadOnly Property MaxVisible(ByVal IncluirMascaras As Boolean) As Single
+    Default Public ReadOnly Property MaxVisible(ByVal IncluirMascaras As Boolean) As Single
         Get
             ' Includes the mask danger and alarm maxima only when a mask is set.
             If IncluirMascaras Then

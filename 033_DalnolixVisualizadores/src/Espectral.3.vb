@@ -132,7 +132,7 @@ Partial Public Class Espectral
 
 #Region " Mascaras "
 
-        x1 = ToolConfig.IndexOf("<<MASCARAS><\MASCARAS>>")
+        x1 = ToolConfig.IndexOf("<MASCARAS><\MASCARAS>")
         _MascarasVisibles = (x1 <> -1)
 
 #End Region

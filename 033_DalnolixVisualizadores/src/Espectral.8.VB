@@ -1,17 +1,17 @@
 Imports Dalnolix.ImpresiondeDocumentos
 Imports System.Drawing.Drawing2D
 Partial Public Class Espectral
-    Inherits Dalnolix.Visualizadores.GraficadorBase
+    Inherits Dalnolix.Previsualizadores.GraficadorBase
 
     Public Delegate Sub OnClickDerechoEventHandler(ByVal Pos As PointF)
     Public Delegate Sub OnClickDerechoSobreEtiquetaEventHandler(ByVal Etiqueta As ClsEtiqueta, ByVal Pos As PointF)
     Public Delegate Sub OnClickDerechoSobreFrecuenciaCaracteristicaEventHandler(ByVal Fc As ClsEtiqueta, ByVal Pos As PointF)
     Friend Delegate Sub OnEspectroSeleccionadoChangesEventHandler()
-    Friend Delegate Sub OnEtiquetasEspSeleccionadoChangesEventHandler()
-    Friend Delegate Sub OnFrecCarEspSeleccionadoChangesEventHandler()
-    Friend Delegate Sub OnFrecuenciaCursorPrincipalChangesEventHandler()
-    Friend Delegate Sub OnMascarasEspSeleccionadoChangesEventHandler()
-    Friend Delegate Sub OnRPMdeEspSeleccionadoChangesEventHandler()
+    Public Delegate Sub OnEtiquetasEspSeleccionadoChangesEventHandler()
+    Public Delegate Sub OnFrecCarEspSeleccionadoChangesEventHandler()
+    Public Delegate Sub OnFrecuenciaCursorPrincipalChangesEventHandler()
+    Public Delegate Sub OnMascarasEspSeleccionadoChangesEventHandler()
+    Public Delegate Sub OnRPMdeEspSeleccionadoChangesEventHandler()
     Friend Delegate Sub OnSelectorMovedEventHandler()
     Friend Delegate Sub OnSettingToolConfigEventHandler()
 
@@ -89,7 +89,7 @@ Partial Public Class Espectral
             VisEsp.TablaEt.Imprimir(G, RETAbajo)
         End Sub
 
-        Public Property Pagina() As Integer
+        Public Property Pagina() As Integer Implements I_Region.Pagina
             Get
                 Return _p
             End Get
@@ -98,7 +98,7 @@ Partial Public Class Espectral
             End Set
         End Property
 
-        Public Property RegionDeImpresion() As System.Drawing.RectangleF
+        Public Property RegionDeImpresion() As System.Drawing.RectangleF Implements I_Region.RegionDeImpresion
             Get
                 Return _R
             End Get
@@ -117,6 +117,14 @@ Partial Public Class Espectral
         Private F As Font
         Private C As Color()
         Private _R As Rectangle
+        ''' <summary>
+        ''' Starts with no rows, the table font and a title bar as tall as the bar image.
+        ''' </summary>
+        Sub New()
+            T = New ArrayList
+            F = New Font("arial", 8)
+            ImagenBarra = New RectangleF(0, 0, _ImagenBarra.Width, _ImagenBarra.Height)
+        End Sub
         Private Shared _ImagenBarra As Image = Image.FromStream(System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("Dalnolix.Visualizadores.Barra.bmp"))
 
         Public Property Rec() As Rectangle

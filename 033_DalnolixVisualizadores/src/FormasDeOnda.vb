@@ -1,5 +1,5 @@
 Public Class FormasDeOnda
-    Inherits Visualizadores.GraficadorBase
+    Inherits Previsualizadores.GraficadorBase
 
 #Region "Eventos Publicos"
     Public Event OnSelectorMoved()
@@ -2021,6 +2021,14 @@ Public Class FormasDeOnda
 
 #Region "RECTANGULO DE LA TABLA (USADA PARA DIBUJARSE EN EL GRAFICO"
         Private _R As Rectangle
+        ''' <summary>
+        ''' Starts with no rows, the table font and a title bar as tall as the bar image.
+        ''' </summary>
+        Sub New()
+            T = New ArrayList
+            F = New Font("arial", 8)
+            ImagenBarra = New RectangleF(0, 0, _ImagenBarra.Width, _ImagenBarra.Height)
+        End Sub
         Public Property Rec() As Rectangle
             ''' <remarks>Se utiliza siempre que se trabaje con el gráfico de la clase, y para llamar a dibujar las tablas en SubClases</remarks>
             Get

@@ -291,7 +291,7 @@ Public Class Variables
             Set(ByVal Value As Boolean)
             End Set
         End Property
-        Function GetSize(ByVal TamañoMaximo As System.Drawing.Size, ByVal G As System.Drawing.Graphics) As System.Drawing.Size Implements IImprimible.GetSize
+        Function GetSize(ByVal TamañoMaximo As System.Drawing.Size, ByVal G As System.Drawing.Graphics) As System.Drawing.Size Implements I_Region.GetSize
             Dim Width As Single, R As RectangleF, Alto As Single
             Width = TamañoMaximo.Width
             Alto = TamañoMaximo.Height
@@ -301,7 +301,7 @@ Public Class Variables
 
             Return New Size(CInt(Width), CInt(2 * TamañoMaximo.Height / 3))
         End Function
-        Sub Imprimir(ByVal G As System.Drawing.Graphics, ByVal Pagina As Integer) Implements IImprimible.Imprimir
+        Sub Imprimir(ByVal G As System.Drawing.Graphics, ByVal Pagina As Integer) Implements I_Region.Imprimir
             Dim reg As Region
             ' Only the page assigned to this region is drawn. The clip is narrowed to the region
             ' and restored afterwards.
@@ -311,7 +311,7 @@ Public Class Variables
             VisVar.ImprimirGrafico(G, Me.RegionDeImpresion)
             G.Clip = reg
         End Sub
-        Property Pagina() As Integer Implements IImprimible.Pagina
+        Property Pagina() As Integer Implements I_Region.Pagina
             Get
                 Return _p
             End Get
