@@ -25,7 +25,8 @@ Public Class VentanasTests
             For Each T In Tipos
                 If T.IsAbstract OrElse T.ContainsGenericParameters Then Continue For
                 If Not GetType(Form).IsAssignableFrom(T) AndAlso Not GetType(UserControl).IsAssignableFrom(T) Then Continue For
-                If Constructor(T) IsNot Nothing Then Lista.Add({T.AssemblyQualifiedName})
+                ' Only the Localizable windows read a resource set; the plain ones the parts add have none.
+                If Constructor(T) IsNot Nothing AndAlso NombresDelRecurso(T).Any() Then Lista.Add({T.AssemblyQualifiedName})
             Next
         Next
         Return Lista
