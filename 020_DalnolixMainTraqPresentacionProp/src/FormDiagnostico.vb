@@ -28,29 +28,29 @@ Public Class FormDiagnostico
         Me.D = Entity.Clone()
 
         ' Automatic types are forced read-only and show a fixed message instead of the stored
-        ' observation. Only Evento loads the priority into the combo.
+        ' observation. Only Observada loads the priority into the combo.
         Select Case Entity.Tipo
 
-            Case DiagnosticoDeMaquina.SinObservacion
+            Case DiagnosticoDeMaquina.Normal
                 Me.SoloLectura = True
                 Me.D.Observacion = MsgService.GetMsg("Sinobservaciones")
 
-            Case DiagnosticoDeMaquina.MaquinaParada
+            Case DiagnosticoDeMaquina.Parada
                 Me.SoloLectura = True
                 Me.D.Observacion = MsgService.GetMsg("Maquinaparada")
 
-            Case DiagnosticoDeMaquina.Evento
+            Case DiagnosticoDeMaquina.Observada
                 ' Combo indexes 0 to 3 map to these Prioridad values in this order.
                 ' B_Aceptar_Click uses the same mapping, so the item order in the resources
                 ' must not change.
                 Select Case Me.D.Prioridad
-                    Case Prioridad.InmediataAlta
+                    Case Prioridad.Alta
                         Me.CB_Prioridad.SelectedIndex = 0
-                    Case Prioridad.InmediataBaja
+                    Case Prioridad.Media
                         Me.CB_Prioridad.SelectedIndex = 1
-                    Case Prioridad.NoInmediata
+                    Case Prioridad.Baja
                         Me.CB_Prioridad.SelectedIndex = 2
-                    Case Prioridad.Ninguna
+                    Case Prioridad.SinPrioridad
                         Me.CB_Prioridad.SelectedIndex = 3
                 End Select
             Case Else
@@ -60,7 +60,7 @@ Public Class FormDiagnostico
         With Me.Archivero
             .CarpetaRaiz = DataBaseService.GetDataBaseSeleccionada.Path
             .Cajon = MsgService.GetMsg("Diagnosticos")
-            .Carpeta = Entity.Diagnostico.ToString
+            .Carpeta = Entity.IdDiagnostico.ToString
             .SoloLectura = SoloLectura
             .CrearPATH()
             .Cargar()
@@ -82,11 +82,11 @@ Public Class FormDiagnostico
             .Maquina = Maquina
             .Responsable = Responsable
             .Falla = ""
-            .Tipo = DiagnosticoDeMaquina.Evento
+            .Tipo = DiagnosticoDeMaquina.Observada
         End With
 
 
-        ' Index 3 is Prioridad.Ninguna, the default for a new diagnosis.
+        ' Index 3 is Prioridad.SinPrioridad, the default for a new diagnosis.
         Me.CB_Prioridad.SelectedIndex = 3
 
        
@@ -168,18 +168,18 @@ Public Class FormDiagnostico
 
         Select Case Me.CB_Prioridad.SelectedIndex
             Case 0
-                Me.D.Prioridad = Prioridad.InmediataAlta
+                Me.D.Prioridad = Prioridad.Alta
             Case 1
-                Me.D.Prioridad = Prioridad.InmediataBaja
+                Me.D.Prioridad = Prioridad.Media
             Case 2
-                Me.D.Prioridad = Prioridad.NoInmediata
+                Me.D.Prioridad = Prioridad.Baja
             Case 3
-                Me.D.Prioridad = Prioridad.Ninguna
+                Me.D.Prioridad = Prioridad.SinPrioridad
         End Select
 
-        ' Non-Evento types keep their stored observation, so the fixed message shown in the
+        ' Non-Observada types keep their stored observation, so the fixed message shown in the
         ' box is not saved.
-        If Me.D.Tipo = DiagnosticoDeMaquina.Evento Then
+        If Me.D.Tipo = DiagnosticoDeMaquina.Observada Then
             Me.D.Observacion = Me.TB_Observación.Text
         End If
 
@@ -190,13 +190,13 @@ Public Class FormDiagnostico
                 ' The date is reset to the moment of saving, not of opening.
                 Me.D.Fecha = Now
                 Me.D.Observacion = Me.TB_Observación.Text
-                Me.D.Tipo = DiagnosticoDeMaquina.Evento
+                Me.D.Tipo = DiagnosticoDeMaquina.Observada
                 DiagnosticoService.InsertDiagnostico(Me.D)
 
                 With Me.Archivero
                     ' This runs only if InsertDiagnostico did not throw, so attachments are
                     ' committed only for a saved diagnosis.
-                    .Carpeta = Me.D.Diagnostico.ToString
+                    .Carpeta = Me.D.IdDiagnostico.ToString
                     .CrearPATH()
                     .Commit()
                 End With

@@ -44,7 +44,7 @@ Public Class FormEspectro
             .CambioAlarma = 0
             .CambioPeligro = 0
             .Cantidad = 800
-            .Estado = Enu.Estado.Activo
+            .Estado = Enu.Estado.Normal
             .FrecuenciaMaxima = 1200
             .FrecuenciaMinima = 0
             .FrecuenciaMuestreo = 3000
@@ -52,7 +52,7 @@ Public Class FormEspectro
             ' 1 equals NB_Promedios.NullValue, which is below its Minimum of 2.
             .Promedios = 1
             .Punto = Punto
-            .Tipo = Enu.TipoDeAnalisis.Detalle
+            .Tipo = Enu.TipoDeAnalisis.Espectro
         End With
         ' Proximity sensors allow only displacement, so the other three options are disabled and
         ' Desplazamiento stays enabled.

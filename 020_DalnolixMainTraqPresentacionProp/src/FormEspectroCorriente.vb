@@ -39,7 +39,7 @@ Public Class FormEspectroCorriente
               .CambioAlarma = 0, _
               .CambioPeligro = 0, _
               .Cantidad = 800, _
-              .Estado = Entity.Enu.Estado.Enservicio, _
+              .Estado = Entity.Enu.Estado.Normal, _
               .FrecuenciaMaxima = 10000, _
               .FrecuenciaMinima = 0, _
               .FrecuenciaMuestreo = 24000, _
@@ -48,7 +48,7 @@ Public Class FormEspectroCorriente
               .Punto = Punto, _
               .Tipo = 0, _
               .Referencia = Nothing}
-        E.Variable = Entity.Enu.Variable.Current
+        E.Variable = Entity.Enu.Variable.Corriente
     End Sub
 
 #Region "Eventos"
@@ -93,11 +93,11 @@ Public Class FormEspectroCorriente
 
             .Promedios = CInt(NB_Promedios.Value)
             .FrecuenciaMaxima = FmaxFromIndex(CB_Fmax.SelectedIndex)
-            ' Minimum frequency is always saved as 0 and the variable as Current, whatever was
+            ' Minimum frequency is always saved as 0 and the variable as Corriente, whatever was
             ' stored before.
             .FrecuenciaMinima = 0
             .Cantidad = LineasFromIdx(CB_Lineas.SelectedIndex)
-            .Variable = Entity.Enu.Variable.Current
+            .Variable = Entity.Enu.Variable.Corriente
 
         End With
 
@@ -305,7 +305,7 @@ Public Class FormEspectroCorriente
             .FrecuenciaMaxima = FmaxFromIndex(CB_Fmax.SelectedIndex)
             .FrecuenciaMinima = 0
             .Cantidad = LineasFromIdx(CB_Lineas.SelectedIndex)
-            .Variable = Entity.Enu.Variable.Current
+            .Variable = Entity.Enu.Variable.Corriente
 
         End With
 

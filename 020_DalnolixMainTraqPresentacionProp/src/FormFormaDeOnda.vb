@@ -33,17 +33,17 @@ Public Class FormFormaDeOnda
             ' 2000 samples and 3000 Hz must be entries in the two lists, or Load cannot select
             ' them.
             .Cantidad = 2000
-            .Estado = Enu.Estado.Activo
+            .Estado = Enu.Estado.Normal
             .FrecuenciaMaxima = 1200
             .FrecuenciaMinima = 0
             .FrecuenciaMuestreo = 3000
             .Mascara = New Single() {0}
             .Promedios = 1
             .Punto = Punto
-            .Tipo = Enu.TipoDeAnalisis.Forma_De_Onda
+            .Tipo = Enu.TipoDeAnalisis.FormaDeOnda
         End With
-        ' A tachogenerator only allows displacement.
-        If Sensor = Enu.Sensor.Tacogenerador Then
+        ' A proximity sensor only allows displacement.
+        If Sensor = Enu.Sensor.Proximidad Then
             Me.A.Variable = Enu.Variable.Desplazamiento
             Me.RB_Aceleracion.Enabled = False
             Me.RB_Velocidad.Enabled = False

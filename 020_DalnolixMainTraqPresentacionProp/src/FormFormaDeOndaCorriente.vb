@@ -41,7 +41,7 @@ Public Class FormFormaDeOndaCorriente
             .CambioAlarma = 0
             .CambioPeligro = 0
             .Cantidad = 2000
-            .Estado = Enu.Estado.Otro
+            .Estado = Enu.Estado.NoDefinido
             .FrecuenciaMaxima = 1200
             .FrecuenciaMinima = 0
             .FrecuenciaMuestreo = 3000
@@ -96,7 +96,7 @@ Public Class FormFormaDeOndaCorriente
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Exit Sub
             Catch ex As Exception
-                If MsgBox("ErrorInsertFdoPregContinuar", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                If MsgService.ShowMsg("ErrorInsertFdoPregContinuar", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                     Me.DialogResult = Windows.Forms.DialogResult.Cancel
                     Exit Sub
                 End If
@@ -107,7 +107,7 @@ Public Class FormFormaDeOndaCorriente
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Exit Sub
             Catch ex As Exception
-                If MsgBox("ErrorUpdateFdoPregContinuar", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                If MsgService.ShowMsg("ErrorUpdateFdoPregContinuar", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                     Me.DialogResult = Windows.Forms.DialogResult.Cancel
                     Exit Sub
                 End If

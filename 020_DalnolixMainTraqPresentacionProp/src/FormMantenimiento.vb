@@ -17,7 +17,7 @@ Public Class FormMantenimiento
         M = Entity.Clone
         Archivero.CarpetaRaiz = DataBaseService.GetDataBaseSeleccionada.Path
         Archivero.Cajon = MsgService.GetMsg("Mantenimientos")
-        Archivero.Carpeta = Entity.Mantenimiento.ToString
+        Archivero.Carpeta = Entity.IdMantenimiento.ToString
         Archivero.SoloLectura = SoloLectura
         Archivero.CrearPATH()
         Archivero.Cargar()
@@ -88,7 +88,7 @@ Public Class FormMantenimiento
                 MantenimientoService.InsertMantenimiento(M)
                 ' Carpeta is named from M.Mantenimiento, so it is set only after
                 ' InsertMantenimiento. A new record gets no attachment folder before then.
-                Archivero.Carpeta = M.Mantenimiento.ToString
+                Archivero.Carpeta = M.IdMantenimiento.ToString
                 Archivero.CrearPATH()
                 Archivero.Commit()
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK

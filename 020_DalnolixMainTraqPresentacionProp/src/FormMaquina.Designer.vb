@@ -815,6 +815,7 @@ Partial Class FormMaquina
         Me.LV_Frecuencias.Alignment = CType(resources.GetObject("LV_Frecuencias.Alignment"), System.Windows.Forms.ListViewAlignment)
         Me.LV_Frecuencias.Anchor = CType(resources.GetObject("LV_Frecuencias.Anchor"), System.Windows.Forms.AnchorStyles)
         Me.LV_Frecuencias.BackgroundImage = CType(resources.GetObject("LV_Frecuencias.BackgroundImage"), System.Drawing.Image)
+        Me.LV_Frecuencias.ContextMenu = Me.CM_Frecuencias
         Me.LV_Frecuencias.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.C_Nombre, Me.C_RpmDep, Me.C_Valor})
         Me.LV_Frecuencias.Dock = CType(resources.GetObject("LV_Frecuencias.Dock"), System.Windows.Forms.DockStyle)
         Me.LV_Frecuencias.Enabled = CType(resources.GetObject("LV_Frecuencias.Enabled"), Boolean)

@@ -34,7 +34,7 @@ Public Class FormMaquina
         Nueva = True
         M = New Maquina
         With M
-            .Maquina = 0
+            .IdMaquina = 0
             .Carpeta = Carpeta
             .Nombre = ""
             .Descripcion = ""
@@ -152,13 +152,13 @@ Public Class FormMaquina
 
         If Nueva Then
             Try
-                ' Must run before the loop, which reads M.Maquina to link each frequency.
+                ' Must run before the loop, which reads M.IdMaquina to link each frequency.
                 MaquinaService.InsertMaquina(M)
 
                 ' Inserto las frecuencias, checkeando que se puedan insertar.
                 For Each LVI As ListViewItem In LV_Frecuencias.Items
                     Dim F As Entity.Frecuencia = DirectCast(LVI.Tag, Entity.Frecuencia)
-                    F.Maquina = M.Maquina
+                    F.Maquina = M.IdMaquina
 
                     Try
                         FrecuenciaService.InsertFrecuencia(F)
@@ -194,7 +194,7 @@ Public Class FormMaquina
         If _Imagen IsNot _ImagenOriginal Then
             If _Imagen Is Nothing Then
                 Try
-                    MaquinaService.DeleteImagenDeMaquina(M.Maquina)
+                    MaquinaService.DeleteImagenDeMaquina(M.IdMaquina)
                     Me.DialogResult = DialogResult.OK
                 Catch ex As Exception
                     If MsgService.ShowMsg("ErrorDeleteImagenMaquinaPregContinuar", vbCrLf, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -203,7 +203,7 @@ Public Class FormMaquina
                 End Try
             Else
                 Try
-                    MaquinaService.SetImagenDeMaquina(M.Maquina, _Imagen)
+                    MaquinaService.SetImagenDeMaquina(M.IdMaquina, _Imagen)
                     Me.DialogResult = DialogResult.OK
                 Catch ex As Exception
                     If MsgService.ShowMsg("ErrorSetImagenMaquinaPregContinuar", vbCrLf, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -281,7 +281,7 @@ Public Class FormMaquina
         IndColor = 0
 
         LV_Frecuencias.Items.Clear()
-        For Each F As Entity.Frecuencia In FrecuenciaService.GetFrecuencias(M.Maquina)
+        For Each F As Entity.Frecuencia In FrecuenciaService.GetFrecuencias(M.IdMaquina)
             Dim LVI As ListViewItem = GetLVItem(F)
             ' IndColor counts rows so odd rows get the alternating colour. It must stay equal to
             ' the item count for later additions.
@@ -309,9 +309,9 @@ Public Class FormMaquina
     End Function
 
     Private Sub B_NuevaFrecuencia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_NuevaFrecuencia.Click
-        ' For a new machine M.Maquina is still 0 here; the frequencies get the real id in
+        ' For a new machine M.IdMaquina is still 0 here; the frequencies get the real id in
         ' B_Aceptar_Click.
-        Dim X As New FormFrecuencia(M.Maquina, Not Nueva)
+        Dim X As New FormFrecuencia(M.IdMaquina, Not Nueva)
         If X.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim LVI As ListViewItem = GetLVItem(X.Frecuencia)
             If IndColor Mod 2 = 1 Then
@@ -328,14 +328,14 @@ Public Class FormMaquina
         B_Eliminar.Enabled = (ItemSeleccionado IsNot Nothing)
     End Sub
 
-    Private Sub B_Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Eliminar.Click
+    Private Sub B_Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Eliminar.Click, MI_EliminarFrec.Click
         If ItemSeleccionado IsNot Nothing Then
             Dim F As Entity.Frecuencia = DirectCast(ItemSeleccionado.Tag, Entity.Frecuencia)
             ' For an existing machine the row is deleted from storage at once, even if the dialog
             ' is later cancelled.
             If Not Nueva Then
                 Try
-                    FrecuenciaService.DeleteFrecuencia(F.Frecuencia)
+                    FrecuenciaService.DeleteFrecuencia(F.IdFrecuencia)
                 Catch ex As Exception
                     MsgService.ShowMsg("ErrorBorrarFrecuencia", MsgBoxStyle.Critical)
                     Exit Sub

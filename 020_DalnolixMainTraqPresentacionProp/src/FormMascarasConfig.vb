@@ -312,19 +312,19 @@ Public Class FormMascarasConfig
         If e.Button Is TBB_ModificarMascara Then
             Select Case AnalisisPreview.Funcionalidad
                 Case AnalisisPreview.EnumFuncionalidad.Normal
-                    AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.Modificar
-                Case AnalisisPreview.EnumFuncionalidad.Modificar
+                    AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.ConfigDeMascaras
+                Case AnalisisPreview.EnumFuncionalidad.ConfigDeMascaras
                     AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.Normal
             End Select
 
         ElseIf e.Button Is TBB_NuevaMascara Then
             Select Case AnalisisPreview.Funcionalidad
                 Case AnalisisPreview.EnumFuncionalidad.Normal
-                    AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.Crear
-                Case AnalisisPreview.EnumFuncionalidad.Crear
+                    AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.CrearMascaras
+                Case AnalisisPreview.EnumFuncionalidad.CrearMascaras
                     AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.Normal
-                ' In Modificar mode the new-mask button leaves the mode unchanged.
-                Case AnalisisPreview.EnumFuncionalidad.Modificar
+                ' In ConfigDeMascaras mode the new-mask button leaves the mode unchanged.
+                Case AnalisisPreview.EnumFuncionalidad.ConfigDeMascaras
             End Select
         ElseIf e.Button Is TBB_GenerarMascara Then
             ' Generation needs a measured spectrum, and AcomodarBotones also disables this button
@@ -345,7 +345,7 @@ Public Class FormMascarasConfig
         ElseIf e.Button Is TBB_BorrarMascara Then
             ' These two mode changes are the whole delete action; no mask is cleared here
             ' directly.
-            AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.Crear
+            AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.CrearMascaras
             AnalisisPreview.Funcionalidad = AnalisisPreview.EnumFuncionalidad.Normal
         ElseIf e.Button Is TBB_ZoomMas Then
             Dim Escala As Single = GetPreviusEscala(AnalisisPreview.EjeY.Max)
@@ -391,8 +391,8 @@ Public Class FormMascarasConfig
     ''' </summary>
     Private Sub AcomodarBotones()
         Dim Funcionalidad As AnalisisPreview.EnumFuncionalidad = AnalisisPreview.Funcionalidad
-        Dim CREAR As Boolean = (Not SoloLectura) And (Funcionalidad = AnalisisPreview.EnumFuncionalidad.Crear)
-        Dim MODIFICAR As Boolean = (Not SoloLectura) And (Funcionalidad = AnalisisPreview.EnumFuncionalidad.Modificar)
+        Dim CREAR As Boolean = (Not SoloLectura) And (Funcionalidad = AnalisisPreview.EnumFuncionalidad.CrearMascaras)
+        Dim MODIFICAR As Boolean = (Not SoloLectura) And (Funcionalidad = AnalisisPreview.EnumFuncionalidad.ConfigDeMascaras)
         Dim NORMAL As Boolean = (Not SoloLectura) And (Funcionalidad = AnalisisPreview.EnumFuncionalidad.Normal)
         Dim HAYMASCARA As Boolean = (Not AnalisisPreview.GetMascaras Is Nothing)
         Dim HAYESPECTRO As Boolean = (Not Me.Esp Is Nothing)
@@ -633,8 +633,8 @@ Public Class FormMascarasConfig
                 Return MsgService.GetMsg("Horizontal")
             Case Enu.Direccion.Vertical
                 Return MsgService.GetMsg("Vertical")
-            Case Enu.Direccion.noDefinida
-                Return MsgService.GetMsg("Nodefinida")
+            Case Enu.Direccion.NoDefinido
+                Return MsgService.GetMsg("NoDefinida")
             Case Else
                 Return MsgService.GetMsg("ErrorenlaDirección")
         End Select

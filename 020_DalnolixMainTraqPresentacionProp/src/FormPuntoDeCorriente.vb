@@ -27,15 +27,15 @@ Public Class FormPuntoDeCorriente
         With P
             .Maquina = Maquina
             .Numero = 1
-            .Punto = 0
-            .Apoyo = Enu.Apoyo.Punto
+            .IdPunto = 0
+            .Apoyo = Enu.Apoyo.NoDefinido
             .CorrienteHigh = 10
             .CorrienteHighHigh = 20
             .Eje = -1
             .Estado = Enu.Estado.Normal
             .Lubricacion = Enu.Lubricacion.Grasa
             .Rodamiento = -1
-            .Ubicacion = Enu.Ubicacion.Lado_Carga
+            .Ubicacion = Enu.Ubicacion.EquipoConducido
             .Secuencia = -1
             .Ruta = -1
             .Coordenada = New Drawing.PointF(-1, -1)
@@ -77,8 +77,8 @@ Public Class FormPuntoDeCorriente
         With Me.P
             .CorrienteHigh = Me.NB_CorrienteH.Value
             .CorrienteHighHigh = Me.NB_CorrienteHH.Value
-            .Nombre = Me.GetPuntoNombre
             .Numero = Me.NB_Numero.Value
+            .Nombre = Me.GetPuntoNombre
         End With
         If Me.Nuevo Then
             Try

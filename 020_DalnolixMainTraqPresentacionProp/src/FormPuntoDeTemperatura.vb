@@ -47,7 +47,7 @@ Public Class FormPuntoDeTemperatura
         With Me.P
             .Maquina = Maquina
             .Numero = 1
-            .Punto = 0
+            .IdPunto = 0
             .TemperaturaHigh = 60
             .TemperaturaHighHigh = 80
             .Ubicacion = Ubicacion.Motor
@@ -95,9 +95,9 @@ Public Class FormPuntoDeTemperatura
             .TemperaturaHigh = Me.NB_TemperaturaH.Value
             .TemperaturaHighHigh = Me.NB_TemperaturaHH.Value
             .Numero = Me.NB_Numero.Value
-            ' Numero must be assigned first, because the default name is built from it.
-            .Nombre = GetPuntoNombre()
             .Ubicacion = Me.CB_Ubicacion.SelectedIndex
+            ' Numero and Ubicacion must be assigned first, because the default name is built from them.
+            .Nombre = GetPuntoNombre()
         End With
         If Nuevo Then
             Try
@@ -145,7 +145,7 @@ Public Class FormPuntoDeTemperatura
                 Return MsgService.GetMsg("Motor")
             Case Ubicacion.Transmision
                 Return MsgService.GetMsg("Transmision")
-            Case Ubicacion.NoDefinida
+            Case Ubicacion.NoDefinido
                 Return MsgService.GetMsg("NoDefinida")
             Case Else
                 Return MsgService.GetMsg("ErrorenlaUbicacion")

@@ -311,10 +311,10 @@ Partial Public Class FormPuntoDeVibracion
         ' Maquina may be Nothing; the button then does nothing.
         If Maquina Is Nothing Then Exit Sub
 
-        ' A power of -1 or Fundacion.Desconocida means the machine is not configured; the
+        ' A power of -1 or Fundacion.NoDefinido means the machine is not configured; the
         ' levels need both.
-        If Maquina.Fundacion = Fundacion.Desconocida Or Maquina.Potencia = -1 Then
-            If Maquina.Potencia = -1 And Maquina.Fundacion = Fundacion.Desconocida Then
+        If Maquina.Fundacion = Fundacion.NoDefinido Or Maquina.Potencia = -1 Then
+            If Maquina.Potencia = -1 And Maquina.Fundacion = Fundacion.NoDefinido Then
                 MsgService.ShowMsg("ConfigurarFundacionyPotencia", MsgBoxStyle.Exclamation)
             ElseIf Maquina.Potencia = -1 Then
                 MsgService.ShowMsg("ConfigurarPotencia", MsgBoxStyle.Exclamation)
@@ -434,17 +434,17 @@ Partial Public Class FormPuntoDeVibracion
             Case Direccion.Axial : Return MsgService.GetMsg("Axial")
             Case Direccion.Horizontal : Return MsgService.GetMsg("Horizontal")
             Case Direccion.Vertical : Return MsgService.GetMsg("Vertical")
-            Case Direccion.NoDefinida : Return MsgService.GetMsg("Nodefinida")
+            Case Direccion.NoDefinido : Return MsgService.GetMsg("NoDefinida")
             Case Else : Return MsgService.GetMsg("ErrorenlaDireccion")
         End Select
     End Function
 
     Private Sub CB_Sensor_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_Sensor.SelectedIndexChanged
-        If CB_Sensor.SelectedIndex = Sensor.Acelerometro Then
+        If CB_Sensor.SelectedIndex = Sensor.Aceleracion Then
             GB_Aceleracion.Enabled = True
             GB_Velocidad.Enabled = True
             GB_Envolvente.Enabled = True
-        ElseIf CB_Sensor.SelectedIndex = Sensor.Desplazamiento Then
+        ElseIf CB_Sensor.SelectedIndex = Sensor.Proximidad Then
             GB_Aceleracion.Enabled = False
             GB_Velocidad.Enabled = False
             GB_Envolvente.Enabled = False

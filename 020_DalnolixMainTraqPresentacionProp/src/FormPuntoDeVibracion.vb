@@ -131,7 +131,7 @@ Partial Public Class FormPuntoDeVibracion
             ' id, not the loaded Maquina object.
             .Maquina = Maquina
             .Numero = 1
-            .Punto = 0
+            .IdPunto = 0
             ' Rodamiento is a string, so the -1 is stored as the text "-1".
             .Rodamiento = CStr(-1)
             ' Speeds are copied from the machine when the point is created, not linked to it, so

@@ -34,7 +34,7 @@ Public Class FormRuta
             ' 366 range.
             .Periodo = -1
             .ProximaInspeccion = Now()
-            .Ruta = 0 ' A medida no relevante si no está committeada en la bd
+            .IdRuta = 0 ' A medida no relevante si no está committeada en la bd
             .UltimaInspeccion = Nothing
         End With
         ' Agrega la etiqueta que muestra el pathFisico, temporalmente.

@@ -76,6 +76,7 @@ Public Module DesignerParser
     Private ReadOnly ReAddRange As New Regex("\bMe\.(?:(\w+)\.)?Controls\.AddRange\(New [\w.]+\(\)\s*\{(.*)\}\s*\)", RegexOptions.IgnoreCase)
     Private ReadOnly ReColumns As New Regex("\bMe\.(\w+)\.Columns\.AddRange\(New [\w.]+\(\)\s*\{(.*)\}\s*\)", RegexOptions.IgnoreCase)
     Private ReadOnly ReMeName As New Regex("\bMe\.(\w+)")
+    Private ReadOnly ReCType As New Regex("\bCType\(\s*Me\.(\w+)\s*,\s*[\w.]+\s*\)\.", RegexOptions.IgnoreCase)
     Private ReadOnly RePaint As New Regex("\b(\w+)\.Paint\b")
     Private ReadOnly ReDock As New Regex("\bMe\.(?:(\w+)\.)?Dock\s*=\s*(?:System\.Windows\.Forms\.)?DockStyle\.(\w+)", RegexOptions.IgnoreCase)
     Private ReadOnly ReSize As New Regex("\bMe\.(?:(\w+)\.)?(?:Client)?Size\s*=\s*New\s+(?:System\.Drawing\.)?Size\(\s*(\d+)\s*,\s*(\d+)\s*\)", RegexOptions.IgnoreCase)
@@ -92,7 +93,8 @@ Public Module DesignerParser
                 pending = t.Substring(0, t.Length - 1).TrimEnd()
                 Continue For
             End If
-            If t.Length > 0 Then result.Add(t)
+            ' CType(Me.X, T).Member is Me.X.Member (FormPuntoDeVibracion's pieces write it so).
+            If t.Length > 0 Then result.Add(ReCType.Replace(t, "Me.$1."))
         Next
         If pending IsNot Nothing Then result.Add(pending)
         Return result

@@ -101,7 +101,11 @@ Public Module Values
                 Return Typed("System.Drawing.Point", Drawing, If(k.Prop = "Padding", "6, 3", "0, 0"))
             Case "Size"
                 Return Typed("System.Drawing.Size", Drawing, SizeFor(k.Prop))
-            Case "Font", "Image", "Bitmap", "Icon", "Cursor", "ImageListStreamer", "State", "Object"
+            Case "Icon"
+                ' Mono's ErrorProvider lays its icon out as soon as a control moves: it needs one.
+                If o.ShortType = "ErrorProvider" Then Return New ResValue With {.Binary = New System.Drawing.Icon(System.Drawing.SystemIcons.Error, 16, 16)}
+                Return Null()
+            Case "Font", "Image", "Bitmap", "Cursor", "ImageListStreamer", "State", "Object"
                 Return Null()
             Case "Date()", "DateTime()"
                 Return New ResValue With {.Binary = New Date() {}}
