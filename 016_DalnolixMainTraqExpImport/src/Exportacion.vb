@@ -239,7 +239,7 @@ Public Class Exportacion
         BW.Write(ObjectToByte(Convertir.A_Estructura(MaquinaBDA)))
 
         'Escribir Info / campos tipo sting
-        If MaquinaBDA.Datos Is Nothing Then
+        If MaquinaBDA.Datos Is Nothing OrElse MaquinaBDA.Datos.Length = 0 Then
             BW.Write(0)
         Else
             BW.Write(MaquinaBDA.Datos.Length)
@@ -403,7 +403,7 @@ Public Class Exportacion
                 BW.Write(0) 'Lineas
             Else
                 'Comentario
-                If espEM.Comentarios Is Nothing Then
+                If espEM.Comentarios Is Nothing OrElse espEM.Comentarios.Length = 0 Then
                     BW.Write(0)
                 Else
                     BW.Write(espEM.Comentarios.Length)
@@ -461,7 +461,7 @@ Public Class Exportacion
                 BW.Write(0) 'Muestras
             Else
                 'Comentario
-                If fdoEM.Comentarios Is Nothing Then
+                If fdoEM.Comentarios Is Nothing OrElse fdoEM.Comentarios.Length = 0 Then
                     BW.Write(0)
                 Else
                     BW.Write(fdoEM.Comentarios.Length)

@@ -38,7 +38,7 @@ Public Class Importacion
 
         'Preparo El diálogo para buscar archivo
         OPF = New OpenFileDialog
-        OPF.DefaultExt = "mtp"
+        OPF.DefaultExt = "mtq"
         OPF.Filter = MsgService.GetMsg("FiltroArchivoMTQ")
         OPF.AddExtension = True
         OPF.RestoreDirectory = True
@@ -142,7 +142,7 @@ Public Class Importacion
 
             If N_P Then
                 MostrarAdvertencia()
-                Maquina.Maquina = Id
+                Maquina.IdMaquina = Id
                 MaquinaService.UpdateMaquina(Maquina)
             Else
                 MaquinaService.InsertMaquina(Maquina)
@@ -150,20 +150,20 @@ Public Class Importacion
 
             'Asigno imagen
             If Img IsNot Nothing Then
-                MaquinaService.SetImagenDeMaquina(Maquina.Maquina, Img)
+                MaquinaService.SetImagenDeMaquina(Maquina.IdMaquina, Img)
             End If
 
             'Recupero los Puntos
-            LeerPuntos(Maquina.Maquina, Maquina.Nombre, PorcentajeActual, PorcentajeMaquina * 0.8)
+            LeerPuntos(Maquina.IdMaquina, Maquina.Nombre, PorcentajeActual, PorcentajeMaquina * 0.8)
 
             'Recupero los Diagnosticos
-            LeerDiagnosticos(Maquina.Maquina, Maquina.Nombre, PorcentajeActual + (PorcentajeMaquina * 0.8), PorcentajeMaquina / 10)
+            LeerDiagnosticos(Maquina.IdMaquina, Maquina.Nombre, PorcentajeActual + (PorcentajeMaquina * 0.8), PorcentajeMaquina / 10)
 
             'Recupero los Mantenimientos
-            LeerMantenimientos(Maquina.Maquina, Maquina.Nombre, PorcentajeActual + (PorcentajeMaquina * 0.9), PorcentajeMaquina / 10)
+            LeerMantenimientos(Maquina.IdMaquina, Maquina.Nombre, PorcentajeActual + (PorcentajeMaquina * 0.9), PorcentajeMaquina / 10)
 
             'Recupero los Frecuencias
-            LeerFrecuencias(Maquina.Maquina, Maquina.Nombre)
+            LeerFrecuencias(Maquina.IdMaquina, Maquina.Nombre)
         Catch ex As Exception
             If Maquina Is Nothing Then
                 TextoError = TextoError + MsgService.GetMsg("ErrorLeerMaquina") + vbNewLine
@@ -206,7 +206,7 @@ Public Class Importacion
             Id = PuntoService.GetIDPunto(Punto, N_P)
 
             If N_P Then
-                Punto.Punto = Id
+                Punto.IdPunto = Id
                 PuntoService.UpdatePunto(Punto)
             Else
                 PuntoService.InsertPunto(Punto)
@@ -215,16 +215,16 @@ Public Class Importacion
             Form_Progress.SetProgreso(FormProgress.ProgressImage.Puntos, (PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos)))
 
             'Leo Analisis
-            LeerAnalisis(Punto.Punto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos), PorcentajePuntos * 0.1 / CantPuntos)
+            LeerAnalisis(Punto.IdPunto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos), PorcentajePuntos * 0.1 / CantPuntos)
 
             'Leo Mediciones
-            LeerMediciones(Punto.Punto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos) + (PorcentajePuntos * 0.1 / CantPuntos), PorcentajePuntos * 0.3 / CantPuntos)
+            LeerMediciones(Punto.IdPunto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos) + (PorcentajePuntos * 0.1 / CantPuntos), PorcentajePuntos * 0.3 / CantPuntos)
 
             'Leo Espectros
-            LeerEspectros(Punto.Punto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos) + (PorcentajePuntos * 0.4 / CantPuntos), PorcentajePuntos * 0.3 / CantPuntos)
+            LeerEspectros(Punto.IdPunto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos) + (PorcentajePuntos * 0.4 / CantPuntos), PorcentajePuntos * 0.3 / CantPuntos)
 
             'Leo FdOs
-            LeerFormasDeOnda(Punto.Punto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos) + (PorcentajePuntos * 0.7 / CantPuntos), PorcentajePuntos * 0.3 / CantPuntos)
+            LeerFormasDeOnda(Punto.IdPunto, NombreMaquina + "-" + Punto.Nombre, PorcentajeActual + (I - 1) * PorcentajePuntos / (CantPuntos) + (PorcentajePuntos * 0.7 / CantPuntos), PorcentajePuntos * 0.3 / CantPuntos)
         Next
     End Sub
 
@@ -299,7 +299,7 @@ Public Class Importacion
                 'SALTEAR ESPECTRO;
                 'Leo los comentarios
                 Aux = BR.ReadInt32
-                If Aux <> 0 Then FS.Seek(Aux + 1, SeekOrigin.Current)
+                If Aux <> 0 Then BR.ReadString()
 
                 'Leo el lay-out
                 Aux = BR.ReadInt32
@@ -348,7 +348,7 @@ Public Class Importacion
                 'SALTEAR fdo;
                 'Leo los comentarios
                 Aux = BR.ReadInt32
-                If Aux <> 0 Then FS.Seek(Aux + 1, SeekOrigin.Current)
+                If Aux <> 0 Then BR.ReadString()
 
                 'Leo el lay-out
                 Aux = BR.ReadInt32

@@ -346,8 +346,8 @@ Public Class AnalisisPresentacion
                 If Esp Is Nothing Then
                     'Debe entrar en Raiseempty
                     Try
-                        AnalisisService.UpdateAnalisis(Anl, Entity.Enu.Estado.Empty)
-                        Anl.Estado = Entity.Enu.Estado.Empty
+                        AnalisisService.UpdateAnalisis(Anl, Entity.Enu.Estado.NoDefinido)
+                        Anl.Estado = Entity.Enu.Estado.NoDefinido
                         _AnalisisEvents.RaiseOnEstadoUpdated(Anl)
                     Catch ex As Exception
                     End Try
@@ -414,7 +414,7 @@ Public Class AnalisisPresentacion
                         Exit For
                     ElseIf Lineas(Ix) >= Alr Then
                         'Alarma de retencion
-                        Estado = Entity.Enu.Estado.Retencion
+                        Estado = Entity.Enu.Estado.Alarma
                     End If
                 End If
 
@@ -439,8 +439,8 @@ Public Class AnalisisPresentacion
     Private Shared Function GetHighEstado(ByVal Estado1 As Entity.Enu.Estado, ByVal Estado2 As Entity.Enu.Estado) As Entity.Enu.Estado
         If Estado1 = Entity.Enu.Estado.Peligro Or Estado2 = Entity.Enu.Estado.Peligro Then
             Return Entity.Enu.Estado.Peligro
-        ElseIf Estado1 = Entity.Enu.Estado.Retencion Or Estado2 = Entity.Enu.Estado.Retencion Then
-            Return Entity.Enu.Estado.Retencion
+        ElseIf Estado1 = Entity.Enu.Estado.Alarma Or Estado2 = Entity.Enu.Estado.Alarma Then
+            Return Entity.Enu.Estado.Alarma
         Else
             Return Entity.Enu.Estado.Normal
         End If

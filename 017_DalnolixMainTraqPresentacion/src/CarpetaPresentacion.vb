@@ -217,14 +217,14 @@ Public Class CarpetaPresentacion
             ' Only the id, the new parent and the name are sent to UpdateCarpeta. Other fields of
             ' the given entity are not passed.
             Dim EN As New Entity.Carpeta
-            EN.Carpeta = Carpeta.Carpeta
+            EN.IdCarpeta = Carpeta.IdCarpeta
             EN.Padre = Destino
             EN.Nombre = Carpeta.Nombre
 
             Service.CarpetaService.UpdateCarpeta(EN)
             ' The old parent reported to listeners is taken from the caller's entity, so it must
             ' still hold the current parent.
-            _CarpetaEvents.RaiseOnMoved(Carpeta.Carpeta, Destino, Carpeta.Padre)
+            _CarpetaEvents.RaiseOnMoved(Carpeta.IdCarpeta, Destino, Carpeta.Padre)
 
             Return True
         Catch ex As Exception
@@ -236,7 +236,7 @@ Public Class CarpetaPresentacion
     Public Shared Function MoverCarpeta(ByVal Carpeta As Entity.CarpetaLiviana, Optional ByVal Destino As Integer = 1) As Boolean
         Try
             Dim EN As New Entity.Carpeta
-            EN.Carpeta = Carpeta.Carpeta
+            EN.IdCarpeta = Carpeta.Carpeta
             EN.Padre = Destino
             EN.Nombre = Carpeta.Nombre
 
@@ -276,14 +276,15 @@ Public Class CarpetaPresentacion
             ' PegarMaquina and PegarCarpeta catch their own errors. A child that fails shows its
             ' own message and the other children are still pasted.
             For Each MP In MPack.MaquinaPack
-                PegarMaquina(MP, C.Carpeta)
+                PegarMaquina(MP, C.IdCarpeta)
             Next
             For Each CP In MPack.CarpetaPack
-                PegarCarpeta(CP, C.Carpeta)
+                PegarCarpeta(CP, C.IdCarpeta)
             Next
-
+            Return True
         Catch ex As Exception
             MsgService.ShowMsg("ErrorCopiarCarpeta", MsgBoxStyle.Critical)
+            Return False
         End Try
     End Function
 
@@ -379,14 +380,14 @@ Public Class CarpetaPresentacion
             Dim M As Entity.Maquina = MPack.MaquinaEntity
             M.Nombre = GetNombreCopiaMaquina(M.Nombre, Service.MaquinaService.GetMaquinasLivianas(CarpetaPadre))
             M.Carpeta = CarpetaPadre
-            M.Estado = Entity.Enu.Estado.Copia
+            M.Estado = Entity.Enu.Estado.NoDefinido
             Service.MaquinaService.InsertMaquina(M)
             ' The image is attached after InsertMaquina because it is keyed by M.Maquina.
-            If Not MPack.MaquinaImage Is Nothing Then Service.MaquinaService.SetImagenDeMaquina(M.Maquina, MPack.MaquinaImage)
+            If Not MPack.MaquinaImage Is Nothing Then Service.MaquinaService.SetImagenDeMaquina(M.IdMaquina, MPack.MaquinaImage)
             _CarpetaEvents.RaiseOnMaquinaAdded(M)
             For Each Fre As Entity.Frecuencia In MPack.FrecuenciasPack
                 ' This overwrites the machine number on the frequency objects held by the pack.
-                Fre.Maquina = M.Maquina
+                Fre.Maquina = M.IdMaquina
                 ' A frequency that fails to insert is skipped without a message, so the remaining
                 ' frequencies and points are still pasted.
                 Try
@@ -396,7 +397,7 @@ Public Class CarpetaPresentacion
 
             Next
             For Each MP As PuntoPack In MPack.PuntosPack
-                MaquinaPresentacion.PegarPunto(MP, M.Maquina, False)
+                MaquinaPresentacion.PegarPunto(MP, M.IdMaquina, False)
             Next
         Catch ex As Exception
             MsgService.ShowMsg("ErrorCopiarMaquinaACarpeta", MsgBoxStyle.Critical)
@@ -413,10 +414,10 @@ Public Class CarpetaPresentacion
             Service.CarpetaService.InsertCarpeta(C)
             _CarpetaEvents.RaiseOnCarpetaAdded(CarpetaPadre, C)
             For Each MP As MaquinaPack In CPack.MaquinaPack
-                PegarMaquina(MP, C.Carpeta)
+                PegarMaquina(MP, C.IdCarpeta)
             Next
             For Each CP As CarpetaPack In CPack.CarpetaPack
-                PegarCarpeta(CP, C.Carpeta)
+                PegarCarpeta(CP, C.IdCarpeta)
             Next
         Catch ex As Exception
             MsgService.ShowMsg("ErrorCopiarCarpeta", MsgBoxStyle.Critical)

@@ -10,7 +10,7 @@ Partial Class FormProgreso
         End If
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents Label As System.Windows.Forms.Label
+    Public WithEvents Label As System.Windows.Forms.Label
     Private WithEvents B_Aceptar As System.Windows.Forms.Button
     Private WithEvents ProgressBar As System.Windows.Forms.ProgressBar
 

@@ -1,4 +1,4 @@
-Friend Class FormProgreso
+Public Class FormProgreso
 
     Sub New()
 
@@ -8,7 +8,7 @@ Friend Class FormProgreso
 
     End Sub
 
-    Friend Sub MostrarBotonAceptar()
+    Public Sub MostrarBotonAceptar()
 
         B_Aceptar.Enabled = True
         B_Aceptar.Visible = True
@@ -21,7 +21,7 @@ Friend Class FormProgreso
     End Sub
 
 
-    Friend Sub SetearProgreso(ByVal valor As Integer)
+    Public Sub SetearProgreso(ByVal valor As Integer)
 
         ' A value outside the bar's Minimum..Maximum range throws.
         Me.ProgressBar.Value = valor

@@ -180,6 +180,7 @@ Public Class MaquinaPresentacion
         Try
             MaquinaService.UpdateMaquina(M, NuevoNombre)
             Events.RaiseOnUpdated(M)
+            Return True
         Catch ex As Exception
             Return False
         End Try
@@ -209,7 +210,7 @@ Public Class MaquinaPresentacion
         For Each Punto In Puntos
             If Punto.Ruta <> -1 Then
                 Try
-                    PuntoService.UpdateRutaDelPunto(Punto.Punto, -1, -1)
+                    PuntoService.UpdateRutaDelPunto(Punto.IdPunto, -1, -1)
                 Catch ex As Exception
                     MsgService.ShowMsg("ErrorDesasociarPuntosDeRuta", MsgBoxStyle.Critical)
                     Return False
@@ -288,7 +289,7 @@ Public Class MaquinaPresentacion
         Dim Diagnostico As Diagnostico
 
         Select Case Tipo
-            Case Enu.DiagnosticoDeMaquina.ConDiagnostico
+            Case Enu.DiagnosticoDeMaquina.Observada
                 Dim frm As FormDiagnostico = New FormDiagnostico(Maquina, " ")
 
                 ' The event is raised only when the dialog returns OK.
@@ -297,7 +298,7 @@ Public Class MaquinaPresentacion
                 End If
             ' SinAlarma records nothing. Every type other than ConDiagnostico is stored at once,
             ' with the current time and blank text fields, without a dialog.
-            Case Enu.DiagnosticoDeMaquina.SinAlarma
+            Case Enu.DiagnosticoDeMaquina.SinDiagnosticar
                 Return
             Case Else
                 Diagnostico = New Diagnostico
@@ -335,7 +336,7 @@ Public Class MaquinaPresentacion
 
         If frm.ShowDialog() = DialogResult.OK Then
             ' After OK, listeners receive the machine reloaded by id.
-            Events.RaiseOnUpdated(M.Maquina)
+            Events.RaiseOnUpdated(M.IdMaquina)
         End If
     End Sub
 
@@ -379,7 +380,7 @@ Public Class MaquinaPresentacion
         Existe = False
         For Each P In PuntoService.GetPuntosDeMaquina(Maquina)
             If P.Tipo = Enu.TipoDePunto.Vibracion Then
-                M = MedicionService.GetLastMedicion(P.Punto)
+                M = MedicionService.GetLastMedicion(P.IdPunto)
                 ' Points without any measurement are left out. The header row is always built, but
                 ' "" is returned when no row follows it.
                 If Not M Is Nothing Then
@@ -437,7 +438,7 @@ Public Class MaquinaPresentacion
         Existe = False
         For Each P In PuntoService.GetPuntosDeMaquina(Maquina)
             If P.Tipo = Enu.TipoDePunto.Corriente Then
-                M = MedicionService.GetLastMedicion(P.Punto)
+                M = MedicionService.GetLastMedicion(P.IdPunto)
                 If Not M Is Nothing Then
                     Existe = True
                     H.Append(vbCrLf).Append(P.Nombre & " " & P.Numero.ToString).Append(vbTab)
@@ -481,7 +482,7 @@ Public Class MaquinaPresentacion
             OK = OK And PuntoPresentacion.ConfigurarAlarmasConMedicion(P, 1.5F, 2.0F)
             ' Every point gets masks from the fixed constants above, with MINIMO_ACELERACION as
             ' the minimum level.
-            OK = OK And PuntoPresentacion.GenerarTodasLasMascaras(P.Punto, CANTIDAD_BANDAS, FRECUENCIA_INFERIOR, PORCENTAJE_ALARMA, PORCENTAJE_PELIGRO, MINIMO_ACELERACION, True)
+            OK = OK And PuntoPresentacion.GenerarTodasLasMascaras(P.IdPunto, CANTIDAD_BANDAS, FRECUENCIA_INFERIOR, PORCENTAJE_ALARMA, PORCENTAJE_PELIGRO, MINIMO_ACELERACION, True)
         Next
 
         If OK Then
@@ -505,7 +506,7 @@ Public Class MaquinaPresentacion
         For Each P As Punto In PuntoService.GetPuntosDeMaquina(Maquina)
             ' And does not short-circuit, so masks are generated for every point even after one
             ' fails.
-            OK = OK And PuntoPresentacion.GenerarMascara(P.Punto, Variable, CantBandas, Finf, PAlr, PPlr, ValorMinimo, SobreEscribir)
+            OK = OK And PuntoPresentacion.GenerarMascara(P.IdPunto, Variable, CantBandas, Finf, PAlr, PPlr, ValorMinimo, SobreEscribir)
         Next
 
         If OK Then
@@ -555,10 +556,10 @@ Public Class MaquinaPresentacion
         Dim AlarmaAlr, AlarmaPlr As Single
         Dim OK As Boolean
 
-        ' Potencia -1 and Fundacion.NoConfigurada mark missing data. No point is touched, and the
+        ' Potencia -1 and Fundacion.NoDefinido mark missing data. No point is touched, and the
         ' message names whichever of the two is missing.
-        If (Maq.Fundacion = Enu.Fundacion.NoConfigurada Or Maq.Potencia = -1) Then
-            If (Maq.Potencia = -1 And Maq.Fundacion = Enu.Fundacion.NoConfigurada) Then
+        If (Maq.Fundacion = Enu.Fundacion.NoDefinido Or Maq.Potencia = -1) Then
+            If (Maq.Potencia = -1 And Maq.Fundacion = Enu.Fundacion.NoDefinido) Then
                 MsgService.ShowMsg("FaltaConfigurarFundacionYPotencia", MsgBoxStyle.Exclamation)
             ElseIf (Maq.Potencia = -1) Then
                 MsgService.ShowMsg("FaltaConfigurarPotencia", MsgBoxStyle.Exclamation)
@@ -640,10 +641,10 @@ Public Class MaquinaPresentacion
             ' The second part of the message depends on whether the machine Rpm is -1.
             If MaquinaService.GetMaquina(Maquina).Rpm = -1 Then
                 Msg += MsgService.GetMsg("PuntoSinRpmSeTomo1500", vbCrLf)
-                MsgService.ShowMsg(Msg, MsgBoxStyle.Exclamation)
+                MsgBox(Msg, MsgBoxStyle.Exclamation, "MAINTraq Predictive")
             Else
                 Msg += MsgService.GetMsg("PuntoSinRpmSeTomoLasDeLaMaquina", vbCrLf)
-                MsgService.ShowMsg(Msg, MsgBoxStyle.Exclamation)
+                MsgBox(Msg, MsgBoxStyle.Exclamation, "MAINTraq Predictive")
             End If
         End If
     End Sub
@@ -705,7 +706,7 @@ Public Class MaquinaPresentacion
             P.Numero = SetNuevoNumeroDePunto(P, Puntos)
             P.Ruta = -1
             P.Secuencia = -1
-            P.Estado = Enu.Estado.NoChequeado
+            P.Estado = Enu.Estado.NoDefinido
             If NuevoNombre Then P.Nombre = GetNombreCopiaPunto(P.Nombre, Puntos)
 
             PuntoService.InsertPunto(P)
@@ -718,11 +719,11 @@ Public Class MaquinaPresentacion
             Select Case P.Tipo
                 Case Enu.TipoDePunto.Corriente
                     For Each A As AnalisisPack In PPack.AnalisisPack
-                        PuntoPresentacion.PegarAnalisis(A, P.Punto)
+                        PuntoPresentacion.PegarAnalisis(A, P.IdPunto)
                     Next
                 Case Enu.TipoDePunto.Vibracion
                     For Each A As AnalisisPack In PPack.AnalisisPack
-                        PuntoPresentacion.PegarAnalisis(A, P.Punto)
+                        PuntoPresentacion.PegarAnalisis(A, P.IdPunto)
                     Next
             End Select
 
@@ -954,7 +955,7 @@ Public Class MaquinaPresentacion
             M.Estado = Estado
             Try
                 MaquinaService.UpdateMaquina(M)
-                Events.RaiseOnEstadoUpdated(M.Maquina, M.Estado)
+                Events.RaiseOnEstadoUpdated(M.IdMaquina, M.Estado)
             Catch
             End Try
         End If

@@ -132,7 +132,7 @@ Public MustInherit Class PuntoPresentacion
     ''' nothing changes and the result is False.
     ''' </summary>
     Friend Shared Function ConfigurarAlarmasConMedicion(ByVal Punto As Entity.Punto, ByVal PorcentajeAlarma As Single, ByVal PorcentajePeligro As Single) As Boolean
-        Dim M As Entity.Medicion = Service.MedicionService.GetLastMedicion(Punto.Punto)
+        Dim M As Entity.Medicion = Service.MedicionService.GetLastMedicion(Punto.IdPunto)
         If M Is Nothing Then Return False
 
         Select Case Punto.Tipo
@@ -467,7 +467,7 @@ Public MustInherit Class PuntoPresentacion
         P.Maquina = Punto.Maquina
         P.Nombre = Punto.Nombre
         P.Numero = Punto.Numero
-        P.Punto = Punto.Punto
+        P.Punto = Punto.IdPunto
         P.Tipo = Punto.Tipo
         If TypeOf Punto Is Entity.PuntoDeVibracion Then
             P.Direccion = CType(Punto, Entity.PuntoDeVibracion).Direccion
@@ -775,7 +775,7 @@ Public MustInherit Class PuntoPresentacion
         Try
             Dim A As Entity.Analisis = AnlPack.AnalisisEntity
             A.Punto = Punto
-            A.Estado = Enu.Estado.Original
+            A.Estado = Enu.Estado.NoDefinido
             Service.AnalisisService.InsertAnalisis(A)
             _PuntosEvents.RaiseOnAnalisisAdded(Punto, A)
         Catch ex As Exception
@@ -816,7 +816,7 @@ Public MustInherit Class PuntoPresentacion
             Dim rdm As String
             If Rodamientos.Service.RodamientoDBService.SelectDataBase(rdm) Then
 
-                If .Apoyo <> Enu.Apoyo.Generico Then
+                If .Apoyo <> Enu.Apoyo.Rodamiento Then
                     Return Nothing
                 End If
 
@@ -930,7 +930,7 @@ Public MustInherit Class PuntoPresentacion
             Case Enu.Direccion.Axial : Return "A"
             Case Enu.Direccion.Horizontal : Return "H"
             Case Enu.Direccion.Vertical : Return "V"
-            Case Enu.Direccion.No_Definido : Return "N"
+            Case Enu.Direccion.NoDefinido : Return "N"
             Case Else : Return "E"
         End Select
     End Function
@@ -977,8 +977,8 @@ Public MustInherit Class PuntoPresentacion
 
         If P.Estado <> Estado Then
             Try
-                Service.PuntoService.UpdatePunto(P.Punto, Estado)
-                _PuntosEvents.RaiseOnEstadoUpdated(P.Punto, Estado, P.Maquina)
+                Service.PuntoService.UpdatePunto(P.IdPunto, Estado)
+                _PuntosEvents.RaiseOnEstadoUpdated(P.IdPunto, Estado, P.Maquina)
             Catch ex As Exception
             End Try
         End If
@@ -990,22 +990,22 @@ Public MustInherit Class PuntoPresentacion
     ''' worse. With no reading, only the analyses decide.
     ''' </summary>
     Private Shared Function EvaluarMedicion(ByVal P As PuntoDeCorriente, ByVal M As Medicion) As Enu.Estado
-        If M Is Nothing Then Return AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto)
+        If M Is Nothing Then Return AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto)
         If M.Corriente < P.CorrienteHigh Then
-            Return GetHighEstado(Enu.Estado.Ok, AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto))
+            Return GetHighEstado(Enu.Estado.Normal, AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto))
         ElseIf M.Corriente < P.CorrienteHighHigh Then
-            Return GetHighEstado(Enu.Estado.Alarma, AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto))
+            Return GetHighEstado(Enu.Estado.Alarma, AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto))
         Else
-            Return GetHighEstado(Enu.Estado.Peligro, AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto))
+            Return GetHighEstado(Enu.Estado.Peligro, AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto))
         End If
     End Function
     ''' <summary>
     ''' Temperature points ignore analyses, and with no reading they are always Ok.
     ''' </summary>
     Private Shared Function EvaluarMedicion(ByVal P As PuntoDeTemperatura, ByVal M As Medicion) As Enu.Estado
-        If M Is Nothing Then Return Enu.Estado.Ok
+        If M Is Nothing Then Return Enu.Estado.Normal
         If M.Temperatura < P.TemperaturaHigh Then
-            Return Enu.Estado.Ok
+            Return Enu.Estado.Normal
         ElseIf M.Temperatura < P.TemperaturaHighHigh Then
             Return Enu.Estado.Alarma
         Else
@@ -1018,19 +1018,19 @@ Public MustInherit Class PuntoPresentacion
     ''' compares below any non-negative threshold.
     ''' </summary>
     Private Shared Function EvaluarMedicion(ByVal P As PuntoDeVibracion, ByVal M As Medicion) As Enu.Estado
-        If M Is Nothing Then Return AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto)
+        If M Is Nothing Then Return AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto)
         If ((Not P.Aceleracion) OrElse M.Aceleracion < P.AceleracionHigh) AndAlso _
            ((Not P.Velocidad) OrElse M.Velocidad < P.VelocidadHigh) AndAlso _
            ((Not P.Desplazamiento) OrElse M.Desplazamiento < P.DesplazamientoHigh) AndAlso _
            ((Not P.Envolvente) OrElse M.Envolvente < P.EnvolventeHigh) Then
-            Return GetHighEstado(Enu.Estado.Ok, AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto))
+            Return GetHighEstado(Enu.Estado.Normal, AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto))
         ElseIf ((Not P.Aceleracion) OrElse M.Aceleracion < P.AceleracionHighHigh) AndAlso _
               ((Not P.Velocidad) OrElse M.Velocidad < P.VelocidadHighHigh) AndAlso _
               ((Not P.Desplazamiento) OrElse M.Desplazamiento < P.DesplazamientoHighHigh) AndAlso _
               ((Not P.Envolvente) OrElse M.Envolvente < P.EnvolventeHighHigh) Then
-            Return GetHighEstado(Enu.Estado.Alarma, AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto))
+            Return GetHighEstado(Enu.Estado.Alarma, AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto))
         Else
-            Return GetHighEstado(Enu.Estado.Peligro, AnalisisPresentacion.EvaluarAnalisisDePunto(P.Punto))
+            Return GetHighEstado(Enu.Estado.Peligro, AnalisisPresentacion.EvaluarAnalisisDePunto(P.IdPunto))
         End If
     End Function
 
@@ -1044,7 +1044,7 @@ Public MustInherit Class PuntoPresentacion
         ElseIf Estado1 = Enu.Estado.Alarma OrElse Estado2 = Enu.Estado.Alarma Then
             Return Enu.Estado.Alarma
         Else
-            Return Enu.Estado.Ok
+            Return Enu.Estado.Normal
         End If
     End Function
 #End Region

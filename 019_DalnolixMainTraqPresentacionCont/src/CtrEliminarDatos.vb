@@ -94,7 +94,7 @@ Public Class CtrEliminarDatos
         End If
 
         If ErrorConFechas Then
-            MsgService.ShowMsg(Msg, MsgBoxStyle.Exclamation)
+            MsgBox(Msg, MsgBoxStyle.Exclamation, "MAINTraq Predictive")
 
             ' If any checked range is invalid, nothing is deleted, not even the categories whose
             ' ranges are valid.
@@ -153,7 +153,7 @@ Public Class CtrEliminarDatos
             For Each Diagnostico In Diagnosticos
                 ' The record is deleted before its folder. Folder deletion errors are swallowed so
                 ' one folder that cannot be removed does not stop the remaining items.
-                Service.DiagnosticoService.DeleteDiagnostico(Diagnostico.Diagnostico, Diagnostico.Maquina)
+                Service.DiagnosticoService.DeleteDiagnostico(Diagnostico.IdDiagnostico, Diagnostico.Maquina)
 
                 'ELIMINANDO EL DIRECTORIO--------------------------------------------
                 Dim S As String
@@ -162,7 +162,7 @@ Public Class CtrEliminarDatos
                 ' folder is looked for.
                 S = Service.DataBaseService.GetDataBaseSeleccionada.Path & System.IO.Path.DirectorySeparatorChar _
                                                          & MsgService.GetMsg("Diagnosticos") & System.IO.Path.DirectorySeparatorChar _
-                                                         & Diagnostico.Diagnostico.ToString
+                                                         & Diagnostico.IdDiagnostico.ToString
                 If System.IO.Directory.Exists(S) Then
                     Try
                         System.IO.Directory.Delete(S, True)
@@ -192,15 +192,15 @@ Public Class CtrEliminarDatos
             totM = Mantenimientos.Count
             Dim Mantenimiento As Entity.Mantenimiento
             For Each Mantenimiento In Mantenimientos
-                Service.MantenimientoService.DeleteMantenimiento(Mantenimiento.Mantenimiento)
+                Service.MantenimientoService.DeleteMantenimiento(Mantenimiento.IdMantenimiento)
 
                 'ELIMINANDO DIRECORIOS USADOS POR EL MANTENIMIENTO----------------------------------------
                 Dim S As String
-                ' Same layout as for diagnoses, using the "m_Mantenimientos" message text as the
+                ' Same layout as for diagnoses, using the "Mantenimientos" message text as the
                 ' folder name.
                 S = Service.DataBaseService.GetDataBaseSeleccionada.Path & System.IO.Path.DirectorySeparatorChar _
-                                      & MsgService.GetMsg("m_Mantenimientos") & System.IO.Path.DirectorySeparatorChar _
-                                      & Mantenimiento.Mantenimiento.ToString
+                                      & MsgService.GetMsg("Mantenimientos") & System.IO.Path.DirectorySeparatorChar _
+                                      & Mantenimiento.IdMantenimiento.ToString
 
                 If System.IO.Directory.Exists(S) Then
                     Try

@@ -1,7 +1,7 @@
 Public Class CtrlMaquina
     Inherits CtrlMAINTraqBase
 
-    Public Delegate Sub OnPuntoSelectedEventHandler(ByVal Punto As PuntoPresentacion)
+    Public Delegate Sub OnPuntoSelectedEventHandler(ByVal Punto As Entity.PuntoLiviano)
     Public Event OnPuntoSelected As OnPuntoSelectedEventHandler
 
     Private BkImage As Image

@@ -60,16 +60,16 @@ Public Class Informes
             Dim IM As RegionImagenConLabels
             IM = New RegionImagenConLabels
             With IM
-                .Ajuste = RegionImagen.EnuAjuste.Ninguno
+                .Ajuste = RegionImagen.EnuAjuste.ConRelacionDeAspecto
                 .DibujarMarco = True
-                .Imagen = MaquinaService.GetImagenDeMaquina(M.Maquina)
+                .Imagen = MaquinaService.GetImagenDeMaquina(M.IdMaquina)
                 .AltoMaximo = 400
             End With
             DocumentoImprimir.Regiones.Add(IM)
 
 
             'Punto en la Imagen
-            For Each PE As Dalnolix.MainTraq.Entity.PuntoLiviano In Dalnolix.MainTraq.Service.PuntoService.GetPuntosLivianos(M.Maquina)
+            For Each PE As Dalnolix.MainTraq.Entity.PuntoLiviano In Dalnolix.MainTraq.Service.PuntoService.GetPuntosLivianos(M.IdMaquina)
 
                 'se crea el label
                 Dim Label As New Dalnolix.ImpresiondeDocumentos.RegionImagenConLabels.Label
@@ -123,7 +123,7 @@ Public Class Informes
 
             ' Appends to DocumentoImprimir, so it must run after that document is replaced and
             ' before Print.
-            CargarEstadoVibratorio(M.Maquina)
+            CargarEstadoVibratorio(M.IdMaquina)
             PD_Regiones.Print()
         End If
 
@@ -507,7 +507,7 @@ Public Class Informes
                 ' Fetches up to two readings before now. Item 0 is shown as the current value with
                 ' its date, and item 1 as the previous value. With one reading there is no
                 ' previous value.
-                Dim Col As ArrayList = MedicionService.GetPreviusMediciones(P.Punto, Now, 2)
+                Dim Col As ArrayList = MedicionService.GetPreviusMediciones(P.IdPunto, Now, 2)
                 If Col IsNot Nothing Then
                     If Col.Count >= 1 Then
                         Med = Col.Item(0)
@@ -746,7 +746,7 @@ Public Class Informes
                 ' Se carga la Medicion del punto
                 Med = Nothing
                 MedAnt = Nothing
-                Dim Col As ArrayList = MedicionService.GetPreviusMediciones(P.Punto, Now, 2)
+                Dim Col As ArrayList = MedicionService.GetPreviusMediciones(P.IdPunto, Now, 2)
                 If Col IsNot Nothing Then
                     If Col.Count >= 1 Then
                         Med = Col.Item(0)
@@ -863,7 +863,7 @@ Public Class Informes
                 Celda = New RegionTabla.Celda(GetNombre(PV), 1, 1, 1, 65)
                 Celda.ColorFondo = Color.LightGray
                 RegTab.Celdas.Add(Celda)
-                ColeccionDeMediciones = MedicionService.GetPreviusMediciones(PV.Punto, Now, CantidadMediciones)
+                ColeccionDeMediciones = MedicionService.GetPreviusMediciones(PV.IdPunto, Now, CantidadMediciones)
                 ' A vibration table is kept whenever the point has readings, even if it shows none
                 ' of the three variables.
                 If ColeccionDeMediciones.Count <> 0 Then
@@ -922,7 +922,7 @@ Public Class Informes
                 Celda = New RegionTabla.Celda(GetNombre(PC) & " [A]", 1, 1, 1, 1)
                 Celda.ColorFondo = Color.LightGray
                 RegTab.Celdas.Add(Celda)
-                ColeccionDeMediciones = MedicionService.GetPreviusMediciones(P.Punto, Now, CantidadMediciones)
+                ColeccionDeMediciones = MedicionService.GetPreviusMediciones(P.IdPunto, Now, CantidadMediciones)
                 Dim Aceptado As Boolean = False
 
                 If ColeccionDeMediciones.Count <> 0 Then
@@ -1470,7 +1470,7 @@ Public Class Informes
                 ' If a point has several spectrum analyses for one variable, the last one
                 ' enumerated replaces the earlier result, even with Nothing. Fecha ends as the
                 ' date of the last spectrum loaded for the point.
-                For Each Analisis As Analisis In AnalisisService.GetAnalisisDePunto(P.Punto)
+                For Each Analisis As Analisis In AnalisisService.GetAnalisisDePunto(P.IdPunto)
                     If Analisis.Tipo = Enu.TipoDeAnalisis.Espectro Then
                         Select Case Analisis.Variable
                             Case Enu.Variable.Aceleracion
@@ -1541,7 +1541,7 @@ Public Class Informes
 
                 Dim Fecha As DateTime
                 Dim Region As RegionGrafico = Nothing
-                For Each Analisis As Analisis In AnalisisService.GetAnalisisDePunto(PC.Punto)
+                For Each Analisis As Analisis In AnalisisService.GetAnalisisDePunto(PC.IdPunto)
                     ' For a current point, only current spectrum analyses count.
                     If Analisis.Tipo = Enu.TipoDeAnalisis.Espectro And Analisis.Variable = Enu.Variable.Corriente Then
                         Region = CargarEspectro(Analisis, Fecha)
@@ -1832,7 +1832,7 @@ Public Class Informes
                 'Se fija que sea un punto de vibracion
                 If TypeOf P Is PuntoDeVibracion Then
                     'Se toma la ultima medicion
-                    Dim Medicion As Medicion = MedicionService.GetLastMedicion(P.Punto)
+                    Dim Medicion As Medicion = MedicionService.GetLastMedicion(P.IdPunto)
 
                     'se carga para cada uno de los tipos de Variable
                     'Aceleraciones
@@ -2441,9 +2441,9 @@ Public Class Informes
             Linea(2) = ""
             ' Diagnosis types not listed here leave the text as Nothing.
             Select Case Diag.Tipo
-                Case Enu.DiagnosticoDeMaquina.SinObservaciones
+                Case Enu.DiagnosticoDeMaquina.Normal
                     Linea(1) = MsgService.GetMsg("SinObservaciones")
-                Case Enu.DiagnosticoDeMaquina.Operativa
+                Case Enu.DiagnosticoDeMaquina.Observada
                     Linea(1) = Diag.Observacion
                 Case Enu.DiagnosticoDeMaquina.Parada
                     Linea(1) = MsgService.GetMsg("MaquinaParada")

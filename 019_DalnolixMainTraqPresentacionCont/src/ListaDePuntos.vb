@@ -76,7 +76,7 @@ Public Class ListaDePuntos
     End Sub
     Public Sub BorrarPunto(ByVal Punto As Integer)
         For Each Pto As PuntoItem In ItemsEnLista
-            If Pto.Punto.Punto = Punto Then
+            If Pto.Punto.IdPunto = Punto Then
                 ' Exit For has to follow Remove, because an ArrayList enumerator throws on its
                 ' next step once the list has changed. Only the first matching point is removed.
                 ItemsEnLista.Remove(Pto)
@@ -92,7 +92,7 @@ Public Class ListaDePuntos
     ''' </summary>
     Public Sub Actualizar(ByVal P As Punto)
         For Each Pto As PuntoItem In ItemsEnLista
-            If Pto.Punto.Punto = P.Punto Then
+            If Pto.Punto.IdPunto = P.IdPunto Then
                 Pto.Actualizar(P)
                 Lista.Refresh()
                 Exit For
@@ -101,7 +101,7 @@ Public Class ListaDePuntos
     End Sub
     Public Sub Actualizar(ByVal Punto As Integer)
         For Each Pto As PuntoItem In ItemsEnLista
-            If Pto.Punto.Punto = Punto Then
+            If Pto.Punto.IdPunto = Punto Then
                 Pto.Actualizar()
                 Lista.Refresh()
                 Exit For
@@ -467,14 +467,14 @@ Public Class ListaDePuntos
             ' Otherwise Rod is not assigned here, and a Nothing Rod is drawn as the dash
             ' placeholder.
             Dim Pos As Integer = Punto.Rodamiento.IndexOf("@")
-            If Pos > 0 And Punto.Apoyo = Enu.Apoyo.Izquierdo Then
+            If Pos > 0 And Punto.Apoyo = Enu.Apoyo.Rodamiento Then
                 Rod = Punto.Rodamiento.Substring(0, Pos) & "-" & Punto.Rodamiento.Substring(Pos + 1)
             End If
             ' Image index for the point's direction. Any other direction leaves the index as it
             ' was (-1 at first), and -1 draws no image.
             If Punto.Direccion = Enu.Direccion.Vertical Then IndiceImagen = 0
             If Punto.Direccion = Enu.Direccion.Horizontal Then IndiceImagen = 1
-            If Punto.Direccion = Enu.Direccion.Vertical_Vertical Then IndiceImagen = 2
+            If Punto.Direccion = Enu.Direccion.Axial Then IndiceImagen = 2
 
             HayAcel = Punto.Aceleracion
             HayVel = Punto.Velocidad
@@ -626,12 +626,12 @@ Public Class ListaDePuntos
             HayDesp = False
             HayCorr = True
 
-            Dim UltMed As Medicion = MedicionService.GetLastMedicion(Punto.Punto)
+            Dim UltMed As Medicion = MedicionService.GetLastMedicion(Punto.IdPunto)
             Dim AntMed As Medicion
             If Not UltMed Is Nothing Then
                 ' Stepping back one second from the latest reading's date asks for the reading
                 ' before it. AntMed is set only when exactly one comes back.
-                Dim Antes As ArrayList = MedicionService.GetPreviusMediciones(Punto.Punto, UltMed.Fecha.AddSeconds(-1), 1)
+                Dim Antes As ArrayList = MedicionService.GetPreviusMediciones(Punto.IdPunto, UltMed.Fecha.AddSeconds(-1), 1)
                 If Antes.Count = 1 Then
                     AntMed = Antes.Item(0)
                 End If
@@ -708,7 +708,7 @@ Public Class ListaDePuntos
             End Get
         End Property
         Public Sub Actualizar()
-            _Punto = PuntoService.GetPunto(Punto.Punto)
+            _Punto = PuntoService.GetPunto(Punto.IdPunto)
 
             If TypeOf Punto Is PuntoDeCorriente Then
                 CargarDatos(Punto)
@@ -718,7 +718,7 @@ Public Class ListaDePuntos
                 ' Entries are used in list order: item 0 as the latest reading, item 1 as the
                 ' previous. With one entry there is no variation, and with none every value shows
                 ' "--.--".
-                Dim l As ArrayList = MedicionService.GetPreviusMediciones(Punto.Punto, Now, 2)
+                Dim l As ArrayList = MedicionService.GetPreviusMediciones(Punto.IdPunto, Now, 2)
                 Dim UltMed, AntMed As Medicion
                 If l.Count > 0 Then
                     UltMed = l.Item(0)
@@ -739,7 +739,7 @@ Public Class ListaDePuntos
                 CargarDatos(Me.Punto)
             End If
             If TypeOf Me.Punto Is PuntoDeVibracion Then
-                Dim l As ArrayList = MedicionService.GetPreviusMediciones(Punto.Punto, Now, 2)
+                Dim l As ArrayList = MedicionService.GetPreviusMediciones(Punto.IdPunto, Now, 2)
                 Dim UltMed, AntMed As Medicion
                 If l.Count > 0 Then
                     UltMed = l.Item(0)

@@ -97,7 +97,7 @@ Partial Public Class Prv
         ' CargarPunto removes pages that have nothing to show.
         If Anl.Tipo = TipoDeAnalisis.Espectro Then
             If TC_Puntos.TabPages.Contains(TP_Espectros) Then TC_Puntos.SelectedTab = TP_Espectros
-        ElseIf Anl.Tipo = TipoDeAnalisis.Forma_de_Onda Then
+        ElseIf Anl.Tipo = TipoDeAnalisis.FormaDeOnda Then
             If TC_Puntos.TabPages.Contains(TP_Fdo) Then TC_Puntos.SelectedTab = TP_Fdo
         End If
 
@@ -252,107 +252,6 @@ Partial Public Class Prv
 #End Region
 
 
-#Region "Eventos Manejadores"
-
-    ''' <summary>
-    ''' These handlers reload whatever is on display, whichever point or machine the event refers
-    ''' to.
-    ''' </summary>
-    Private Sub PuntoEvents_OnUpdatedPath(ByVal Ant As String, ByVal Nvo As String) Handles PuntoEvents.OnUpdatedName
-        CargarPunto()
-    End Sub
-
-    Private Sub PuntoEvents_OnMedicionesEliminadas(ByVal Obj As ClsBase) Handles PuntoEvents.OnMedicionesEliminadas
-        CargarPunto()
-    End Sub
-
-    Private Sub PuntoEvents_OnEstadoUptaded(ByVal Punto As Dalnolix.MainTraq.Entity.Punto) Handles PuntoEvents.OnEstadoUptaded
-        CargarPunto()
-    End Sub
-
-    Private Sub PuntoEvents_OnDeleted(ByVal Obj As Dalnolix.MainTraq.Entity.ClsBase) Handles PuntoEvents.OnDeleted
-        CargarPunto()
-    End Sub
-
-    Private Sub PuntoEvents_OnUpdated(ByVal Obj As Dalnolix.MainTraq.Entity.ClsBase) Handles PuntoEvents.OnUpdated
-        CargarPunto()
-    End Sub
-
-    Private Sub MaquinaEvents_OnDeleted(ByVal Maquina As Dalnolix.MainTraq.Entity.ClsBase) Handles MaquinaEvents.OnDeleted
-        CargarMaquina()
-    End Sub
-
-    Private Sub MaquinaEvents_OnPuntoAdded(ByVal Pnto As Dalnolix.MainTraq.Entity.Punto) Handles MaquinaEvents.OnPuntoAdded
-        CargarMaquina()
-    End Sub
-
-    Private Sub MaquinaEvents_OnPathUpdated(ByVal Ant As String, ByVal Nvo As String) Handles MaquinaEvents.OnPathUpdated
-        CargarMaquina()
-    End Sub
-
-    Private Sub MaquinaEvents_OnMedicionesEliminadas(ByVal Obj As Dalnolix.MainTraq.Entity.ClsBase) Handles MaquinaEvents.OnMedicionesEliminadas
-        CargarMaquina()
-    End Sub
-
-    Private Sub MaquinaEvents_OnUpdated(ByVal Obj As Dalnolix.MainTraq.Entity.ClsBase) Handles MaquinaEvents.OnUpdated
-        CargarMaquina()
-    End Sub
-
-    Private Sub MaquinaEvents_OnMantenimientoAdded(ByVal Mant As Dalnolix.MainTraq.Entity.Mantenimiento) Handles MaquinaEvents.OnMantenimientoAdded
-        CargarMaquina()
-    End Sub
-
-    Private Sub MaquinaEvents_OnDiagnosticoAdded(ByVal Diag As Dalnolix.MainTraq.Entity.Diagnostico) Handles MaquinaEvents.OnDiagnosticoAdded
-        CargarMaquina()
-    End Sub
-
-    ''' <summary>
-    ''' Eventos realizados en la base de datos de una maquina.
-    ''' </summary>
-    ''' <param name="Maquina"></param>
-    ''' <remarks></remarks>
-    Private Sub DiagnosticosEvents_OnDeleted(ByVal Maquina As Dalnolix.MainTraq.Entity.ClsBase) Handles DiagnosticosEvents.OnDeleted
-        CargarMaquina()
-    End Sub
-
-    Private Sub DiagnosticosEvents_OnUpdated(ByVal Maquina As Dalnolix.MainTraq.Entity.ClsBase) Handles DiagnosticosEvents.OnUpdated
-        CargarMaquina()
-    End Sub
-
-#End Region
-
-
-#Region "Eventos del analisis"
-
-    Private Sub AnalisisEvents_OnDeleted(ByVal obj As ClsBase) Handles AnalisisEvents.OnDeleted
-        ' Deleting an analysis can empty a tab and remove it, so the parent is told to recheck
-        ' visibility.
-        CargarPunto()
-        RaiseEvent OnVisibilidadPreviewsChanges()
-    End Sub
-
-    Private Sub AnalisisEvents_OnUpdated(ByVal Antes As ClsBase, ByVal Despues As ClsBase) Handles AnalisisEvents.OnUpdated
-        CargarPunto()
-    End Sub
-
-    Private Sub AnalisisEvents_OnMascarasUpdated(ByVal Espectros As System.Collections.ArrayList, ByVal mascaraActual As Espectro, ByVal mascaraNueva As Espectro) Handles AnalisisEvents.OnMascarasUpdated
-        ' Mask changes only touch the analysis views. The tab set stays as it is, so no point
-        ' reload is needed.
-        CargarAnalisis()
-    End Sub
-
-    Private Sub AnalisisEvents_OnLastFormaDeOndaDeleted(ByVal Forma_de_onda As FormaDeOnda) Handles AnalisisEvents.OnLastFormaDeOndaDeleted
-        CargarPunto()
-        RaiseEvent OnVisibilidadPreviewsChanges()
-    End Sub
-
-    Private Sub AnalisisEvents_OnLastEspectroDeleted(ByVal Espectro As Espectro) Handles AnalisisEvents.OnLastEspectroDeleted
-        CargarPunto()
-        RaiseEvent OnVisibilidadPreviewsChanges()
-    End Sub
-
-#End Region
-
 
 #Region "Carga Espectro"
 
@@ -422,7 +321,7 @@ Partial Public Class Prv
 
         ' Missing readings come back as -1 and are left out of every list, so a measurement
         ' without, say, Envolvente still adds points to the other four trends.
-        Dim Mediciones As ArrayList = MedicionService.GetPreviusMediciones(PuntoActual.Punto, Now, CantMediciones)
+        Dim Mediciones As ArrayList = MedicionService.GetPreviusMediciones(PuntoActual.IdPunto, Now, CantMediciones)
         ' Any nonzero Count converts to True.
         If Mediciones.Count Then
             Dim ListaAceleracion As ArrayList = New ArrayList
@@ -507,7 +406,7 @@ Partial Public Class Prv
             Dim HayTendenciaV As Boolean = False
 
 
-            If PuntoActual.Tipo = TipoDePunto.Puntos_de_Vibración Then
+            If PuntoActual.Tipo = TipoDePunto.Vibracion Then
                 ' This cast relies on Tipo matching the real class of PuntoActual. A mismatch
                 ' throws at run time.
                 Dim PtoVib As PuntoDeVibracion = PuntoActual
@@ -548,7 +447,7 @@ Partial Public Class Prv
                 If PtoVib.Desplazamiento Then PreviewTend.TendenciaDesplazamiento = D
                 If PtoVib.Envolvente Then PreviewTend.TendenciaEnvolvente = E
 
-            ElseIf PuntoActual.Tipo = TipoDePunto.Puntos_de_Corriente Then
+            ElseIf PuntoActual.Tipo = TipoDePunto.Corriente Then
                 Dim PtoCorr As PuntoDeCorriente = PuntoActual
                 C.Alarma = PtoCorr.CorrienteHigh
                 C.Peligro = PtoCorr.CorrienteHighHigh

@@ -56,7 +56,7 @@ Partial Public Class Prv
             Exit Sub
         End If
 
-        lstAn = AnalisisService.GetAnalisisDePunto(PuntoActual.Punto)
+        lstAn = AnalisisService.GetAnalisisDePunto(PuntoActual.IdPunto)
 
         ' If two analyses share a variable, the one later in the list replaces the earlier
         ' chart in that slot.
@@ -273,7 +273,7 @@ Partial Public Class Prv
             AnalisisPresentacion.ShowProperty(CType(Me.ObjSel, Analisis), SoloLecturaAnalisis)
         End If
         If TypeOf Me.ObjSel Is Punto Then
-            PuntoPresentacion.ShowProperty(CType(Me.ObjSel, Punto).Punto, SoloLecturaMaquinas)
+            PuntoPresentacion.ShowProperty(CType(Me.ObjSel, Punto).IdPunto, SoloLecturaMaquinas)
         End If
     End Sub
 
@@ -317,7 +317,11 @@ Partial Public Class Prv
                 nom = MaquinaActual.Nombre & "@" & PuntoActual.Nombre & "@ESPS@" & F.ToString("yyyyMMdd") & "@" & F.ToString("HHmmss") & ".jpg"
                 fullpath = IO.Path.Combine(A, nom)
 
-                img.Save(fullpath, Imaging.ImageFormat.Jpeg)
+                ' Saved through a stream, which takes the database path's "\" separators as the
+                ' file system's; the image's own Save(path) does not.
+                Using Archivo As IO.Stream = IO.File.Create(fullpath)
+                    img.Save(Archivo, Imaging.ImageFormat.Jpeg)
+                End Using
                 MsgService.ShowMsg("JPGGeneradoCorrectamente", MsgBoxStyle.Information)
 
             Catch ex As Exception
@@ -349,7 +353,11 @@ Partial Public Class Prv
                 nom = MaquinaActual.Nombre & "@" & PuntoActual.Nombre & "@FDOS@" & F.ToString("yyyyMMdd") & "@" & F.ToString("HHmmss") & ".jpg"
                 fullpath = IO.Path.Combine(A, nom)
 
-                img.Save(fullpath, Imaging.ImageFormat.Jpeg)
+                ' Saved through a stream, which takes the database path's "\" separators as the
+                ' file system's; the image's own Save(path) does not.
+                Using Archivo As IO.Stream = IO.File.Create(fullpath)
+                    img.Save(Archivo, Imaging.ImageFormat.Jpeg)
+                End Using
                 MsgService.ShowMsg("JPGGeneradoCorrectamente", MsgBoxStyle.Information)
 
             Catch ex As Exception
@@ -385,7 +393,11 @@ Partial Public Class Prv
                 nom = MaquinaActual.Nombre & "@" & PuntoActual.Nombre & "@TRENDS@" & F.ToString("yyyyMMdd") & "@" & F.ToString("HHmmss") & ".jpg"
                 fullpath = IO.Path.Combine(A, nom)
 
-                img.Save(fullpath, Imaging.ImageFormat.Jpeg)
+                ' Saved through a stream, which takes the database path's "\" separators as the
+                ' file system's; the image's own Save(path) does not.
+                Using Archivo As IO.Stream = IO.File.Create(fullpath)
+                    img.Save(Archivo, Imaging.ImageFormat.Jpeg)
+                End Using
                 MsgService.ShowMsg("JPGGeneradoCorrectamente", MsgBoxStyle.Information)
 
             Catch ex As Exception
@@ -545,16 +557,16 @@ Partial Public Class Prv
             Exit Sub
         End If
 
-        CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(MaquinaActual.Maquina, "\")
+        CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(MaquinaActual.IdMaquina, "\")
 
         Dim PuntosDeMaquina As ArrayList
 
-        PuntosDeMaquina = PuntoService.GetPuntosDeMaquina(MaquinaActual.Maquina)
+        PuntosDeMaquina = PuntoService.GetPuntosDeMaquina(MaquinaActual.IdMaquina)
 
         hayVib = False
         hayCorr = False
 
-        For Each Pn In PuntoService.GetPuntosDeMaquina(MaquinaActual.Maquina)
+        For Each Pn In PuntoService.GetPuntosDeMaquina(MaquinaActual.IdMaquina)
             If Pn.Tipo = TipoDePunto.Corriente Then
                 ListaDeCorriente.AgregarPunto(Pn)
                 hayCorr = True
@@ -567,7 +579,7 @@ Partial Public Class Prv
                 M2 = Nothing
                 ' Asks for at most two measurements before now. The first goes to M, and M2 is
                 ' set only when exactly two come back.
-                lstM = MedicionService.GetPreviusMediciones(Pn.Punto, Now, 2)
+                lstM = MedicionService.GetPreviusMediciones(Pn.IdPunto, Now, 2)
 
                 If lstM.Count > 0 Then
                     M = lstM(0)
@@ -590,16 +602,16 @@ Partial Public Class Prv
             End If
         Next
 
-        For Each D In DiagnosticoService.GetDiagnosticosDeMaquina(MaquinaActual.Maquina)
+        For Each D In DiagnosticoService.GetDiagnosticosDeMaquina(MaquinaActual.IdMaquina)
             Me.LV_Diagnosticos.Items.Add(New DiagnosticoItem(D))
         Next
 
-        For Each Ma In MantenimientoService.GetMantenimientosDeMaquina(MaquinaActual.Maquina)
+        For Each Ma In MantenimientoService.GetMantenimientosDeMaquina(MaquinaActual.IdMaquina)
             Me.LV_Mantenimientos.Items.Add(New MantenimientoItem(Ma))
         Next
 
         ' Must run before the image tab check below, which reads PB_Maquina.Image.
-        SetImagen(MaquinaService.GetImagenDeMaquina(MaquinaActual.Maquina))
+        SetImagen(MaquinaService.GetImagenDeMaquina(MaquinaActual.IdMaquina))
 
         ' index counts the tabs already placed, so present tabs keep the order vibration,
         ' current, diagnostics, maintenance, image. It only sets the insert position of tabs
@@ -728,7 +740,7 @@ Partial Public Class Prv
     End Sub
 
     Private Sub Lista_OnShowProperty(ByVal P As Punto) Handles ListaDeVibraciones.OnShowProperty, ListaDeCorriente.OnShowProperty
-        PuntoPresentacion.ShowProperty(P.Punto, SoloLecturaMaquinas)
+        PuntoPresentacion.ShowProperty(P.IdPunto, SoloLecturaMaquinas)
     End Sub
 
 #End Region ' Eventos de las listas

@@ -55,7 +55,7 @@ Partial Public Class Prv
         PB_Maquina.Controls.Clear()
         Dim P As Punto
         ' Needs MaquinaActual to be set.
-        For Each P In PuntoService.GetPuntosDeMaquina(Me.MaquinaActual.Maquina)
+        For Each P In PuntoService.GetPuntosDeMaquina(Me.MaquinaActual.IdMaquina)
             AgregarBoton(P)
         Next
     End Sub
@@ -236,17 +236,17 @@ Partial Public Class Prv
 
     Private Sub LV_Diagnosticos_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LV_Diagnosticos.DoubleClick
         If DiagnosticoItemSeleccionado Is Nothing Then Exit Sub
-        DiagnosticoPresentacion.ShowProperty(DiagnosticoItemSeleccionado.Diagnostico.Diagnostico, SoloLecturaMaquinas)
+        DiagnosticoPresentacion.ShowProperty(DiagnosticoItemSeleccionado.Diagnostico.IdDiagnostico, SoloLecturaMaquinas)
     End Sub
 
     Private Sub MI_EliminarDiagnostico_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_Diag_Eliminar.Click
         ' The menu item is shown only on an item, so the selection here comes from the MouseUp
         ' that opened the menu.
-        DiagnosticoPresentacion.Eliminar(DiagnosticoItemSeleccionado.Diagnostico.Diagnostico, DiagnosticoItemSeleccionado.Diagnostico.Maquina)
+        DiagnosticoPresentacion.Eliminar(DiagnosticoItemSeleccionado.Diagnostico.IdDiagnostico, DiagnosticoItemSeleccionado.Diagnostico.Maquina)
     End Sub
 
     Private Sub MI_PropiedadesDelDiagnostico_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_Diag_Propiedades.Click
-        DiagnosticoPresentacion.ShowProperty(DiagnosticoItemSeleccionado.Diagnostico.Diagnostico, SoloLecturaMaquinas)
+        DiagnosticoPresentacion.ShowProperty(DiagnosticoItemSeleccionado.Diagnostico.IdDiagnostico, SoloLecturaMaquinas)
     End Sub
 
 #End Region
@@ -255,7 +255,7 @@ Partial Public Class Prv
 
     Private Sub LV_Mantenimientos_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LV_Mantenimientos.DoubleClick
         If MantenimientoItemSeleccionado Is Nothing Then Exit Sub
-        MantenimientoPresentacion.ShowProperty(MantenimientoItemSeleccionado.Mantenimiento.Mantenimiento, SoloLecturaMantenimientos)
+        MantenimientoPresentacion.ShowProperty(MantenimientoItemSeleccionado.Mantenimiento.IdMantenimiento, SoloLecturaMantenimientos)
     End Sub
 
     Private Sub LV_Mantenimientos_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LV_Mantenimientos.MouseUp
@@ -273,11 +273,11 @@ Partial Public Class Prv
     End Sub
 
     Private Sub MI_Mant_Propiedades_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_Mant_Propiedades.Click
-        MantenimientoPresentacion.ShowProperty(MantenimientoItemSeleccionado.Mantenimiento.Mantenimiento, SoloLecturaMantenimientos)
+        MantenimientoPresentacion.ShowProperty(MantenimientoItemSeleccionado.Mantenimiento.IdMantenimiento, SoloLecturaMantenimientos)
     End Sub
 
     Private Sub MI_Mant_Eliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_Mant_Eliminar.Click
-        MantenimientoPresentacion.Eliminar(MantenimientoItemSeleccionado.Mantenimiento.Mantenimiento)
+        MantenimientoPresentacion.Eliminar(MantenimientoItemSeleccionado.Mantenimiento.IdMantenimiento)
     End Sub
 
 #End Region
@@ -289,7 +289,7 @@ Partial Public Class Prv
         ' removed item is not recoloured.
         DiagnosticoItem.i = 0
         For Each DiagItem As DiagnosticoItem In LV_Diagnosticos.Items
-            If DiagItem.Diagnostico.Diagnostico = Diagnostico Then
+            If DiagItem.Diagnostico.IdDiagnostico = Diagnostico Then
                 Me.LV_Diagnosticos.Items.Remove(DiagItem)
                 Continue For
             End If
@@ -308,7 +308,7 @@ Partial Public Class Prv
     ''' </summary>
     Private Sub DiagnosticosEvents_OnUpdated(ByVal Diagnostico As Entity.Diagnostico) Handles DiagnosticosEvents.OnUpdated
         For Each DiagItem As DiagnosticoItem In LV_Diagnosticos.Items
-            If DiagItem.Diagnostico.Diagnostico = Diagnostico.Diagnostico Then
+            If DiagItem.Diagnostico.IdDiagnostico = Diagnostico.IdDiagnostico Then
                 DiagItem.Actualizar(Diagnostico)
                 Exit Sub
             End If
@@ -318,7 +318,7 @@ Partial Public Class Prv
     Private Sub MaquinaEvents_OnDiagnosticoAdded(ByVal Maquina As Integer, ByVal Diagnostico As Entity.Diagnostico) Handles MaquinaEvents.OnDiagnosticoAdded
         ' Events for other machines, or when no machine is shown, are ignored.
         If MaquinaActual Is Nothing Then Exit Sub
-        If MaquinaActual.Maquina <> Maquina Then Exit Sub
+        If MaquinaActual.IdMaquina <> Maquina Then Exit Sub
         LV_Diagnosticos.Items.Add(New DiagnosticoItem(Diagnostico))
         ' Sorting happens before recolouring so colours follow the new order.
         LV_Diagnosticos.Sort()
@@ -348,7 +348,7 @@ Partial Public Class Prv
         ' Same reset-and-recolour as for diagnoses.
         MantenimientoItem.i = 0
         For Each MantItem As MantenimientoItem In LV_Mantenimientos.Items
-            If MantItem.Mantenimiento.Mantenimiento = Mantenimiento Then
+            If MantItem.Mantenimiento.IdMantenimiento = Mantenimiento Then
                 Me.LV_Mantenimientos.Items.Remove(MantItem)
                 Continue For
             End If
@@ -362,7 +362,7 @@ Partial Public Class Prv
 
     Private Sub MantenimientosEvents_OnUpdated(ByVal Mantenimiento As Entity.Mantenimiento) Handles MantenimientosEvents.OnUpdated
         For Each MantItem As MantenimientoItem In LV_Mantenimientos.Items
-            If MantItem.Mantenimiento.Mantenimiento = Mantenimiento.Mantenimiento Then
+            If MantItem.Mantenimiento.IdMantenimiento = Mantenimiento.IdMantenimiento Then
                 MantItem.Actualizar(Mantenimiento)
                 Exit Sub
             End If
@@ -372,7 +372,7 @@ Partial Public Class Prv
     Private Sub MaquinaEvents_OnMantenimientoAdded(ByVal Maquina As Integer, ByVal Mantenimiento As Entity.Mantenimiento) _
         Handles MaquinaEvents.OnMantenimientoAdded
         If MaquinaActual Is Nothing Then Exit Sub
-        If MaquinaActual.Maquina <> Maquina Then Exit Sub
+        If MaquinaActual.IdMaquina <> Maquina Then Exit Sub
         LV_Mantenimientos.Items.Add(New MantenimientoItem(Mantenimiento))
         LV_Mantenimientos.Sort()
         MantenimientoItem.i = 0

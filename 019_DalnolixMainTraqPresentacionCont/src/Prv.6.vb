@@ -52,7 +52,7 @@ Partial Public Class Prv
                 _Posicion = Value
                 ' Every assignment through this property is also passed on to PuntoPresentacion
                 ' for this point.
-                PuntoPresentacion.CambiarCoordenada(Punto.Punto, Value)
+                PuntoPresentacion.CambiarCoordenada(Punto.IdPunto, Value)
             End Set
         End Property
 
@@ -83,19 +83,19 @@ Partial Public Class Prv
             ' point in Advertencia uses image 8. A state not listed adds 0.
             Dim i As Int32
             Select Case Punto.Estado
-                Case Enu.Estado.Advertencia
+                Case Enu.Estado.Alarma
                     i = 2
-                Case Enu.Estado.Error
+                Case Enu.Estado.Peligro
                     i = 0
-                Case Enu.Estado.Medido
+                Case Enu.Estado.Normal
                     i = 0
-                Case Enu.Estado.NoMedido
+                Case Enu.Estado.NoDefinido
                     i = 4
             End Select
             Select Case Punto.Tipo
                 Case TipoDePunto.Corriente
                     Me.BackgroundImage = _IL.Images(18 + i)
-                Case TipoDePunto.Proceso
+                Case TipoDePunto.Temperatura
                     Me.BackgroundImage = _IL.Images(30 + i)
                 Case TipoDePunto.Vibracion
                     Select Case CType(Punto, PuntoDeVibracion).Direccion
@@ -254,10 +254,10 @@ Partial Public Class Prv
 
     Private Sub MaquinaEvents_OnUpdated(ByVal Maquina As MainTraq.Entity.Maquina) Handles MaquinaEvents.OnUpdated
         If MaquinaActual Is Nothing Then Exit Sub
-        If MaquinaActual.Maquina <> Maquina.Maquina Then Exit Sub
+        If MaquinaActual.IdMaquina <> Maquina.IdMaquina Then Exit Sub
         MaquinaActual = Maquina
-        CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(Maquina.Maquina)
-        SetImagen(MaquinaService.GetImagenDeMaquina(MaquinaActual.Maquina))
+        CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(Maquina.IdMaquina)
+        SetImagen(MaquinaService.GetImagenDeMaquina(MaquinaActual.IdMaquina))
 
         ' This counts the tabs that come before the image tab, so the image tab goes after
         ' whichever of these four are present.
@@ -279,27 +279,27 @@ Partial Public Class Prv
 
         ' This header replaces the one set at the top of the method. The point header is built
         ' from this one.
-        CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(Maquina.Maquina, , False)
+        CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(Maquina.IdMaquina, , False)
         If Not PuntoActual Is Nothing Then CtrlPuntos.HeaderText = CtrlMaquina.HeaderText & "\" & PuntoActual.Nombre
     End Sub
 
     Private Sub MaquinaEvents_OnMedicionesEliminadas(ByVal Maquina As Integer) Handles MaquinaEvents.OnMedicionesEliminadas
         If MaquinaActual Is Nothing Then Exit Sub
-        If MaquinaActual.Maquina <> Maquina Then Exit Sub
+        If MaquinaActual.IdMaquina <> Maquina Then Exit Sub
         CargarMaquina()
 
     End Sub
 
     Private Sub MaquinaEvents_OnPathUpdated(ByVal Maquina As System.Int32) Handles MaquinaEvents.OnPathUpdated
         If MaquinaActual Is Nothing Then Exit Sub
-        If MaquinaActual.Maquina <> Maquina Then Exit Sub
+        If MaquinaActual.IdMaquina <> Maquina Then Exit Sub
         CtrlMaquina.HeaderText = MaquinaPresentacion.GetPath(Maquina)
         If Not PuntoActual Is Nothing Then CtrlPuntos.HeaderText = CtrlMaquina.HeaderText & "\" & PuntoActual.Nombre
     End Sub
 
     Private Sub MaquinaEvents_OnPuntoAdded(ByVal Maquina As Integer, ByVal Punto As MainTraq.Entity.Punto) Handles MaquinaEvents.OnPuntoAdded
         If MaquinaActual Is Nothing Then Exit Sub
-        If MaquinaActual.Maquina <> Maquina Then Exit Sub
+        If MaquinaActual.IdMaquina <> Maquina Then Exit Sub
         If Punto.Tipo = TipoDePunto.Corriente Then
             ListaDeCorriente.AgregarPunto(CType(Punto, PuntoDeCorriente))
             ' The current tab goes right after the vibration tab when that tab exists, otherwise
@@ -311,7 +311,7 @@ Partial Public Class Prv
             End If
         End If
         If Punto.Tipo = TipoDePunto.Vibracion Then
-            Dim Medss As ArrayList = CType(MedicionService.GetPreviusMediciones(Punto.Punto, Now, 2), ArrayList)
+            Dim Medss As ArrayList = CType(MedicionService.GetPreviusMediciones(Punto.IdPunto, Now, 2), ArrayList)
             ListaDeVibraciones.AgregarPunto(CType(Punto, PuntoDeVibracion), Nothing, Nothing)
             If Not TC_Maquina.TabPages.Contains(TP_Vibraciones) Then
                 AgregarTabPage(TC_Maquina, TP_Vibraciones, 0)
@@ -323,7 +323,7 @@ Partial Public Class Prv
         If MaquinaActual Is Nothing Then Exit Sub
         ' Both current references are cleared so later events for other machines and points return
         ' early.
-        If MaquinaActual.Maquina = Maquina Then
+        If MaquinaActual.IdMaquina = Maquina Then
             MaquinaActual = Nothing
             PuntoActual = Nothing
             P_Puntos.Hide()
@@ -338,7 +338,7 @@ Partial Public Class Prv
 
     Private Sub PuntoEvents_OnUpdated(ByVal Punto As MainTraq.Entity.Punto) Handles PuntoEvents.OnUpdated
         If MaquinaActual Is Nothing Then Exit Sub
-        If Not MaquinaActual.Maquina = Punto.Maquina Then Exit Sub
+        If Not MaquinaActual.IdMaquina = Punto.Maquina Then Exit Sub
 
         If Punto.Tipo = Entity.Enu.TipoDePunto.Corriente Then
             ListaDeCorriente.Actualizar(Punto)
@@ -347,7 +347,7 @@ Partial Public Class Prv
         End If
 
         ' The header is rebuilt only when the updated point is the one being shown.
-        If Not PuntoActual Is Nothing AndAlso PuntoActual.Punto = Punto.Punto Then
+        If Not PuntoActual Is Nothing AndAlso PuntoActual.IdPunto = Punto.IdPunto Then
             PuntoActual = Punto
             CargarPunto()
             CtrlPuntos.HeaderText = CtrlMaquina.HeaderText & "\" & PuntoActual.Nombre
@@ -357,7 +357,7 @@ Partial Public Class Prv
         ' Every child of PB_Maquina is cast to PuntoBoton. Any other kind of control there raises
         ' InvalidCastException. The loop stops at the first button for the point.
         For Each _PB In PB_Maquina.Controls
-            If _PB.Punto.Punto = Punto.Punto Then
+            If _PB.Punto.IdPunto = Punto.IdPunto Then
                 _PB.Actualizar(Punto)
                 Exit Sub
             End If
@@ -366,12 +366,12 @@ Partial Public Class Prv
 
     Private Sub PuntoEvents_OnDeleted(ByVal Punto As Integer, ByVal Maquina As Integer) Handles PuntoEvents.OnDeleted
         If MaquinaActual Is Nothing Then Exit Sub
-        If Maquina <> MaquinaActual.Maquina Then Exit Sub
+        If Maquina <> MaquinaActual.IdMaquina Then Exit Sub
         CargarMaquina()
 
         ' If the deleted point is the one shown, the view goes back to the machine alone and
         ' listeners are told that the previews' visibility changed.
-        If Not PuntoActual Is Nothing AndAlso PuntoActual.Punto = Punto Then
+        If Not PuntoActual Is Nothing AndAlso PuntoActual.IdPunto = Punto Then
             PuntoActual = Nothing
             ' Layout is suspended so the dock and visibility changes are applied in one pass.
             Me.SuspendLayout()
@@ -389,12 +389,12 @@ Partial Public Class Prv
 
     Private Sub PuntoEvents_OnEstadoUptaded(ByVal Punto As System.Int32, ByVal Estado As MainTraq.Entity.Enu.Estado, ByVal Maquina As System.Int32) Handles PuntoEvents.OnEstadoUptaded
         If MaquinaActual Is Nothing Then Exit Sub
-        If Maquina <> MaquinaActual.Maquina Then Exit Sub
+        If Maquina <> MaquinaActual.IdMaquina Then Exit Sub
         Dim _PB As PuntoBoton
         ' Only the state and image of the matching button change. Its text and position stay as
         ' they are.
         For Each _PB In PB_Maquina.Controls
-            If _PB.Punto.Punto = Punto Then
+            If _PB.Punto.IdPunto = Punto Then
                 _PB.Actualizar(Estado)
                 Exit Sub
             End If
@@ -404,12 +404,12 @@ Partial Public Class Prv
     Private Sub PuntoEvents_OnMedicionesEliminadas(ByVal Punto As System.Int32, ByVal Maquina As System.Int32) Handles PuntoEvents.OnMedicionesEliminadas
         ' The point is matched by its number alone, and the machine is reloaded separately when it
         ' is the current one.
-        If Not PuntoActual Is Nothing AndAlso PuntoActual.Punto = Punto Then CargarPunto()
-        If Not MaquinaActual Is Nothing AndAlso MaquinaActual.Maquina = Maquina Then CargarMaquina()
+        If Not PuntoActual Is Nothing AndAlso PuntoActual.IdPunto = Punto Then CargarPunto()
+        If Not MaquinaActual Is Nothing AndAlso MaquinaActual.IdMaquina = Maquina Then CargarMaquina()
     End Sub
 
     Private Sub PuntoEvents_OnUpdatedPath(ByVal Punto As System.Int32, ByVal NombreNuevo As String) Handles PuntoEvents.OnUpdatedName
-        If Not PuntoActual Is Nothing AndAlso PuntoActual.Punto = Punto Then
+        If Not PuntoActual Is Nothing AndAlso PuntoActual.IdPunto = Punto Then
             ' Only the name of the current point is updated in place, and the point header is
             ' rebuilt from the machine header.
             PuntoActual.Nombre = NombreNuevo
@@ -424,8 +424,8 @@ Partial Public Class Prv
     Private Sub AnalisisEvents_OnLastEspectroDeleted(ByVal Analisis As MainTraq.Entity.Analisis) Handles AnalisisEvents.OnLastEspectroDeleted
         If PuntoActual Is Nothing Then Exit Sub
         ' Waveform analyses are handled by the waveform handler. Only spectra are reloaded here.
-        If Analisis.Tipo = TipoDeAnalisis.Forma_de_onda Then Exit Sub
-        If Analisis.Punto <> PuntoActual.Punto Then Exit Sub
+        If Analisis.Tipo = TipoDeAnalisis.FormaDeOnda Then Exit Sub
+        If Analisis.Punto <> PuntoActual.IdPunto Then Exit Sub
 
         ' BeginUpdate and EndUpdate bracket the reload so the preview is redrawn once.
         PreviewEsp.BeginUpdate()
@@ -437,7 +437,7 @@ Partial Public Class Prv
         If PuntoActual Is Nothing Then Exit Sub
         ' Spectrum analyses are handled by the spectrum handler. Only waveforms are reloaded here.
         If Analisis.Tipo = TipoDeAnalisis.Espectro Then Exit Sub
-        If Analisis.Punto <> PuntoActual.Punto Then Exit Sub
+        If Analisis.Punto <> PuntoActual.IdPunto Then Exit Sub
 
         PreviewFdo.BeginUpdate()
         CargarFDO(Analisis)
@@ -446,8 +446,8 @@ Partial Public Class Prv
 
     Private Sub AnalisisEvents_OnMascarasUpdated(ByVal Analisis As MainTraq.Entity.Analisis) Handles AnalisisEvents.OnMascarasUpdated
         If PuntoActual Is Nothing Then Exit Sub
-        If Analisis.Tipo = TipoDeAnalisis.Forma_de_onda Then Exit Sub
-        If Analisis.Punto <> PuntoActual.Punto Then Exit Sub
+        If Analisis.Tipo = TipoDeAnalisis.FormaDeOnda Then Exit Sub
+        If Analisis.Punto <> PuntoActual.IdPunto Then Exit Sub
 
         PreviewEsp.BeginUpdate()
         CargarEspectro(Analisis)
@@ -457,9 +457,9 @@ Partial Public Class Prv
 
     Private Sub AnalisisEvents_OnUpdated(ByVal Analisis As MainTraq.Entity.Analisis) Handles AnalisisEvents.OnUpdated
         If PuntoActual Is Nothing Then Exit Sub
-        If Analisis.Punto <> PuntoActual.Punto Then Exit Sub
+        If Analisis.Punto <> PuntoActual.IdPunto Then Exit Sub
 
-        If Analisis.Tipo = TipoDeAnalisis.Forma_de_onda Then
+        If Analisis.Tipo = TipoDeAnalisis.FormaDeOnda Then
             PreviewFdo.BeginUpdate()
             CargarFDO(Analisis)
             PreviewFdo.EndUpdate()
@@ -473,9 +473,9 @@ Partial Public Class Prv
 
     Private Sub AnalisisEvents_OnDeleted(ByVal Analisis As MainTraq.Entity.Analisis) Handles AnalisisEvents.OnDeleted
         If PuntoActual Is Nothing Then Exit Sub
-        If Analisis.Punto <> PuntoActual.Punto Then Exit Sub
+        If Analisis.Punto <> PuntoActual.IdPunto Then Exit Sub
 
-        If Analisis.Tipo = TipoDeAnalisis.Forma_de_onda Then
+        If Analisis.Tipo = TipoDeAnalisis.FormaDeOnda Then
             ' Only the slot for the deleted variable is cleared. The other variables stay in the
             ' preview, and a variable not listed changes nothing.
             Select Case Analisis.Variable
@@ -617,13 +617,13 @@ Partial Public Class Prv
             ' Every type adds four subitems, so columns 1 to 4 (text, priority, done, fault)
             ' always exist for Actualizar and ActualizarFalla.
             Select Case D.Tipo
-                Case Enu.DiagnosticoDeMaquina.SinObservaciones
+                Case Enu.DiagnosticoDeMaquina.Normal
                     SubItems.Add(MsgService.GetMsg("SinObservaciones"))
                     SubItems.Add("")
                     SubItems.Add("")
                     SubItems.Add("")
 
-                Case Enu.DiagnosticoDeMaquina.Observacion
+                Case Enu.DiagnosticoDeMaquina.Observada
                     ' A 51-character observation shows as its first 49 characters. One of 50 or
                     ' fewer is shown whole.
                     If D.Observacion.Length > 50 Then
@@ -721,10 +721,10 @@ Partial Public Class Prv
             ' For SinObservaciones and Parada only column 1 is rewritten. Columns 2 to 4 keep
             ' whatever they held before.
             Select Case D.Tipo
-                Case Enu.DiagnosticoDeMaquina.SinObservaciones
+                Case Enu.DiagnosticoDeMaquina.Normal
                     SubItems.Item(1).Text = MsgService.GetMsg("SinObservaciones")
 
-                Case Enu.DiagnosticoDeMaquina.Observacion
+                Case Enu.DiagnosticoDeMaquina.Observada
                     If D.Observacion.Length > 50 Then
                         SubItems.Item(1).Text = D.Observacion.Substring(0, 49)
                     Else

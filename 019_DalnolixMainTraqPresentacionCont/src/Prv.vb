@@ -129,6 +129,31 @@ Partial Public Class Prv
 #Region " Otros "
 
     ''' <summary>
+    ''' Builds the controls, listens to the presentation classes' shared event sources, names the
+    ''' items of the vibration-state combo and loads the fault names.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+
+        InitializeComponent()
+
+        DiagnosticosEvents = DiagnosticoPresentacion.Events
+        MantenimientosEvents = MantenimientoPresentacion.Events
+        AnalisisEvents = AnalisisPresentacion.Events
+        PuntoEvents = PuntoPresentacion.Events
+        MaquinaEvents = MaquinaPresentacion.Events
+
+        ItemAcel = New ItemDelCombo(MsgService.GetMsg("Aceleracion"))
+        ItemVel = New ItemDelCombo(MsgService.GetMsg("Velocidad"))
+        ItemDesp = New ItemDelCombo(MsgService.GetMsg("Desplazamiento"))
+        ItemEnv = New ItemDelCombo(MsgService.GetMsg("Envolvente"))
+        ItemValGlob = New ItemDelCombo(MsgService.GetMsg("ValoresGlobales"))
+
+        ' The diagnosis items read the fault names from this table.
+        CargarFallas()
+    End Sub
+
+    ''' <summary>
     ''' Event sources are released before the disposing check, so they are cleared on both the
     ''' Dispose() path and the finalizer path.
     ''' </summary>
@@ -158,15 +183,13 @@ Partial Public Class Prv
 #End Region
 
     ''' <summary> Se dispara cuando se cambia la visibilidad del control de preview </summary>
-    Public Event OnVisibilidadPreviewsChanges(ByVal visible As Boolean)
+    Public Event OnVisibilidadPreviewsChanges As OnVisibilidadPreviewsChangesEventHandler
 
     ''' <summary> Se dispara cuando el control de vibraciones pide abrir la ventana de analizador </summary>
-    Public Event OnShowAnalizador()
+    Public Event OnShowAnalizador As OnShowAnalizadorEventHandler
 
     ''' <summary> Se dispara cuando se quiere mostrar una tendencia de una variable </summary>
-    ''' <param name="PuntoId">Id del punto origen de los datos</param>
-    ''' <param name="TipoDeMedicion">Tipo de medicion</param>
-    ''' <param name="IdFrecuencia">Frecuencia de medicion</param>
-    Public Event OnShowTendencias(ByVal PuntoId As Integer, ByVal TipoDeMedicion As TiposDeMedicion, ByVal IdFrecuencia As Integer)
+    ''' <param name="Punto">Punto origen de los datos</param>
+    Public Event OnShowTendencias As OnShowTendenciasEventHandler
 
 End Class

@@ -50,7 +50,12 @@ Partial Public Class TreeViewMaquina
                 PuntoPresentacion.PasteFromClipBoard(Maquina.Maquina.Carpeta, Maquina.Maquina.Maquina, CType(TreeView.SelectedNode, PuntoNodo).Punto.Punto)
             End If
         End If
-        If TypeOf TreeView.SelectedNode Is AnalisisNodo Then AnalisisPresentacion.CopyToClipBoard(CType(TreeView.SelectedNode, AnalisisNodo).Analisis)
+        If TypeOf TreeView.SelectedNode Is AnalisisNodo Then
+            ' Pasting onto an analysis pastes onto its point.
+            Dim Punto As PuntoNodo = CType(TreeView.SelectedNode.Parent, PuntoNodo)
+            Dim Maquina As MaquinaNodo = CType(Punto.Parent, MaquinaNodo)
+            PuntoPresentacion.PasteFromClipBoard(Maquina.Maquina.Carpeta, Maquina.Maquina.Maquina, Punto.Punto.Punto)
+        End If
 
     End Sub
 
@@ -533,12 +538,12 @@ Partial Public Class TreeViewMaquina
         TreeView.BeginUpdate()
 
         Dim CarpetaL As New CarpetaLiviana
-        CarpetaL.Carpeta = Carpeta.Carpeta
+        CarpetaL.Carpeta = Carpeta.IdCarpeta
         CarpetaL.Nombre = Carpeta.Nombre
         CarpetaL.Padre = Carpeta.Padre
         ' The service is asked whether the new root folder has child machines or folders, so
         ' that CarpetaNodo receives TieneHijos.
-        CarpetaL.TieneHijos = CarpetaService.TieneMaquinasOCarpetasHijas(Carpeta.Carpeta)
+        CarpetaL.TieneHijos = CarpetaService.TieneMaquinasOCarpetasHijas(Carpeta.IdCarpeta)
 
         Dim newRootNode As New CarpetaNodo(CarpetaL)
         TreeView.Nodes.Add(newRootNode)

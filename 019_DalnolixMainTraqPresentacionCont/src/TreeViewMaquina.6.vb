@@ -23,7 +23,7 @@ Partial Public Class TreeViewMaquina
 		Me.MIAnalisis_Separador1.Visible = Not Me.SoloLecturaAnalisis
 		' Only Espectral analyses open the spectral analyzer. Every other type gets the signal
 		' analyzer instead.
-		If Me.SelectedAnalisisNodo.Analisis.Tipo = Enu.TipoDeAnalisis.Espectral Then
+		If Me.SelectedAnalisisNodo.Analisis.Tipo = Enu.TipoDeAnalisis.Espectro Then
 			Me.MI_AbrirAnlSeñal.Visible = False
 			Me.MI_AbrirAnlEspectral.Visible = True
 		Else
@@ -304,7 +304,7 @@ Partial Public Class TreeViewMaquina
 
 			' Cargamos la carpeta
 			Carp = New CarpetaLiviana
-			Carp.Carpeta = CarpetaHija.Carpeta
+			Carp.Carpeta = CarpetaHija.IdCarpeta
 			Carp.Padre = CarpetaHija.Padre
 			Carp.Nombre = CarpetaHija.Nombre
 			' The new folder node is created as loaded with no placeholder. Later children
@@ -355,10 +355,10 @@ Partial Public Class TreeViewMaquina
 			MaqAgregada = New MaquinaLiviana
 			MaqAgregada.Carpeta = Maquina.Carpeta
 			MaqAgregada.Estado = Maquina.Estado
-			MaqAgregada.Maquina = Maquina.Maquina
+			MaqAgregada.Maquina = Maquina.IdMaquina
 			MaqAgregada.Nombre = Maquina.Nombre
 			' The machine gets a placeholder only if it already has points.
-			MaqAgregada.TieneHijos = PuntoService.GetPuntosLivianos(Maquina.Maquina).Count > 0
+			MaqAgregada.TieneHijos = PuntoService.GetPuntosLivianos(Maquina.IdMaquina).Count > 0
 
 			' Agregamos la maquina al nodo
 			MyBase.Nodes.Add(New MaquinaNodo(MaqAgregada))
@@ -399,8 +399,8 @@ Partial Public Class TreeViewMaquina
 			Select Case ML.Estado
 				Case Enu.Estado.Normal : Me.StateImageIndex = 3
 				Case Enu.Estado.Peligro : Me.StateImageIndex = 5
-				Case Enu.Estado.Alerta : Me.StateImageIndex = 2
-				Case Enu.Estado.Inhibida : Me.StateImageIndex = 1
+				Case Enu.Estado.Alarma : Me.StateImageIndex = 2
+				Case Enu.Estado.NoDefinido : Me.StateImageIndex = 1
 			End Select
 			MostrarStateImage()
 		End Sub
@@ -484,9 +484,9 @@ Partial Public Class TreeViewMaquina
 			PuntoAgregado.Maquina = Punto.Maquina
 			PuntoAgregado.Nombre = Punto.Nombre
 			PuntoAgregado.Numero = Punto.Numero
-			PuntoAgregado.Punto = Punto.Punto
+			PuntoAgregado.Punto = Punto.IdPunto
 			' The node gets a placeholder only if the point already has analyses.
-			PuntoAgregado.TieneHijos = AnalisisService.GetAnalisisDePunto(Punto.Punto).Count > 0
+			PuntoAgregado.TieneHijos = AnalisisService.GetAnalisisDePunto(Punto.IdPunto).Count > 0
 			PuntoAgregado.Tipo = Punto.Tipo
 
 			' Agregamos el punto al nodo
@@ -495,7 +495,7 @@ Partial Public Class TreeViewMaquina
 		End Sub
 
 		Private Sub Events_OnUpdated(ByVal Maquina As Maquina) Handles Events.OnUpdated
-			If Me.Maquina.Maquina <> Maquina.Maquina Then
+			If Me.Maquina.Maquina <> Maquina.IdMaquina Then
 				' El evento no corresponde a la maquina de este nodo
 				Exit Sub
 			End If
@@ -505,8 +505,8 @@ Partial Public Class TreeViewMaquina
 			Select Case Maquina.Estado
 				Case Enu.Estado.Normal : Me.StateImageIndex = 3
 				Case Enu.Estado.Peligro : Me.StateImageIndex = 5
-				Case Enu.Estado.Alerta : Me.StateImageIndex = 2
-				Case Enu.Estado.Inhibida : Me.StateImageIndex = 1
+				Case Enu.Estado.Alarma : Me.StateImageIndex = 2
+				Case Enu.Estado.NoDefinido : Me.StateImageIndex = 1
 			End Select
 			Me.MostrarStateImage()
 		End Sub
@@ -518,8 +518,8 @@ Partial Public Class TreeViewMaquina
 			Select Case Me.Maquina.Estado
 				Case Enu.Estado.Normal : Me.StateImageIndex = 3
 				Case Enu.Estado.Peligro : Me.StateImageIndex = 5
-				Case Enu.Estado.Alerta : Me.StateImageIndex = 2
-				Case Enu.Estado.Inhibida : Me.StateImageIndex = 1
+				Case Enu.Estado.Alarma : Me.StateImageIndex = 2
+				Case Enu.Estado.NoDefinido : Me.StateImageIndex = 1
 			End Select
 			' This redraws only this node's own icon. The children's icons are left as they
 			' are.
@@ -600,10 +600,10 @@ Partial Public Class TreeViewMaquina
 							Me.ImageIndex = 4
 							Me.SelectedImageIndex = 5
 					End Select
-				Case Enu.TipoDePunto.Proceso
+				Case Enu.TipoDePunto.Corriente
 					Me.ImageIndex = 10
 					Me.SelectedImageIndex = 11
-				Case Enu.TipoDePunto.TacoRPM
+				Case Enu.TipoDePunto.Temperatura
 					Me.ImageIndex = 14
 					Me.SelectedImageIndex = 15
 			End Select
@@ -611,8 +611,8 @@ Partial Public Class TreeViewMaquina
 			Select Case Me.Punto.Estado
 				Case Enu.Estado.Normal : Me.StateImageIndex = 3
 				Case Enu.Estado.Peligro : Me.StateImageIndex = 5
-				Case Enu.Estado.Alerta : Me.StateImageIndex = 2
-				Case Enu.Estado.Inhibida : Me.StateImageIndex = 1
+				Case Enu.Estado.Alarma : Me.StateImageIndex = 2
+				Case Enu.Estado.NoDefinido : Me.StateImageIndex = 1
 			End Select
 			Me.MostrarStateImage()
 		End Sub
@@ -643,7 +643,7 @@ Partial Public Class TreeViewMaquina
 		End Sub
 
 		Private Sub Events_OnUpdated(ByVal Punto As Punto) Handles Events.OnUpdated
-			If Me.Punto.Punto <> Punto.Punto Then Exit Sub
+			If Me.Punto.Punto <> Punto.IdPunto Then Exit Sub
 			Me.Punto.Coordenada = Punto.Coordenada
 			' Only vibration points carry a direction. For any other point the cached
 			' Direccion keeps its old value.
@@ -654,9 +654,9 @@ Partial Public Class TreeViewMaquina
 			Me.Punto.Maquina = Punto.Maquina
 			Me.Punto.Nombre = Punto.Nombre
 			Me.Punto.Numero = Punto.Numero
-			Me.Punto.Punto = Punto.Punto
+			Me.Punto.Punto = Punto.IdPunto
 			' This updates only the cached record. The child nodes are not reloaded here.
-			Me.Punto.TieneHijos = AnalisisService.GetAnalisisDePunto(Punto.Punto).Count > 0
+			Me.Punto.TieneHijos = AnalisisService.GetAnalisisDePunto(Punto.IdPunto).Count > 0
 			Me.Punto.Tipo = Punto.Tipo
 			Me.Text = Punto.Nombre
 			Me.CargarImagenEstado()
@@ -713,16 +713,16 @@ Partial Public Class TreeViewMaquina
 #Region "Metodos Privados"
 		Private Sub SetImage()
 			Select Case Analisis.Tipo
-				Case Enu.TipoDeAnalisis.Espectral
+				Case Enu.TipoDeAnalisis.Espectro
 					Me.ImageIndex = 16
 					Me.SelectedImageIndex = 17
 					Select Case Analisis.Estado
 						Case Enu.Estado.Normal : Me.StateImageIndex = 3
 						Case Enu.Estado.Peligro : Me.StateImageIndex = 5
-						Case Enu.Estado.Alerta : Me.StateImageIndex = 2
-						Case Enu.Estado.Inhibida : Me.StateImageIndex = 1
+						Case Enu.Estado.Alarma : Me.StateImageIndex = 2
+						Case Enu.Estado.NoDefinido : Me.StateImageIndex = 1
 					End Select
-				Case Enu.TipoDeAnalisis.Señal
+				Case Enu.TipoDeAnalisis.FormaDeOnda
 					Me.ImageIndex = 18
 					Me.SelectedImageIndex = 19
 					' Signal analyses always show state icon 6, whatever their Estado is.

@@ -40,7 +40,7 @@ Partial Public Class TreeViewMaquina
                 ' Only current, temperature and vibration points have a menu. A point of any
                 ' other type gets a stored selection but no menu.
                 Select Case SelectedPuntoNodo.Punto.Tipo
-                    Case Enu.TipoDePunto.VuelaDeCorriente
+                    Case Enu.TipoDePunto.Corriente
                         CM_PuntoCorr.Show(TreeView, New Point(e.X, e.Y))
                     Case Enu.TipoDePunto.Temperatura
                         CM_PuntoTemp.Show(TreeView, New Point(e.X, e.Y))
@@ -86,7 +86,7 @@ Partial Public Class TreeViewMaquina
                 SelectedPuntoNodo = DirectCast(Nodo, PuntoNodo)
 
                 Select Case SelectedPuntoNodo.Punto.Tipo
-                    Case Enu.TipoDePunto.VuelaDeCorriente
+                    Case Enu.TipoDePunto.Corriente
                         CM_PuntoCorr.Show(TV_Filtrado, New Point(e.X, e.Y))
                     Case Enu.TipoDePunto.Temperatura
                         CM_PuntoTemp.Show(TV_Filtrado, New Point(e.X, e.Y))
@@ -283,19 +283,19 @@ Partial Public Class TreeViewMaquina
             Handles MI_Diag_SinObs.Click
         ' The three diagnosis handlers differ only in the Enu.DiagnosticoDeMaquina value.
         MaquinaPresentacion.Diagnosticar(SelectedMaquinaNodo.Maquina.Maquina, _
-            Enu.DiagnosticoDeMaquina.SinObs)
+            Enu.DiagnosticoDeMaquina.Normal)
     End Sub
 
     Private Sub MI_Diag_ConObs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles MI_Diag_ConObs.Click
         MaquinaPresentacion.Diagnosticar(SelectedMaquinaNodo.Maquina.Maquina, _
-            Enu.DiagnosticoDeMaquina.ConObs)
+            Enu.DiagnosticoDeMaquina.Observada)
     End Sub
 
     Private Sub MI_Diag_MaquinaParada_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles MI_Diag_MaquinaParada.Click
         MaquinaPresentacion.Diagnosticar(SelectedMaquinaNodo.Maquina.Maquina, _
-            Enu.DiagnosticoDeMaquina.MaquinaParada)
+            Enu.DiagnosticoDeMaquina.Parada)
     End Sub
 
     Private Sub MIMaquina_NuevoMant_Click(ByVal sender As Object, ByVal e As System.EventArgs) _

@@ -335,7 +335,7 @@ Public Class TreeViewVariable
         Dim ml As New MaquinaLiviana
         ml.Carpeta = m.Carpeta
         ml.Estado = m.Estado
-        ml.Maquina = m.Maquina
+        ml.Maquina = m.IdMaquina
         ml.Nombre = m.Nombre
         ' False means no placeholder and NodoCargado = True, since the points are added right
         ' below.
@@ -355,7 +355,7 @@ Public Class TreeViewVariable
         ' Crear el carpetanodo
         Dim Car As Entity.Carpeta = CarpetaService.GetCarpeta(ml.Carpeta)
         Dim cl As New CarpetaLiviana
-        cl.Carpeta = Car.Carpeta
+        cl.Carpeta = Car.IdCarpeta
         cl.Nombre = Car.Nombre
         cl.Padre = Car.Padre
         ' False marks the folder as loaded, because its children are filled in by hand below.
@@ -363,12 +363,12 @@ Public Class TreeViewVariable
         Dim CN As New CarpetaNodo(cl, Funcionalidad)
 
         ' Llenándolo con sus Carpetas
-        For Each clh As CarpetaLiviana In CarpetaService.GetCarpetasLivianas(Car.Carpeta)
+        For Each clh As CarpetaLiviana In CarpetaService.GetCarpetasLivianas(Car.IdCarpeta)
             CN.Nodes.Add(New CarpetaNodo(clh, Funcionalidad))
         Next
 
         ' Sus Máquinas
-        For Each mlh As MaquinaLiviana In MaquinaService.GetMaquinasLivianas(Car.Carpeta)
+        For Each mlh As MaquinaLiviana In MaquinaService.GetMaquinasLivianas(Car.IdCarpeta)
             ' The existing node is reused so that PN, which lives under MN, stays in the final
             ' tree.
             If mlh.Maquina = ml.Maquina Then
@@ -397,21 +397,21 @@ Public Class TreeViewVariable
         ' Este método devuelve al nodo padre de cn, con cn cargado
         Dim PC As Entity.Carpeta = CarpetaService.GetCarpeta(CN.Carpeta.Padre)
         Dim CL As New CarpetaLiviana
-        CL.Carpeta = PC.Carpeta
+        CL.Carpeta = PC.IdCarpeta
         CL.Nombre = PC.Nombre
         CL.Padre = PC.Padre
         CL.TieneHijos = False
         Dim NN As New CarpetaNodo(CL, Funcionalidad)
 
         ' Cargándole sus hijos
-        For Each CH As CarpetaLiviana In CarpetaService.GetCarpetasLivianas(PC.Carpeta)
+        For Each CH As CarpetaLiviana In CarpetaService.GetCarpetasLivianas(PC.IdCarpeta)
             If CH.Carpeta = CN.Carpeta.Carpeta Then
                 NN.Nodes.Add(CN)
             Else
                 NN.Nodes.Add(New CarpetaNodo(CH, Funcionalidad))
             End If
         Next
-        For Each ML As MaquinaLiviana In MaquinaService.GetMaquinasLivianas(PC.Carpeta)
+        For Each ML As MaquinaLiviana In MaquinaService.GetMaquinasLivianas(PC.IdCarpeta)
             NN.Nodes.Add(New MaquinaNodo(ML, Funcionalidad))
         Next
         Return NN
@@ -594,7 +594,7 @@ Public Class TreeViewVariable
                 Me.Nodes.Add(New FantasmaNodo)
             Else
                 Dim CL As New CarpetaLiviana
-                CL.Carpeta = CarpetaHija.Carpeta
+                CL.Carpeta = CarpetaHija.IdCarpeta
                 CL.Padre = CarpetaHija.Padre
                 CL.Nombre = CarpetaHija.Nombre
                 ' A folder that was just added has no children yet.
@@ -627,9 +627,9 @@ Public Class TreeViewVariable
                 Dim ml As New MaquinaLiviana
                 ml.Carpeta = Maquina.Carpeta
                 ml.Estado = Maquina.Estado
-                ml.Maquina = Maquina.Maquina
+                ml.Maquina = Maquina.IdMaquina
                 ml.Nombre = Maquina.Nombre
-                ml.TieneHijos = (PuntoService.GetPuntosLivianos(Maquina.Maquina).Count > 0)
+                ml.TieneHijos = (PuntoService.GetPuntosLivianos(Maquina.IdMaquina).Count > 0)
 
                 Me.Nodes.Add(New MaquinaNodo(ml, Funcionalidad))
                 MostrarStateImage()
@@ -667,13 +667,13 @@ Public Class TreeViewVariable
             Me.SelectedImageIndex = Imagenes.MaquinaSeleccionado
             ' Estado
             Select Case ML.Estado
-                Case Enu.Estado.Nada
+                Case Enu.Estado.NoDefinido
                     StateImageIndex = StateImage.NoDefinido
-                Case Enu.Estado.IncumplimientoOcasional
+                Case Enu.Estado.Alarma
                     StateImageIndex = StateImage.Amarillo
-                Case Enu.Estado.IncumplimientoPermanente
+                Case Enu.Estado.Peligro
                     StateImageIndex = StateImage.Rojo
-                Case Enu.Estado.Cumplimiento
+                Case Enu.Estado.Normal
                     StateImageIndex = StateImage.Verde
             End Select
             ' The node is not in a TreeView yet, so this has no effect. The colour appears when
@@ -721,8 +721,8 @@ Public Class TreeViewVariable
                 pl.Maquina = Punto.Maquina
                 pl.Nombre = Punto.Nombre
                 pl.Numero = Punto.Numero
-                pl.Punto = Punto.Punto
-                pl.TieneHijos = (AnalisisService.GetAnalisisDePunto(Punto.Punto).Count > 0)
+                pl.Punto = Punto.IdPunto
+                pl.TieneHijos = (AnalisisService.GetAnalisisDePunto(Punto.IdPunto).Count > 0)
                 pl.Tipo = Punto.Tipo
                 Me.Nodes.Add(New PuntoNodo(pl, Funcionalidad))
                 MostrarStateImage()
@@ -730,16 +730,16 @@ Public Class TreeViewVariable
         End Sub
 
         Private Sub Events_OnUpdated(ByVal Maquina As Entity.Maquina) Handles Events.OnUpdated
-            If Me.Maquina.Maquina <> Maquina.Maquina Then Exit Sub
+            If Me.Maquina.Maquina <> Maquina.IdMaquina Then Exit Sub
             Me.Text = Maquina.Nombre
             Select Case Maquina.Estado
-                Case Enu.Estado.Nada
+                Case Enu.Estado.NoDefinido
                     StateImageIndex = StateImage.NoDefinido
-                Case Enu.Estado.IncumplimientoOcasional
+                Case Enu.Estado.Alarma
                     StateImageIndex = StateImage.Amarillo
-                Case Enu.Estado.IncumplimientoPermanente
+                Case Enu.Estado.Peligro
                     StateImageIndex = StateImage.Rojo
-                Case Enu.Estado.Cumplimiento
+                Case Enu.Estado.Normal
                     StateImageIndex = StateImage.Verde
             End Select
             MostrarStateImage()
@@ -755,13 +755,13 @@ Public Class TreeViewVariable
             If Me.Maquina.Maquina <> Maquina Then Exit Sub
             Me.Maquina.Estado = Estado
             Select Case Me.Maquina.Estado
-                Case Enu.Estado.Nada
+                Case Enu.Estado.NoDefinido
                     StateImageIndex = StateImage.NoDefinido
-                Case Enu.Estado.IncumplimientoOcasional
+                Case Enu.Estado.Alarma
                     StateImageIndex = StateImage.Amarillo
-                Case Enu.Estado.IncumplimientoPermanente
+                Case Enu.Estado.Peligro
                     StateImageIndex = StateImage.Rojo
-                Case Enu.Estado.Cumplimiento
+                Case Enu.Estado.Normal
                     StateImageIndex = StateImage.Verde
             End Select
             ' Only this node is repainted, unlike MostrarStateImage, which also walks the
@@ -832,8 +832,8 @@ Public Class TreeViewVariable
                 If V.Velocidad Then Me.Nodes.Add(New VariableNodo(PuntoPresentacion.VariablePresentacion.Velocidad))
                 If V.Desplazamiento Then Me.Nodes.Add(New VariableNodo(PuntoPresentacion.VariablePresentacion.Desplazamiento))
                 If V.Envolvente Then Me.Nodes.Add(New VariableNodo(PuntoPresentacion.VariablePresentacion.Envolvente))
-            ElseIf Me.Punto.Tipo = Enu.TipoDePunto.CorrienteDeMotor Then
-                Me.Nodes.Add(New VariableNodo(PuntoPresentacion.VariablePresentacion.CorrienteDeMotor))
+            ElseIf Me.Punto.Tipo = Enu.TipoDePunto.Corriente Then
+                Me.Nodes.Add(New VariableNodo(PuntoPresentacion.VariablePresentacion.Corriente))
             End If
         End Sub
 
@@ -843,7 +843,7 @@ Public Class TreeViewVariable
 
         Private Sub CargarImagenEstado()
             Select Case Punto.Tipo
-                Case Enu.TipoDePunto.CorrienteDeMotor
+                Case Enu.TipoDePunto.Corriente
                     Me.ImageIndex = Imagenes.Corriente
                     Me.SelectedImageIndex = Imagenes.CorrienteSeleccionado
                 Case Enu.TipoDePunto.Temperatura
@@ -866,13 +866,13 @@ Public Class TreeViewVariable
 
             ' Cargando estado del punto
             Select Case Punto.Estado
-                Case Enu.Estado.Nada
+                Case Enu.Estado.NoDefinido
                     StateImageIndex = StateImage.NoDefinido
-                Case Enu.Estado.IncumplimientoOcasional
+                Case Enu.Estado.Alarma
                     StateImageIndex = StateImage.Amarillo
-                Case Enu.Estado.IncumplimientoPermanente
+                Case Enu.Estado.Peligro
                     StateImageIndex = StateImage.Rojo
-                Case Enu.Estado.Cumplimiento
+                Case Enu.Estado.Normal
                     StateImageIndex = StateImage.Verde
             End Select
             MostrarStateImage()
@@ -905,7 +905,7 @@ Public Class TreeViewVariable
         ''' recomputed. Child nodes are not rebuilt.
         ''' </summary>
         Private Sub Events_OnUpdated(ByVal Punto As Entity.Punto) Handles Events.OnUpdated
-            If Me.Punto.Punto <> Punto.Punto Then Exit Sub
+            If Me.Punto.Punto <> Punto.IdPunto Then Exit Sub
             Me.Punto.Coordenada = Punto.Coordenada
             If TypeOf Punto Is PuntoDeVibracion Then
                 Me.Punto.Direccion = CType(Punto, PuntoDeVibracion).Direccion
@@ -914,8 +914,8 @@ Public Class TreeViewVariable
             Me.Punto.Maquina = Punto.Maquina
             Me.Punto.Nombre = Punto.Nombre
             Me.Punto.Numero = Punto.Numero
-            Me.Punto.Punto = Punto.Punto
-            Me.Punto.TieneHijos = (AnalisisService.GetAnalisisDePunto(Punto.Punto).Count > 0)
+            Me.Punto.Punto = Punto.IdPunto
+            Me.Punto.TieneHijos = (AnalisisService.GetAnalisisDePunto(Punto.IdPunto).Count > 0)
             Me.Punto.Tipo = Punto.Tipo
             Me.Text = Punto.Nombre
             CargarImagenEstado()
@@ -961,13 +961,13 @@ Public Class TreeViewVariable
                     Me.SelectedImageIndex = Imagenes.EspectroSeleccionado
 
                     Select Case Anl.Estado
-                        Case Enu.Estado.Nada
+                        Case Enu.Estado.NoDefinido
                             StateImageIndex = StateImage.NoDefinido
-                        Case Enu.Estado.IncumplimientoOcasional
+                        Case Enu.Estado.Alarma
                             StateImageIndex = StateImage.Amarillo
-                        Case Enu.Estado.IncumplimientoPermanente
+                        Case Enu.Estado.Peligro
                             StateImageIndex = StateImage.Rojo
-                        Case Enu.Estado.Cumplimiento
+                        Case Enu.Estado.Normal
                             StateImageIndex = StateImage.Verde
                     End Select
 
@@ -1143,10 +1143,10 @@ Public Class TreeViewVariable
         TreeView.BeginUpdate()
 
         Dim CL As New CarpetaLiviana
-        CL.Carpeta = Carpeta.Carpeta
+        CL.Carpeta = Carpeta.IdCarpeta
         CL.Nombre = Carpeta.Nombre
         CL.Padre = Carpeta.Padre
-        CL.TieneHijos = CarpetaService.TieneMaquinasOCarpetasHijas(Carpeta.Carpeta)
+        CL.TieneHijos = CarpetaService.TieneMaquinasOCarpetasHijas(Carpeta.IdCarpeta)
         Dim CarpetaNodo As New CarpetaNodo(CL, Funcionalidad)
         TreeView.Nodes.Add(CarpetaNodo)
 

@@ -101,6 +101,10 @@ Public Class MsgService
 
     End Function
 
+    Public Shared Function GetMsg(ByVal MsgId As String, ByVal FixedText1 As String, ByVal FixedText2 As String) As String
+        Return GetMsg(MsgId, New String() {FixedText1, FixedText2})
+    End Function
+
     Public Shared Function GetMsg(ByVal MsgId As String, ByVal FixedText() As String) As String
 
         Dim Msg As String = resources.GetString(MsgId)
@@ -171,8 +175,10 @@ Public Class MsgService
     Private Shared AppName As String = "MAINTraq Predictive"
 
     ''' <summary>
-    ''' Strings are looked up under the full type name of MsgService.
+    ''' Strings are looked up under the full type name of MsgService. A resource set takes no two
+    ''' names that differ only in case, and the callers ask for some ids in both forms ("FECHA",
+    ''' "Fecha"), so the lookup ignores case.
     ''' </summary>
-    Private Shared resources As New System.Resources.ResourceManager(GetType(MsgService))
+    Private Shared resources As New System.Resources.ResourceManager(GetType(MsgService)) With {.IgnoreCase = True}
 
 End Class
