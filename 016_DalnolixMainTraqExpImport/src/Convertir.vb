@@ -161,7 +161,7 @@ Public Module Convertir
 
     Public Function A_ClaseMT(ByVal S As ST_Maquina) As Maquina
         Dim M As New Maquina
-        M.Nombre = S.Nombre : M.Descripcion = Texto(S.Descripcion)
+        M.Nombre = S.Nombre : M.Descripcion = S.Descripcion
         M.RpmVariable = S.RpmVariable : M.Rpm = S.Rpm : M.RpmMinima = S.RpmMinima : M.RpmMaxima = S.RpmMaxima
         M.Potencia = S.Potencia : M.Fundacion = S.Fundacion : M.Criticidad = S.Criticidad
         M.Estado = S.Estado : M.GrupoIso = S.GrupoIso : M.Diagnostico = S.Diagnostico
@@ -216,7 +216,7 @@ Public Module Convertir
                 V.EnvolventeHigh = S.EnvolventeHigh : V.EnvolventeHighHigh = S.EnvolventeHighHigh
                 P = V
         End Select
-        P.Nombre = S.Nombre : P.Numero = S.Numero : P.Eje = S.Eje : P.Rodamiento = Texto(S.Rodamiento)
+        P.Nombre = S.Nombre : P.Numero = S.Numero : P.Eje = S.Eje : P.Rodamiento = S.Rodamiento
         P.Lubricacion = S.Lubricacion : P.Ubicacion = S.Ubicacion : P.Apoyo = S.Apoyo : P.Estado = S.Estado
         P.Coordenada = New PointF(S.X, S.Y) : P.Fecha = New Date(S.Fecha)
         ' Sin ruta (-1 se graba null), como un punto nuevo.
@@ -299,8 +299,8 @@ Public Module Convertir
 
     Public Function A_ClaseMT(ByVal S As ST_Diagnostico) As Diagnostico
         Dim D As New Diagnostico
-        D.Fecha = New Date(S.Fecha) : D.Responsable = Texto(S.Responsable) : D.Observacion = Texto(S.Observacion)
-        D.ObservacionCumplida = S.ObservacionCumplida : D.Tipo = S.Tipo : D.Falla = Texto(S.Falla) : D.Prioridad = S.Prioridad
+        D.Fecha = New Date(S.Fecha) : D.Responsable = S.Responsable : D.Observacion = S.Observacion
+        D.ObservacionCumplida = S.ObservacionCumplida : D.Tipo = S.Tipo : D.Falla = S.Falla : D.Prioridad = S.Prioridad
         Return D
     End Function
 
@@ -312,7 +312,7 @@ Public Module Convertir
 
     Public Function A_ClaseMT(ByVal S As ST_Mantenimiento) As Mantenimiento
         Dim M As New Mantenimiento
-        M.Fecha = New Date(S.Fecha) : M.Titulo = Texto(S.Titulo)
+        M.Fecha = New Date(S.Fecha) : M.Titulo = S.Titulo
         Return M
     End Function
 
@@ -326,12 +326,6 @@ Public Module Convertir
         Dim F As New Frecuencia
         F.Nombre = S.Nombre : F.RpmDependiente = S.RpmDependiente : F.Orden = S.Orden : F.Constante = S.Constante
         Return F
-    End Function
-
-    ''' <summary>Un texto vacío del registro vuelve como Nothing, como la base lo guarda (null).</summary>
-    Private Function Texto(ByVal S As String) As String
-        If S = "" Then Return Nothing
-        Return S
     End Function
 
 End Module

@@ -88,11 +88,14 @@ Public Class FormProgress
 
 #Region " Metodos Publicos "
     Public Sub SetDetalle(ByVal Texto As String)
+        ' The export and import threads report here: the window's own thread draws the change.
+        If InvokeRequired Then BeginInvoke(New Action(Of String)(AddressOf SetDetalle), Texto) : Return
         L_Descripcion.Text = Texto
         L_Descripcion.Refresh()
     End Sub
 
     Public Sub SetProgreso(ByVal Img As ProgressImage, ByVal Progreso As Short)
+        If InvokeRequired Then BeginInvoke(New Action(Of ProgressImage, Short)(AddressOf SetProgreso), Img, Progreso) : Return
         L_Porcentaje.Show()
         L_Porcentaje.Text = Progreso.ToString & "%"
         L_Porcentaje.Refresh()
@@ -107,6 +110,7 @@ Public Class FormProgress
     End Sub
 
     Public Sub UpLoadFinish(ByVal MostrarDetalle As Boolean, ByVal ErrorImportacion As String)
+        If InvokeRequired Then BeginInvoke(New Action(Of Boolean, String)(AddressOf UpLoadFinish), MostrarDetalle, ErrorImportacion) : Return
         ' Set first so that a later close returns OK without raising a cancel.
         Ready = True
         B_Cancelar.Hide()

@@ -207,7 +207,7 @@ Public Class Importacion
 
             If N_P Then
                 Punto.IdPunto = Id
-                PuntoService.UpdatePunto(Punto)
+                PuntoService.UpdatePuntoImportado(Punto)
             Else
                 PuntoService.InsertPunto(Punto)
             End If
@@ -317,7 +317,7 @@ Public Class Importacion
                     'GRABAR ESPECTRO
                     Try
                         EspectroService.InsertEspectro(Espectro, EspectroMemo.Lineas)
-                        If EspectroMemo.Layout IsNot Nothing Then EspectroService.InsertEspectro(Espectro, EspectroMemo.Layout)
+                        If EspectroMemo.Layout IsNot Nothing Then EspectroService.InsertLayout(Espectro, EspectroMemo.Layout)
                         If EspectroMemo.Comentarios IsNot Nothing Then EspectroService.InsertEspectro(Espectro, EspectroMemo.Comentarios)
                     Catch ex As Exception
                         TextoError = TextoError + MsgService.GetMsg("ErrorImportarEspectro", PathDePunto, Espectro.Fecha.ToShortDateString + vbNewLine)
