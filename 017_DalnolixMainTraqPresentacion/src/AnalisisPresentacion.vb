@@ -278,6 +278,13 @@ Public Class AnalisisPresentacion
         Return PuntoPresentacion.VariableToString(V)
     End Function
 
+    ''' <summary>
+    ''' The analysis as the analyzers title it: point and variable, "1H \ Velocidad".
+    ''' </summary>
+    Public Shared Function DescripcionCompletaDelAnalisis(ByVal Punto As Entity.Punto, ByVal V As Entity.Enu.Variable) As String
+        Return Punto.Nombre & " \ " & VariableToString(V)
+    End Function
+
     Public Shared Function GetVariableUnit(ByVal V As Entity.Enu.Variable) As String
         Select Case V
             Case entity.Enu.Variable.Aceleracion

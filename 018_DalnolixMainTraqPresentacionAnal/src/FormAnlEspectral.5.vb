@@ -151,8 +151,8 @@ Primero:
             EspectroMemorizado.Nombre = FechaMemorizado.ToString
             ' Prefixes are added point first, then machine, so a stored spectrum from another
             ' machine reads "Machine-Point-date".
-            If Punto.Punto <> PuntoMemorizado.Punto Then EspectroMemorizado.Nombre = PuntoMemorizado.Nombre & "-" & EspectroMemorizado.Nombre
-            If Maquina.Maquina <> MaquinaMemorizado.Maquina Then EspectroMemorizado.Nombre = MaquinaMemorizado.Nombre & "-" & EspectroMemorizado.Nombre
+            If Punto.IdPunto <> PuntoMemorizado.IdPunto Then EspectroMemorizado.Nombre = PuntoMemorizado.Nombre & "-" & EspectroMemorizado.Nombre
+            If Maquina.IdMaquina <> MaquinaMemorizado.IdMaquina Then EspectroMemorizado.Nombre = MaquinaMemorizado.Nombre & "-" & EspectroMemorizado.Nombre
             ' A clone goes into the viewer, so EspectroMemorizado itself is never added to the
             ' viewer.
             EspectroDeComparacion = DirectCast(EspectroMemorizado.Clone(), ClsEspectro)
@@ -270,7 +270,7 @@ NoHayMascara:
         If EspSeleccionado Is Nothing Then Exit Sub
         EspSeleccionado.Rpm = -1
         ' Speed is never shown for these point types.
-        If Punto.Tipo = Enu.TipoDePunto.T_PerformCubo Or Punto.Tipo = Enu.TipoDePunto.T_PerformMotor Then Exit Sub
+        If Punto.Tipo = Enu.TipoDePunto.Corriente Or Punto.Tipo = Enu.TipoDePunto.Temperatura Then Exit Sub
         ' Speed priority is the measurement's own rpm, then the point's, then the machine's fixed
         ' rpm. Values of 1 or less count as absent, and -1 is left when none applies.
         If CurrentEsp.Rpm > 1 Then

@@ -29,11 +29,11 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
     ''' </summary>
     Private Sub MostrarSiguienteEspectro(ByVal F As Date, ByVal autoescalar As Boolean)
 
-        Dim C As ArrayList = GetNextEspectros(Anl, F.AddSeconds(1), 1)
+        Dim C As ArrayList = GetNextEspectros(Anl, F, 1)
         Dim EspMemo As EspectroMemo
         Do While C.Count > 0
 
-            EspMemo = GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
+            EspMemo = EspectroService.GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
             If Not EspMemo Is Nothing Then
                 If EspMemo.Lineas.Length > 0 Then
                     Exit Do
@@ -63,7 +63,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
         Dim EspMemo As EspectroMemo
         Do While C.Count > 0
 
-            EspMemo = GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
+            EspMemo = EspectroService.GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
             If Not EspMemo Is Nothing Then
                 If EspMemo.Lineas.Length > 0 Then
                     Exit Do
@@ -87,7 +87,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         Dim Esp As Espectro = GetFirstEspectro(Anl)
         If Esp Is Nothing Then Exit Sub
-        Dim EspMemo As EspectroMemo = GetEspectroMemo(Esp, GetType(EspLayOut))
+        Dim EspMemo As EspectroMemo = EspectroService.GetEspectroMemo(Esp, GetType(EspLayOut))
         If Not EspMemo Is Nothing AndAlso EspMemo.Lineas.Length > 0 Then
             MostrarEspectroEnVisualizador(Esp, EspMemo, False)
         Else
@@ -97,7 +97,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
             Do While C.Count > 0
 
-                EspMemo = GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
+                EspMemo = EspectroService.GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
                 If Not EspMemo Is Nothing Then
                     If EspMemo.Lineas.Length > 0 Then
                         Exit Do
@@ -122,7 +122,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         Dim Esp As Espectro = GetLastEspectro(Anl)
         If Esp Is Nothing Then Exit Sub
-        Dim EspMemo As EspectroMemo = GetEspectroMemo(Esp, GetType(EspLayOut))
+        Dim EspMemo As EspectroMemo = EspectroService.GetEspectroMemo(Esp, GetType(EspLayOut))
         If Not EspMemo Is Nothing AndAlso EspMemo.Lineas.Length > 0 Then
             MostrarEspectroEnVisualizador(Esp, EspMemo, False)
         Else
@@ -132,7 +132,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
             Do While C.Count > 0
 
-                EspMemo = GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
+                EspMemo = EspectroService.GetEspectroMemo(DirectCast(C(0), Espectro), GetType(EspLayOut))
                 If Not EspMemo Is Nothing Then
                     If EspMemo.Lineas.Length > 0 Then
                         Exit Do
@@ -157,7 +157,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
     Private Sub MostrarReferenciaEspectro()
         Dim Esp As Espectro = GetEspectroReferencia(Anl)
         If Esp Is Nothing Then Exit Sub
-        Dim EspMemo As EspectroMemo = GetEspectroMemo(Esp, GetType(EspLayOut))
+        Dim EspMemo As EspectroMemo = EspectroService.GetEspectroMemo(Esp, GetType(EspLayOut))
 
         If Not EspMemo Is Nothing Then
             If EspMemo.Lineas.Length > 0 Then
@@ -178,10 +178,10 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
         For Each Pl As PuntoLiviano In GetPuntosLivianos(Punto.Maquina)
             ' The exit comes before the inner loop, so the current point's own analyses are
             ' never taken.
-            If Pl.Punto = Punto.Punto Then Exit For
+            If Pl.Punto = Punto.IdPunto Then Exit For
 
             For Each A As Analisis In GetAnalisisDePunto(Pl.Punto)
-                If A.Tipo = Enu.TipoDeAnalisis.Espectral AndAlso A.Variable = Variable Then
+                If A.Tipo = Enu.TipoDeAnalisis.Espectro AndAlso A.Variable = Variable Then
                     Found = A
                 End If
             Next
@@ -209,7 +209,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
             If Enc Then
 
                 For Each A As Analisis In GetAnalisisDePunto(Pl.Punto)
-                    If A.Tipo = Enu.TipoDeAnalisis.Espectral AndAlso A.Variable = Variable Then
+                    If A.Tipo = Enu.TipoDeAnalisis.Espectro AndAlso A.Variable = Variable Then
                         Found = A
                         Exit For
                     End If
@@ -220,7 +220,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
             Else
                 ' Enc turns true only on the current point, and that point itself is not
                 ' searched.
-                Enc = Pl.Punto = Punto.Punto
+                Enc = Pl.Punto = Punto.IdPunto
             End If
         Next
 
@@ -662,7 +662,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Me.Maquina Is Nothing Then Exit Sub
 
-        If Me.Maquina.Maquina = Maquina Then
+        If Me.Maquina.IdMaquina = Maquina Then
             Me.Maquina = GetMaquina(Maquina)
             CargarNombres()
             If Not EspSeleccionado Is Nothing Then
@@ -672,7 +672,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
 
         If Not MaquinaMemorizado Is Nothing Then
-            If MaquinaMemorizado.Maquina = Maquina Then
+            If MaquinaMemorizado.IdMaquina = Maquina Then
                 MaquinaMemorizado = GetMaquina(Maquina)
                 If Not EspectroMemorizado Is Nothing Then
                     EspectroMemorizado.Path = MaquinaMemorizado.Nombre & " - " & PuntoMemorizado.Nombre
@@ -695,7 +695,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Me.Maquina Is Nothing Then Exit Sub
 
-        If Me.Maquina.Maquina = Maquina.Maquina Then
+        If Me.Maquina.IdMaquina = Maquina.IdMaquina Then
             Me.Maquina = Maquina
             CargarNombres()
             If Not EspSeleccionado Is Nothing Then
@@ -705,7 +705,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
 
         If Not MaquinaMemorizado Is Nothing Then
-            If MaquinaMemorizado.Maquina = Maquina.Maquina Then
+            If MaquinaMemorizado.IdMaquina = Maquina.IdMaquina Then
                 MaquinaMemorizado = Maquina
                 If Not EspectroMemorizado Is Nothing Then
                     EspectroMemorizado.Path = MaquinaMemorizado.Nombre & " - " & PuntoMemorizado.Nombre
@@ -725,7 +725,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
     Private Sub MaquinaEvents_OnDeleted(ByVal Maquina As Integer) Handles MaquinaEvents.OnDeleted
 
         If Me.Maquina Is Nothing Then Exit Sub
-        If Me.Maquina.Maquina = Maquina Then
+        If Me.Maquina.IdMaquina = Maquina Then
 
             Anl = Nothing
             VisEspectro.Espectros.Clear()
@@ -749,7 +749,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Me.Punto Is Nothing Then Exit Sub
 
-        If Me.Punto.Punto = Punto Then
+        If Me.Punto.IdPunto = Punto Then
 
             MostrarAnalisis(Anl, True, True)
 
@@ -764,7 +764,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Me.Punto Is Nothing Then Exit Sub
 
-        If Me.Punto.Punto = Punto.Punto Then
+        If Me.Punto.IdPunto = Punto.IdPunto Then
             Me.Punto = Punto
             CargarNombres()
             If Not EspSeleccionado Is Nothing Then
@@ -773,7 +773,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
         End If
 
         If Not PuntoMemorizado Is Nothing Then
-            If PuntoMemorizado.Punto = Punto.Punto Then
+            If PuntoMemorizado.IdPunto = Punto.IdPunto Then
                 PuntoMemorizado = Punto
                 If Not EspectroMemorizado Is Nothing Then
                     EspectroMemorizado.Path = MaquinaMemorizado.Nombre & " - " & PuntoMemorizado.Nombre
@@ -796,7 +796,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Me.Punto Is Nothing Then Exit Sub
 
-        If Me.Punto.Punto = Punto Then
+        If Me.Punto.IdPunto = Punto Then
             Me.Punto.Nombre = NombreNuevo
             CargarNombres()
             If Not EspSeleccionado Is Nothing Then
@@ -805,7 +805,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
         End If
 
         If Not PuntoMemorizado Is Nothing Then
-            If PuntoMemorizado.Punto = Punto Then
+            If PuntoMemorizado.IdPunto = Punto Then
                 PuntoMemorizado = GetPunto(Punto)
                 If Not EspectroMemorizado Is Nothing Then
                     EspectroMemorizado.Path = MaquinaMemorizado.Nombre & " - " & PuntoMemorizado.Nombre
@@ -823,7 +823,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Anl Is Nothing Then Exit Sub
 
-        If Punto = Me.Punto.Punto Then
+        If Punto = Me.Punto.IdPunto Then
 
             Anl = Nothing
             VisEspectro.Espectros.Clear()
@@ -862,7 +862,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
 
         If Anl Is Nothing Then Exit Sub
 
-        Dim P As Punto = GetPunto(Me.Punto.Punto)
+        Dim P As Punto = GetPunto(Me.Punto.IdPunto)
 
         If P Is Nothing Then
             Anl = Nothing

@@ -59,7 +59,7 @@ Partial Public Class FormAnlEspectral
             ' Definimos el Texto
             Dim RtT2 As New RegionTexto
             ' Definimos los titulos si la cascada es de espectros o de rms
-            If VisCascada.Funcion = Cascada.EnumFuncionalidad.Espectros Then
+            If VisCascada.Funcion = Cascada.EnumFuncionalidad.Cascada Then
                 RtT2.Texto = MsgService.GetMsg("CASCADADEESPECTROSDE", ": " & Punto.Nombre & "\" & AnalisisPresentacion.VariableToString(Variable).ToUpper)
             Else
                 RtT2.Texto = MsgService.GetMsg("TENDENCIARMS") & " "
@@ -75,7 +75,7 @@ Partial Public Class FormAnlEspectral
                     F1 = VisCascada.MaxFrec
                 End If
 
-                If VisCascada.Unidad = Cascada.EnumUnidad.Frecuencia Then
+                If VisCascada.Unidad = Cascada.EnumUnidad.Hz Then
                     RtT2.Texto &= " " & MsgService.GetMsg("ENTRE") & " " & Round(f2, 2) & " Y " & Round(F1, 2) & " Hz"
                 Else
                     ' Frequencies are kept in Hz; CPM is Hz × 60, so 25 Hz prints as 1500 CPM.
@@ -127,7 +127,7 @@ Partial Public Class FormAnlEspectral
     Private Sub MI_VerRms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_VerRms.Click
         ' CambiarFuncionCascada is called from both items, each only when the cascade is in the
         ' other mode. Choosing the mode already active does nothing.
-        If VisCascada.Funcion = Cascada.EnumFuncionalidad.Espectros Then Interfase.CambiarFuncionCascada()
+        If VisCascada.Funcion = Cascada.EnumFuncionalidad.Cascada Then Interfase.CambiarFuncionCascada()
     End Sub
 
     Private Sub MI_VerCascada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_VerCascada.Click
@@ -182,7 +182,7 @@ Partial Public Class FormAnlEspectral
         MI_VerEjeOrdenes.Checked = MI_VerEjeOrdenes.Enabled And VisEspectro.OrdenesVisibles
 
         ' Opciones de la cascada
-        If VisCascada.Funcion = Cascada.EnumFuncionalidad.Espectros Then
+        If VisCascada.Funcion = Cascada.EnumFuncionalidad.Cascada Then
             MI_VerCascada.Checked = True
             MI_VerRms.Checked = False
         Else
@@ -231,7 +231,7 @@ Partial Public Class FormAnlEspectral
         VisEspectro.EspectroSeleccionado.FrecuenciasCaracteristicas.Clear()
 
         ' Cargamos las frecuencias de Fallos del rodamiento
-        Dim rod As Rodamiento = PuntoPresentacion.GetRodamiento(Punto.Punto)
+        Dim rod As Rodamiento = PuntoPresentacion.GetRodamiento(Punto.IdPunto)
         ' Bearing fault frequencies need both a bearing on the point and a positive speed;
         ' otherwise only the machine's own frequencies are listed. Example: 1800 rpm and
         ' FactorBpfi 5.4 give 1800 × 5.4 / 60 = 162 Hz.
@@ -252,7 +252,7 @@ Partial Public Class FormAnlEspectral
 
         ' Cargamos las frecuencias en base a las especificadas 
         Dim Fc As Frecuencia
-        For Each Fc In FrecuenciaService.GetFrecuencias(Maquina.Maquina)
+        For Each Fc In FrecuenciaService.GetFrecuencias(Maquina.IdMaquina)
             If Fc.RpmDependiente Then ' Hay que calcular en base a las r.p.m del espectro cargado
                 ' Speed in rpm divided by 60 gives shaft Hz, times the order. Example: 1800 rpm,
                 ' Orden 2 gives 60 Hz.
@@ -343,7 +343,7 @@ Partial Public Class FormAnlEspectral
     End Sub
 
     Private Sub MI_NavEspRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_NavEspRef.Click
-        Me.MostrarSiguienteEspectro()
+        Me.MostrarReferenciaEspectro()
     End Sub
     ''' <summary>
     ''' The reference item is enabled only when this analysis has a reference spectrum set.
@@ -579,6 +579,11 @@ Partial Public Class FormAnlEspectral
         ' spectrum selected.
         MI_TerciosDeOctava.Enabled = P_Espectro.Visible And (Not VisEspectro.EspectroSeleccionado Is Nothing)
         MI_Exportar.Enabled = P_Espectro.Visible And (Not VisEspectro.EspectroSeleccionado Is Nothing)
+    End Sub
+
+    Private Sub MI_TerciosDeOctava_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_TerciosDeOctava.Click
+        If EspSeleccionado Is Nothing Then Exit Sub
+        FormTerciosdeOctavas.Mostrar(Me, EspSeleccionado, Maquina.Nombre, Punto.Nombre, Variable, CurrentEsp.Fecha)
     End Sub
 
 #End Region

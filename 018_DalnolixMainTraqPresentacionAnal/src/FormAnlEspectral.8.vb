@@ -29,7 +29,7 @@ Partial Public Class FormAnlEspectral
     'Interfase de Control
 
     'Analisis Actual
-    Private WithEvents Anl As Analisis
+    Private _Anl As Analisis
 #End Region
 
 #Region "Funciones Privadas"
@@ -136,7 +136,7 @@ Partial Public Class FormAnlEspectral
                     ' the real Fmax. For example, a real Fmax of 1000 Hz over 401 lines gives 2.5
                     ' Hz per line.
                     Dim DeltaF As Single = CType(EspectroService.GetRealFmax(CurrentEsp.FrecuenciaMaxima) / (CurrentEspMemo.Lineas.Length - 1), Single)
-                    If VisEspectro.Unidad = Espectral.EnumUnidad.FRECUENCIA Then
+                    If VisEspectro.Unidad = Espectral.EnumUnidad.Hz Then
                         AddText(fs, MsgService.GetMsg("Frecuencia") + " [Hz]" + Separador + Variable + " " + Unidad + vbCrLf)
                     Else
                         ' The step is converted to cycles per minute to match the chosen axis
@@ -258,8 +258,8 @@ Partial Public Class FormAnlEspectral
         MI_ZoomEnSelector.Enabled = VisEspectro.SelectorVisible
         MI_MostrarSelector.Checked = VisEspectro.SelectorVisible
 
-        MI_CambiarEscCMP.Checked = VisEspectro.Unidad = Espectral.EnumUnidad.CICLOSPOR
-        MI_CambiarEscHz.Checked = VisEspectro.Unidad = Espectral.EnumUnidad.FRECUENCIA
+        MI_CambiarEscCMP.Checked = VisEspectro.Unidad = Espectral.EnumUnidad.CPM
+        MI_CambiarEscHz.Checked = VisEspectro.Unidad = Espectral.EnumUnidad.Hz
 
         MI_CambiarEscLin.Checked = VisEspectro.EscalaVertical = Espectral.EnumEscala.LINEAL
         MI_CambiarEscLog.Checked = VisEspectro.EscalaVertical = Espectral.EnumEscala.LOGARITMICA
@@ -268,11 +268,11 @@ Partial Public Class FormAnlEspectral
     Private Sub MI_CambiarEscHz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_CambiarEscHz.Click
         ' CambiarEscalaFrecuencia toggles the scale. The guard makes choosing the already active
         ' unit do nothing instead of flipping it.
-        If VisEspectro.Unidad = Espectral.EnumUnidad.CICLOSPOR Then Interfase.CambiarEscalaFrecuencia()
+        If VisEspectro.Unidad = Espectral.EnumUnidad.CPM Then Interfase.CambiarEscalaFrecuencia()
     End Sub
 
     Private Sub MI_CambiarEscCMP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_CambiarEscCMP.Click
-        If VisEspectro.Unidad = Espectral.EnumUnidad.FRECUENCIA Then Interfase.CambiarEscalaFrecuencia()
+        If VisEspectro.Unidad = Espectral.EnumUnidad.Hz Then Interfase.CambiarEscalaFrecuencia()
     End Sub
 
     Private Sub MI_CambiarEscLin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_CambiarEscLin.Click
@@ -340,7 +340,7 @@ Partial Public Class FormAnlEspectral
         Dim e As Exception
         Try
             EspectroService.InsertEspectro(CurrentEsp, Rpm)
-            PuntoPresentacion.CambiarRPM(Punto.Punto, Rpm, True)
+            PuntoPresentacion.CambiarRPM(Punto.IdPunto, Rpm, True)
         Catch e
 
             MsgService.ShowMsg("ErrorActualizarRpmDelEspectro", MsgBoxStyle.Critical)
@@ -379,7 +379,7 @@ Partial Public Class FormAnlEspectral
         ' The mouse position is taken in the source control's client coordinates, which is what
         ' GetMousePlace expects.
         MousePos = CM_Cascada.SourceControl.PointToClient(Cursor.Position)
-        EnCabezado = VisCascada.GetMousePlace(MousePos.X, MousePos.Y) = Visualizadores.GraficadorBase.EMousePlace.CABEZAL
+        EnCabezado = VisCascada.GetMousePlace(MousePos.X, MousePos.Y) = GraficadorBase.EMousePlace.EjeY
 
         ' On the header only the scale item is offered. Over the plot only image and copy are
         ' offered.
@@ -411,10 +411,14 @@ Partial Public Class FormAnlEspectral
                 CurrentEsp.Fecha.ToString("yyyyMMdd") + "@" + CurrentEsp.Fecha.ToString("HHmmss") + ".jpg"
             Dim FullPath As String = IO.Path.Combine(Carpeta, FileName)
 
-            MiBitMap.Save(FullPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+            ' Saved through a stream, which takes the database path's "\" separators as the file
+            ' system's; the image's own Save(path) does not.
+            Using Archivo As IO.Stream = IO.File.Create(FullPath)
+                MiBitMap.Save(Archivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
 
         Catch ex As Exception
-            MsgService.ShowMsg("ErrorGenerarJpg", MsgBoxStyle.Critical)
+            MsgService.ShowMsg("ErrorGenerarJPG", MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -445,7 +449,7 @@ Partial Public Class FormAnlEspectral
             MI_Esp_Separador.Visible = True
             MI_Esp_EtqQuitar.Visible = True
         Else
-            EnCabezado = VisEspectro.GetMousePlace(MousePos.X, MousePos.Y) = Visualizadores.GraficadorBase.EMousePlace.CABEZAL
+            EnCabezado = VisEspectro.GetMousePlace(MousePos.X, MousePos.Y) = GraficadorBase.EMousePlace.EjeY
             MI_Esp_GenerarJpg.Visible = (EspDis) And (Not EnCabezado)
             MI_Esp_Copiar.Visible = (EspDis) And (Not EnCabezado)
             MI_Esp_Escala.Visible = (EspDis) And (EnCabezado)
@@ -473,10 +477,14 @@ Partial Public Class FormAnlEspectral
                 CurrentEsp.Fecha.ToString("yyyyMMdd") + "@" + CurrentEsp.Fecha.ToString("HHmmss") + ".jpg"
             Dim FullPath As String = IO.Path.Combine(Carpeta, FileName)
 
-            MiBitMap.Save(FullPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+            ' Saved through a stream, which takes the database path's "\" separators as the file
+            ' system's; the image's own Save(path) does not.
+            Using Archivo As IO.Stream = IO.File.Create(FullPath)
+                MiBitMap.Save(Archivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
 
         Catch ex As Exception
-            MsgService.ShowMsg("ErrorGenerarJpg", MsgBoxStyle.Critical)
+            MsgService.ShowMsg("ErrorGenerarJPG", MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -552,7 +560,7 @@ Partial Public Class FormAnlEspectral
 
     Private Sub MI_Esp_EtqFrec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_Esp_EtqFrec.Click
         Select Case VisEspectro.Unidad
-            Case Espectral.EnumUnidad.CICLOSPOR
+            Case Espectral.EnumUnidad.CPM
                 ' Etiqueta.Frecuencia is held in Hz. In CPM mode the value and limits are
                 ' multiplied by 60 for entry and the result is divided back, so 3000 cpm is stored
                 ' as 50 Hz.
@@ -566,7 +574,7 @@ Partial Public Class FormAnlEspectral
                                                     0)
                 If FornNB.ShowDialog() = DialogResult.OK Then Etiqueta.Frecuencia = FornNB.Value / 60
 
-            Case Espectral.EnumUnidad.FRECUENCIA
+            Case Espectral.EnumUnidad.Hz
                 Dim FornNB As FormNumericBox = New FormNumericBox( _
                                                         Etiqueta.Texto, _
                                                         MsgService.GetMsg("FrecuenciaEtiqueta") + ":", _

@@ -311,7 +311,7 @@ Partial Class FormAnlEspectral
 		Me.VisEspectro.Smoothing = False
 		Me.VisEspectro.TabIndex = CType(resources.GetObject("VisEspectro.TabIndex"), Integer)
 		Me.ToolTip.SetToolTip(Me.VisEspectro, resources.GetString("VisEspectro.ToolTip"))
-		Me.VisEspectro.Unidad = Dalnolix.Visualizadores.Espectral.EnumUnidad.lin
+		Me.VisEspectro.Unidad = Dalnolix.Visualizadores.Espectral.EnumUnidad.Hz
 		Me.VisEspectro.Visible = CType(resources.GetObject("VisEspectro.Visible"), Boolean)
 		'
 		'CM_Espectro
@@ -545,9 +545,9 @@ Partial Class FormAnlEspectral
 		Me.VisCascada.EspectroSeleccionado = Nothing
 		Me.VisCascada.Font = CType(resources.GetObject("VisCascada.Font"), System.Drawing.Font)
 		Me.VisCascada.FrecuenciaCursor = 500.0!
-		Me.VisCascada.Funcion = Dalnolix.Visualizadores.Cascada.EnumFuncionalidad.Espectro
+		Me.VisCascada.Funcion = Dalnolix.Visualizadores.Cascada.EnumFuncionalidad.Cascada
 		Me.VisCascada.ImeMode = CType(resources.GetObject("VisCascada.ImeMode"), System.Windows.Forms.ImeMode)
-		Me.VisCascada.Inclinacion = Dalnolix.Visualizadores.Cascada.EnumInclinacion.vertical
+		Me.VisCascada.Inclinacion = Dalnolix.Visualizadores.Cascada.EnumInclinacion.Derecha
 		Me.VisCascada.LeyendaCursor = resources.GetString("VisCascada.LeyendaCursor")
 		Me.VisCascada.LeyendaEjeX = resources.GetString("VisCascada.LeyendaEjeX")
 		Me.VisCascada.LeyendaEjeY = resources.GetString("VisCascada.LeyendaEjeY")
@@ -563,7 +563,7 @@ Partial Class FormAnlEspectral
 		Me.VisCascada.Size = CType(resources.GetObject("VisCascada.Size"), System.Drawing.Size)
 		Me.VisCascada.TabIndex = CType(resources.GetObject("VisCascada.TabIndex"), Integer)
 		Me.ToolTip.SetToolTip(Me.VisCascada, resources.GetString("VisCascada.ToolTip"))
-		Me.VisCascada.Unidad = Dalnolix.Visualizadores.Cascada.EnumUnidad.lin
+		Me.VisCascada.Unidad = Dalnolix.Visualizadores.Cascada.EnumUnidad.Hz
 		Me.VisCascada.Visible = CType(resources.GetObject("VisCascada.Visible"), Boolean)
 		'
 		'CM_Cascada

@@ -55,7 +55,7 @@ Partial Public Class FormAnlEspectral
         Me.SoloLectura = SoloLectura
         ' The tree is filled before the analysis is shown, so it is ready when MostrarAnalisis
         ' runs.
-        TV_Analisis.CargarArbol(Anl, Controles.TreeViewVariable.EnumFuncionalidad.Visualizacion)
+        TV_Analisis.CargarArbol(Anl, Controles.TreeViewVariable.EnumFuncionalidad.MostrarEspectros)
         TV_Analisis.MostrarMenuConfigurarMascaras = Not Me.SoloLectura
         ' Runs last, once Interfase, Punto, Maquina and the tree are all set up. The two True
         ' flags are passed as they stand.

@@ -201,11 +201,11 @@ Partial Public Class FormAnlSeniales
         VisEspectral.AutoEscalar()
         ' CambiarEscalaFrecuencia is called only when the current unit differs from the one
         ' wanted, so each call changes the unit once. In automatic mode a MaxFrec above 1200
-        ' leaves Orden, and 1200 or below leaves Hz.
+        ' leaves CPM, and 1200 or below leaves Hz.
         Select Case EjeFrecEsp
             Case StrCasConfig.EnumTipoEje.Automatico
                 If VisEspectral.MaxFrec > 1200 Then
-                    If VisEspectral.Unidad = Espectral.EnumUnidad.Orden Then
+                    If VisEspectral.Unidad = Espectral.EnumUnidad.CPM Then
                         Interfase.CambiarEscalaFrecuencia()
                     End If
                 Else
@@ -218,7 +218,7 @@ Partial Public Class FormAnlSeniales
                     Interfase.CambiarEscalaFrecuencia()
                 End If
             Case StrCasConfig.EnumTipoEje.Hz
-                If VisEspectral.Unidad = Espectral.EnumUnidad.Orden Then
+                If VisEspectral.Unidad = Espectral.EnumUnidad.CPM Then
                     Interfase.CambiarEscalaFrecuencia()
                 End If
         End Select
@@ -265,7 +265,7 @@ Partial Public Class FormAnlSeniales
         ' -1 leaves the spectrum without RPM. That holds for ultrasound and lubricant points and
         ' whenever no source gives a value above 1.
         VisEspectral.EspectroSeleccionado.Rpm = -1
-        If Punto.Tipo = TipoDePunto.Ultrasonido Or Punto.Tipo = TipoDePunto.Lubricante Then Exit Sub
+        If Punto.Tipo = TipoDePunto.Corriente Or Punto.Tipo = TipoDePunto.Temperatura Then Exit Sub
         ' Priority is the waveform's own RPM, then the point's, then the machine's fixed RPM. A
         ' value of 0 or 1 counts as not set.
         If CurrentFdo.Rpm > 1 Then
@@ -329,7 +329,8 @@ Partial Public Class FormAnlSeniales
     ''' AutoEscalarCompleto.
     ''' </summary>
     Private Sub MostrarSiguienteFdO(ByVal F As Date, ByVal Autoescalar As Boolean)
-        Dim Fdo As FormaDeOnda = AnalisisPresentacion.GetNextFormaDeOnda(Anl, F.AddSeconds(1))
+        ' GetNextFormaDeOnda looks from one second past the date it is given: this starts right after F.
+        Dim Fdo As FormaDeOnda = AnalisisPresentacion.GetNextFormaDeOnda(Anl, F.AddSeconds(-1))
         Dim memo As FormaDeOndaMemo = Nothing
         Do Until Fdo Is Nothing OrElse Not memo Is Nothing
             memo = FormaDeOndaService.GetFormaDeOndaMemo(Fdo, GetType(FdoLayOut))
@@ -341,7 +342,7 @@ Partial Public Class FormAnlSeniales
     End Sub
 
     Private Sub MostrarAnteriorFdO(ByVal F As Date, ByVal Autoescalar As Boolean)
-        Dim Fdo As FormaDeOnda = AnalisisPresentacion.GetPreviusFormaDeOnda(Anl, F.AddSeconds(-1))
+        Dim Fdo As FormaDeOnda = AnalisisPresentacion.GetPreviusFormaDeOnda(Anl, F)
         Dim memo As FormaDeOndaMemo = Nothing
         Do Until Fdo Is Nothing OrElse Not memo Is Nothing
             memo = FormaDeOndaService.GetFormaDeOndaMemo(Fdo, GetType(FdoLayOut))
@@ -399,15 +400,15 @@ Partial Public Class FormAnlSeniales
     End Sub
     ''' <summary>
     ''' Points are walked in the order returned up to the current one, and the last match is kept.
-    ''' The result is the nearest earlier point with an OrbitaAC analysis of the same Variable.
+    ''' The result is the nearest earlier point with a waveform analysis of the same Variable.
     ''' </summary>
     Private Sub MostrarPuntoAnterior()
         If Punto Is Nothing Then Exit Sub
         Dim ProxAnl As Analisis = Nothing
         For Each P As PuntoLiviano In PuntoService.GetPuntosLivianos(Punto.Maquina)
-            If P.Punto = Punto.Punto Then Exit For
+            If P.Punto = Punto.IdPunto Then Exit For
             For Each Anl As Analisis In AnalisisService.GetAnalisisDePunto(P.Punto)
-                If Anl.Tipo = TipoDeAnalisis.OrbitaAC AndAlso Variable = Anl.Variable Then ProxAnl = Anl
+                If Anl.Tipo = TipoDeAnalisis.FormaDeOnda AndAlso Variable = Anl.Variable Then ProxAnl = Anl
             Next
         Next
         If Not ProxAnl Is Nothing Then
@@ -420,7 +421,7 @@ Partial Public Class FormAnlSeniales
     End Sub
 
     ''' <summary>
-    ''' The first point after the current one that has an OrbitaAC analysis with the same Variable
+    ''' The first point after the current one that has a waveform analysis with the same Variable
     ''' is taken. If the current point is last, nothing changes.
     ''' </summary>
     Private Sub MostrarPuntoSiguiente()
@@ -430,11 +431,11 @@ Partial Public Class FormAnlSeniales
         For Each P As PuntoLiviano In PuntoService.GetPuntosLivianos(Punto.Maquina)
             If Encontrado Then
                 For Each Anl As Analisis In AnalisisService.GetAnalisisDePunto(P.Punto)
-                    If Anl.Tipo = TipoDeAnalisis.OrbitaAC AndAlso Variable = Anl.Variable Then ProxAnl = Anl : Exit For
+                    If Anl.Tipo = TipoDeAnalisis.FormaDeOnda AndAlso Variable = Anl.Variable Then ProxAnl = Anl : Exit For
                 Next
                 If Not ProxAnl Is Nothing Then Exit For
             Else
-                If P.Punto = Punto.Punto Then Encontrado = True
+                If P.Punto = Punto.IdPunto Then Encontrado = True
             End If
         Next
         If Not ProxAnl Is Nothing Then
@@ -456,7 +457,7 @@ Partial Public Class FormAnlSeniales
             TBEspectral.Boton_Ordenes.Visible = False
             TBEspectral.Boton_AjustarRPM.Visible = False
             TBEspectral.Boton_FrecCar.Visible = False
-            VisEspectral.EscalaVertical = Espectral.EnumEscala.Logarítmica
+            VisEspectral.EscalaVertical = Espectral.EnumEscala.Logaritmica
         Else
             MI_GrabarRpm.Visible = True
             MI_EjeOrdenes.Visible = True

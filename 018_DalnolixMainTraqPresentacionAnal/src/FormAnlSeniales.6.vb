@@ -250,7 +250,7 @@ Partial Public Class FormAnlSeniales
 
         If Me.Maquina Is Nothing Then Exit Sub
 
-        If Me.Maquina.Maquina = Maquina Then
+        If Me.Maquina.IdMaquina = Maquina Then
 
             ' This event carries only the machine id, so the full machine is read again to get the
             ' new name.
@@ -273,7 +273,7 @@ Partial Public Class FormAnlSeniales
 
         If Me.Maquina Is Nothing Then Exit Sub
 
-        If Me.Maquina.Maquina = Maquina.Maquina Then
+        If Me.Maquina.IdMaquina = Maquina.IdMaquina Then
 
             ' This event carries the updated machine, so it replaces the held one directly.
             Me.Maquina = Maquina
@@ -296,7 +296,7 @@ Partial Public Class FormAnlSeniales
 
         If Me.Maquina Is Nothing Then Exit Sub
 
-        If Me.Maquina.Maquina = Maquina Then
+        If Me.Maquina.IdMaquina = Maquina Then
 
             Anl = Nothing
             VisEspectral.Espectros.Clear()
@@ -310,7 +310,7 @@ Partial Public Class FormAnlSeniales
 
         If Me.Punto Is Nothing Then Exit Sub
 
-        If Me.Punto.Punto = Punto.Punto Then
+        If Me.Punto.IdPunto = Punto.IdPunto Then
 
             Me.Punto = Punto
 
@@ -330,7 +330,7 @@ Partial Public Class FormAnlSeniales
 
         If Me.Punto Is Nothing Then Exit Sub
 
-        If Me.Punto.Punto = Punto Then
+        If Me.Punto.IdPunto = Punto Then
 
             ' Only the name changes here; the held point entity is edited in place.
             Me.Punto.Nombre = NombreNuevo
@@ -353,7 +353,7 @@ Partial Public Class FormAnlSeniales
 
         If Me.Punto Is Nothing Then Exit Sub
 
-        If Me.Punto.Punto = Punto Then
+        If Me.Punto.IdPunto = Punto Then
 
             ' When measurements are deleted from the shown point, the same analysis is loaded
             ' again so the displays reflect what remains.
@@ -367,7 +367,7 @@ Partial Public Class FormAnlSeniales
 
         If Anl Is Nothing Then Exit Sub
 
-        If Punto = Me.Punto.Punto Then
+        If Punto = Me.Punto.IdPunto Then
 
             Anl = Nothing
             VisEspectral.Espectros.Clear()
@@ -389,7 +389,7 @@ Partial Public Class FormAnlSeniales
 
         If Anl Is Nothing Then Exit Sub
 
-        Dim PuntoActualizado As Entity.Punto = PuntoService.GetPunto(Punto.Punto)
+        Dim PuntoActualizado As Entity.Punto = PuntoService.GetPunto(Punto.IdPunto)
 
         ' The point no longer exists, so the analysis and both displays are cleared.
         If PuntoActualizado Is Nothing Then
@@ -711,7 +711,7 @@ Partial Public Class FormAnlSeniales
 
         Dim Frecuencia As Frecuencia
 
-        For Each Frecuencia In FrecuenciaService.GetFrecuencias(Maquina.Maquina)
+        For Each Frecuencia In FrecuenciaService.GetFrecuencias(Maquina.IdMaquina)
 
             If Frecuencia.RpmDependiente Then
                 VisEspectral.EspectroSeleccionado.FrecuenciasCaracteristicas.Add( _
@@ -887,6 +887,11 @@ Partial Public Class FormAnlSeniales
             MI_Sonido.Text = MsgService.GetMsg("GenerarSonido")
         End If
 
+    End Sub
+
+    Private Sub MI_TerciosOctavas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_TerciosOctavas.Click
+        If VisEspectral.EspectroSeleccionado Is Nothing Then Exit Sub
+        FormTerciosdeOctavas.Mostrar(Me, VisEspectral.EspectroSeleccionado, Maquina.Nombre, Punto.Nombre, Variable, CurrentFdo.Fecha)
     End Sub
 
     Private Sub AddText(ByVal fs As IO.Stream, ByVal value As String)

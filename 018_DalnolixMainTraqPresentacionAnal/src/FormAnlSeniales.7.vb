@@ -234,18 +234,18 @@ Partial Public Class FormAnlSeniales
                 If Fdobajo Is Nothing Then
                     Exit Sub
                 End If
-                MostrarAnteriorFdO(Fdobajo.Fecha.AddSeconds(1))
+                MostrarAnteriorFdO(Fdobajo.Fecha.AddSeconds(1), True)
             ElseIf Fdobajo Is Nothing Then 'No Hay Fdo abajo de la Fecha
-                MostrarSiguienteFdO(FdoArriba.Fecha.AddSeconds(-1))
+                MostrarSiguienteFdO(FdoArriba.Fecha.AddSeconds(-1), True)
             Else 'la fecha contenida entre 2 espectros
                 ' The nearer reading wins; when both are equally far the strict comparison picks
                 ' the later one. The one-second shift moves the search boundary just past that
                 ' reading's own timestamp, so searching backward (or forward) from it reaches that
                 ' reading.
                 If Frm.Fecha.Subtract(Fdobajo.Fecha).Ticks < FdoArriba.Fecha.Subtract(Frm.Fecha).Ticks Then
-                    MostrarAnteriorFdO(Fdobajo.Fecha.AddSeconds(1))
+                    MostrarAnteriorFdO(Fdobajo.Fecha.AddSeconds(1), True)
                 Else
-                    MostrarSiguienteFdO(FdoArriba.Fecha.AddSeconds(-1))
+                    MostrarSiguienteFdO(FdoArriba.Fecha.AddSeconds(-1), True)
                 End If
             End If
         End If
@@ -361,12 +361,12 @@ Partial Public Class FormAnlSeniales
         Dim pMouse As Point = CM_Visualizador.SourceControl.PointToClient(System.Windows.Forms.Cursor.Position)
 
         If CM_Visualizador.SourceControl Is VisFdo Then
-            Dim IsInEscala As Boolean = VisFdo.GetMousePlace(pMouse.X, pMouse.Y) = Visualizadores.GraficadorBase.EMousePlace.ANCHO_FRECUENCIAS
+            Dim IsInEscala As Boolean = VisFdo.GetMousePlace(pMouse.X, pMouse.Y) = GraficadorBase.EMousePlace.EjeY
             MI_CM_GenerarJPG.Visible = conFdo And P_FormaDeOnda.Visible And Not IsInEscala
             MI_CM_Copiar.Visible = conFdo And P_FormaDeOnda.Visible And Not IsInEscala
             MI_CM_Escala.Visible = conFdo And P_FormaDeOnda.Visible And IsInEscala
         ElseIf CM_Visualizador.SourceControl Is VisEspectral Then
-            Dim IsInEscala As Boolean = VisEspectral.GetMousePlace(pMouse.X, pMouse.Y) = Visualizadores.GraficadorBase.EMousePlace.ANCHO_FRECUENCIAS
+            Dim IsInEscala As Boolean = VisEspectral.GetMousePlace(pMouse.X, pMouse.Y) = GraficadorBase.EMousePlace.EjeY
             MI_CM_GenerarJPG.Visible = conFdo And P_Espectro.Visible And Not IsInEscala
             MI_CM_Copiar.Visible = conFdo And P_Espectro.Visible And Not IsInEscala
             MI_CM_Escala.Visible = conFdo And P_Espectro.Visible And IsInEscala
@@ -398,9 +398,13 @@ Partial Public Class FormAnlSeniales
                     CurrentFdo.Fecha.ToString("HHmmss") & ".jpg"
 
                 Nombre = Path.Combine(Nombre, nombreDelArchivo)
-                BMP.Save(Nombre, System.Drawing.Imaging.ImageFormat.Jpeg)
+                ' Saved through a stream, which takes the database path's "\" separators as the file
+                ' system's; the image's own Save(path) does not.
+                Using Archivo As IO.Stream = IO.File.Create(Nombre)
+                    BMP.Save(Archivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
             Catch ex As Exception
-                MsgService.ShowMsg("ErrorGenerarJpg")
+                MsgService.ShowMsg("ErrorGenerarJPG")
             End Try
         ElseIf CM_Visualizador.SourceControl Is VisEspectral Then
             'Genero el Jpg del Espectro en el directorio de la Base
@@ -422,9 +426,13 @@ Partial Public Class FormAnlSeniales
                     CurrentFdo.Fecha.ToString("HHmmss") & ".jpg"
 
                 Nombre = Path.Combine(Nombre, nombreDelArchivo)
-                BMP.Save(Nombre, System.Drawing.Imaging.ImageFormat.Jpeg)
+                ' Saved through a stream, which takes the database path's "\" separators as the file
+                ' system's; the image's own Save(path) does not.
+                Using Archivo As IO.Stream = IO.File.Create(Nombre)
+                    BMP.Save(Archivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
             Catch ex As Exception
-                MsgService.ShowMsg("ErrorGenerarJpg")
+                MsgService.ShowMsg("ErrorGenerarJPG")
             End Try
         End If
     End Sub
@@ -462,7 +470,7 @@ Partial Public Class FormAnlSeniales
         ' Records the order used for the labels loaded last.
         OrdenCargado = Orden
         VisEspectral.EspectroSeleccionado.FrecuenciasCaracteristicas.Clear()
-        Dim Rod As Rodamientos.Rodamiento = PuntoPresentacion.GetRodamiento(Punto.Punto)
+        Dim Rod As Rodamientos.Rodamiento = PuntoPresentacion.GetRodamiento(Punto.IdPunto)
 
         ' Bearing frequencies need both a bearing and a positive speed. With Orden at zero or
         ' below the loop adds nothing. Each order i adds four labels at i * Rpm * factor / 60. For
@@ -477,7 +485,7 @@ Partial Public Class FormAnlSeniales
         End If
         ' Machine frequencies are added even when Rpm is zero, so speed-dependent ones then land
         ' at zero. Constant ones are divided by 60, so a Constante of 6000 gives 100.
-        For Each fc As Frecuencia In FrecuenciaService.GetFrecuencias(Maquina.Maquina)
+        For Each fc As Frecuencia In FrecuenciaService.GetFrecuencias(Maquina.IdMaquina)
             If fc.RpmDependiente Then
                 VisEspectral.EspectroSeleccionado.FrecuenciasCaracteristicas.Add(New Visualizadores.ClsEtiqueta(fc.Nombre, VisEspectral.EspectroSeleccionado.Rpm / 60 * fc.Orden))
             Else

@@ -392,7 +392,7 @@ Partial Class FormAnlSeniales
         Me.VisEspectral.DibujarLineaPorLinea = True
         Me.VisEspectral.Dock = CType(resources.GetObject("VisEspectral.Dock"), System.Windows.Forms.DockStyle)
         Me.VisEspectral.Enabled = CType(resources.GetObject("VisEspectral.Enabled"), Boolean)
-        Me.VisEspectral.EscalaVertical = Dalnolix.Visualizadores.Espectral.EnumEscala.Intensidad
+        Me.VisEspectral.EscalaVertical = Dalnolix.Visualizadores.Espectral.EnumEscala.Lineal
         Me.VisEspectral.EspectroSeleccionado = Nothing
         Me.VisEspectral.EtiquetasVisibles = True
         Me.VisEspectral.Font = CType(resources.GetObject("VisEspectral.Font"), System.Drawing.Font)
@@ -440,7 +440,7 @@ Partial Class FormAnlSeniales
         Me.VisEspectral.Smoothing = False
         Me.VisEspectral.TabIndex = CType(resources.GetObject("VisEspectral.TabIndex"), Integer)
         Me.ToolTip.SetToolTip(Me.VisEspectral, resources.GetString("VisEspectral.ToolTip"))
-        Me.VisEspectral.Unidad = Dalnolix.Visualizadores.Espectral.EnumUnidad.Dominio_Frecuencial
+        Me.VisEspectral.Unidad = Dalnolix.Visualizadores.Espectral.EnumUnidad.Hz
         Me.VisEspectral.Visible = CType(resources.GetObject("VisEspectral.Visible"), Boolean)
         '
         'P_SepEspectro

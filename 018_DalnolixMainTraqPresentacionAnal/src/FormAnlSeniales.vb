@@ -115,7 +115,7 @@ Partial Public Class FormAnlSeniales
         End If
 
         'Carga el TV_Análisis
-        TV_Analisis.CargarArbol(Anl, TreeViewVariable.EnumFuncionalidad.SeleccionVariables)
+        TV_Analisis.CargarArbol(Anl, TreeViewVariable.EnumFuncionalidad.MostrarFormasDeOnda)
 
         'Muestra el Analisis
         MostrarAnalisis(Anl, True, True)

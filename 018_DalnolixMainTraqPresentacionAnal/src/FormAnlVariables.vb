@@ -28,7 +28,7 @@ Public Class FormAnlVariables
         'This call is required by the Windows Form Designer.
         Me.InitializeComponent()
 
-        Me.TreeViewVariable.CargarArbol(P.Punto)
+        Me.TreeViewVariable.CargarArbol(P.IdPunto)
     End Sub
 
 #End Region
@@ -261,8 +261,8 @@ Public Class FormAnlVariables
 
         ' Over the amplitude or time axis only the matching scale item appears; anywhere else only
         ' copy and JPEG appear.
-        Dim PuedeCambiarEscala As Boolean = Ubucacion = GraficadorBase.EMousePlace.EscalaAmplitud
-        Dim PuedeCambiarFecha As Boolean = Ubucacion = GraficadorBase.EMousePlace.EscalaTiempo
+        Dim PuedeCambiarEscala As Boolean = Ubucacion = GraficadorBase.EMousePlace.EjeY
+        Dim PuedeCambiarFecha As Boolean = Ubucacion = GraficadorBase.EMousePlace.EjeX
         Dim PuedeGenerarGrafico As Boolean = Not PuedeCambiarEscala And Not PuedeCambiarFecha
 
         Me.MI_CM_GenerarJPG.Visible = PuedeGenerarGrafico
@@ -298,9 +298,13 @@ Public Class FormAnlVariables
             Dim FileName As String = Me.GetFileName()
             Dim FullPath As String = System.IO.Path.Combine(RootPath, FileName)
 
-            Bmp.Save(FullPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+            ' Saved through a stream, which takes the database path's "\" separators as the file
+            ' system's; the image's own Save(path) does not.
+            Using Archivo As IO.Stream = IO.File.Create(FullPath)
+                Bmp.Save(Archivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
         Catch ex As Exception
-            MsgService.ShowMsg("ErrorGenerarJpg", 16)
+            MsgService.ShowMsg("ErrorGenerarJPG", 16)
         End Try
     End Sub
 
@@ -435,7 +439,7 @@ Public Class FormAnlVariables
             Dim M As Maquina = MaquinaService.GetMaquina(P.Maquina)
             If M Is Nothing Then Exit Sub
 
-            Me.Nombre = MaquinaPresentacion.GetPath(M.Maquina) & "\" & P.Nombre
+            Me.Nombre = MaquinaPresentacion.GetPath(M.IdMaquina) & "\" & P.Nombre
         End Sub
     End Class
 
@@ -585,7 +589,7 @@ Public Class FormAnlVariables
 
         'Carga de la comparacion que se usa para invalidar las magnitudes cuando se ponen
         'las que genera el sistema para que se corten las curvas
-        Puntos = PuntoPresentacion.GetMediciones(Punto.Punto, p0.Fecha.AddSeconds(-1), p1.Fecha.AddSeconds(1))
+        Puntos = CType(PuntoPresentacion.GetMediciones(Punto.Punto, p0.Fecha.AddSeconds(-1), p1.Fecha.AddSeconds(1)), ArrayList)
         If Puntos.Count > 100 Then
             SourceComprobacion = CType(Puntos(Puntos.Count - 100), Medicion)
         Else

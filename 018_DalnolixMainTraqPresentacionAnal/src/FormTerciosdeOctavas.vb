@@ -27,6 +27,36 @@ Public Class FormTerciosdeOctavas
 
     End Sub
 
+    ''' <summary>
+    ''' Opens the window on the third-octave bands of a spectrum, as both analyzers call it: the
+    ''' bands' centre frequencies and RMS values (Dsp.GetTerciosDeOctavas), with machine, point,
+    ''' variable and date as headers.
+    ''' </summary>
+    Friend Shared Function Mostrar(ByVal Owner As Form, ByVal Esp As Dalnolix.Visualizadores.ClsEspectro, ByVal Maquina As String, ByVal Punto As String, _
+                                   ByVal Variable As Dalnolix.MainTraq.Entity.Enu.Variable, ByVal Fecha As Date) As FormTerciosdeOctavas
+        Dim Bandas As IList = Dsp.GetTerciosDeOctavas(Esp.Lineas, Esp.Fmax, Esp.Constante)
+        Dim X(Bandas.Count - 1) As Object, Y(Bandas.Count - 1) As Object
+        For i As Integer = 0 To Bandas.Count - 1
+            Dim Banda As Dsp.TdO_Banda = CType(Bandas(i), Dsp.TdO_Banda)
+            X(i) = Math.Round(Banda.FrecuenciaBanda, 1)
+            Y(i) = Banda.Rms
+        Next
+        Dim VariableTexto As String = AnalisisPresentacion.VariableToString(Variable)
+        Dim Frm As New FormTerciosdeOctavas
+        Frm.Titulo = MsgService.GetMsg("TerciosDeOctava")
+        Frm.TituloEjeX = MsgService.GetMsg("Frecuencia") & " [Hz]"
+        Frm.TituloEjeY = VariableTexto & " " & AnalisisPresentacion.GetVariableUnit(Variable)
+        Frm.HeaderName(0) = MsgService.GetMsg("MAQUINA") : Frm.HeaderText(0) = Maquina
+        Frm.HeaderName(1) = MsgService.GetMsg("PUNTO") : Frm.HeaderText(1) = Punto
+        Frm.HeaderName(2) = MsgService.GetMsg("VARIABLE") : Frm.HeaderText(2) = VariableTexto
+        Frm.HeaderName(3) = MsgService.GetMsg("Fecha") : Frm.HeaderText(3) = Fecha.ToString
+        Frm.TituloLejenda = Fecha.ToString
+        Frm.SetXData(X)
+        Frm.SetYData(Y)
+        Frm.Show(Owner)
+        Return Frm
+    End Function
+
     ' Título principal que se presenta por la Parte superior central del Gráfico
     Public Property Titulo() As Object
         Get

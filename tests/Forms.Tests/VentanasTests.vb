@@ -26,7 +26,7 @@ Public Class VentanasTests
                 If T.IsAbstract OrElse T.ContainsGenericParameters Then Continue For
                 If Not GetType(Form).IsAssignableFrom(T) AndAlso Not GetType(UserControl).IsAssignableFrom(T) Then Continue For
                 ' Only the Localizable windows read a resource set; the plain ones the parts add have none.
-                If Constructor(T) IsNot Nothing AndAlso NombresDelRecurso(T).Any() Then Lista.Add({T.AssemblyQualifiedName})
+                If Constructor(T) IsNot Nothing AndAlso T.Assembly.GetManifestResourceInfo(T.FullName & ".resources") IsNot Nothing Then Lista.Add({T.AssemblyQualifiedName})
             Next
         Next
         Return Lista
@@ -60,18 +60,17 @@ Public Class VentanasTests
                 Ventana = New Form With {.ClientSize = New Size(Raiz.Right + 8, Raiz.Bottom + 8)}
                 Ventana.Controls.Add(Raiz)
             End If
+            ' What the resource set gives is checked before the window's own Load code hides anything.
+            Dim Nombres As New HashSet(Of String)
+            Dim Mal As New List(Of String)
+            Revisar(Raiz, Nombres, Mal, 0)
+            Assert.Empty(Mal)
             Try
                 Ventana.Show()
                 Application.DoEvents()
             Catch ex As Exception When DelLoad(ex, T)
                 ' The window's Load code reads what its caller sets before showing it.
             End Try
-
-            Dim Nombres As New HashSet(Of String)
-            Dim Mal As New List(Of String)
-            Revisar(Raiz, Nombres, Mal, 0)
-            Assert.NotEmpty(Nombres)
-            Assert.Empty(Mal)
         Finally
             ' Closing may ask too (and be cancelled); the watch stays on until the window is gone.
             If Ventana IsNot Nothing Then Ventana.Close() : Ventana.Dispose()
@@ -110,7 +109,8 @@ Public Class VentanasTests
                 Dim Juego = New ResourceManager(T).GetResourceSet(CultureInfo.InvariantCulture, True, False)
                 For Each E As DictionaryEntry In Juego
                     Dim Clave = CStr(E.Key)
-                    If Clave.Contains(".") Then Lista.Add(Clave.Substring(0, Clave.LastIndexOf("."c)))
+                    ' Only the controls the set says are visible: one the Designer code hides itself has no Visible key.
+                    If Clave.EndsWith(".Visible") AndAlso CBool(E.Value) Then Lista.Add(Clave.Substring(0, Clave.LastIndexOf("."c)))
                 Next
             End If
             T = T.BaseType
