@@ -114,7 +114,7 @@ Public Class ArbolDeCarpeta
             Me.ImageIndex = Imagenes.Carpeta
             Me.SelectedImageIndex = Imagenes.CarpetaSeleccionado
             Me.Text = Me.Carpeta.Nombre
-            Me.StateImageIndex = Dalnolix.MainTraq.Entity.Alarma.AlarmEnum.ninguna
+            Me.StateImageIndex = StateImage.Ninguna
             CargarHijos()
 
         End Sub
@@ -128,13 +128,13 @@ Public Class ArbolDeCarpeta
     End Class
 
     ''' <summary>
-    ''' The first four values follow AlarmEnum. The rest continue numbering after Verde.
+    ''' The values follow the state images of IL_State, as in the other trees.
     ''' </summary>
     Private Enum StateImage
-        Ninguna = Dalnolix.MainTraq.Entity.Alarma.AlarmEnum.ninguna
-        Rojo = Dalnolix.MainTraq.Entity.Alarma.AlarmEnum.Alarma
-        Amarillo = Dalnolix.MainTraq.Entity.Alarma.AlarmEnum.Alerta
-        Verde = Dalnolix.MainTraq.Entity.Alarma.AlarmEnum.Normal
+        Ninguna = 0
+        Rojo = 1
+        Amarillo = 2
+        Verde = 3
         Transparente
         NoDefinido
         LineaPunteada

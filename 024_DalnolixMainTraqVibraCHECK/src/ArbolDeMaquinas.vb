@@ -408,15 +408,15 @@ Public Class ArbolDeMaquinas
                 Dim ML As New MaquinaLiviana
                 ML.Carpeta = M.Carpeta
                 ML.Estado = M.Estado
-                ML.Maquina = M.Maquina
+                ML.Maquina = M.IdMaquina
                 ML.Nombre = M.Nombre
-                ML.TieneHijos = GetPuntosLivianos(M.Maquina).Count > 0
+                ML.TieneHijos = GetPuntosLivianos(M.IdMaquina).Count > 0
                 Dim MN As New MaquinaNodo(ML)
-                ' VB gives And priority over Or, so this reads Todas Or ((Alarma Or
-                ' Advertencia) And EnAlarma). The alarm filter keeps warnings too and leaves
-                ' out No_Definido and Normal machines. Machines left out here still get Move
+                ' VB gives And priority over Or, so this reads Todas Or ((Peligro Or
+                ' Alarma) And EnAlarma). The alarm filter keeps warnings too and leaves
+                ' out NoDefinido and Normal machines. Machines left out here still get Move
                 ' below, so the source removes them anyway.
-                If ArbolDeMaquinas.MTNodo.Todas = True Or (ML.Estado = Alarma Or ML.Estado = Advertencia) And ArbolDeMaquinas.MTNodo.EnAlarma Then
+                If ArbolDeMaquinas.MTNodo.Todas = True Or (ML.Estado = Peligro Or ML.Estado = Alarma) And ArbolDeMaquinas.MTNodo.EnAlarma Then
                     ' The drop point is ignored; each machine goes under the folder whose id
                     ' equals M.Carpeta. That folder must already be a loaded node of this
                     ' tree, or BuscarCarpeta returns Nothing and Nodes.Add throws. If that
@@ -465,11 +465,11 @@ Public Class ArbolDeMaquinas
             Dim ML As New MaquinaLiviana
             ML.Carpeta = M.Carpeta
             ML.Estado = M.Estado
-            ML.Maquina = M.Maquina
+            ML.Maquina = M.IdMaquina
             ML.Nombre = M.Nombre
-            ML.TieneHijos = GetPuntosLivianos(M.Maquina).Count > 0
+            ML.TieneHijos = GetPuntosLivianos(M.IdMaquina).Count > 0
             Dim MN As New MaquinaNodo(ML)
-            If ArbolDeMaquinas.MTNodo.Todas = True Or (ML.Estado = Alarma Or ML.Estado = Advertencia) And ArbolDeMaquinas.MTNodo.EnAlarma Then
+            If ArbolDeMaquinas.MTNodo.Todas = True Or (ML.Estado = Peligro Or ML.Estado = Alarma) And ArbolDeMaquinas.MTNodo.EnAlarma Then
                 BuscarCarpeta(M.Carpeta).Nodes.Add(MN)
                 MN.MostrarStateImage()
                 TreeView.SetTreeNodeState(MN, MN.StateImageIndex)
@@ -642,7 +642,7 @@ Public Class ArbolDeMaquinas
                 Me.Nodes.Add(New ArbolDeMaquinas.CarpetaNodo(C))
             Next
             For Each M As MaquinaLiviana In GetMaquinasLivianas(Me.Carpeta.Carpeta)
-                If (ArbolDeMaquinas.MTNodo.Todas = True) Or (M.Estado = Alarma Or M.Estado = Advertencia) And ArbolDeMaquinas.MTNodo.EnAlarma Then
+                If (ArbolDeMaquinas.MTNodo.Todas = True) Or (M.Estado = Peligro Or M.Estado = Alarma) And ArbolDeMaquinas.MTNodo.EnAlarma Then
                     If Not ArbolDeMaquinas.MTNodo.MaquinasCargadas Is Nothing Then
                         If Not ArbolDeMaquinas.MTNodo.MaquinasCargadas.Contains(M.Maquina) Then
                             Me.Nodes.Add(New ArbolDeMaquinas.MaquinaNodo(M))
@@ -668,13 +668,13 @@ Public Class ArbolDeMaquinas
 
             ' Any other Estado leaves StateImageIndex at 0, which is StateImage.Ninguna.
             Select Case ML.Estado
-                Case No_Definido
+                Case NoDefinido
                     Me.StateImageIndex = ArbolDeMaquinas.StateImage.NoDefinido
                 Case Normal
                     Me.StateImageIndex = ArbolDeMaquinas.StateImage.Verde
-                Case Advertencia
-                    Me.StateImageIndex = ArbolDeMaquinas.StateImage.Amarillo
                 Case Alarma
+                    Me.StateImageIndex = ArbolDeMaquinas.StateImage.Amarillo
+                Case Peligro
                     Me.StateImageIndex = ArbolDeMaquinas.StateImage.Rojo
             End Select
 

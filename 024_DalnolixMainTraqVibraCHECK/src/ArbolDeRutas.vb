@@ -430,7 +430,7 @@ Partial Public Class ArbolDeRutas
             Dim RN As RutaNodo = DirectCast(Nodo, RutaNodo)
             ' Routes match by their Ruta code. Recursion stops at the first match, and routes
             ' inside folders not yet loaded are not found.
-            If RN.Entity.Ruta = Entity.Ruta Then
+            If RN.Entity.IdRuta = Entity.IdRuta Then
                 RN.Entity = Entity
                 Return True
             End If
@@ -802,7 +802,7 @@ Partial Public Class ArbolDeRutas
                 If (MTNodo.Todas Or (RutaN.ProximaInspeccion <= Today And MTNodo.Vencidas)) Or (MTNodo.ProxSemana And RutaN.ProximaInspeccion >= Today And RutaN.ProximaInspeccion < Today.AddDays(7)) Then
                     Dim nR As RutaNodo
                     If MTNodo.RutasCargadas IsNot Nothing Then
-                        If Not MTNodo.RutasCargadas.Contains(RutaN.Ruta) Then
+                        If Not MTNodo.RutasCargadas.Contains(RutaN.IdRuta) Then
                             nR = New RutaNodo(RutaN)
                             Nodes.Add(nR)
                         End If

@@ -198,10 +198,12 @@ Partial Public Class FormDownLoad
         Me.TP_Rutas.Controls.Add(Me.ArbolDeRutas)
         Me.TP_Rutas.Dock = CType(resources.GetObject("TP_Rutas.Dock"), System.Windows.Forms.DockStyle)
         Me.TP_Rutas.Enabled = CType(resources.GetObject("TP_Rutas.Enabled"), Boolean)
-        Me.Err_CargaVCK.SetError(Me.TP_Rutas, resources.GetString("TP_Rutas.Error"))
+        ' Mono's ErrorProvider puts its icon beside the control, in the control's parent, and a
+        ' TabControl takes only tab pages: no error is ever set on the pages.
+        'Me.Err_CargaVCK.SetError(Me.TP_Rutas, resources.GetString("TP_Rutas.Error"))
         Me.TP_Rutas.Font = CType(resources.GetObject("TP_Rutas.Font"), System.Drawing.Font)
-        Me.Err_CargaVCK.SetIconAlignment(Me.TP_Rutas, CType(resources.GetObject("TP_Rutas.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.Err_CargaVCK.SetIconPadding(Me.TP_Rutas, CType(resources.GetObject("TP_Rutas.IconPadding"), Integer))
+        'Me.Err_CargaVCK.SetIconAlignment(Me.TP_Rutas, CType(resources.GetObject("TP_Rutas.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
+        'Me.Err_CargaVCK.SetIconPadding(Me.TP_Rutas, CType(resources.GetObject("TP_Rutas.IconPadding"), Integer))
         Me.TP_Rutas.ImageIndex = CType(resources.GetObject("TP_Rutas.ImageIndex"), Integer)
         Me.TP_Rutas.ImeMode = CType(resources.GetObject("TP_Rutas.ImeMode"), System.Windows.Forms.ImeMode)
         Me.TP_Rutas.Location = CType(resources.GetObject("TP_Rutas.Location"), System.Drawing.Point)
@@ -254,10 +256,12 @@ Partial Public Class FormDownLoad
         Me.TP_Maquinas.Controls.Add(Me.ArbolDeMaquinas)
         Me.TP_Maquinas.Dock = CType(resources.GetObject("TP_Maquinas.Dock"), System.Windows.Forms.DockStyle)
         Me.TP_Maquinas.Enabled = CType(resources.GetObject("TP_Maquinas.Enabled"), Boolean)
-        Me.Err_CargaVCK.SetError(Me.TP_Maquinas, resources.GetString("TP_Maquinas.Error"))
+        ' Mono's ErrorProvider puts its icon beside the control, in the control's parent, and a
+        ' TabControl takes only tab pages: no error is ever set on the pages.
+        'Me.Err_CargaVCK.SetError(Me.TP_Maquinas, resources.GetString("TP_Maquinas.Error"))
         Me.TP_Maquinas.Font = CType(resources.GetObject("TP_Maquinas.Font"), System.Drawing.Font)
-        Me.Err_CargaVCK.SetIconAlignment(Me.TP_Maquinas, CType(resources.GetObject("TP_Maquinas.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.Err_CargaVCK.SetIconPadding(Me.TP_Maquinas, CType(resources.GetObject("TP_Maquinas.IconPadding"), Integer))
+        'Me.Err_CargaVCK.SetIconAlignment(Me.TP_Maquinas, CType(resources.GetObject("TP_Maquinas.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
+        'Me.Err_CargaVCK.SetIconPadding(Me.TP_Maquinas, CType(resources.GetObject("TP_Maquinas.IconPadding"), Integer))
         Me.TP_Maquinas.ImageIndex = CType(resources.GetObject("TP_Maquinas.ImageIndex"), Integer)
         Me.TP_Maquinas.ImeMode = CType(resources.GetObject("TP_Maquinas.ImeMode"), System.Windows.Forms.ImeMode)
         Me.TP_Maquinas.Location = CType(resources.GetObject("TP_Maquinas.Location"), System.Drawing.Point)

@@ -239,7 +239,7 @@ Partial Public Class FormDownLoad
     Private Sub MI_PropiedadesMaquina_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_PropiedadesMaquina.Click
 
         Dim FMaquina As New Dalnolix.MainTraq.Presentacion.Propiedades.FormMaquina(Me.SelectedMaquina, True)
-        FMaquina.Imagen = MaquinaService.GetImagenDeMaquina(Me.SelectedMaquina.Maquina)
+        FMaquina.Imagen = MaquinaService.GetImagenDeMaquina(Me.SelectedMaquina.IdMaquina)
         FMaquina.ShowDialog()
 
     End Sub
@@ -460,19 +460,19 @@ Partial Public Class FormDownLoad
         Dim [ME] As MaquinaService.MaquinaEspacio
         For Each M As Maquina In MP.GetMaquinas
 
-            [ME] = MaquinaService.GetEspacioDeMaquina(M.Maquina)
+            [ME] = MaquinaService.GetEspacioDeMaquina(M.IdMaquina)
 
             Dim LV As New ListViewItem("  " & M.Nombre)
             LV.ImageIndex = 0
             ' Any other state keeps the default StateImageIndex of -1, which shows no state icon.
             Select Case M.Estado
-                Case Entity.Enu.Estado.Completo
+                Case Entity.Enu.Estado.Normal
                     LV.StateImageIndex = 3
-                Case Entity.Enu.Estado.Incompleto
+                Case Entity.Enu.Estado.NoDefinido
                     LV.StateImageIndex = 5
-                Case Entity.Enu.Estado.Programado
+                Case Entity.Enu.Estado.Alarma
                     LV.StateImageIndex = 2
-                Case Entity.Enu.Estado.SinDatos
+                Case Entity.Enu.Estado.Peligro
                     LV.StateImageIndex = 1
             End Select
 
@@ -498,7 +498,7 @@ Partial Public Class FormDownLoad
         Dim RE As RutaService.RutaEspacio
         For Each R As Ruta In RP.GetRutas
 
-            RE = RutaService.GetEspacioEnRuta(R.Ruta)
+            RE = RutaService.GetEspacioEnRuta(R.IdRuta)
 
             Dim LV As New ListViewItem("  " & R.Nombre)
             LV.SubItems.Add(RP.Carpeta)
@@ -566,23 +566,23 @@ Partial Public Class FormDownLoad
         Me.CAnalisis += Espacio.CantidadDeAnalisis
         Me.CDatos += Espacio.CantidadDeDatos
 
-        Me.TablaEspacioMaquina.Add(M.Maquina, Espacio)
+        Me.TablaEspacioMaquina.Add(M.IdMaquina, Espacio)
 
     End Sub
     Private Sub SubMaquina(ByVal M As Maquina)
 
         ' Items that were never counted (zero points) are skipped here, which leaves the totals
         ' unchanged.
-        If TablaEspacioMaquina.Contains(M.Maquina) Then
+        If TablaEspacioMaquina.Contains(M.IdMaquina) Then
 
-            Dim Espacio As MaquinaService.MaquinaEspacio = CType(TablaEspacioMaquina(M.Maquina), MaquinaService.MaquinaEspacio)
+            Dim Espacio As MaquinaService.MaquinaEspacio = CType(TablaEspacioMaquina(M.IdMaquina), MaquinaService.MaquinaEspacio)
 
             Me.CMaquinasSinRuta -= 1
             Me.CPuntos -= Espacio.CantidadDePuntos
             Me.CAnalisis -= Espacio.CantidadDeAnalisis
             Me.CDatos -= Espacio.CantidadDeDatos
 
-            Me.TablaEspacioMaquina.Remove(M.Maquina)
+            Me.TablaEspacioMaquina.Remove(M.IdMaquina)
 
         End If
 
@@ -601,14 +601,14 @@ Partial Public Class FormDownLoad
         Me.CAnalisis += Espacio.CantidadDeAnalisis
         Me.CDatos += Espacio.CantidadDeDatos
 
-        Me.TablaEspacioRuta.Add(R.Ruta, Espacio)
+        Me.TablaEspacioRuta.Add(R.IdRuta, Espacio)
 
     End Sub
     Private Sub SubRuta(ByVal R As Ruta)
 
-        If TablaEspacioRuta.Contains(R.Ruta) Then
+        If TablaEspacioRuta.Contains(R.IdRuta) Then
 
-            Dim Espacio As RutaService.RutaEspacio = CType(TablaEspacioRuta(R.Ruta), RutaService.RutaEspacio)
+            Dim Espacio As RutaService.RutaEspacio = CType(TablaEspacioRuta(R.IdRuta), RutaService.RutaEspacio)
 
             Me.CRuta -= 1
             Me.CMaquinasDeRuta -= Espacio.CantidadDeMaquinas
@@ -616,7 +616,7 @@ Partial Public Class FormDownLoad
             Me.CAnalisis -= Espacio.CantidadDeAnalisis
             Me.CDatos -= Espacio.CantidadDeDatos
 
-            Me.TablaEspacioRuta.Remove(R.Ruta)
+            Me.TablaEspacioRuta.Remove(R.IdRuta)
 
         End If
 
@@ -629,13 +629,13 @@ Partial Public Class FormDownLoad
         ' every add or remove for the trees to stay in step.
         Dim ARP As New ArrayList
         For Each LV As ListViewItem In Me.LV_Ruta.Items
-            ARP.Add(CType(LV.Tag, MainTraq.Entity.Ruta).Ruta)
+            ARP.Add(CType(LV.Tag, MainTraq.Entity.Ruta).IdRuta)
         Next
         ArbolDeRutas.RutasQuitadas = ARP
 
         Dim ARM As New ArrayList
         For Each LV As ListViewItem In Me.LV_Maquina.Items
-            ARM.Add(CType(LV.Tag, MainTraq.Entity.Maquina).Maquina)
+            ARM.Add(CType(LV.Tag, MainTraq.Entity.Maquina).IdMaquina)
         Next
         ArbolDeMaquinas.MaquinasQuitadas = ARM
 

@@ -15,7 +15,7 @@ Partial Public Class FormDownLoad
     Private Class OrdenarPorSecuencia
         Implements IComparer
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements System.Collections.IComparer.Compare
-            Return (CType(x, Punto).Secuencia < CType(y, Punto).Secuencia)
+            Return CType(x, Punto).Secuencia.CompareTo(CType(y, Punto).Secuencia)
         End Function
     End Class
 
@@ -196,17 +196,17 @@ Partial Public Class FormDownLoad
         For Each Item In LV_Ruta.Items
 
             Ruta = CType(Item.Tag, MainTraq.Entity.Ruta)
-            Dim PuntosAMedir As ArrayList = GetPuntosAMedir(PuntoService.GetPuntosDeRuta(Ruta.Ruta))
+            Dim PuntosAMedir As ArrayList = GetPuntosAMedir(PuntoService.GetPuntosDeRuta(Ruta.IdRuta))
             ' A route with no point left after filtering is skipped entirely, machines
             ' included.
             If PuntosAMedir.Count > 0 Then
                 VckService.Rutas.Add(GetVckRuta(Ruta))
 
                 Dim Maquinas As New Hashtable
-                For Each Maquina In MaquinaService.GetMaquinasDeRuta(Ruta.Ruta)
+                For Each Maquina In MaquinaService.GetMaquinasDeRuta(Ruta.IdRuta)
                     ' Hashtable.Add throws ArgumentException if a route returns the same
                     ' machine key twice.
-                    Maquinas.Add(Maquina.Maquina, Maquina)
+                    Maquinas.Add(Maquina.IdMaquina, Maquina)
                 Next
 
                 PuntosAMedir.Sort(New OrdenarPorSecuencia())
@@ -218,12 +218,12 @@ Partial Public Class FormDownLoad
                 For Each Punto As Punto In PuntosAMedir
 
                     Maquina = CType(Maquinas(Punto.Maquina), MainTraq.Entity.Maquina)
-                    If IndexMaquina <> Maquina.Maquina Then
+                    If IndexMaquina <> Maquina.IdMaquina Then
                         VckService.Maquinas.Add(GetVckMaquina(Maquina))
-                        IndexMaquina = Maquina.Maquina
+                        IndexMaquina = Maquina.IdMaquina
                     End If
 
-                    Dim AnalisisAEnviar As ArrayList = AnalisisService.GetAnalisisDePunto(Punto.Punto)
+                    Dim AnalisisAEnviar As ArrayList = AnalisisService.GetAnalisisDePunto(Punto.IdPunto)
 
                     ' -1 marks a point without analyses. Otherwise the point stores the index
                     ' of its first analysis: with 5 analyses already loaded, the point gets 5
@@ -256,7 +256,7 @@ Partial Public Class FormDownLoad
         For Each Item In LV_Maquina.Items
 
             Maquina = CType(Item.Tag, MainTraq.Entity.Maquina)
-            Dim PuntosAMedir As ArrayList = GetPuntosAMedir(PuntoService.GetPuntosDeMaquina(Maquina.Maquina))
+            Dim PuntosAMedir As ArrayList = GetPuntosAMedir(PuntoService.GetPuntosDeMaquina(Maquina.IdMaquina))
             If PuntosAMedir.Count > 0 Then
 
                 ' Add returns the new entry's index, which makes IndexRuta non-negative so
@@ -267,7 +267,7 @@ Partial Public Class FormDownLoad
                 ' Unlike CargarRutas, points are kept in the order returned, without sorting.
                 For Each Punto As Punto In PuntosAMedir
 
-                    Dim AnalisisAEnviar As ArrayList = AnalisisService.GetAnalisisDePunto(Punto.Punto)
+                    Dim AnalisisAEnviar As ArrayList = AnalisisService.GetAnalisisDePunto(Punto.IdPunto)
 
                     If AnalisisAEnviar.Count = 0 Then
                         VckService.Puntos.Add(GetVckPunto(Punto, -1))
@@ -295,9 +295,10 @@ Partial Public Class FormDownLoad
 
         Dim PuntosSinMedicion As New ArrayList
         For Each Punto As MainTraq.Entity.Punto In Puntos
-            ' Only Ninguno and OperadorVisual points stay; every other type is removed.
-            If Punto.Tipo <> MainTraq.Entity.Enu.TipoDePunto.Ninguno AndAlso _
-               Punto.Tipo <> MainTraq.Entity.Enu.TipoDePunto.OperadorVisual Then PuntosSinMedicion.Add(Punto)
+            ' Only vibration and current points stay, the ones the space counts and routes hold;
+            ' every other type is removed.
+            If Punto.Tipo <> MainTraq.Entity.Enu.TipoDePunto.Vibracion AndAlso _
+               Punto.Tipo <> MainTraq.Entity.Enu.TipoDePunto.Corriente Then PuntosSinMedicion.Add(Punto)
         Next
 
         If PuntosSinMedicion.Count > 0 Then
@@ -310,7 +311,7 @@ Partial Public Class FormDownLoad
 
             Dim PuntosProx As New ArrayList
             For Each Punto As MainTraq.Entity.Punto In Puntos
-                If Punto.Sensor = MainTraq.Entity.Enu.Sensor.Prox Then
+                If Punto.Sensor = MainTraq.Entity.Enu.Sensor.Proximidad Then
                     PuntosProx.Add(Punto)
                 End If
             Next
@@ -329,7 +330,7 @@ Partial Public Class FormDownLoad
 
             Dim PuntosCorr As New ArrayList
             For Each Punto As MainTraq.Entity.Punto In Puntos
-                If Punto.Sensor = MainTraq.Entity.Enu.Sensor.Corr Then
+                If Punto.Sensor = MainTraq.Entity.Enu.Sensor.Corriente Then
                     PuntosCorr.Add(Punto)
                 End If
             Next
@@ -355,7 +356,7 @@ Partial Public Class FormDownLoad
     Private Function GetVckRuta(ByVal R As Ruta) As VckRuta
         Dim VckRuta As New VckRuta
         VckRuta.Nombre = R.Nombre.ToUpper
-        VckRuta.Clave = R.Ruta
+        VckRuta.Clave = R.IdRuta
         VckRuta.DataBase = DataBaseService.GetDataBaseNumero
         ' CShort throws OverflowException above 32767.
         VckRuta.Maquina = CShort(VckService.Maquinas.Count)
@@ -381,10 +382,48 @@ Partial Public Class FormDownLoad
     Private Function GetVckMaquina(ByVal M As Maquina) As VckMaquina
         Dim VckMaquina As New VckMaquina
         VckMaquina.Nombre = M.Nombre.ToUpper
-        VckMaquina.Clave = M.Maquina
+        VckMaquina.Clave = M.IdMaquina
         VckMaquina.Ruta = CShort(VckService.Rutas.Count - 1)
         VckMaquina.Punto = CShort(VckService.Puntos.Count)
         Return VckMaquina
+    End Function
+
+    ''' <summary>
+    ''' Maquina is the last machine added and Analisis the index of the point's first analysis
+    ''' (-1 without analyses). The previous values are those of the point's last measurement.
+    ''' </summary>
+    Private Function GetVckPunto(ByVal P As Punto, ByVal Analisis As Integer) As VckPunto
+        Dim VckPunto As New VckPunto
+        VckPunto.Nombre = P.Nombre.ToUpper
+        VckPunto.Maquina = CShort(VckService.Maquinas.Count - 1)
+        VckPunto.Numero = CShort(P.Numero)
+        VckPunto.Clave = P.IdPunto
+        VckPunto.Analisis = CShort(Analisis)
+        ' Both sensor lists keep the same order, so the value converts by number.
+        VckPunto.Sensor = CType(P.Sensor, VckPunto.ESensor)
+        If TypeOf P Is PuntoDeVibracion Then
+            Dim PV As PuntoDeVibracion = CType(P, PuntoDeVibracion)
+            ' The collector has no undefined direction: such a point goes as Vertical.
+            If PV.Direccion <> MainTraq.Entity.Enu.Direccion.NoDefinido Then VckPunto.Direccion = CType(PV.Direccion, VckPunto.EDireccion)
+            VckPunto.TiempoObservacion = PV.TiempoObservacion
+            VckPunto.DemoduladorFmin = PV.FminPasabanda
+            VckPunto.DemoduladorFmax = PV.FmaxPasabanda
+            VckPunto.DemoduladorTAmort = PV.DuracionImpacto
+        End If
+        ' -1 marks a value the last measurement does not hold, as in FormUpLoadProgress.GetMedicion.
+        Dim M As Medicion = MedicionService.GetLastMedicion(P.IdPunto)
+        If Not M Is Nothing Then
+            Select Case P.Tipo
+                Case MainTraq.Entity.Enu.TipoDePunto.Corriente
+                    VckPunto.AnteriorMedicionCorriente = M.Corriente
+                Case Else
+                    VckPunto.AnteriorMedicionAceleracion = M.Aceleracion
+                    VckPunto.AnteriorMedicionVelocidad = M.Velocidad
+                    VckPunto.AnteriorMedicionDesplazamiento = M.Desplazamiento
+                    VckPunto.AnteriorMedicionEnvolvente = M.Envolvente
+            End Select
+        End If
+        Return VckPunto
     End Function
 
     Private Function GetVckAnalisis(ByVal A As Analisis) As VckAnalisis
@@ -400,11 +439,11 @@ Partial Public Class FormDownLoad
         VckAnalisis.Promedios = A.Promedios
         ' Any other analysis type leaves Tipo and Frecuencia at their defaults.
         Select Case A.Tipo
-            Case MainTraq.Entity.Enu.TipoDeAnalisis.FFT
+            Case MainTraq.Entity.Enu.TipoDeAnalisis.Espectro
                 VckAnalisis.Tipo = VckAnalisis.ETipoDeAnalisis.FFT
                 ' CInt rounds to the nearest integer, with halves going to the even value.
                 VckAnalisis.Frecuencia = CInt(A.FrecuenciaMaxima)
-            Case MainTraq.Entity.Enu.TipoDeAnalisis.WAV
+            Case MainTraq.Entity.Enu.TipoDeAnalisis.FormaDeOnda
                 VckAnalisis.Tipo = VckAnalisis.ETipoDeAnalisis.WAV
                 VckAnalisis.Frecuencia = A.FrecuenciaMuestreo
         End Select

@@ -147,6 +147,11 @@ Public Class FormDownLoadProgress
 
 #Region "VCKService"
     Private Sub VCKService_OnDLProgress(ByVal Value As Integer)
+        ' The service raises its events on its own thread: the controls are changed on the window's.
+        If InvokeRequired Then
+            Invoke(New VCKService.__Delegate_OnDLProgress(AddressOf VCKService_OnDLProgress), Value)
+            Exit Sub
+        End If
         ' The bar keeps the default maximum of 100, and setting a larger Value would throw.
         Me.PB_Porcentaje.Value = Math.Min(Value, 100)
         Me.L_Porcentaje.Text = Me.PB_Porcentaje.Value.ToString & "%"

@@ -19,7 +19,7 @@ Partial Public Class FormNuevaRuta
       .Nombre = ""
       .Periodo = -1
       .ProximaInspeccion = Now
-      .Ruta = 0
+      .IdRuta = 0
       .UltimaInspeccion = Nothing
     End With
 

@@ -45,7 +45,7 @@ Public Class FormPlanificador
         Private CantidadPuntos As Integer
         Sub New(ByVal Entity As Ruta, ByVal NombreDeCarpeta As String)
             Me.R = Entity
-            With Service.RutaService.GetEspacioEnRuta(R.Ruta)
+            With Service.RutaService.GetEspacioEnRuta(R.IdRuta)
                 CantidadMaquinas = .CantidadDeMaquinas
                 CantidadPuntos = .CantidadDePuntos
             End With
@@ -96,7 +96,7 @@ Public Class FormPlanificador
         End Sub
 
         Public Sub ActualizarPuntos()
-            With Service.RutaService.GetEspacioEnRuta(R.Ruta)
+            With Service.RutaService.GetEspacioEnRuta(R.IdRuta)
                 CantidadMaquinas = .CantidadDeMaquinas
                 CantidadPuntos = .CantidadDePuntos
             End With
@@ -125,11 +125,11 @@ Public Class FormPlanificador
     Private Sub CargarRutasDeCarpeta(ByVal C As Carpeta)
         'Carga todas las rutas existentes en una carpeta y subcarpetas
         Dim R As Ruta
-        For Each R In Service.RutaService.GetRutasDeCarpeta(C.Carpeta)
+        For Each R In Service.RutaService.GetRutasDeCarpeta(C.IdCarpeta)
             LV_Rutas.Items.Add(New FormPlanificador.ItemRuta(R, C.Nombre))
         Next
         Dim Subcarpeta As Carpeta
-        For Each Subcarpeta In Service.CarpetaService.GetCarpetas(C.Carpeta)
+        For Each Subcarpeta In Service.CarpetaService.GetCarpetas(C.IdCarpeta)
             CargarRutasDeCarpeta(Subcarpeta)
         Next
     End Sub
@@ -202,7 +202,7 @@ Public Class FormPlanificador
     Private Sub MI_Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Eliminar.Click, MI_CM_Eliminar.Click
         Try
             If MsgService.ShowMsg("PregEliminarRuta", RutaSeleccionada.Entity.Nombre, MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-            Service.RutaService.DeleteRuta(RutaSeleccionada.Entity.Ruta)
+            Service.RutaService.DeleteRuta(RutaSeleccionada.Entity.IdRuta)
             ' Runs only if the delete succeeded. If it throws, the row stays and only the generic
             ' error below is shown.
             LV_Rutas.Items.Remove(RutaSeleccionada)

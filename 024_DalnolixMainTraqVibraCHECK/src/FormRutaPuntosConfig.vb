@@ -87,11 +87,11 @@ Public Class FormRutaPuntosConfig
         Dim Maq As Maquina
         Dim Punt As Punto
         Dim NodoMaq, NodoMaq2 As TreeNode
-        For Each Maq In MaquinaService.GetMaquinasDeCarpeta(Carp.Carpeta)
+        For Each Maq In MaquinaService.GetMaquinasDeCarpeta(Carp.IdCarpeta)
             NodoMaq = New TreeNode(Maq.Nombre, Imagenes.Maquina, Imagenes.Maquina + 1)
             NodoMaq.Tag = Maq
-            MaquinasCarpeta.Add(Maq.Maquina, Maq)
-            For Each Punt In PuntoService.GetPuntosDeMaquina(Maq.Maquina)
+            MaquinasCarpeta.Add(Maq.IdMaquina, Maq)
+            For Each Punt In PuntoService.GetPuntosDeMaquina(Maq.IdMaquina)
                 If MostrarPunto(Punt) Then
                     NodoMaq.Nodes.Add(GetPuntoNode(Punt))
                 End If
@@ -107,10 +107,10 @@ Public Class FormRutaPuntosConfig
         Dim Ex As System.Exception
         ' Points are grouped under their machine in first-seen order. If a route interleaves
         ' machines, accepting renumbers the points machine by machine.
-        For Each Punt In PuntoService.GetPuntosDeRuta(R.Ruta)
+        For Each Punt In PuntoService.GetPuntosDeRuta(R.IdRuta)
             ' Hashtable.Add throws if the same point is returned twice. Points taken out of the
             ' route below also stay in this table, so accepting writes -1 for them again.
-            RutaInicial.Add(Punt.Punto, Punt.Secuencia)
+            RutaInicial.Add(Punt.IdPunto, Punt.Secuencia)
             If MaquinasCarpeta.Contains(Punt.Maquina) Then
                 If MaquinasRuta.Contains(Punt.Maquina) Then
                     DirectCast(MaquinasRuta(Punt.Maquina), TreeNode).Nodes.Add(GetPuntoNode(Punt))
@@ -118,7 +118,7 @@ Public Class FormRutaPuntosConfig
                     Maq = DirectCast(MaquinasCarpeta(Punt.Maquina), Maquina)
                     NodoMaq2 = New TreeNode(Maq.Nombre, Imagenes.Maquina, Imagenes.Maquina + 1)
                     NodoMaq2.Tag = Maq
-                    MaquinasRuta.Add(Maq.Maquina, NodoMaq2)
+                    MaquinasRuta.Add(Maq.IdMaquina, NodoMaq2)
                     NodoMaq2.Nodes.Add(GetPuntoNode(Punt))
                     TV_PuntosDeRuta.Nodes.Add(NodoMaq2)
                 End If
@@ -148,7 +148,7 @@ Public Class FormRutaPuntosConfig
     End Function
 
     ''' <summary>
-    ''' SNC directions return -1, so the selected index becomes 0. Any type not matched falls
+    ''' NoDefinido directions return -1, so the selected index becomes 0. Any type not matched falls
     ''' through to 0, the Maquina image.
     ''' </summary>
     Public Function PuntoToImageIndex(ByVal P As Punto) As Integer
@@ -165,7 +165,7 @@ Public Class FormRutaPuntosConfig
                         Return Imagenes.Horizontal
                     Case Enu.Direccion.Vertical
                         Return Imagenes.Vertical
-                    Case Enu.Direccion.SNC
+                    Case Enu.Direccion.NoDefinido
                         Return -1
                 End Select
         End Select
@@ -223,7 +223,7 @@ Public Class FormRutaPuntosConfig
         TV_PuntosDeCarpeta.BeginUpdate()
         Dim N1 As TreeNode = Nothing
         For Each N2 As TreeNode In TV_PuntosDeRuta.Nodes
-            If DirectCast(N2.Tag, Maquina).Maquina = MaqPadre.Maquina Then
+            If DirectCast(N2.Tag, Maquina).IdMaquina = MaqPadre.IdMaquina Then
                 N1 = N2
                 Exit For
             End If
@@ -282,7 +282,7 @@ Public Class FormRutaPuntosConfig
         TV_PuntosDeCarpeta.BeginUpdate()
         Dim N1 As TreeNode = Nothing
         For Each N2 As TreeNode In TV_PuntosDeCarpeta.Nodes
-            If DirectCast(N2.Tag, Maquina).Maquina = DirectCast(MaqPadreNodo.Tag, Maquina).Maquina Then
+            If DirectCast(N2.Tag, Maquina).IdMaquina = DirectCast(MaqPadreNodo.Tag, Maquina).IdMaquina Then
                 N1 = N2
                 Exit For
             End If
@@ -324,7 +324,7 @@ Public Class FormRutaPuntosConfig
             Arr.Add(N1)
         End If
         For Each N2 As TreeNode In TV_PuntosDeCarpeta.Nodes
-            If DirectCast(N2.Tag, Maquina).Maquina = Padre.Maquina Then
+            If DirectCast(N2.Tag, Maquina).IdMaquina = Padre.IdMaquina Then
                 NodoPadre = N2
                 Exit For
             End If
@@ -366,7 +366,7 @@ Public Class FormRutaPuntosConfig
             Arr.Add(N1)
         End If
         For Each N2 As TreeNode In TV_PuntosDeRuta.Nodes
-            If DirectCast(N2.Tag, Maquina).Maquina = Padre.Maquina Then
+            If DirectCast(N2.Tag, Maquina).IdMaquina = Padre.IdMaquina Then
                 NodoPadre = N2
                 Exit For
             End If
@@ -394,7 +394,7 @@ Public Class FormRutaPuntosConfig
             If N1.Nodes.Count > 0 Then
                 Dim NodoPadre As TreeNode = Nothing
                 For Each N2 As TreeNode In TV_PuntosDeRuta.Nodes
-                    If DirectCast(N1.Tag, Maquina).Maquina = DirectCast(N2.Tag, Maquina).Maquina Then
+                    If DirectCast(N1.Tag, Maquina).IdMaquina = DirectCast(N2.Tag, Maquina).IdMaquina Then
                         NodoPadre = N2
                         Exit For
                     End If
@@ -426,7 +426,7 @@ Public Class FormRutaPuntosConfig
             If N1.Nodes.Count > 0 Then
                 Dim NodoPadre As TreeNode = Nothing
                 For Each N2 As TreeNode In TV_PuntosDeCarpeta.Nodes
-                    If DirectCast(N2.Tag, Maquina).Maquina = DirectCast(N1.Tag, Maquina).Maquina Then
+                    If DirectCast(N2.Tag, Maquina).IdMaquina = DirectCast(N1.Tag, Maquina).IdMaquina Then
                         NodoPadre = N2
                         Exit For
                     End If
@@ -497,15 +497,15 @@ Public Class FormRutaPuntosConfig
                 Secu += 1
                 Punt = DirectCast(M.Tag, Punto)
                 'Invariant: En el HashTable de la ruta inicial quedan los puntos que ya no se encuentran en la nueva ruta configurada.
-                If RutaInicial.Contains(Punt.Punto) Then
+                If RutaInicial.Contains(Punt.IdPunto) Then
                     'Si pertenece a la ruta inicial pero cambio de secuencia, hay que actualizarlo.
-                    If RutaInicial(Punt.Punto) <> Secu Then
-                        UpdatePunto(Punt.Punto, R.Ruta, Secu)
+                    If RutaInicial(Punt.IdPunto) <> Secu Then
+                        UpdatePunto(Punt.IdPunto, R.IdRuta, Secu)
                     End If
                     'Debe actualizar el dato en la clave par no afectar el invariante si el punto aparece de nuevo en la ruta.
-                    RutaInicial.Remove(Punt.Punto)
+                    RutaInicial.Remove(Punt.IdPunto)
                 Else
-                    UpdatePunto(Punt.Punto, R.Ruta, Secu)
+                    UpdatePunto(Punt.IdPunto, R.IdRuta, Secu)
                 End If
             Next
         Next

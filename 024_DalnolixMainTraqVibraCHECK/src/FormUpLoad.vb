@@ -64,7 +64,7 @@ Public Class FormUpLoad
     Private Sub B_Colector_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Colector.Click
         ' The connection can drop after the button was enabled, so it is checked again here.
         If Not VCKService.Conectado Then
-            ShowMsg("ConectarColectorAPCSeleccionarComunicacion", MsgBoxStyle.Exclamation)
+            MsgService.ShowMsg("ConectarColectorAPCSeleccionarComunicacion", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
@@ -80,7 +80,7 @@ Public Class FormUpLoad
         'Set the Dialog Properties.
         OpenFileDialog.DefaultExt = "VCD"
         ' This filter replaces the one the designer set.
-        OpenFileDialog.Filter = GetMsg("FiltroRutas")
+        OpenFileDialog.Filter = MsgService.GetMsg("FiltroRutas")
         OpenFileDialog.RestoreDirectory = True
 
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then

@@ -263,6 +263,12 @@ Public Class FormUpLoadProgress
     Private Sub VCKService_OnULProgress(ByVal Value As Integer)
         Dim vMin, vSeg As Integer
 
+        ' The service raises its events on its own thread: the controls are changed on the window's.
+        If InvokeRequired Then
+            Invoke(New VCKService.__Delegate_OnULProgress(AddressOf VCKService_OnULProgress), Value)
+            Exit Sub
+        End If
+
 
         ' Values above 100 are capped because ProgressBar.Value throws outside Minimum..Maximum,
         ' which is 0..100 by default.
@@ -378,6 +384,10 @@ Public Class FormUpLoadProgress
     End Sub
 
     Private Sub VCKService_OnULAnalisisInit(ByVal AnlIdx As Integer)
+        If InvokeRequired Then
+            Invoke(New VCKService.__Delegate_OnULAnalisisInit(AddressOf VCKService_OnULAnalisisInit), AnlIdx)
+            Exit Sub
+        End If
         m_AnlContador += 1
         L_Detalle.Text = MsgService.GetMsg("DescargandoAnalisis") + " " + m_AnlContador.ToString + " " + MsgService.GetMsg("de") + " " + m_AnlCantidad.ToString
     End Sub
@@ -456,7 +466,7 @@ Public Class FormUpLoadProgress
         ' 50, 75 and 100.
         Dim vEvaluar As Integer = m_MaquinasParaEvaluar.Count + m_RutasParaActualizar.Count
         If vEvaluar > 0 Then
-            L_Detalle.Text = MsgService.GetMsg("EvaluandoMaquinasActualizandoRutas")
+            Invoke(New MethodInvoker(Sub() L_Detalle.Text = MsgService.GetMsg("EvaluandoMaquinasActualizandoRutas")))
             VCKService_OnULProgress(0)
 
             For Each vCdg As Integer In m_MaquinasParaEvaluar
