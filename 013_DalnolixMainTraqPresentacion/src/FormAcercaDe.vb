@@ -1,4 +1,4 @@
-Imports Dalnolix.Seguridad.Entity
+Imports Dalnolix.MAINTraq.Seguridad.Entity
 
 ''' <summary>
 ''' Borderless window: clicking it, the description or version label, pressing Esc or the exit

@@ -198,12 +198,12 @@ Public Class FormExploradorDeMaquinas
     End Sub
 
     ''' <summary>
-    ''' Inhabilitado hides the whole left panel with the database list and tree. Read-only hides
+    ''' Denegado hides the whole left panel with the database list and tree. Read-only hides
     ''' only database editing and root folder creation.
     ''' </summary>
     Private Sub CargarModuloDByCarpetas()
         Select Case ModulosHabilitados.DByCarpetas
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Inhabilitado
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
                 CtrlDataBase.Visible = False
                 TreeViewMaquina.Visible = False
                 MI_MaquinaTreeView.Visible = False
@@ -214,13 +214,13 @@ Public Class FormExploradorDeMaquinas
                 MI_BaseDeDatos.Visible = False
                 MI_NuevaCarpeta.Visible = False
                 MI_ArchivoSeparador3.Visible = False
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura
                 TBB_BaseDeDatos.Visible = False
                 MI_BaseDeDatos.Visible = False
                 MI_NuevaCarpeta.Visible = False
                 MI_ArchivoSeparador3.Visible = False
                 TreeViewMaquina.SetearHabilitacionDeCarpetas(True)
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura
                 TreeViewMaquina.SetearHabilitacionDeCarpetas(False)
         End Select
     End Sub
@@ -229,21 +229,21 @@ Public Class FormExploradorDeMaquinas
     End Sub
 
     ''' <summary>
-    ''' Inhabilitado switches off the analysis services, while the other two levels set read-only
+    ''' Denegado switches off the analysis services, while the other two levels set read-only
     ''' flags on the tree and previews.
     ''' </summary>
     Private Sub CargarModuloESPyFDO()
         Select Case ModulosHabilitados.ESPyFDO
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Inhabilitado
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
                 EspectroService.Habilitado = False
                 FormaDeOndaService.Habilitado = False
                 AnalisisService.Habilitado = False
 
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura
                 TreeViewMaquina.SetearHabilitacionDeAnalisis(True)
                 Prv1.SetearHabilitaciónEspectroYFdo(True)
 
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura
                 TreeViewMaquina.SetearHabilitacionDeAnalisis(False)
                 Prv1.SetearHabilitaciónEspectroYFdo(False)
 
@@ -255,15 +255,15 @@ Public Class FormExploradorDeMaquinas
     End Sub
 
     Private Sub CargarModuloFallas()
-        If ModulosHabilitados.Fallas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Inhabilitado Then
+        If ModulosHabilitados.Fallas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado Then
             TBB_Fallas.Enabled = False
             TBB_Fallas.Visible = False
         End If
     End Sub
 
     Private Sub CargarModuloInspecciones()
-        ' Any level other than Habilitado hides collector send and receive, including read-only.
-        If ModulosHabilitados.Inspecciones <> MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado Then
+        ' Any level other than LecturaEscritura hides collector send and receive, including read-only.
+        If ModulosHabilitados.Inspecciones <> MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura Then
             TBB_EnviarDatos.Enabled = False
             TBB_EnviarDatos.Visible = False
             TBB_RecibirDatos.Enabled = False
@@ -276,16 +276,16 @@ Public Class FormExploradorDeMaquinas
 
     Private Sub CargarModuloMaquinas()
         Select Case ModulosHabilitados.Maquinas
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Inhabilitado
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado
                 MaquinaService.Habilitado = False
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura
                 Prv1.SetearHabilitaciónMaquinas(True)
                 ' With read-only machines, maintenance is read-only too unless Inspecciones is
                 ' fully enabled. With full machine permission, maintenance is always editable.
-                Prv1.SetearHabilitaciónMantenimientos(ModulosHabilitados.Inspecciones <> MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado)
+                Prv1.SetearHabilitaciónMantenimientos(ModulosHabilitados.Inspecciones <> MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura)
                 TreeViewMaquina.SetearHabilitacionDeMaquinas(True)
-                TreeViewMaquina.SetearHabilitacionDeMantenimientos(ModulosHabilitados.Inspecciones <> MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado)
-            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado
+                TreeViewMaquina.SetearHabilitacionDeMantenimientos(ModulosHabilitados.Inspecciones <> MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura)
+            Case MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura
                 Prv1.SetearHabilitaciónMaquinas(False)
                 Prv1.SetearHabilitaciónMantenimientos(False)
                 TreeViewMaquina.SetearHabilitacionDeMaquinas(False)
@@ -294,14 +294,14 @@ Public Class FormExploradorDeMaquinas
     End Sub
 
     Private Sub CargarModuloRodamientos()
-        If ModulosHabilitados.Rodamientos = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Inhabilitado Then
+        If ModulosHabilitados.Rodamientos = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado Then
             TBB_Rodamientos.Enabled = False
             TBB_Rodamientos.Visible = False
         End If
     End Sub
 
     Private Sub CargarModuloRutas()
-        If ModulosHabilitados.Rutas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Inhabilitado Then
+        If ModulosHabilitados.Rutas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Denegado Then
             TBB_Planificador.Enabled = False
             TBB_Planificador.Visible = False
         End If
@@ -352,9 +352,9 @@ Public Class FormExploradorDeMaquinas
 
     Private Sub TreeViewMaquina_OnAbrirAnalizadorEspectral(ByVal Anl As Entity.Analisis) Handles TreeViewMaquina.OnAbrirAnalizadorEspectral
         Dim Frm As FormAnlEspectral
-        Frm = New FormAnlEspectral(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+        Frm = New FormAnlEspectral(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
         ' Owned analyzers are closed whenever the database changes or closes. They are read-only
-        ' only when ESPyFDO is HabilitadoSoloLectura.
+        ' only when ESPyFDO is Lectura.
         AddOwnedForm(Frm)
         AddHandler Frm.Closed, AddressOf Analizador_Closed
         Frm.Show()
@@ -362,7 +362,7 @@ Public Class FormExploradorDeMaquinas
 
     Private Sub TreeViewMaquina_OnAbrirAnalizadorSeñales(ByVal Anl As Entity.Analisis) Handles TreeViewMaquina.OnAbrirAnalizadorSeñales
         Dim Frm As FormAnlSeniales
-        Frm = New FormAnlSeniales(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+        Frm = New FormAnlSeniales(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
         AddOwnedForm(Frm)
         AddHandler Frm.Closed, AddressOf Analizador_Closed
         Frm.Show()
@@ -380,9 +380,9 @@ Public Class FormExploradorDeMaquinas
     Private Sub MI_Edicion_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_Edicion.Popup
         ' Recomputed each time the menu opens. Copy, cut and paste require full Maquinas
         ' permission; read-only is not enough.
-        MI_Copiar.Enabled = ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado
-        MI_Cortar.Enabled = ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado
-        MI_Pegar.Enabled = ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado
+        MI_Copiar.Enabled = ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura
+        MI_Cortar.Enabled = ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura
+        MI_Pegar.Enabled = ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura
     End Sub
 
     Private Sub MI_Copiar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_Copiar.Click
@@ -518,15 +518,15 @@ Public Class FormExploradorDeMaquinas
         ElseIf e.Button Is TBB_Cortar Then
             ' This repeats the permission check, because the button is enabled regardless of
             ' permission.
-            If ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado Then
+            If ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura Then
                 TreeViewMaquina.BorrarItemSeleccionado()
             End If
         ElseIf e.Button Is TBB_Copiar Then
-            If ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado Then
+            If ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura Then
                 TreeViewMaquina.CopiarItemSeleccionado()
             End If
         ElseIf e.Button Is TBB_Pegar Then
-            If ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Habilitado Then
+            If ModulosHabilitados.Maquinas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.LecturaEscritura Then
                 TreeViewMaquina.PegarEnItemSeleccionado()
             End If
         ElseIf e.Button Is TBB_EnviarDatos Then
@@ -541,7 +541,7 @@ Public Class FormExploradorDeMaquinas
             Prv1.RefreshDatos()
         ElseIf e.Button Is TBB_Planificador Then
             Dim Frm As MainTraq.VibraCHECK.FormPlanificador
-            Frm = New MainTraq.VibraCHECK.FormPlanificador(ModulosHabilitados.Rutas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+            Frm = New MainTraq.VibraCHECK.FormPlanificador(ModulosHabilitados.Rutas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
             Frm.ShowDialog()
         ElseIf e.Button Is TBB_ArbolMaquina Then
             ' Pushed mirrors PanelLeft.Visible through PanelLeft_VisibleChanged, so this toggles
@@ -551,11 +551,11 @@ Public Class FormExploradorDeMaquinas
             Prv1.PreviewMaquinaVisible = Not Prv1.PreviewMaquinaVisible
         ElseIf e.Button Is TBB_Rodamientos Then
             Dim FRM As FormConfigurarRodamientos
-            FRM = New FormConfigurarRodamientos(ModulosHabilitados.Rodamientos = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+            FRM = New FormConfigurarRodamientos(ModulosHabilitados.Rodamientos = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
             FRM.ShowDialog()
         ElseIf e.Button Is TBB_Fallas Then
             Dim FRM As FormConfigurar
-            FRM = New FormConfigurar(ModulosHabilitados.Fallas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+            FRM = New FormConfigurar(ModulosHabilitados.Fallas = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
             FRM.ShowDialog()
             ' Refreshes the previews because fault definitions may have changed in the dialog.
             Prv1.ActualizarFallas()
@@ -631,13 +631,13 @@ Public Class FormExploradorDeMaquinas
     Private Sub CtrlPreview_OnShowAnalizador(ByVal Anl As Entity.Analisis) Handles Prv1.OnShowAnalizador
         If Anl.Tipo = MainTraq.Entity.Enu.TipoDeAnalisis.Espectro Then
             Dim Frm As FormAnlEspectral
-            Frm = New FormAnlEspectral(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+            Frm = New FormAnlEspectral(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
             AddOwnedForm(Frm)
             AddHandler Frm.Closed, AddressOf Analizador_Closed
             Frm.Show()
         ElseIf Anl.Tipo = MainTraq.Entity.Enu.TipoDeAnalisis.FormaDeOnda Then
             Dim Frm As FormAnlSeniales
-            Frm = New FormAnlSeniales(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.HabilitadoSoloLectura)
+            Frm = New FormAnlSeniales(Anl, ModulosHabilitados.ESPyFDO = MAINTraq.Seguridad.Entity.ModuloDeUsuario.EnumPermisos.Lectura)
             AddOwnedForm(Frm)
             AddHandler Frm.Closed, AddressOf Analizador_Closed
             Frm.Show()

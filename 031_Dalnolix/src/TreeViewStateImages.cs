@@ -209,6 +209,8 @@ namespace Dalnolix
 
 		protected override void OnMouseUp(MouseEventArgs e)
 		{
+			// The base raises MouseUp, on which Mono's TreeView selects the clicked node.
+			base.OnMouseUp(e);
 			TVHITTESTINFO lParam = default(TVHITTESTINFO);
 			lParam.pt.x = e.X;
 			lParam.pt.y = e.Y;

@@ -42,6 +42,12 @@ Public Class SustitutosNativosTests
             SoltarBotonDerecho(Arbol, Texto.X - 8, Texto.Y + Texto.Height \ 2)
             SoltarBotonDerecho(Arbol, 150, 290)
             Assert.Equal({"nodo Bomba", "imagen Bomba", "nada"}, Avisos.ToArray())
+
+            ' A left click on a node selects it (Mono selects on the release the tree passes on).
+            Dim Clic As New MouseEventArgs(MouseButtons.Left, 1, Texto.X + 2, Texto.Y + Texto.Height \ 2, 0)
+            GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Arbol, New Object() {Clic})
+            GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Arbol, New Object() {Clic})
+            Assert.Same(Maquina, Arbol.SelectedNode)
         End Using
     End Sub
 
