@@ -1,43 +1,12 @@
-Imports System.Reflection
-Imports System.Threading
-
-' The services keep one shared connection: one test at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
-''' The program's working folder, a temporary one that is the current directory, with a machine
-''' database that DataBaseService makes from the MAINTraq.mdb template the build leaves beside the
-''' tests (the service would take it from Application.StartupPath, the test host's own folder).
-''' Each test makes its own machine: a compressor with two vibration points, velocity spectra on
-''' both and acceleration waveforms on the first.
+''' The program's working folder (CarpetaDeTrabajo) with the machine database "Planta" open. Each
+''' test makes its own machine: a compressor with two vibration points, velocity spectra on both
+''' and acceleration waveforms on the first.
 ''' </summary>
 Public Class Planta
-    Implements IDisposable
+    Inherits CarpetaDeTrabajo
 
-    Public ReadOnly Carpeta As String
-    Public ReadOnly Base As DataBaseService.DataBase
-
-    Public Sub New()
-        Dim Origen As String = AppDomain.CurrentDomain.BaseDirectory
-        Carpeta = Path.Combine(Path.GetTempPath(), "Analyzers.Tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Carpeta)
-        Directory.SetCurrentDirectory(Carpeta)
-        GetType(DataBaseService).GetField("AppPath", BindingFlags.NonPublic Or BindingFlags.Static) _
-            .SetValue(Nothing, Origen.TrimEnd(Path.DirectorySeparatorChar))
-        ' Mono's file dialogs start in the desktop folder and take no file name while it is missing.
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
-        Base = DataBaseService.CreateDataBase("Planta")
-        Assert.True(DataBaseService.OpenDataBase(Base))
-        CarpetaService.CarpetasHabilitadas = Nothing
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        DataBaseService.CloseActualDataBase()
-        Try
-            Directory.Delete(Carpeta, True)
-        Catch
-        End Try
-    End Sub
+    Public ReadOnly Base As DataBaseService.DataBase = Abrir()
 End Class
 
 <CollectionDefinition("Planta")>
@@ -62,11 +31,7 @@ Public Class Maquinaria
     Public Shared ReadOnly Amplitud As Single() = {2, 3, 4}
 
     Public Sub New(Nombre As String)
-        Dim C As New Carpeta With {.Nombre = "Sala de " & Nombre, .Padre = 1}
-        CarpetaService.InsertCarpeta(C)
-        Maquina = New Maquina With {.Carpeta = C.IdCarpeta, .Nombre = Nombre, .Rpm = 1500, .RpmMaxima = -1, .RpmMinima = -1,
-            .Potencia = 75, .Fundacion = Enu.Fundacion.Rigida, .Criticidad = Enu.Criticidad.Alta, .GrupoIso = Enu.GrupoIso.Grupo2}
-        MaquinaService.InsertMaquina(Maquina)
+        Maquina = NuevaMaquina(NuevaCarpeta("Sala de " & Nombre).IdCarpeta, Nombre)
         Punto1 = NuevoPunto("Lado libre", 1)
         Punto2 = NuevoPunto("Lado acople", 2)
         Espectro1 = NuevoAnalisis(Punto1, Enu.TipoDeAnalisis.Espectro, Enu.Variable.Velocidad)
@@ -111,139 +76,3 @@ Public Class Maquinaria
         Return A
     End Function
 End Class
-
-''' <summary>
-''' Runs a job on its own UI thread, as the main window runs an analyzer, and runs each step on the
-''' next modal window that comes on top (a dialog or a message box). Steps are posted, so that what
-''' a step opens runs in the message loop. Message box texts are kept. Past the time limit every
-''' modal window is cancelled and the test fails, so that none hangs.
-''' </summary>
-Public Class Pantalla
-    Public ReadOnly Mensajes As New List(Of String)
-    Private ReadOnly Pasos As Queue(Of Action(Of Form))
-    Private Arriba As Form
-    Private Fallo As Exception
-    Private Agotado As Boolean
-
-    Public Sub New(ParamArray Pasos() As Action(Of Form))
-        Me.Pasos = New Queue(Of Action(Of Form))(Pasos)
-    End Sub
-
-    Public Sub Correr(Trabajo As Action)
-        Dim Hilo As New Thread(
-            Sub()
-                AddHandler Application.ThreadException, Sub(s, e) If Fallo Is Nothing Then Fallo = e.Exception
-                Dim Limite As Date = Now.AddSeconds(30)
-                Dim Reloj As New Windows.Forms.Timer With {.Interval = 50}
-                AddHandler Reloj.Tick, Sub() Vigilar(Limite)
-                Reloj.Start()
-                Try
-                    Trabajo()
-                Catch ex As Exception
-                    If Fallo Is Nothing Then Fallo = ex
-                Finally
-                    Reloj.Dispose()
-                    For Each F In Application.OpenForms.Cast(Of Form)().ToList()
-                        F.Dispose()
-                    Next
-                End Try
-            End Sub)
-        Hilo.SetApartmentState(ApartmentState.STA)
-        Hilo.IsBackground = True
-        Hilo.Start()
-        Assert.True(Hilo.Join(90000), "El trabajo no terminó.")
-        If Fallo IsNot Nothing Then Throw New Exception(String.Join(" | ", Mensajes) & " " & Fallo.ToString(), Fallo)
-        Assert.False(Agotado, "Quedó abierto " & If(Arriba Is Nothing, "", Arriba.Name) & ": " & String.Join(" | ", Mensajes))
-        Assert.True(Pasos.Count = 0, Pasos.Count & " pasos sin usar. " & String.Join(" | ", Mensajes))
-    End Sub
-
-    Private Sub Vigilar(Limite As Date)
-        Dim Tope As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Modal AndAlso F.Visible AndAlso Not F.IsDisposed)
-        If Tope Is Nothing Then Return
-        If Now > Limite Then
-            Agotado = True
-            Tope.DialogResult = DialogResult.Cancel
-            Return
-        End If
-        If Tope Is Arriba Then Return
-        Arriba = Tope
-        ' Mono's message box keeps its text in this field.
-        Dim Texto As FieldInfo = Tope.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-        If Texto IsNot Nothing Then Mensajes.Add(CStr(Texto.GetValue(Tope)))
-        If Pasos.Count = 0 Then Return
-        Dim Paso As Action(Of Form) = Pasos.Dequeue()
-        Tope.BeginInvoke(New MethodInvoker(
-            Sub()
-                Try
-                    Paso(Tope)
-                Catch ex As Exception
-                    If Fallo Is Nothing Then Fallo = ex
-                    Tope.DialogResult = DialogResult.Cancel
-                End Try
-            End Sub))
-    End Sub
-
-End Class
-
-''' <summary>What a test does on a window: its parts and handlers by their names in the code.</summary>
-Public Module Partes
-
-    ''' <summary>A step that answers a message box or closes a dialog.</summary>
-    Public Function Responder(Resultado As DialogResult) As Action(Of Form)
-        Return Sub(F) F.DialogResult = Resultado
-    End Function
-
-    ''' <summary>A field or property by its name (private ones too, of the class or its bases).</summary>
-    Public Function Parte(Of T)(Objeto As Object, Nombre As String) As T
-        Const Todos As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly
-        Dim Tipo As Type = Objeto.GetType()
-        Do
-            Dim Campo As FieldInfo = Tipo.GetField(Nombre, Todos)
-            If Campo IsNot Nothing Then Return CType(Campo.GetValue(Objeto), T)
-            Dim Prop As PropertyInfo = Tipo.GetProperty(Nombre, Todos)
-            If Prop IsNot Nothing Then Return CType(Prop.GetValue(Objeto), T)
-            Tipo = Tipo.BaseType
-        Loop While Tipo IsNot Nothing
-        Throw New MissingMemberException(Objeto.GetType().Name, Nombre)
-    End Function
-
-    ''' <summary>A menu item chosen, as the user opens its menu (Popup enables it) and clicks it.</summary>
-    Public Sub Menu(F As Form, Nombre As String)
-        Dim Item As MenuItem = Parte(Of MenuItem)(F, Nombre)
-        If TypeOf Item.Parent Is MenuItem Then Invocar(Item.Parent, "OnPopup", EventArgs.Empty)
-        Assert.True(Item.Enabled, Nombre & " deshabilitado")
-        Item.PerformClick()
-        Esperar()
-    End Sub
-
-    ''' <summary>Calls a method by its name (a handler the program calls on a click it can't get here).</summary>
-    Public Function Invocar(Objeto As Object, Nombre As String, ParamArray Argumentos() As Object) As Object
-        Dim Tipo As Type = Objeto.GetType()
-        Dim Metodo As MethodInfo = Nothing
-        Do While Metodo Is Nothing
-            Metodo = Tipo.GetMethods(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly) _
-                .FirstOrDefault(Function(M) M.Name = Nombre AndAlso M.GetParameters().Length = Argumentos.Length)
-            Tipo = Tipo.BaseType
-        Loop
-        Try
-            Return Metodo.Invoke(Objeto, Argumentos)
-        Catch ex As TargetInvocationException
-            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
-            Throw
-        End Try
-    End Function
-
-    ''' <summary>Picks a file in a save dialog (Mono's own dialog form), as a user types its name and accepts.</summary>
-    Public Sub ElegirArchivo(Dialogo As FileDialog, Ruta As String)
-        Parte(Of ComboBox)(Dialogo, "fileNameComboBox").Text = Ruta
-        Invocar(Dialogo, "OnClickOpenSaveButton", Dialogo, EventArgs.Empty)
-    End Sub
-
-    ''' <summary>Lets the message loop run what is pending (layout, posted calls, painting).</summary>
-    Public Sub Esperar()
-        For k As Integer = 1 To 5
-            Application.DoEvents()
-        Next
-    End Sub
-
-End Module

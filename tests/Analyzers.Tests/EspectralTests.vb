@@ -206,7 +206,7 @@ Public Class EspectralTests
         Dim Vista As PreviewPrintController = Nothing
         Dim F As FormAnlEspectral = Nothing
         Dim Pan As New Pantalla(
-            Sub(D) ElegirArchivo(Parte(Of FileDialog)(D, "owner"), Csv),
+            ElegirArchivo(Csv),
             Responder(DialogResult.OK),
             Sub(D)
                 Vista = VistaPrevia(Parte(Of PrintDocument)(F, "Pd"))

@@ -116,7 +116,7 @@ Public Class SenialesTests
         Dim Vista As PreviewPrintController = Nothing
         Dim F As FormAnlSeniales = Nothing
         Dim Pan As New Pantalla(
-            Sub(D) ElegirArchivo(Parte(Of FileDialog)(D, "owner"), Csv),
+            ElegirArchivo(Csv),
             Responder(DialogResult.OK),
             Sub(D)
                 Vista = VistaPrevia(Parte(Of PrintDocument)(F, "Pd"))

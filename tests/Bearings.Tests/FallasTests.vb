@@ -23,7 +23,7 @@ Public Class FallasTests
     End Function
 
     Private Function Filas(Frm As Form) As String()
-        Return Campo(Of ListView)(Frm, "LV").Items.Cast(Of ListViewItem)().
+        Return Parte(Of ListView)(Frm, "LV").Items.Cast(Of ListViewItem)().
             Select(Function(I) I.Text & "/" & I.SubItems(1).Text).OrderBy(Function(S) S).ToArray()
     End Function
 
@@ -48,11 +48,11 @@ Public Class FallasTests
     Public Sub DefinirFalla_LaGuardaYLaLista()
         Dim Frm = Abrir(False)
         Using M As New Modales(Sub(F)
-                                   Campo(Of TextBox)(F, "TB_Codigo").Text = "HOL"
-                                   Campo(Of TextBox)(F, "TB_Falla").Text = "Holgura mecánica"
-                                   Campo(Of Button)(F, "B_Aceptar").PerformClick()
+                                   Parte(Of TextBox)(F, "TB_Codigo").Text = "HOL"
+                                   Parte(Of TextBox)(F, "TB_Falla").Text = "Holgura mecánica"
+                                   Parte(Of Button)(F, "B_Aceptar").PerformClick()
                                End Sub)
-            Campo(Of Button)(Frm, "B_Nueva").PerformClick()
+            Parte(Of Button)(Frm, "B_Nueva").PerformClick()
             Assert.Empty(M.Mensajes)
         End Using
         Assert.Contains("HOL/Holgura mecánica", Filas(Frm))
@@ -69,12 +69,12 @@ Public Class FallasTests
         If Texto = "101" Then Texto = New String("x"c, 101)
         Dim Frm = Abrir(False)
         Using M As New Modales(Sub(F)
-                                   Campo(Of TextBox)(F, "TB_Codigo").Text = Codigo
-                                   Campo(Of TextBox)(F, "TB_Falla").Text = Texto
-                                   Campo(Of Button)(F, "B_Aceptar").PerformClick()
-                                   If F.DialogResult = DialogResult.None Then Campo(Of Button)(F, "B_Cancelar").PerformClick()
-                               End Sub, Modales.Responder(DialogResult.No))
-            Campo(Of Button)(Frm, "B_Nueva").PerformClick()
+                                   Parte(Of TextBox)(F, "TB_Codigo").Text = Codigo
+                                   Parte(Of TextBox)(F, "TB_Falla").Text = Texto
+                                   Parte(Of Button)(F, "B_Aceptar").PerformClick()
+                                   If F.DialogResult = DialogResult.None Then Parte(Of Button)(F, "B_Cancelar").PerformClick()
+                               End Sub, Responder(DialogResult.No))
+            Parte(Of Button)(Frm, "B_Nueva").PerformClick()
             Assert.Equal({MsgService.GetMsg(Id).Replace("#1#", vbCrLf)}, M.Mensajes)
         End Using
         Assert.Equal({"DAL", "DES"}, Codigos())
@@ -84,9 +84,9 @@ Public Class FallasTests
     <Fact>
     Public Sub EliminarFalla_PreguntaYLaBorra()
         Dim Frm = Abrir(False)
-        Campo(Of ListView)(Frm, "LV").Items.Cast(Of ListViewItem)().First(Function(I) I.Text = "DES").Selected = True
-        Using M As New Modales(Modales.Responder(DialogResult.Yes))
-            Campo(Of Button)(Frm, "B_Eliminar").PerformClick()
+        Parte(Of ListView)(Frm, "LV").Items.Cast(Of ListViewItem)().First(Function(I) I.Text = "DES").Selected = True
+        Using M As New Modales(Responder(DialogResult.Yes))
+            Parte(Of Button)(Frm, "B_Eliminar").PerformClick()
             Assert.Equal({MsgService.GetMsg("PregEliminarFalla").Replace("#1#", "DES")}, M.Mensajes)
         End Using
         Assert.Equal({"DAL/Desalineación"}, Filas(Frm))
@@ -96,11 +96,11 @@ Public Class FallasTests
     <Fact>
     Public Sub SoloLectura_NiDefinirNiEliminar()
         Dim Frm = Abrir(True)
-        Assert.False(Campo(Of Button)(Frm, "B_Nueva").Visible)
-        Assert.False(Campo(Of Button)(Frm, "B_Eliminar").Visible)
-        Campo(Of ListView)(Frm, "LV").Items(0).Selected = True
+        Assert.False(Parte(Of Button)(Frm, "B_Nueva").Visible)
+        Assert.False(Parte(Of Button)(Frm, "B_Eliminar").Visible)
+        Parte(Of ListView)(Frm, "LV").Items(0).Selected = True
         Using M As New Modales()
-            Llamar(Frm, "LV_KeyDown", New KeyEventArgs(Keys.Delete))
+            Invocar(Frm, "LV_KeyDown", Frm, New KeyEventArgs(Keys.Delete))
             Assert.Equal(0, M.Abiertas)
         End Using
         Assert.Equal({"DAL", "DES"}, Codigos())

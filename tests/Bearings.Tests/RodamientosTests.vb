@@ -36,23 +36,18 @@ Public Class RodamientosTests
         Dim Frm As New FormConfigurarRodamientos(SoloLectura)
         Ventanas.Add(Frm)
         Frm.Show()
-        If Busqueda IsNot Nothing Then Campo(Of TextBox)(Frm, "TB_Rodamiento").Text = Busqueda
+        If Busqueda IsNot Nothing Then Parte(Of TextBox)(Frm, "TB_Rodamiento").Text = Busqueda
         Return Frm
     End Function
 
     Private Function Filas(Frm As Form) As String()
-        Return Campo(Of ListView)(Frm, "LV_Resultado").Items.Cast(Of ListViewItem)().
+        Return Parte(Of ListView)(Frm, "LV_Resultado").Items.Cast(Of ListViewItem)().
             Select(Function(I) I.Text & "/" & I.SubItems(1).Text).OrderBy(Function(S) S, StringComparer.Ordinal).ToArray()
     End Function
 
     Private Sub Seleccionar(Frm As Form, Texto As String)
-        Campo(Of ListView)(Frm, "LV_Resultado").Items.Cast(Of ListViewItem)().
+        Parte(Of ListView)(Frm, "LV_Resultado").Items.Cast(Of ListViewItem)().
             First(Function(I) I.Text & "/" & I.SubItems(1).Text = Texto).Selected = True
-    End Sub
-
-    Private Sub Clic(Frm As Object, Control As String)
-        Dim C = Campo(Of Object)(Frm, Control)
-        If TypeOf C Is MenuItem Then CType(C, MenuItem).PerformClick() Else CType(C, Button).PerformClick()
     End Sub
 
     Private Function Mensaje(Id As String, Optional Texto As String = Nothing) As String
@@ -76,7 +71,7 @@ Public Class RodamientosTests
     Private Sub AvisaYCierra(Id As String)
         Dim Frm As New FormConfigurarRodamientos()
         Ventanas.Add(Frm)
-        Using M As New Modales(Modales.Responder(DialogResult.OK))
+        Using M As New Modales(Responder(DialogResult.OK))
             Frm.ShowDialog()
             Assert.Equal({Mensaje(Id)}, M.Mensajes)
             Assert.Equal(1, M.Abiertas)
@@ -130,7 +125,7 @@ Public Class RodamientosTests
         Cargar()
         Dim Frm = Abrir(Busqueda:="62*5")
         Assert.Equal({"6205/FAG", "6205/SKF"}, Filas(Frm))
-        Campo(Of TextBox)(Frm, "TB_Rodamiento").Text = "sk"
+        Parte(Of TextBox)(Frm, "TB_Rodamiento").Text = "sk"
         Assert.Equal({"6205/SKF", "6306/SKF"}, Filas(Frm))
     End Sub
 
@@ -139,30 +134,30 @@ Public Class RodamientosTests
         Cargar()
         Dim Frm = Abrir(Busqueda:="6205")
         Seleccionar(Frm, "6205/SKF")
-        Assert.Equal("9", Campo(Of Label)(Frm, "L_Cantidad").Text)
-        Assert.Equal(52.ToString(), Campo(Of Label)(Frm, "L_DiametroExterior").Text)
-        Assert.Equal(7.94.ToString(), Campo(Of Label)(Frm, "L_DiametroBola").Text)
-        Campo(Of NumericUpDown)(Frm, "NB_RPM").Value = 1800
-        Assert.Equal(3.585 * 1800, Double.Parse(Campo(Of Label)(Frm, "L_BPFO").Text), 1)
-        Assert.Equal(0.398 * 1800, Double.Parse(Campo(Of Label)(Frm, "L_FTF").Text), 1)
-        Campo(Of RadioButton)(Frm, "RB_Hz").Checked = True
-        Assert.Equal(5.415 * 1800 / 60, Double.Parse(Campo(Of Label)(Frm, "L_BPFI").Text), 2)
-        Assert.Equal("Hz", Campo(Of Label)(Frm, "L_UnidadBSP").Text)
+        Assert.Equal("9", Parte(Of Label)(Frm, "L_Cantidad").Text)
+        Assert.Equal(52.ToString(), Parte(Of Label)(Frm, "L_DiametroExterior").Text)
+        Assert.Equal(7.94.ToString(), Parte(Of Label)(Frm, "L_DiametroBola").Text)
+        Parte(Of NumericUpDown)(Frm, "NB_RPM").Value = 1800
+        Assert.Equal(3.585 * 1800, Double.Parse(Parte(Of Label)(Frm, "L_BPFO").Text), 1)
+        Assert.Equal(0.398 * 1800, Double.Parse(Parte(Of Label)(Frm, "L_FTF").Text), 1)
+        Parte(Of RadioButton)(Frm, "RB_Hz").Checked = True
+        Assert.Equal(5.415 * 1800 / 60, Double.Parse(Parte(Of Label)(Frm, "L_BPFI").Text), 2)
+        Assert.Equal("Hz", Parte(Of Label)(Frm, "L_UnidadBSP").Text)
     End Sub
 
     ''' <summary>Fills FormPropiedades: manufacturer (new bearings), code and geometry.</summary>
     Private Shared Sub Llenar(F As Form, Fabricante As String, Codigo As String, Optional Geometria As Decimal() = Nothing)
         If Fabricante IsNot Nothing Then
-            Dim CB = Campo(Of ComboBox)(F, "CB_Fabricantes")
+            Dim CB = Parte(Of ComboBox)(F, "CB_Fabricantes")
             CB.SelectedItem = CB.Items.Cast(Of Fabricante)().First(Function(X) X.Nombre = Fabricante)
         End If
-        Campo(Of TextBox)(F, "TB_Modelo").Text = Codigo
+        Parte(Of TextBox)(F, "TB_Modelo").Text = Codigo
         If Geometria Is Nothing Then Return
         Dim Campos = {"NB_Cantidad", "NB_DiametroBola", "NB_DiametroExterior", "NB_DiametroInterior", "NB_AnguloContacto"}
         For i = 0 To Campos.Length - 1
-            Campo(Of NumericUpDownWithNull)(F, Campos(i)).Value = Geometria(i)
+            Parte(Of NumericUpDownWithNull)(F, Campos(i)).Value = Geometria(i)
         Next
-        Campo(Of TabControl)(F, "TC_Caracteristicas").SelectedTab = Campo(Of TabPage)(F, "TP_Mecanica")
+        Parte(Of TabControl)(F, "TC_Caracteristicas").SelectedTab = Parte(Of TabPage)(F, "TP_Mecanica")
     End Sub
 
     <Fact>
@@ -197,7 +192,7 @@ Public Class RodamientosTests
                                    ' A 30 mm ball doesn't fit between 52 and 25 mm.
                                    Llenar(F, "FAG", "6204", {9, 30, 52, 25, 0})
                                    Clic(F, "B_CalcularFrecCarac")
-                                   Bpfo = Campo(Of NumericUpDown)(F, "NB_BPFO").Value
+                                   Bpfo = Parte(Of NumericUpDown)(F, "NB_BPFO").Value
                                    F.DialogResult = DialogResult.Cancel
                                End Sub)
             Clic(Frm, "MI_NuevoRodamiento")
@@ -232,7 +227,7 @@ Public Class RodamientosTests
         Using M As New Modales(Sub(F)
                                    Llenar(F, "SKF", "6205")
                                    Clic(F, "B_Aceptar")
-                               End Sub, Modales.Responder(DialogResult.No))
+                               End Sub, Responder(DialogResult.No))
             Clic(Frm, "MI_NuevoRodamiento")
             Assert.Equal({Mensaje("ErrorInsertarRodamiento", vbCrLf)}, M.Mensajes)
         End Using
@@ -245,16 +240,16 @@ Public Class RodamientosTests
         Dim Frm = Abrir(Busqueda:="6205")
         Seleccionar(Frm, "6205/SKF")
         Using M As New Modales(Sub(F)
-                                   Assert.Equal("SKF", Campo(Of Label)(F, "L_Fabricante").Text)
+                                   Assert.Equal("SKF", Parte(Of Label)(F, "L_Fabricante").Text)
                                    Llenar(F, Nothing, "6205-2RS")
-                                   Campo(Of NumericUpDownWithNull)(F, "NB_Cantidad").Value = 10
+                                   Parte(Of NumericUpDownWithNull)(F, "NB_Cantidad").Value = 10
                                    Clic(F, "B_Aceptar")
                                End Sub)
             Clic(Frm, "MI_ModificarRodamiento")
             Assert.Empty(M.Mensajes)
         End Using
         Assert.Equal({"6205-2RS/SKF", "6205/FAG"}, Filas(Frm))
-        Assert.Equal("10", Campo(Of Label)(Frm, "L_Cantidad").Text)
+        Assert.Equal("10", Parte(Of Label)(Frm, "L_Cantidad").Text)
         Dim R = RodamientoService.GetRodamiento(SKF6205.Rodamiento)
         Assert.Equal("6205-2RS", R.Nombre)
         Assert.Equal(10, R.NumeroBolas)
@@ -266,7 +261,7 @@ Public Class RodamientosTests
         Cargar()
         Dim Frm = Abrir(Busqueda:="6205")
         Seleccionar(Frm, "6205/SKF")
-        Using M As New Modales(Modales.Responder(DialogResult.Yes))
+        Using M As New Modales(Responder(DialogResult.Yes))
             Clic(Frm, "MI_EliminarRodamiento")
             Assert.Equal({Mensaje("PregEliminarRodamiento", "6205")}, M.Mensajes)
         End Using
@@ -283,7 +278,7 @@ Public Class RodamientosTests
         Cargar()
         Dim Frm = Abrir()
         Using M As New Modales(Sub(F)
-                                   Campo(Of TextBox)(F, "TB_Nombre").Text = "Timken"
+                                   Parte(Of TextBox)(F, "TB_Nombre").Text = "Timken"
                                    Clic(F, "B_Aceptar")
                                End Sub)
             Clic(Frm, "MI_NuevoFabricante")
@@ -301,7 +296,7 @@ Public Class RodamientosTests
         Cargar()
         Dim Frm = Abrir()
         Using M As New Modales(Sub(F)
-                                   Campo(Of TextBox)(F, "TB_Nombre").Text = Nombre
+                                   Parte(Of TextBox)(F, "TB_Nombre").Text = Nombre
                                    Clic(F, "B_Aceptar")
                                    If F.DialogResult <> DialogResult.OK Then Clic(F, "B_Cancelar")
                                End Sub)
@@ -316,11 +311,11 @@ Public Class RodamientosTests
         Cargar()
         Dim Frm = Abrir(Busqueda:="6205")
         Using M As New Modales(Sub(F)
-                                   Dim CB = Campo(Of ComboBox)(F, "CB_Fabricantes")
+                                   Dim CB = Parte(Of ComboBox)(F, "CB_Fabricantes")
                                    CB.SelectedItem = CB.Items.Cast(Of Fabricante)().First(Function(X) X.Nombre = "SKF")
                                    Clic(F, "B_Eliminar")
                                    Clic(F, "B_Cancelar")
-                               End Sub, Modales.Responder(DialogResult.Yes))
+                               End Sub, Responder(DialogResult.Yes))
             Clic(Frm, "MI_ElimiarFabricante")
             Assert.Equal({Mensaje("BorrarFabricanteNoVacio", vbCrLf)}, M.Mensajes)
         End Using
@@ -333,14 +328,14 @@ Public Class RodamientosTests
     Public Sub SoloLectura_SinMenusNiEdicion()
         Cargar()
         Dim Frm = Abrir(True, "6205")
-        Assert.False(Campo(Of MenuItem)(Frm, "MI_Rodamientos").Visible)
-        Assert.False(Campo(Of MenuItem)(Frm, "MI_Fabricantes").Visible)
+        Assert.False(Parte(Of MenuItem)(Frm, "MI_Rodamientos").Visible)
+        Assert.False(Parte(Of MenuItem)(Frm, "MI_Fabricantes").Visible)
         Seleccionar(Frm, "6205/SKF")
         Using M As New Modales()
-            Llamar(Frm, "LV_Resultado_DoubleClick", EventArgs.Empty)
+            Invocar(Frm, "LV_Resultado_DoubleClick", Frm, EventArgs.Empty)
             Assert.Equal(0, M.Abiertas)
         End Using
-        Assert.Equal("9", Campo(Of Label)(Frm, "L_Cantidad").Text)
+        Assert.Equal("9", Parte(Of Label)(Frm, "L_Cantidad").Text)
     End Sub
 
     <Fact>
@@ -350,7 +345,7 @@ Public Class RodamientosTests
         Ventanas.Add(Frm)
         Dim Resultado As DialogResult
         Using M As New Modales(Sub(F)
-                                   Campo(Of TextBox)(F, "TB_Rodamiento").Text = "6205"
+                                   Parte(Of TextBox)(F, "TB_Rodamiento").Text = "6205"
                                    Seleccionar(F, "6205/SKF")
                                    Clic(F, "B_Aceptar")
                                End Sub)

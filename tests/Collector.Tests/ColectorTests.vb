@@ -158,25 +158,9 @@ Public Class ColectorTests
         VCKService.Puntos.Add(New VckPunto With {.Maquina = 0, .Numero = 2, .Clave = 32, .Nombre = "2H", .Analisis = -1})
     End Sub
 
-    ''' <summary>
-    ''' A data file made from a route file as the README says: the first line changed, and on the
-    ''' lines measured the date and values filled in (point 31 and its spectrum).
-    ''' </summary>
+    ''' <summary>A data file made from a route file (Planta.Medir) with point 31 and its spectrum measured.</summary>
     Private Shared Sub Medir(RutaVCR As String, DatosVCD As String, Optional Onda As String = Nothing)
-        Dim Lineas() As String = File.ReadAllLines(RutaVCR)
-        Lineas(0) = "VCKDATOS 1"
-        For i As Integer = 1 To Lineas.Length - 1
-            Dim C() As String = Lineas(i).Split(ControlChars.Tab)
-            If C(0) = "P" AndAlso C(9) = "31" Then
-                C(12) = "2024-03-05 10:20:30" : C(13) = "0.8" : C(14) = "2.5" : C(15) = "12" : C(16) = "0.3"
-            ElseIf C(0) = "A" AndAlso C(2) = "0" Then
-                C(7) = "1480" : C(8) = "2024-03-05 10:21:00" : C(9) = "0.1 0.25 1.5 0.05"
-            ElseIf C(0) = "A" AndAlso Onda IsNot Nothing Then
-                C(8) = "2024-03-05 10:21:30" : C(9) = Onda
-            End If
-            Lineas(i) = String.Join(ControlChars.Tab, C)
-        Next
-        File.WriteAllLines(DatosVCD, Lineas)
+        Planta.Medir(RutaVCR, DatosVCD, Onda, "0.8 2.5 12 0.3", "0.1 0.25 1.5 0.05")
     End Sub
 #End Region
 

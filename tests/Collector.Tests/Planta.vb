@@ -4,33 +4,23 @@ Imports System.Threading
 Imports Dalnolix.MainTraq.Entity
 Imports Dalnolix.MainTraq.Service
 
-' The collector service and the machine database are shared by the whole program: one test at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
-''' Each test's working folder, a temporary one that is the current directory (where the program keeps
-''' its databases and the collector stand-in its memory), with a machine database made from the
-''' MAINTraq.mdb template: a folder with a pump on a route (two vibration points, the first with a
-''' spectrum and a waveform) and a motor outside it.
+''' Each test's working folder (CarpetaDeTrabajo), where the program keeps its databases and the
+''' collector stand-in its memory, with a machine database: a folder with a pump on a route (two
+''' vibration points, the first with a spectrum and a waveform) and a motor outside it.
 ''' </summary>
 Public MustInherit Class Planta
-    Implements IDisposable
+    Inherits CarpetaDeTrabajo
 
-    Protected ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "Collector.Tests-" & Guid.NewGuid().ToString("N"))
     Protected Area As Carpeta
     Protected Bomba, Motor As Maquina
     Protected P1H, P2H, PMotor As PuntoDeVibracion
     Protected RutaNorte As Ruta
 
     Public Sub New()
-        Directory.CreateDirectory(Carpeta)
-        Directory.SetCurrentDirectory(Carpeta)
-        ' The service takes both folders once; under the test host the program's is the tests' own.
-        GetType(DataBaseService).GetField("AppPath", BindingFlags.NonPublic Or BindingFlags.Static) _
-            .SetValue(Nothing, AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar))
+        ' The service takes the data folder once.
         GetType(DataBaseService).GetField("DataPath", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Carpeta)
-        Assert.True(DataBaseService.OpenDataBase(DataBaseService.CreateDataBase("Planta")))
-        CarpetaService.CarpetasHabilitadas = Nothing
+        Abrir()
 
         Area = NuevaCarpeta("Área Norte")
         Bomba = NuevaMaquina("Bomba 1", Area)
@@ -45,12 +35,6 @@ Public MustInherit Class Planta
         PuntoService.UpdateRutaDelPunto(P2H.IdPunto, RutaNorte.IdRuta, 1)
         PuntoService.UpdateRutaDelPunto(P1H.IdPunto, RutaNorte.IdRuta, 2)
     End Sub
-
-    Public Shared Function NuevaCarpeta(Nombre As String) As Carpeta
-        Dim C As New Carpeta With {.Nombre = Nombre, .Padre = 1}
-        CarpetaService.InsertCarpeta(C)
-        Return C
-    End Function
 
     Public Shared Function NuevaMaquina(Nombre As String, C As Carpeta) As Maquina
         Dim M As New Maquina With {.Carpeta = C.IdCarpeta, .Nombre = Nombre, .Rpm = 1500, .RpmMaxima = -1, .RpmMinima = -1,
@@ -80,29 +64,22 @@ Public MustInherit Class Planta
         Return R
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        DataBaseService.CloseActualDataBase()
-        Directory.SetCurrentDirectory(Path.GetTempPath())
-        Try
-            Directory.Delete(Carpeta, True)
-        Catch
-        End Try
-    End Sub
-
     ''' <summary>
     ''' A data file made from a route file as the README says: the first line changed, and the lines
     ''' measured given a date and values: point 1H (acceleration, velocity, displacement, envelope) and
     ''' its spectrum; its waveform too when Onda is given.
     ''' </summary>
-    Public Shared Sub Medir(RutaVCR As String, DatosVCD As String, Optional Onda As String = Nothing)
+    Public Shared Sub Medir(RutaVCR As String, DatosVCD As String, Optional Onda As String = Nothing,
+                            Optional Valores As String = "0.8 12 20 0.3", Optional Espectro As String = "0.1 0.25 1.5 0.05 0 0 0.2 0")
         Dim Lineas() As String = File.ReadAllLines(RutaVCR)
         Lineas(0) = "VCKDATOS 1"
         For i As Integer = 1 To Lineas.Length - 1
             Dim C() As String = Lineas(i).Split(ControlChars.Tab)
             If C(0) = "P" AndAlso C(11) = "1H" Then
-                C(12) = "2024-03-05 10:20:30" : C(13) = "0.8" : C(14) = "12" : C(15) = "20" : C(16) = "0.3"
+                C(12) = "2024-03-05 10:20:30"
+                Array.Copy(Valores.Split(" "c), 0, C, 13, 4)
             ElseIf C(0) = "A" AndAlso C(2) = "0" Then
-                C(7) = "1480" : C(8) = "2024-03-05 10:21:00" : C(9) = "0.1 0.25 1.5 0.05 0 0 0.2 0"
+                C(7) = "1480" : C(8) = "2024-03-05 10:21:00" : C(9) = Espectro
             ElseIf C(0) = "A" AndAlso Onda IsNot Nothing Then
                 C(8) = "2024-03-05 10:21:30" : C(9) = Onda
             End If
@@ -136,55 +113,29 @@ Public MustInherit Class Planta
 End Class
 
 ''' <summary>
-''' Runs a job that opens a modal window (as 013's toolbar opens the 024 windows) on its own UI
-''' thread, and calls Accion once on each window that comes on top: the window itself and the windows
-''' and message boxes it opens, which Accion meets inside what it does on the window that opened
-''' them. Accion gets the window and the message box text (Nothing for other windows), in the message
-''' loop. Message box texts are kept. Past the time limit every window is cancelled and the test fails.
+''' A Pantalla for a job that opens a modal window (as 013's toolbar opens the 024 windows): Accion
+''' runs once on each window that comes on top and stays there for a tick, the window itself and
+''' the windows and message boxes it opens, which Accion meets inside what it does on the window
+''' that opened them. Accion gets the window and the message box text (Nothing for other
+''' windows), in the message loop. Past the time limit every window is cancelled and closed.
 ''' </summary>
 Public Class Guion
-    Public ReadOnly Mensajes As New List(Of String)
+    Inherits Pantalla
+
     Private ReadOnly Accion As Action(Of Form, String)
     Private ReadOnly Vistas As New List(Of Form)
-    Private Arriba, Visto As Form
-    Private Fallo As Exception
-    Private Agotado As Boolean
 
     Public Sub New(Accion As Action(Of Form, String))
+        MyBase.New()
         Me.Accion = Accion
+        Segundos = 30
     End Sub
-
-    Public Function Correr(Trabajo As Func(Of DialogResult)) As DialogResult
-        Dim Resultado As DialogResult
-        Dim Hilo As New Thread(
-            Sub()
-                AddHandler Application.ThreadException, Sub(S, E) If Fallo Is Nothing Then Fallo = E.Exception
-                Dim Limite As Date = Now.AddSeconds(30)
-                Dim Reloj As New Windows.Forms.Timer With {.Interval = 50}
-                AddHandler Reloj.Tick, Sub() Vigilar(Limite)
-                Reloj.Start()
-                Try
-                    Resultado = Trabajo()
-                Catch ex As Exception
-                    If Fallo Is Nothing Then Fallo = ex
-                Finally
-                    Reloj.Dispose()
-                End Try
-            End Sub)
-        Hilo.SetApartmentState(ApartmentState.STA)
-        Hilo.IsBackground = True
-        Hilo.Start()
-        Assert.True(Hilo.Join(60000), "La ventana no se cerró.")
-        If Fallo IsNot Nothing Then Throw New Exception(Fallo.Message, Fallo)
-        Assert.False(Agotado, "Quedó abierto " & Arriba.Name & " " & String.Join(" | ", Mensajes))
-        Return Resultado
-    End Function
 
     Private Shared Function Superior() As Form
         Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(F) F.Visible AndAlso Not F.IsDisposed AndAlso Not F.InvokeRequired)
     End Function
 
-    Private Sub Vigilar(Limite As Date)
+    Protected Overrides Sub Vigilar(Limite As Date)
         Dim Tope As Form = Superior()
         If Tope Is Nothing Then Return
         If Now > Limite Then
@@ -216,7 +167,7 @@ Public Class Guion
                 Try
                     Accion(Tope, Texto)
                 Catch ex As Exception
-                    If Fallo Is Nothing Then Fallo = New Exception(Tope.GetType().Name & " " & String.Join(" | ", Mensajes) & ": " & ex.Message, ex)
+                    Fallar(New Exception(Tope.GetType().Name & " " & String.Join(" | ", Mensajes) & ": " & ex.Message, ex))
                     Tope.DialogResult = DialogResult.Cancel
                     Tope.Close()
                 End Try
@@ -224,8 +175,8 @@ Public Class Guion
     End Sub
 End Class
 
-''' <summary>What a test does on a window: its controls, fields and handlers by name.</summary>
-Public Module Ventanas
+''' <summary>What a test does on the collector windows, beside the common steps.</summary>
+Partial Module Partes
 
     ''' <summary>Waits, keeping the window's messages going, until the condition holds.</summary>
     Public Sub Esperar(Condicion As Func(Of Boolean), Que As String)
@@ -235,24 +186,6 @@ Public Module Ventanas
             Application.DoEvents()
             Thread.Sleep(10)
         End While
-    End Sub
-
-    ''' <summary>A control or field of a form by its name in the code (private ones too).</summary>
-    Public Function Parte(Of T)(Objeto As Object, Nombre As String) As T
-        Const Todos As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Dim Tipo As Type = Objeto.GetType()
-        Do
-            Dim Campo As FieldInfo = Tipo.GetField(Nombre, Todos Or BindingFlags.DeclaredOnly)
-            If Campo IsNot Nothing Then Return CType(Campo.GetValue(Objeto), T)
-            Tipo = Tipo.BaseType
-        Loop While Tipo IsNot Nothing
-        Return CType(Objeto.GetType().GetProperty(Nombre, Todos).GetValue(Objeto), T)
-    End Function
-
-    Public Sub Clic(Objeto As Object, Nombre As String)
-        Dim B = Parte(Of Button)(Objeto, Nombre)
-        Assert.True(B.Visible AndAlso B.Enabled, Nombre & " no se puede pulsar")
-        B.PerformClick()
     End Sub
 
     ''' <summary>Selects the node of that text in a tree of a window, as a click on it does.</summary>
@@ -273,32 +206,4 @@ Public Module Ventanas
             Function(I) String.Join("|", I.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(S) S.Text.Trim()))).ToArray()
     End Function
 
-    ''' <summary>Picks a file in an open or save dialog (Mono's own dialog form), as a user types its name and accepts.</summary>
-    Public Sub ElegirArchivo(Dialogo As FileDialog, Ruta As String)
-        Parte(Of ComboBox)(Dialogo, "fileNameComboBox").Text = Ruta
-        Invocar(Dialogo, "OnClickOpenSaveButton", Dialogo, EventArgs.Empty)
-    End Sub
-
-    ''' <summary>A click on a toolbar button, raised as the toolbar raises it.</summary>
-    Public Sub Pulsar(Objeto As Object, Boton As String)
-        Dim B = Parte(Of ToolBarButton)(Objeto, Boton)
-        Assert.True(B.Enabled, Boton & " deshabilitado")
-        Invocar(B.Parent, "OnButtonClick", New ToolBarButtonClickEventArgs(B))
-    End Sub
-
-    ''' <summary>A mouse button pressed and released at X, Y on a control.</summary>
-    Public Sub ClicEn(C As Control, X As Integer, Y As Integer, Optional Boton As MouseButtons = MouseButtons.Left)
-        Invocar(C, "OnMouseDown", New MouseEventArgs(Boton, 1, X, Y, 0))
-        Invocar(C, "OnMouseUp", New MouseEventArgs(Boton, 1, X, Y, 0))
-    End Sub
-
-    ''' <summary>Calls an object's own method, for what a test can't do through a control.</summary>
-    Public Function Invocar(Objeto As Object, Metodo As String, ParamArray Argumentos() As Object) As Object
-        Const Flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly
-        Dim Tipo As Type = Objeto.GetType()
-        Do Until Tipo.GetMethod(Metodo, Flags) IsNot Nothing
-            Tipo = Tipo.BaseType
-        Loop
-        Return Tipo.GetMethod(Metodo, Flags).Invoke(Objeto, Argumentos)
-    End Function
 End Module

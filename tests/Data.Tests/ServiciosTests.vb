@@ -52,9 +52,9 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Carpetas_ArbolFiltradoRenombrarMoverYBorrarConSuContenido()
-        Dim A As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Area A")
-        Dim B As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Area B")
-        Dim A1 As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Sector", A.IdCarpeta)
+        Dim A As Carpeta = NuevaCarpeta("Area A")
+        Dim B As Carpeta = NuevaCarpeta("Area B")
+        Dim A1 As Carpeta = NuevaCarpeta("Sector", A.IdCarpeta)
         Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(A1.IdCarpeta, "Compresor")
         Try
             CarpetaService.CarpetasHabilitadas = New ArrayList
@@ -86,15 +86,15 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Carpetas_ReglasDeNombreYUbicacion()
-        Assert.Contains("50 caracteres", Assert.Throws(Of Exception)(Sub() BaseDeDatosTemporal.NuevaCarpeta(New String("x"c, 51))).Message)
-        Dim C As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Propia")
+        Assert.Contains("50 caracteres", Assert.Throws(Of Exception)(Sub() NuevaCarpeta(New String("x"c, 51))).Message)
+        Dim C As Carpeta = NuevaCarpeta("Propia")
         C.Padre = C.IdCarpeta
         Assert.Contains("ubicación erronea", Assert.Throws(Of Exception)(Sub() CarpetaService.UpdateCarpeta(C)).Message)
     End Sub
 
     <Fact>
     Public Sub Maquina_AltaModificacionImagenYBaja()
-        Dim C As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Maquinas")
+        Dim C As Carpeta = NuevaCarpeta("Maquinas")
         Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(C.IdCarpeta, "Bomba 1")
         Assert.True(M.IdMaquina > 0)
         M.Fundacion = Enu.Fundacion.Flexible
@@ -134,7 +134,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Puntos_AltaModificacionCambioDeRutaYBaja()
-        Dim C As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Puntos")
+        Dim C As Carpeta = NuevaCarpeta("Puntos")
         Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(C.IdCarpeta, "Ventilador")
         Dim V As New PuntoDeVibracion With {.Maquina = M.IdMaquina, .Numero = 1, .Nombre = "1A", _
             .Direccion = Enu.Direccion.Axial, .Apoyo = Enu.Apoyo.Cojinete, .Lubricacion = Enu.Lubricacion.Grasa, _
@@ -194,7 +194,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Mediciones_GuardarYLeerUltimaYAnteriores()
-        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(BaseDeDatosTemporal.NuevaCarpeta("Mediciones").IdCarpeta, "Reductor")
+        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(NuevaCarpeta("Mediciones").IdCarpeta, "Reductor")
         Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(M.IdMaquina, "1H")
         Dim Fechas As Date() = {New Date(2024, 3, 5, 14, 7, 33), New Date(2024, 3, 6, 9, 0, 1), New Date(2024, 4, 1, 23, 59, 59)}
         For k As Integer = 0 To 2
@@ -221,7 +221,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub EspectroYFormaDeOnda_ConMemoYLayout_SeBorranPorFechas()
-        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(BaseDeDatosTemporal.NuevaCarpeta("Analisis").IdCarpeta, "Molino")
+        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(NuevaCarpeta("Analisis").IdCarpeta, "Molino")
         Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(M.IdMaquina, "1V")
         Dim Fecha As New Date(2019, 7, 2, 10, 30, 0)
         Dim Esp As New Espectro With {.Punto = P.IdPunto, .Fecha = Fecha, .Variable = Enu.Variable.Velocidad, _
@@ -268,7 +268,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub AnalisisDiagnosticosMantenimientosYFrecuencias_SeGuardanYLeen()
-        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(BaseDeDatosTemporal.NuevaCarpeta("Planta baja").IdCarpeta, "BOMBA-Agua")
+        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(NuevaCarpeta("Planta baja").IdCarpeta, "BOMBA-Agua")
         Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(M.IdMaquina, "1H")
 
         Dim Anl As New Analisis With {.Punto = P.IdPunto, .Variable = Enu.Variable.Velocidad, .Tipo = Enu.TipoDeAnalisis.Espectro, _
@@ -318,7 +318,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub Rutas_ListaPorCarpetaVencidasEInspeccion()
-        Dim C As Carpeta = BaseDeDatosTemporal.NuevaCarpeta("Rutas")
+        Dim C As Carpeta = NuevaCarpeta("Rutas")
         Dim R As New Ruta With {.Carpeta = C.IdCarpeta, .Nombre = "Semanal", .Periodo = 30, _
             .UltimaInspeccion = Today.AddDays(-31), .ProximaInspeccion = Today.AddDays(-1)}
         RutaService.InsertRuta(R)
@@ -336,7 +336,7 @@ Public Class ServiciosTests
 
     <Fact>
     Public Sub EvaluarPunto_TomaElPeorEstadoDeMedicionYMascaraEspectral()
-        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(BaseDeDatosTemporal.NuevaCarpeta("Estados").IdCarpeta, "Turbina")
+        Dim M As Maquina = BaseDeDatosTemporal.NuevaMaquina(NuevaCarpeta("Estados").IdCarpeta, "Turbina")
         Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(M.IdMaquina, "1H")
         Dim Dia As New Date(2024, 8, 1, 12, 0, 0)
         Dim Medir = Sub(Valor As Single, Cuando As Date)

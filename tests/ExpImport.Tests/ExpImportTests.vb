@@ -53,7 +53,7 @@ Public Class ExpImportTests
 
         Dim Final As String = Nothing
         Dim Expor As Exportacion = Nothing
-        Dim Resultado = New Pantalla(Pulsar("B_GuardarComo"), ElegirArchivo(Archivo),
+        Dim Resultado = New Pantalla(Clic("B_GuardarComo"), ElegirArchivo(Archivo),
             AlTerminar(Function() Parte(Of Thread)(Expor, "TExportar"), "B_Aceptar", Sub(T) Final = T)) _
             .Correr(Function()
                         Expor = New Exportacion(Norte.Nombre)
@@ -93,7 +93,7 @@ Public Class ExpImportTests
         Dim Archivo As String = P.Archivo("compresor.mtq")
         Dim Expor As Exportacion = Nothing
         Dim Final As String = Nothing
-        Assert.Equal(DialogResult.OK, New Pantalla(Pulsar("B_GuardarComo"), ElegirArchivo(Archivo),
+        Assert.Equal(DialogResult.OK, New Pantalla(Clic("B_GuardarComo"), ElegirArchivo(Archivo),
             AlTerminar(Function() Parte(Of Thread)(Expor, "TExportar"), "B_Aceptar", Sub(T) Final = T)) _
             .Correr(Function()
                         Expor = New Exportacion(Compresor.Nombre)
@@ -119,7 +119,7 @@ Public Class ExpImportTests
                       Detalle = Parte(Of RichTextBox)(F, "RBT").Text
                       Parte(Of Button)(F, "B_Cerrar").PerformClick()
                   End Sub),
-            Pulsar("B_Aceptar"))
+            Clic("B_Aceptar"))
         Assert.True(Vista.Correr(Function() Impor.Importar(Local.IdCarpeta)))
 
         Assert.Equal(MsgService.GetMsg("MaquinaExistentePregContinuar", vbNewLine), Vista.Mensajes.Single())
@@ -162,7 +162,7 @@ Public Class ExpImportTests
                       Parte(Of Button)(F, "B_GuardarComo").PerformClick()
                   End Sub),
             Responder(DialogResult.OK),
-            Pulsar("B_Cancelar"))
+            Clic("B_Cancelar"))
         Assert.Equal(DialogResult.Cancel, Vista.Correr(Function() New Exportacion("Bomba 1") With {.Maquina = 1}.ShowDialog()))
         Assert.Equal(MsgService.GetMsg("ErrorConfiguarFechas") & vbCrLf & MsgService.GetMsg("FechaHastaPosteriorADesdeEnEsp"), Vista.Mensajes.Single())
     End Sub
@@ -176,12 +176,6 @@ Public Class ExpImportTests
             .Correr(Function() Impor.Importar(Carpeta))
         Final = Texto
         Return Ok
-    End Function
-
-    Private Shared Function NuevaCarpeta(Nombre As String) As Carpeta
-        Dim C As New Carpeta With {.Nombre = Nombre, .Padre = 1}
-        CarpetaService.InsertCarpeta(C)
-        Return C
     End Function
 
     Private Shared Function NuevaMaquina(Carpeta As Integer, Nombre As String, Datos As String) As Maquina

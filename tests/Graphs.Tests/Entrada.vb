@@ -1,9 +1,6 @@
 Imports System.Reflection
 Imports System.Text.RegularExpressions
 
-' Windows Forms under Mono is driven from one thread: the test classes run one after another.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Test helpers: mouse, keyboard and toolbar input raised through the controls' own On* methods as
 ''' Windows Forms raises them, modal message boxes answered, drawings and copied tables read back.
@@ -63,31 +60,9 @@ Friend Module Entrada
         Return B
     End Function
 
-    ''' <summary>Pixels of exactly color C inside R (the whole image when R is empty).</summary>
-    Function Contar(ByVal B As Bitmap, ByVal C As Color, Optional ByVal R As Rectangle = Nothing) As Integer
-        Return Contar(B, Function(P) P.ToArgb = C.ToArgb, R)
-    End Function
-
-    Function Contar(ByVal B As Bitmap, ByVal Condicion As Func(Of Color, Boolean), Optional ByVal R As Rectangle = Nothing) As Integer
-        If R.IsEmpty Then R = New Rectangle(0, 0, B.Width, B.Height)
-        R.Intersect(New Rectangle(0, 0, B.Width, B.Height))
-        Dim N As Integer
-        For X = R.Left To R.Right - 1
-            For Y = R.Top To R.Bottom - 1
-                If Condicion(B.GetPixel(X, Y)) Then N += 1
-            Next
-        Next
-        Return N
-    End Function
-
     ''' <summary>Blue clearly above red and green, as thin antialiased blue lines come out.</summary>
     Function Azulado(ByVal P As Color) As Boolean
         Return P.B > P.R + 60 And P.B > P.G + 60
-    End Function
-
-    ''' <summary>Pixels of R that are not white.</summary>
-    Function Tinta(ByVal B As Bitmap, ByVal R As Rectangle) As Integer
-        Return R.Width * R.Height - Contar(B, Color.White, R)
     End Function
 
     ''' <summary>The cell texts of the RTF tables a graph copies, in order, titles included.</summary>

@@ -14,12 +14,12 @@ Public Class ArbolTests
 
     <Fact>
     Public Sub CargarArbol_YVerLaVistaPreviaDeCadaNodo()
-        Dim C = Planta.NuevaCarpeta("Vistas")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Compresor")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Planta.Medir(P.IdPunto, Now.AddDays(-2), 3)
-        Planta.Medir(P.IdPunto, Now.AddDays(-1), 4)
-        Planta.NuevoEspectro(P.IdPunto, Now.AddDays(-1))
+        Dim C = NuevaCarpeta("Vistas")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Compresor")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
+        Medir(P.IdPunto, Now.AddDays(-2), 3)
+        Medir(P.IdPunto, Now.AddDays(-1), 4)
+        NuevoEspectro(P.IdPunto, Now.AddDays(-1))
         Call New Pantalla().Correr(
             Sub()
                 Dim E = Explorador.Abrir()
@@ -63,9 +63,9 @@ Public Class ArbolTests
 
     <Fact>
     Public Sub CambiarNombre_DeCarpetaMaquinaYPunto()
-        Dim C = Planta.NuevaCarpeta("Nombres")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Ventilador")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1A")
+        Dim C = NuevaCarpeta("Nombres")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Ventilador")
+        Dim P = NuevoPunto(M.IdMaquina, "1A")
         Call New Pantalla().Correr(
             Sub()
                 Dim E = Explorador.Abrir()
@@ -92,10 +92,10 @@ Public Class ArbolTests
 
     <Fact>
     Public Sub Eliminar_AnalisisPuntoMaquinaYCarpeta()
-        Dim C = Planta.NuevaCarpeta("Bajas")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Molino")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "2H")
-        Planta.NuevoEspectro(P.IdPunto, Now.AddDays(-1))
+        Dim C = NuevaCarpeta("Bajas")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Molino")
+        Dim P = NuevoPunto(M.IdMaquina, "2H")
+        NuevoEspectro(P.IdPunto, Now.AddDays(-1))
         Dim Pant As New Pantalla(Responder(DialogResult.Yes), Responder(DialogResult.Yes), Responder(DialogResult.No), Responder(DialogResult.Yes))
         Pant.Correr(
             Sub()
@@ -104,7 +104,7 @@ Public Class ArbolTests
                 Assert.Empty(E.Hijos("Bajas/Molino/2H"))
                 E.Menu("Bajas/Molino/2H", "MIPuntoVib_Eliminar")
                 Assert.Empty(E.Hijos("Bajas/Molino"))
-                Planta.NuevoPunto(M.IdMaquina, "3H")
+                NuevoPunto(M.IdMaquina, "3H")
                 ' A machine with points asks first; No keeps it.
                 E.Menu("Bajas/Molino", "MIMaquina_Eliminar")
                 Assert.Equal({"Molino"}, E.Hijos("Bajas"))
@@ -121,12 +121,12 @@ Public Class ArbolTests
 
     <Fact>
     Public Sub CopiarYPegar_CarpetaMaquinaPuntoYAnalisis()
-        Dim C = Planta.NuevaCarpeta("Origen")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Bomba")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Planta.NuevoEspectro(P.IdPunto, Now.AddDays(-1))
-        Planta.NuevaFormaDeOnda(Planta.NuevoPunto(M.IdMaquina, "2H", 2).IdPunto, Now.AddDays(-1))
-        Dim Destino = Planta.NuevaCarpeta("Destino")
+        Dim C = NuevaCarpeta("Origen")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Bomba")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
+        NuevoEspectro(P.IdPunto, Now.AddDays(-1))
+        NuevaFormaDeOnda(NuevoPunto(M.IdMaquina, "2H", 2).IdPunto, Now.AddDays(-1))
+        Dim Destino = NuevaCarpeta("Destino")
         Call New Pantalla().Correr(
             Sub()
                 Dim E = Explorador.Abrir()
@@ -157,13 +157,13 @@ Public Class ArbolTests
 
     <Fact>
     Public Sub Filtrar_EnAlarmaObservadasSinDiagnosticarYMedidasElUltimoMes()
-        Dim C = Planta.NuevaCarpeta("Filtros")
-        Dim Alarma = Planta.NuevaMaquina(C.IdCarpeta, "F-Alarma")
-        Dim Observada = Planta.NuevaMaquina(C.IdCarpeta, "F-Observada")
-        Dim Vieja = Planta.NuevaMaquina(C.IdCarpeta, "F-Vieja")
-        Dim PA = Planta.NuevoPunto(Alarma.IdMaquina, "1H")
-        Planta.Medir(PA.IdPunto, Now.AddDays(-3), 12)
-        Planta.Medir(Planta.NuevoPunto(Vieja.IdMaquina, "1H").IdPunto, Now.AddMonths(-3), 1)
+        Dim C = NuevaCarpeta("Filtros")
+        Dim Alarma = NuevaMaquina(C.IdCarpeta, "F-Alarma")
+        Dim Observada = NuevaMaquina(C.IdCarpeta, "F-Observada")
+        Dim Vieja = NuevaMaquina(C.IdCarpeta, "F-Vieja")
+        Dim PA = NuevoPunto(Alarma.IdMaquina, "1H")
+        Medir(PA.IdPunto, Now.AddDays(-3), 12)
+        Medir(NuevoPunto(Vieja.IdMaquina, "1H").IdPunto, Now.AddMonths(-3), 1)
         MaquinaPresentacion.Evaluar(Alarma.IdMaquina)
         DiagnosticoService.InsertDiagnostico(New Diagnostico With {.Maquina = Observada.IdMaquina, .Fecha = Now, .Responsable = "Jefe",
             .Tipo = Enu.DiagnosticoDeMaquina.Observada, .Observacion = "Ruido", .Falla = "", .Prioridad = Enu.Prioridad.Media})
@@ -187,9 +187,9 @@ Public Class ArbolTests
 
     <Fact>
     Public Sub MoverPorArrastre_MaquinaACarpetaYCarpetaDentroDeOtra()
-        Dim A = Planta.NuevaCarpeta("Nave A")
-        Dim B = Planta.NuevaCarpeta("Nave B")
-        Dim M = Planta.NuevaMaquina(A.IdCarpeta, "Torno")
+        Dim A = NuevaCarpeta("Nave A")
+        Dim B = NuevaCarpeta("Nave B")
+        Dim M = NuevaMaquina(A.IdCarpeta, "Torno")
         Call New Pantalla().Correr(
             Sub()
                 Dim E = Explorador.Abrir()

@@ -40,7 +40,7 @@ Public Class BasesDeDatosTests
                 ' With two databases the user chooses one.
                 Dim Almacen = DataBaseService.CreateDataBase("Almacén")
                 DataBaseService.OpenDataBase(Almacen)
-                CarpetaService.InsertCarpeta(New Carpeta With {.Nombre = "Depósito central", .Padre = 1})
+                NuevaCarpeta("Depósito central")
                 E.Bases.LoadDataBases(Nothing)
                 Assert.Equal({"Almacén", "Planta"}, Nombres(Combo))
                 Combo.SelectedItem = Combo.Items.Cast(Of DataBaseService.DataBase)().Single(Function(B) B.Nombre = "Almacén")

@@ -92,15 +92,7 @@ Public Class Explorador
 
     ''' <summary>The node at a path of names ("Norte/Bomba/1H"), expanding each level on the way.</summary>
     Public Function Nodo(Ruta As String) As TreeNode
-        Dim Nodos As TreeNodeCollection = Me.Nodos.Nodes
-        Dim Hallado As TreeNode = Nothing
-        For Each Nombre In Ruta.Split("/"c)
-            Hallado = Nodos.Cast(Of TreeNode)().FirstOrDefault(Function(N) N.Text = Nombre)
-            Assert.True(Hallado IsNot Nothing, "No está " & Nombre & " en " & String.Join(", ", Nodos.Cast(Of TreeNode)().Select(Function(N) N.Text)))
-            Hallado.Expand()
-            Nodos = Hallado.Nodes
-        Next
-        Return Hallado
+        Return Partes.Nodo(Nodos, Ruta)
     End Function
 
     Public Function Hijos(Ruta As String) As String()
@@ -118,28 +110,12 @@ Public Class Explorador
         Dim N As TreeNode = Nodo(Ruta)
         Dim Tipo As String = N.GetType().Name
         Fijar(Arbol, "Selected" & Tipo, N)
-        Clicar(Item)
+        Partes.Menu(Arbol, Item)
     End Sub
 
     ''' <summary>A right click on the tree's empty area, then the menu item.</summary>
     Public Sub MenuArbol(Item As String)
-        Clicar(Item)
-    End Sub
-
-    Private Sub Clicar(Item As String)
-        Dim MI As MenuItem = Parte(Of MenuItem)(Arbol, Item)
-        Dim Cadena As New List(Of Menu)
-        Dim M As Menu = MI.Parent
-        Do While M IsNot Nothing
-            Cadena.Insert(0, M)
-            M = If(TypeOf M Is MenuItem, CType(M, MenuItem).Parent, Nothing)
-        Loop
-        For Each M In Cadena
-            Invocar(M, "OnPopup", EventArgs.Empty)
-        Next
-        Assert.True(MI.Visible AndAlso MI.Enabled, Item & " no se puede elegir.")
-        MI.PerformClick()
-        Esperar()
+        Partes.Menu(Arbol, Item)
     End Sub
 
 End Class

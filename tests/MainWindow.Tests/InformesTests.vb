@@ -40,15 +40,15 @@ Public Class InformesTests
     Public Sub ImprimirDiagramaEstadoMedicionesTendenciasEspectrosDiagnosticosYMantenimientos()
         ' With a printer installed Print() would print for real.
         If PrinterSettings.InstalledPrinters.Count > 0 Then Return
-        Dim C = Planta.NuevaCarpeta("Impresos")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Bomba")
+        Dim C = NuevaCarpeta("Impresos")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Bomba")
         Using Foto As New Bitmap(300, 150)
             MaquinaService.SetImagenDeMaquina(M.IdMaquina, Foto)
         End Using
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Planta.Medir(P.IdPunto, Now.AddDays(-2), 3)
-        Planta.Medir(P.IdPunto, Now.AddDays(-1), 6)
-        Planta.NuevoEspectro(P.IdPunto, Now.AddDays(-1))
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
+        Medir(P.IdPunto, Now.AddDays(-2), 3)
+        Medir(P.IdPunto, Now.AddDays(-1), 6)
+        NuevoEspectro(P.IdPunto, Now.AddDays(-1))
         DiagnosticoService.InsertDiagnostico(New Diagnostico With {.Maquina = M.IdMaquina, .Fecha = Now, .Responsable = "Jefe",
             .Tipo = Enu.DiagnosticoDeMaquina.Observada, .Observacion = "Desbalanceo", .Falla = "", .Prioridad = Enu.Prioridad.Alta})
         MantenimientoService.InsertMantenimiento(New Mantenimiento With {.Maquina = M.IdMaquina, .Fecha = Now, .Titulo = "Balanceo", .Descripcion = "Rotor"})

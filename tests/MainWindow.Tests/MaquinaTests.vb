@@ -7,7 +7,7 @@ Public Class MaquinaTests
 
     <Fact>
     Public Sub NuevaMaquinaPuntosYAnalisis_DesdeLosMenusDelArbol()
-        Planta.NuevaCarpeta("Altas")
+        NuevaCarpeta("Altas")
         Dim P As New Pantalla(
             Sub(F)
                 Parte(Of TextBox)(F, "TB_Nombre").Text = "Extractor"
@@ -55,10 +55,10 @@ Public Class MaquinaTests
 
     <Fact>
     Public Sub Propiedades_DeMaquinaPuntoYAnalisis_ActualizanElArbol()
-        Dim C = Planta.NuevaCarpeta("Fichas")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Reductor")
-        Dim Pto = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Planta.NuevoEspectro(Pto.IdPunto, Now.AddDays(-1))
+        Dim C = NuevaCarpeta("Fichas")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Reductor")
+        Dim Pto = NuevoPunto(M.IdMaquina, "1H")
+        NuevoEspectro(Pto.IdPunto, Now.AddDays(-1))
         Dim P As New Pantalla(
             Sub(F)
                 Assert.Equal("Reductor", Parte(Of TextBox)(F, "TB_Nombre").Text)
@@ -89,8 +89,8 @@ Public Class MaquinaTests
 
     <Fact>
     Public Sub Diagnosticar_SinObservacionesConObservacionesYParada_YNuevoMantenimiento()
-        Dim C = Planta.NuevaCarpeta("Diagnosticos")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Turbina")
+        Dim C = NuevaCarpeta("Diagnosticos")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Turbina")
         Dim P As New Pantalla(
             Sub(F)
                 Parte(Of TextBox)(F, "TB_Observación").Text = "Desalineación en el acople"
@@ -124,18 +124,18 @@ Public Class MaquinaTests
 
     <Fact>
     Public Sub Evaluar_LaMaquinaTomaElPeorEstadoDeSusPuntos()
-        Dim C = Planta.NuevaCarpeta("Evaluadas")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Soplador")
-        Dim P1 = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Dim P2 = Planta.NuevoPunto(M.IdMaquina, "2H", 2)
-        Planta.Medir(P1.IdPunto, Now.AddDays(-1), 3)
-        Planta.Medir(P2.IdPunto, Now.AddDays(-1), 7)
+        Dim C = NuevaCarpeta("Evaluadas")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Soplador")
+        Dim P1 = NuevoPunto(M.IdMaquina, "1H")
+        Dim P2 = NuevoPunto(M.IdMaquina, "2H", 2)
+        Medir(P1.IdPunto, Now.AddDays(-1), 3)
+        Medir(P2.IdPunto, Now.AddDays(-1), 7)
         Call New Pantalla().Correr(
             Sub()
                 Dim E = Explorador.Abrir()
                 E.Menu("Evaluadas/Soplador", "MIMaquina_Evaluar")
                 Assert.Equal(Enu.Estado.Alarma, MaquinaService.GetMaquina(M.IdMaquina).Estado)
-                Planta.Medir(P1.IdPunto, Now, 11)
+                Medir(P1.IdPunto, Now, 11)
                 E.Menu("Evaluadas/Soplador", "MIMaquina_Evaluar")
             End Sub)
         Assert.Equal(Enu.Estado.Peligro, MaquinaService.GetMaquina(M.IdMaquina).Estado)

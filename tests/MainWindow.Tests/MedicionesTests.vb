@@ -11,9 +11,9 @@ Public Class MedicionesTests
 
     <Fact>
     Public Sub AlarmasGlobales_PorIsoPorConfiguracionYPorUltimaMedicion()
-        Dim C = Planta.NuevaCarpeta("Alarmas")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Bomba ISO")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
+        Dim C = NuevaCarpeta("Alarmas")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Bomba ISO")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
         MedicionService.InsertMedicion(New Medicion With {.Punto = P.IdPunto, .Fecha = Now.AddDays(-1), .Velocidad = 4, .Aceleracion = 0.8F})
         Dim Pant As New Pantalla(
             Responder(DialogResult.OK),
@@ -42,10 +42,10 @@ Public Class MedicionesTests
         Assert.All(Pant.Mensajes, Sub(T) Assert.Equal("Las alarmas globales se configuraron correctamente.", T))
 
         ' Without the machine's power the ISO levels can't be chosen, and nothing changes.
-        Dim SinDatos = Planta.NuevaMaquina(C.IdCarpeta, "Sin potencia")
+        Dim SinDatos = NuevaMaquina(C.IdCarpeta, "Sin potencia")
         SinDatos.Potencia = -1
         MaquinaService.UpdateMaquina(SinDatos)
-        Dim P2 = Planta.NuevoPunto(SinDatos.IdMaquina, "1H")
+        Dim P2 = NuevoPunto(SinDatos.IdMaquina, "1H")
         Pant = New Pantalla(Responder(DialogResult.OK))
         Pant.Correr(Sub() Explorador.Abrir().Menu("Alarmas/Sin potencia", "MI_AlarVelo_Iso"))
         Assert.Equal({"Falta configurar la potencia de la máquina."}, Pant.Mensajes)
@@ -54,11 +54,11 @@ Public Class MedicionesTests
 
     <Fact>
     Public Sub TodasLasAlarmasYMascaras_DesdeLaUltimaMedicion()
-        Dim C = Planta.NuevaCarpeta("Mascaras")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Ventilador")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Planta.Medir(P.IdPunto, Now.AddDays(-1), 4)
-        Planta.NuevoEspectro(P.IdPunto, Now.AddDays(-1))
+        Dim C = NuevaCarpeta("Mascaras")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Ventilador")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
+        Medir(P.IdPunto, Now.AddDays(-1), 4)
+        NuevoEspectro(P.IdPunto, Now.AddDays(-1))
         Dim Pant As New Pantalla(Responder(DialogResult.OK))
         Pant.Correr(Sub() Explorador.Abrir().Menu("Mascaras/Ventilador", "MIMaquina_ConfigurarAlarmasYMascaras"))
         Assert.Equal({"Las alarmas se configuraron correctamente."}, Pant.Mensajes)
@@ -72,23 +72,20 @@ Public Class MedicionesTests
 
     <Fact>
     Public Sub UltimasMediciones_AArchivoYAlPortapapeles()
-        Dim C = Planta.NuevaCarpeta("Informe")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Compresor")
-        Dim P1 = Planta.NuevoPunto(M.IdMaquina, "LOA")
-        Dim P2 = Planta.NuevoPunto(M.IdMaquina, "LA", 2)
-        Planta.Medir(P1.IdPunto, Now.AddDays(-2), 2.5F)
-        Planta.Medir(P2.IdPunto, Now.AddDays(-1), 12)
+        Dim C = NuevaCarpeta("Informe")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Compresor")
+        Dim P1 = NuevoPunto(M.IdMaquina, "LOA")
+        Dim P2 = NuevoPunto(M.IdMaquina, "LA", 2)
+        Medir(P1.IdPunto, Now.AddDays(-2), 2.5F)
+        Medir(P2.IdPunto, Now.AddDays(-1), 12)
         MaquinaPresentacion.Evaluar(M.IdMaquina)
-        Dim Normal = Planta.NuevaMaquina(C.IdCarpeta, "Secador")
-        Planta.Medir(Planta.NuevoPunto(Normal.IdMaquina, "1H").IdPunto, Now.AddDays(-1), 1)
+        Dim Normal = NuevaMaquina(C.IdCarpeta, "Secador")
+        Medir(NuevoPunto(Normal.IdMaquina, "1H").IdPunto, Now.AddDays(-1), 1)
         MaquinaPresentacion.Evaluar(Normal.IdMaquina)
         Dim Archivo = Path.Combine(Path.GetTempPath(), "ultimas-" & Guid.NewGuid().ToString("N") & ".txt")
         Dim EnAlarma = Path.Combine(Path.GetTempPath(), "alarma-" & Guid.NewGuid().ToString("N") & ".txt")
-        Dim Guardar = Function(Ruta As String) As Action(Of Form)
-                          Return Sub(F) ElegirArchivo(Parte(Of FileDialog)(F, "owner"), Ruta)
-                      End Function
         Dim Copiado As String = Nothing
-        Dim Pant As New Pantalla(Guardar(Archivo), Responder(DialogResult.OK), Guardar(EnAlarma), Responder(DialogResult.OK))
+        Dim Pant As New Pantalla(ElegirArchivo(Archivo), Responder(DialogResult.OK), ElegirArchivo(EnAlarma), Responder(DialogResult.OK))
         Pant.Correr(
             Sub()
                 Dim E = Explorador.Abrir()
@@ -112,11 +109,11 @@ Public Class MedicionesTests
 
     <Fact>
     Public Sub BorrarMedicionesDeLaMaquina_EntreDosFechas()
-        Dim C = Planta.NuevaCarpeta("Limpieza")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Reductor")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
+        Dim C = NuevaCarpeta("Limpieza")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Reductor")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
         For Dias As Integer = 1 To 4
-            Planta.Medir(P.IdPunto, Today.AddDays(-10 * Dias).AddHours(9), Dias)
+            Medir(P.IdPunto, Today.AddDays(-10 * Dias).AddHours(9), Dias)
         Next
         Dim Pant As New Pantalla(
             Sub(F)
@@ -133,13 +130,13 @@ Public Class MedicionesTests
 
     <Fact>
     Public Sub EliminarDatosViejos_PorCategoriaYRangoDeFechas()
-        Dim C = Planta.NuevaCarpeta("Depuracion")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Prensa")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
+        Dim C = NuevaCarpeta("Depuracion")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Prensa")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
         Dim Viejo = Today.AddDays(-20).AddHours(8)
-        Planta.Medir(P.IdPunto, Viejo, 2)
-        Planta.Medir(P.IdPunto, Today.AddHours(-1), 3)
-        Planta.NuevoEspectro(P.IdPunto, Viejo)
+        Medir(P.IdPunto, Viejo, 2)
+        Medir(P.IdPunto, Today.AddHours(-1), 3)
+        NuevoEspectro(P.IdPunto, Viejo)
         Dim D As New Diagnostico With {.Maquina = M.IdMaquina, .Fecha = Viejo, .Responsable = "Jefe",
             .Tipo = Enu.DiagnosticoDeMaquina.Normal, .Observacion = "", .Falla = "", .Prioridad = Enu.Prioridad.SinPrioridad}
         DiagnosticoService.InsertDiagnostico(D)

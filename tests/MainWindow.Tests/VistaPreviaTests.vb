@@ -23,13 +23,13 @@ Public Class VistaPreviaTests
 
     <Fact>
     Public Sub ImagenDeMaquina_ClicEnUnPuntoLoAbreYArrastrarloLoMueve()
-        Dim C = Planta.NuevaCarpeta("Imagenes")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Motor")
+        Dim C = NuevaCarpeta("Imagenes")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Motor")
         Using Foto As New Bitmap(400, 200)
             MaquinaService.SetImagenDeMaquina(M.IdMaquina, Foto)
         End Using
-        Dim P1 = Planta.NuevoPunto(M.IdMaquina, "LOA")
-        Dim P2 = Planta.NuevoPunto(M.IdMaquina, "LA", 2)
+        Dim P1 = NuevoPunto(M.IdMaquina, "LOA")
+        Dim P2 = NuevoPunto(M.IdMaquina, "LA", 2)
         PuntoService.UpdatePunto(P1.IdPunto, New PointF(0.25F, 0.5F))
         PuntoService.UpdatePunto(P2.IdPunto, New PointF(0.75F, 0.5F))
         Call New Pantalla().Correr(
@@ -60,8 +60,8 @@ Public Class VistaPreviaTests
 
     <Fact>
     Public Sub DiagnosticosYMantenimientos_PropiedadesYEliminar()
-        Dim C = Planta.NuevaCarpeta("Historial")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Caldera")
+        Dim C = NuevaCarpeta("Historial")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Caldera")
         DiagnosticoService.InsertDiagnostico(New Diagnostico With {.Maquina = M.IdMaquina, .Fecha = Now.AddDays(-2), .Responsable = "Jefe",
             .Tipo = Enu.DiagnosticoDeMaquina.Observada, .Observacion = "Soltura", .Falla = "", .Prioridad = Enu.Prioridad.Baja})
         MantenimientoService.InsertMantenimiento(New Mantenimiento With {.Maquina = M.IdMaquina, .Fecha = Now.AddDays(-1), .Titulo = "Ajuste", .Descripcion = "Bulones"})
@@ -104,13 +104,13 @@ Public Class VistaPreviaTests
 
     <Fact>
     Public Sub EstadoVibratorioYListaDePuntos_DeLaMaquina()
-        Dim C = Planta.NuevaCarpeta("Estado")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Bomba")
-        Dim P1 = Planta.NuevoPunto(M.IdMaquina, "LOA")
-        Dim P2 = Planta.NuevoPunto(M.IdMaquina, "LA", 2)
-        Planta.Medir(P1.IdPunto, Now.AddDays(-2), 2)
-        Planta.Medir(P1.IdPunto, Now.AddDays(-1), 3)
-        Planta.Medir(P2.IdPunto, Now.AddDays(-1), 6)
+        Dim C = NuevaCarpeta("Estado")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Bomba")
+        Dim P1 = NuevoPunto(M.IdMaquina, "LOA")
+        Dim P2 = NuevoPunto(M.IdMaquina, "LA", 2)
+        Medir(P1.IdPunto, Now.AddDays(-2), 2)
+        Medir(P1.IdPunto, Now.AddDays(-1), 3)
+        Medir(P2.IdPunto, Now.AddDays(-1), 6)
         Dim Pant As New Pantalla(
             Sub(F)
                 Assert.Equal("LOA", Parte(Of TextBox)(F, "TB_Nombre").Text)
@@ -156,12 +156,12 @@ Public Class VistaPreviaTests
     <Fact>
     Public Sub GraficosDelPunto_AbrirPropiedadesJPGCopiarYOcultar()
         File.WriteAllText(Path.Combine(Directory.GetCurrentDirectory(), "MAINTraq Predictive.INI"), "[JPG]" & vbCrLf & "ANCHO=320" & vbCrLf & "ALTO=200" & vbCrLf)
-        Dim C = Planta.NuevaCarpeta("Graficos")
-        Dim M = Planta.NuevaMaquina(C.IdCarpeta, "Molino")
-        Dim P = Planta.NuevoPunto(M.IdMaquina, "1H")
-        Planta.Medir(P.IdPunto, Now.AddDays(-1), 3)
-        Dim Esp = Planta.NuevoEspectro(P.IdPunto, New Date(2024, 3, 5, 10, 20, 30))
-        Planta.NuevaFormaDeOnda(P.IdPunto, Now.AddDays(-1))
+        Dim C = NuevaCarpeta("Graficos")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Molino")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
+        Medir(P.IdPunto, Now.AddDays(-1), 3)
+        Dim Esp = NuevoEspectro(P.IdPunto, New Date(2024, 3, 5, 10, 20, 30))
+        NuevaFormaDeOnda(P.IdPunto, Now.AddDays(-1))
         Dim Pant As New Pantalla(
             Responder(DialogResult.OK),
             Sub(F) Clic(F, "B_Cancelar"))

@@ -37,7 +37,7 @@ Public Class HistorialTests
                 Parte(Of ComboBox)(Frm, "CB_Prioridad").SelectedIndex = 0
                 Parte(Of MenuItem)(Parte(Of Control)(Frm, "Archivero"), "CM_Adjuntar").PerformClick()
             End Sub,
-            Sub(Dialogo) ElegirArchivo(Parte(Of FileDialog)(Parte(Of Control)(F, "Archivero"), "AdjuntarOpenDialog"), Informe),
+            ElegirArchivo(Informe),
             Sub(Frm) Clic(Frm, "B_Aceptar"))
         Assert.Equal(DialogResult.OK, P.Correr(Function() F.ShowDialog()))
 
@@ -105,7 +105,7 @@ Public Class HistorialTests
                 Parte(Of DateTimePicker)(Frm, "DTP_Fecha").Value = New Date(2024, 3, 5)
                 Parte(Of MenuItem)(Parte(Of Control)(Frm, "Archivero"), "CM_Adjuntar").PerformClick()
             End Sub,
-            Sub(Dialogo) ElegirArchivo(Parte(Of FileDialog)(Parte(Of Control)(F, "Archivero"), "AdjuntarOpenDialog"), Orden),
+            ElegirArchivo(Orden),
             Sub(Frm) Clic(Frm, "B_Aceptar"))
         Assert.Equal(DialogResult.OK, P.Correr(Function() F.ShowDialog()))
         Assert.Equal({"Ingrese un título para el mantenimiento."}, P.Mensajes)

@@ -11,8 +11,7 @@ Public Class MaquinaTests
 
     <Fact>
     Public Sub CrearMaquina_ConSusDatosYUnaFrecuenciaCaracteristica()
-        Dim C As New Carpeta With {.Nombre = "Planta de bombeo", .Padre = 1}
-        CarpetaService.InsertCarpeta(C)
+        Dim C = NuevaCarpeta("Planta de bombeo")
         Dim F As New FormMaquina(C.IdCarpeta)
         Dim P As New Pantalla(
             Sub(Frm)
@@ -65,7 +64,7 @@ Public Class MaquinaTests
                 Pestaña(Frm, "TC_Maquina", "TP_Imagen")
                 Clic(Frm, "B_Examinar")
             End Sub,
-            Sub(Dialogo) ElegirArchivo(Parte(Of FileDialog)(F, "OpenFileDialog"), Foto),
+            ElegirArchivo(Foto),
             Sub(Frm)
                 Pestaña(Frm, "TC_Maquina", "TP_Frecuencias")
                 Dim Lista = Parte(Of ListView)(Frm, "LV_Frecuencias")
@@ -90,8 +89,7 @@ Public Class MaquinaTests
 
     <Fact>
     Public Sub Maquina_SinNombreNoSeGuardaYSoloLecturaNoDejaEditar()
-        Dim C As New Carpeta With {.Nombre = "Sin nombres", .Padre = 1}
-        CarpetaService.InsertCarpeta(C)
+        Dim C = NuevaCarpeta("Sin nombres")
         Dim Nueva As New FormMaquina(C.IdCarpeta)
         Dim P As New Pantalla(
             Sub(Frm) Clic(Frm, "B_Aceptar"),

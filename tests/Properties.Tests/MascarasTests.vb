@@ -43,12 +43,8 @@ Public Class MascarasTests
         Dim A = AnalisisMedido("Bomba con máscara")
         Dim Archivo As String = Path.GetFullPath("bomba.mcv")
         Dim Generada As Single() = Nothing
-        Dim Config As Form = Nothing
         Dim P As New Pantalla(
-            Sub(FM)
-                Config = FM
-                Pulsar(FM, "TBB_GenerarMascara")
-            End Sub,
+            Sub(FM) Pulsar(FM, "TBB_GenerarMascara"),
             Sub(FC)
                 ' Danger under alarm is refused before it can be accepted.
                 Parte(Of NumericUpDown)(FC, "NB_PorcentajeAlarma").Value = 120
@@ -64,13 +60,13 @@ Public Class MascarasTests
                 Generada = CType(FM, FormMascarasConfig).GetMascaras()
                 Pulsar(FM, "TBB_Guardar")
             End Sub,
-            Sub(Dialogo) ElegirArchivo(Parte(Of FileDialog)(Config, "SaveFileDialog"), Archivo),
+            ElegirArchivo(Archivo),
             Sub(FM)
                 Pulsar(FM, "TBB_BorrarMascara")
                 Assert.Equal({0.0F}, CType(FM, FormMascarasConfig).GetMascaras())
                 Pulsar(FM, "TBB_Cargar")
             End Sub,
-            Sub(Dialogo) ElegirArchivo(Parte(Of FileDialog)(Config, "OpenFileDialog"), Archivo),
+            ElegirArchivo(Archivo),
             Sub(FM) Clic(FM, "B_Aceptar"))
 
         Assert.Equal(DialogResult.OK, Configurar(A, P))

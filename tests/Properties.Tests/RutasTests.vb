@@ -4,8 +4,7 @@ Public Class RutasTests
 
     <Fact>
     Public Sub CrearRuta_EditarlaYSinNombreNoSeGuarda()
-        Dim C As New Carpeta With {.Nombre = "Rutas norte", .Padre = 1}
-        CarpetaService.InsertCarpeta(C)
+        Dim C = NuevaCarpeta("Rutas norte")
         Dim Proxima As New Date(2025, 6, 2)
         Dim F As New FormRuta(C.IdCarpeta, "Rutas norte", Nothing)
         Dim P As New Pantalla(

@@ -1,13 +1,8 @@
-Imports System.Reflection
 Imports Dalnolix.MAINTraq.Fallas.Service
 
-' Windows Forms under Mono is driven from one thread, and the services keep one shared connection.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
-''' A machine database "Planta" and the faults database, made from the templates the build leaves
-''' beside the tests, in a temporary folder that is the current directory (the services read it
-''' once), with rows made for each query:
+''' The working folder (CarpetaDeTrabajo) with a machine database "Planta" and the faults database,
+''' with rows made for each query:
 ''' Bomba: measured 3 days ago, in alarm, diagnosis of observation not fulfilled (high priority,
 ''' fault DES) 2 days ago, maintenance "Cambio de rodamiento" 3 days ago.
 ''' Compresor: measured 60 days ago, in danger, stopped 59 days ago, maintenance "Alineación" 45 days ago.
@@ -16,24 +11,12 @@ Imports Dalnolix.MAINTraq.Fallas.Service
 ''' Motor nuevo: a point never measured, no state, no diagnosis.
 ''' </summary>
 Public Class BaseDeConsultas
-    Implements IDisposable
-
-    Public ReadOnly Carpeta As String
+    Inherits CarpetaDeTrabajo
 
     Public Sub New()
-        Carpeta = Path.Combine(Path.GetTempPath(), "Queries.Tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Carpeta)
-        Directory.SetCurrentDirectory(Carpeta)
-        Dim Salida As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
-        ' Under the test host Application.StartupPath is the host's folder; the templates are here.
-        GetType(DataBaseService).GetField("AppPath", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Salida)
-        File.Copy(Path.Combine(Salida, "MAINTraq-Fallas.mdb"), Path.Combine(Carpeta, "MAINTraq-Fallas.mdb"))
-
-        Dim Planta As DataBaseService.DataBase = DataBaseService.CreateDataBase("Planta")
-        Assert.True(Planta IsNot Nothing AndAlso DataBaseService.OpenDataBase(Planta))
-        CarpetaService.CarpetasHabilitadas = Nothing
-        Dim Norte As New Carpeta With {.Nombre = "Norte", .Padre = 1}
-        CarpetaService.InsertCarpeta(Norte)
+        MyBase.New("MAINTraq-Fallas.mdb")
+        Abrir()
+        Dim Norte = NuevaCarpeta("Norte")
 
         Dim Bomba = NuevaMaquina(Norte.IdCarpeta, "Bomba", -3, 7)
         Dim Compresor = NuevaMaquina(Norte.IdCarpeta, "Compresor", -60, 12)
@@ -78,14 +61,6 @@ Public Class BaseDeConsultas
         DiagnosticoService.InsertDiagnostico(New Diagnostico With {.Maquina = Maquina, .Fecha = Now.AddDays(Dias), _
             .Responsable = "Inspector", .Tipo = Tipo, .Observacion = Observacion, .ObservacionCumplida = Cumplida, _
             .Prioridad = Prioridad, .Falla = Falla})
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        DataBaseService.CloseActualDataBase()
-        Try
-            Directory.Delete(Carpeta, True)
-        Catch
-        End Try
     End Sub
 
 End Class

@@ -34,16 +34,16 @@ Public Class ConsultasTests
         Dim AbiertaTrasElAviso As Boolean
         Try
             Using M As New Modales(Sub(D)
-                                       Campo(Of CheckBox)(D, "CB_PorFecha").Checked = True
-                                       Campo(Of DateTimePicker)(D, "DTP_Hasta").Value = Campo(Of DateTimePicker)(D, "DTP_Desde").Value
-                                       Pulsar(D, "B_Aceptar")
+                                       Parte(Of CheckBox)(D, "CB_PorFecha").Checked = True
+                                       Parte(Of DateTimePicker)(D, "DTP_Hasta").Value = Parte(Of DateTimePicker)(D, "DTP_Desde").Value
+                                       Clic(D, "B_Aceptar")
                                        AbiertaTrasElAviso = D.Visible
-                                       Campo(Of CheckBox)(D, "CB_PorFecha").Checked = False
-                                       Campo(Of CheckBox)(D, "CB_Estado").Checked = True
-                                       Campo(Of ComboBox)(D, "ComboEstado").SelectedIndex = 0
-                                       Campo(Of CheckBox)(D, "CB_Diagnostico").Checked = True
-                                       Campo(Of ComboBox)(D, "ComboDiagnostico").SelectedIndex = 1
-                                       Pulsar(D, "B_Aceptar")
+                                       Parte(Of CheckBox)(D, "CB_PorFecha").Checked = False
+                                       Parte(Of CheckBox)(D, "CB_Estado").Checked = True
+                                       Parte(Of ComboBox)(D, "ComboEstado").SelectedIndex = 0
+                                       Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
+                                       Parte(Of ComboBox)(D, "ComboDiagnostico").SelectedIndex = 1
+                                       Clic(D, "B_Aceptar")
                                    End Sub, Sub(Aviso) Aviso.DialogResult = DialogResult.OK)
                 Menu(F, "MI_MaquinasPersonalizada")
                 Assert.Equal({"La fecha final debe ser posterior a la fecha inicial."}, M.Mensajes)
@@ -83,12 +83,12 @@ Public Class ConsultasTests
             End Using
             Assert.Equal({"Bomba|Cambiar rodamiento"}, Filas(F))
             ' The fault column shows the fault's name from the faults database.
-            Assert.Equal("Desbalanceo", Campo(Of ListView)(F, "LV_Diagnosticos").Items(0).SubItems(5).Text)
+            Assert.Equal("Desbalanceo", Parte(Of ListView)(F, "LV_Diagnosticos").Items(0).SubItems(5).Text)
 
             Using New Modales(Sub(D)
-                                  Dim Combo = Campo(Of ComboBox)(D, "CB_Fallas")
+                                  Dim Combo = Parte(Of ComboBox)(D, "CB_Fallas")
                                   Combo.SelectedItem = Combo.Items.Cast(Of Dalnolix.MAINTraq.Fallas.Entity.Falla).First(Function(X) X.Codigo = "ROD")
-                                  Pulsar(D, "B_Aceptar")
+                                  Clic(D, "B_Aceptar")
                               End Sub)
                 Menu(F, "MI_DiagDeFalla")
             End Using
@@ -104,12 +104,12 @@ Public Class ConsultasTests
         Dim F = NuevaConsulta()
         Try
             Using New Modales(Sub(D)
-                                  Campo(Of CheckBox)(D, "CB_Diagnostico").Checked = True
+                                  Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
                                   ' The second item, the observation, is the one that offers the fulfilled filter.
-                                  Campo(Of ComboBox)(D, "ComboDiagnostico").SelectedIndex = 1
-                                  Campo(Of CheckBox)(D, "CB_PorObsCumplida").Checked = True
-                                  Campo(Of CheckBox)(D, "CB_ObsCumplida").Checked = True
-                                  Pulsar(D, "B_Aceptar")
+                                  Parte(Of ComboBox)(D, "ComboDiagnostico").SelectedIndex = 1
+                                  Parte(Of CheckBox)(D, "CB_PorObsCumplida").Checked = True
+                                  Parte(Of CheckBox)(D, "CB_ObsCumplida").Checked = True
+                                  Clic(D, "B_Aceptar")
                               End Sub)
                 Menu(F, "MI_DiagPersonalizada")
             End Using
@@ -126,7 +126,7 @@ Public Class ConsultasTests
         Dim F = NuevaConsulta()
         Try
             ' The range offered is the last month.
-            Using New Modales(Sub(D) Pulsar(D, "B_Aceptar"))
+            Using New Modales(Sub(D) Clic(D, "B_Aceptar"))
                 Menu(F, "MI_MantenimientosFecha")
             End Using
             Assert.Equal({"Bomba|Cambio de rodamiento"}, Filas(F))
@@ -154,7 +154,7 @@ Public Class ConsultasTests
             Menu(F, "MI_DiagSinCumplir")
             Assert.Equal({"Cambiar rodamiento", "Desbalanceo", "Alta", "False"}, Detalle(F, Function(D) _
                 {Texto(D, "L_Observacion"), Texto(D, "L_NombreFalla"), Texto(D, "L_PrioridadDelDiag"), _
-                 Campo(Of CheckBox)(D, "CB_ObservacionCumplida").Checked.ToString()}))
+                 Parte(Of CheckBox)(D, "CB_ObservacionCumplida").Checked.ToString()}))
 
             Using New Modales(Sub(D) Escribir(D, "acople"))
                 Menu(F, "MI_MantenimientosBuscar")
@@ -173,10 +173,10 @@ Public Class ConsultasTests
         Using New Modales(Sub(D)
                               Consulta = D
                               Menu(D, "MI_MaquinasEnAlarma")
-                              Pulsar(D, "B_Imprimir")
+                              Clic(D, "B_Imprimir")
                           End Sub,
                           Sub(Dialogo)
-                              Vista = VistaPrevia(Campo(Of PrintDocument)(Consulta, "PDocument"))
+                              Vista = VistaPrevia(Parte(Of PrintDocument)(Consulta, "PDocument"))
                               Dialogo.DialogResult = DialogResult.OK
                           End Sub)
             Dalnolix.MAINTraq.Consultas.Mostrar("AAA")
@@ -196,30 +196,14 @@ Public Class ConsultasTests
         Assert.True(Contar(Hoja, Color.FromArgb(224, 224, 224)) > 667 * 10, "filas")
     End Sub
 
-    ''' <summary>Pixels of R that are not white.</summary>
-    Private Function Tinta(B As Bitmap, R As Rectangle) As Integer
-        Return R.Width * R.Height - Contar(B, Color.White, R)
-    End Function
-
-    Private Function Contar(B As Bitmap, C As Color, Optional R As Rectangle = Nothing) As Integer
-        If R.IsEmpty Then R = New Rectangle(0, 0, B.Width, B.Height)
-        Dim N As Integer
-        For X = R.Left To R.Right - 1
-            For Y = R.Top To R.Bottom - 1
-                If B.GetPixel(X, Y).ToArgb() = C.ToArgb() Then N += 1
-            Next
-        Next
-        Return N
-    End Function
-
     ''' <summary>Writes in FormTexto and accepts.</summary>
     Private Sub Escribir(D As Form, Texto As String)
-        Campo(Of TextBox)(D, "TB_Texto").Text = Texto
-        Pulsar(D, "B_Aceptar")
+        Parte(Of TextBox)(D, "TB_Texto").Text = Texto
+        Clic(D, "B_Aceptar")
     End Sub
 
     Private Function Texto(D As Form, Nombre As String) As String
-        Return Campo(Of Control)(D, Nombre).Text.Trim()
+        Return Parte(Of Control)(D, Nombre).Text.Trim()
     End Function
 
     ''' <summary>Selects the first row of the list on show, opens its detail from the context menu

@@ -11,14 +11,6 @@ Public Class LoginTests
         Entorno.Preparar()
     End Sub
 
-    Private Shared Function Entrar(usuario As String, clave As String) As Action(Of Form)
-        Return Sub(f)
-                   Pantalla.Parte(Of TextBox)(f, "TB_Usuario").Text = usuario
-                   Pantalla.Parte(Of TextBox)(f, "TB_Contraseña").Text = clave
-                   Pantalla.Clic(f, "B_Aceptar")
-               End Sub
-    End Function
-
     Private Shared Function Perfil(ParamArray pasos() As Action(Of Form)) As ClsLogin.ClsPerfilUsuario
         Dim P As New Pantalla(pasos)
         Return P.Correr(Function() ClsLogin.GetPerfilUsuario())
@@ -58,8 +50,8 @@ Public Class LoginTests
         ' The next start fills in the last user from the INI file.
         Dim Anterior As String = Nothing
         Assert.Null(Perfil(Sub(f)
-                               Anterior = Pantalla.Parte(Of TextBox)(f, "TB_Usuario").Text
-                               Pantalla.Clic(f, "B_Salir")
+                               Anterior = Parte(Of TextBox)(f, "TB_Usuario").Text
+                               Clic(f, "B_Salir")
                            End Sub))
         Assert.Equal("Ana", Anterior)
     End Sub
@@ -67,7 +59,7 @@ Public Class LoginTests
     <Fact>
     Public Sub ClaveIncorrecta_SeRechazaYSePuedeReintentar()
         AgregarUsuario("Ana", Tipo.Analista)
-        Dim P As New Pantalla(Entrar("Ana", "otra"), Pantalla.Responder(DialogResult.OK), Entrar("Ana", "clave"))
+        Dim P As New Pantalla(Entrar("Ana", "otra"), Responder(DialogResult.OK), Entrar("Ana", "clave"))
         Dim R = P.Correr(Function() ClsLogin.GetPerfilUsuario())
         Assert.Equal({Texto("ErrorIniciarSesion")}, P.Mensajes)
         Assert.Equal("Ana", R.Entity.Nombre)
@@ -76,17 +68,11 @@ Public Class LoginTests
     <Fact>
     Public Sub TresFallos_TerminanSinPerfil()
         AgregarUsuario("Ana", Tipo.Analista)
-        Dim P As New Pantalla(Entrar("Ana", "x"), Pantalla.Responder(DialogResult.OK),
-                              Entrar("Nadie", "clave"), Pantalla.Responder(DialogResult.OK),
-                              Entrar("Ana", ""), Pantalla.Responder(DialogResult.OK))
+        Dim P As New Pantalla(Entrar("Ana", "x"), Responder(DialogResult.OK),
+                              Entrar("Nadie", "clave"), Responder(DialogResult.OK),
+                              Entrar("Ana", ""), Responder(DialogResult.OK))
         Assert.Null(P.Correr(Function() ClsLogin.GetPerfilUsuario()))
         Assert.Equal({Texto("ErrorIniciarSesion"), Texto("ErrorIniciarSesion"), Texto("ErrorIniciarSesion3veces", vbCrLf)}, P.Mensajes)
-    End Sub
-
-    <Fact>
-    Public Sub Salir_TerminaSinPerfil()
-        AgregarUsuario("Ana", Tipo.Analista)
-        Assert.Null(Perfil(Sub(f) Pantalla.Clic(f, "B_Salir")))
     End Sub
 
     <Fact>

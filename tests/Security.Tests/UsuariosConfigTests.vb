@@ -23,7 +23,7 @@ Public Class UsuariosConfigTests
     End Function
 
     Private Shared Function Lista(f As Form) As ListView
-        Return Pantalla.Parte(Of ListView)(f, "LV_Usuarios")
+        Return Parte(Of ListView)(f, "LV_Usuarios")
     End Function
 
     Private Shared Sub Seleccionar(f As Form, ParamArray nombres() As String)
@@ -33,7 +33,7 @@ Public Class UsuariosConfigTests
     End Sub
 
     Private Shared Sub Cerrar(f As Form)
-        Pantalla.Clic(f, "B_Cerrar")
+        Clic(f, "B_Cerrar")
     End Sub
 
     <Fact>
@@ -52,7 +52,7 @@ Public Class UsuariosConfigTests
                       Filas.Add(String.Join("|", Item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))
                   Next
                   For Each Menu As String In {"MI_Detalle", "MI_Lista", "MI_Icono", "MI_Mosaico"}
-                      Pantalla.Clic(f, Menu)
+                      Clic(f, Menu)
                       Vistas.Add(Lista(f).View)
                   Next
                   Cerrar(f)
@@ -68,21 +68,21 @@ Public Class UsuariosConfigTests
     <Fact>
     Public Sub SinArchivoDeSeguridad_AvisaYNoAbre()
         File.Delete(Entorno.Seguridad)
-        Dim P As New Pantalla(Pantalla.Responder(DialogResult.OK))
+        Dim P As New Pantalla(Responder(DialogResult.OK))
         Assert.Equal(DialogResult.None, P.Correr(Function() New FormUsuariosConfig().ShowDialog()))
         Assert.Equal({Texto("ErrorArchivoSeguridad")}, P.Mensajes)
     End Sub
 
     <Fact>
     Public Sub Nuevo_GuardaElUsuarioConSusCarpetas()
-        Abrir(Sub(f) Pantalla.Clic(f, "MI_Nuevo"),
+        Abrir(Sub(f) Clic(f, "MI_Nuevo"),
               Sub(f)
-                  Pantalla.Parte(Of TextBox)(f, "TB_Nombre").Text = "Luis"
-                  Pantalla.Parte(Of TextBox)(f, "TB_NombreCompleto").Text = "Luis Gómez"
-                  Pantalla.Parte(Of TextBox)(f, "TB_Contraseña").Text = "secreto"
-                  Pantalla.Parte(Of ComboBox)(f, "CB_Tipo").SelectedIndex = Tipo.Invitado
-                  Pantalla.Parte(Of ArrayList)(Pantalla.Parte(Of Object)(f, "TV_Seguridad"), "ArregloNodos")(0).Nodes(1).Checked = True
-                  Pantalla.Clic(f, "B_Aceptar")
+                  Parte(Of TextBox)(f, "TB_Nombre").Text = "Luis"
+                  Parte(Of TextBox)(f, "TB_NombreCompleto").Text = "Luis Gómez"
+                  Parte(Of TextBox)(f, "TB_Contraseña").Text = "secreto"
+                  Parte(Of ComboBox)(f, "CB_Tipo").SelectedIndex = Tipo.Invitado
+                  Parte(Of ArrayList)(Parte(Of Object)(f, "TV_Seguridad"), "ArregloNodos")(0).Nodes(1).Checked = True
+                  Clic(f, "B_Aceptar")
               End Sub,
               Sub(f)
                   Assert.Contains("Luis", Lista(f).Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
@@ -96,24 +96,24 @@ Public Class UsuariosConfigTests
     <Fact>
     Public Sub Nombre_VacioOLargoSeRechaza()
         Dim Rechazos As New List(Of Boolean)
-        Abrir(Sub(f) Pantalla.Clic(f, "MI_Nuevo"),
+        Abrir(Sub(f) Clic(f, "MI_Nuevo"),
               Sub(f)
-                  Pantalla.Parte(Of TextBox)(f, "TB_Nombre").Text = ""
-                  Pantalla.Clic(f, "B_Aceptar")
+                  Parte(Of TextBox)(f, "TB_Nombre").Text = ""
+                  Clic(f, "B_Aceptar")
               End Sub,
-              Pantalla.Responder(DialogResult.OK),
+              Responder(DialogResult.OK),
               Sub(f)
-                  Pantalla.Parte(Of TextBox)(f, "TB_Nombre").Text = New String("x"c, 21)
-                  Pantalla.Clic(f, "B_Aceptar")
+                  Parte(Of TextBox)(f, "TB_Nombre").Text = New String("x"c, 21)
+                  Clic(f, "B_Aceptar")
               End Sub,
-              Pantalla.Responder(DialogResult.OK),
+              Responder(DialogResult.OK),
               Sub(f)
-                  Pantalla.Parte(Of TextBox)(f, "TB_Nombre").Text = New String("x"c, 20)
-                  Pantalla.Parte(Of TextBox)(f, "TB_NombreCompleto").Text = New String("y"c, 51)
-                  Pantalla.Clic(f, "B_Aceptar")
+                  Parte(Of TextBox)(f, "TB_Nombre").Text = New String("x"c, 20)
+                  Parte(Of TextBox)(f, "TB_NombreCompleto").Text = New String("y"c, 51)
+                  Clic(f, "B_Aceptar")
               End Sub,
-              Pantalla.Responder(DialogResult.OK),
-              Sub(f) Pantalla.Clic(f, "B_Cancelar"),
+              Responder(DialogResult.OK),
+              Sub(f) Clic(f, "B_Cancelar"),
               AddressOf Cerrar)
         Assert.Equal({"Admin"}, Usuarios().Select(Function(u) u.Nombre))
     End Sub
@@ -125,15 +125,15 @@ Public Class UsuariosConfigTests
         Dim Fila As String = Nothing
         Abrir(Sub(f)
                   Seleccionar(f, "Ana")
-                  Pantalla.Clic(f, "MI_Propiedades")
+                  Clic(f, "MI_Propiedades")
               End Sub,
               Sub(f)
-                  Pantalla.Parte(Of TextBox)(f, "TB_NombreCompleto").Text = "Ana María"
-                  Dim Arbol = Pantalla.Parte(Of Object)(f, "TV_Seguridad")
-                  Dim Bombas As TreeNode = Pantalla.Parte(Of ArrayList)(Arbol, "ArregloNodos")(0).Nodes(0)
+                  Parte(Of TextBox)(f, "TB_NombreCompleto").Text = "Ana María"
+                  Dim Arbol = Parte(Of Object)(f, "TV_Seguridad")
+                  Dim Bombas As TreeNode = Parte(Of ArrayList)(Arbol, "ArregloNodos")(0).Nodes(0)
                   Bombas.Checked = False
-                  Pantalla.Invocar(Arbol, "TV_AfterCheck", Arbol, New TreeViewEventArgs(Bombas, TreeViewAction.ByMouse))
-                  Pantalla.Clic(f, "B_Aceptar")
+                  Invocar(Arbol, "TV_AfterCheck", Arbol, New TreeViewEventArgs(Bombas, TreeViewAction.ByMouse))
+                  Clic(f, "B_Aceptar")
               End Sub,
               Sub(f)
                   Fila = Lista(f).Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Ana").SubItems(1).Text
@@ -151,14 +151,14 @@ Public Class UsuariosConfigTests
         Dim Mostrado As Permiso
         Abrir(Sub(f)
                   Seleccionar(f, "Eva")
-                  Pantalla.Clic(f, "MI_Propiedades")
+                  Clic(f, "MI_Propiedades")
               End Sub,
               Sub(f)
-                  Mostrado = Pantalla.Parte(Of AccesoConfig)(f, "AC_Fallas").Acceso
-                  Pantalla.Parte(Of ComboBox)(Pantalla.Parte(Of AccesoConfig)(f, "AC_Fallas"), "ComboBox").SelectedIndex = Permiso.Denegado
-                  Pantalla.Parte(Of ComboBox)(Pantalla.Parte(Of AccesoConfig)(f, "AC_Rutas"), "ComboBox").SelectedIndex = Permiso.LecturaEscritura
-                  Pantalla.Parte(Of ComboBox)(Pantalla.Parte(Of AccesoConfig)(f, "AC_Maquinas"), "ComboBox").SelectedIndex = Permiso.Lectura
-                  Pantalla.Clic(f, "B_Aceptar")
+                  Mostrado = Parte(Of AccesoConfig)(f, "AC_Fallas").Acceso
+                  Parte(Of ComboBox)(Parte(Of AccesoConfig)(f, "AC_Fallas"), "ComboBox").SelectedIndex = Permiso.Denegado
+                  Parte(Of ComboBox)(Parte(Of AccesoConfig)(f, "AC_Rutas"), "ComboBox").SelectedIndex = Permiso.LecturaEscritura
+                  Parte(Of ComboBox)(Parte(Of AccesoConfig)(f, "AC_Maquinas"), "ComboBox").SelectedIndex = Permiso.Lectura
+                  Clic(f, "B_Aceptar")
               End Sub,
               AddressOf Cerrar)
         Assert.Equal(Permiso.Lectura, Mostrado)
@@ -172,16 +172,16 @@ Public Class UsuariosConfigTests
         AgregarUsuario("Carla", Tipo.Invitado)
         Dim P = Abrir(Sub(f)
                           Seleccionar(f, "Ana")
-                          Pantalla.Clic(f, "MI_Eliminar")
+                          Clic(f, "MI_Eliminar")
                       End Sub,
-                      Pantalla.Responder(DialogResult.No),
-                      Sub(f) Pantalla.Clic(f, "MI_Eliminar"),
-                      Pantalla.Responder(DialogResult.Yes),
+                      Responder(DialogResult.No),
+                      Sub(f) Clic(f, "MI_Eliminar"),
+                      Responder(DialogResult.Yes),
                       Sub(f)
                           Seleccionar(f, "Bea", "Carla")
-                          Pantalla.Clic(f, "MI_Eliminar")
+                          Clic(f, "MI_Eliminar")
                       End Sub,
-                      Pantalla.Responder(DialogResult.Yes),
+                      Responder(DialogResult.Yes),
                       AddressOf Cerrar)
         Assert.Equal({Texto("PregBorrarUsuario", "Ana"), Texto("PregBorrarUsuario", "Ana"), Texto("PregBorrarVariosUsuarios", "2")}, P.Mensajes)
         Assert.Equal({"Admin"}, Usuarios().Select(Function(u) u.Nombre))
@@ -194,9 +194,9 @@ Public Class UsuariosConfigTests
         DarModulos(Eva, Tuple.Create(Modulo.Rodamientos, Permiso.LecturaEscritura))
         Abrir(Sub(f)
                   Seleccionar(f, "Eva")
-                  Pantalla.Clic(f, "MI_Copiar")
+                  Clic(f, "MI_Copiar")
                   Seleccionar(f)
-                  Pantalla.Clic(f, "MI_Pegar")
+                  Clic(f, "MI_Pegar")
                   Cerrar(f)
               End Sub)
         Dim Copia = Usuarios().Single(Function(u) u.Nombre = "Eva(1)")
@@ -214,17 +214,17 @@ Public Class UsuariosConfigTests
                     End Function)
         Dim Abierto As Boolean
         Dim P = Abrir(AddressOf Cerrar,
-                      Pantalla.Responder(DialogResult.OK),
+                      Responder(DialogResult.OK),
                       Sub(f)
                           Abierto = f.Visible
                           Seleccionar(f, "Ana")
-                          Pantalla.Clic(f, "MI_Eliminar")
+                          Clic(f, "MI_Eliminar")
                       End Sub,
-                      Pantalla.Responder(DialogResult.Yes),
+                      Responder(DialogResult.Yes),
                       AddressOf Cerrar,
-                      Pantalla.Responder(DialogResult.No),
+                      Responder(DialogResult.No),
                       AddressOf Cerrar,
-                      Pantalla.Responder(DialogResult.Yes))
+                      Responder(DialogResult.Yes))
         Assert.True(Abierto)
         Assert.Equal({Texto("ErrorSinAdministrador", vbCrLf & vbCrLf), Texto("PregBorrarUsuario", "Ana"),
                       Texto("ErrorSinUsuarios", vbCrLf & vbCrLf), Texto("ErrorSinUsuarios", vbCrLf & vbCrLf)}, P.Mensajes)

@@ -19,15 +19,7 @@ Public Class ExploradorTests
 
     ''' <summary>The node at a path of names ("Norte/Bomba/1H"), expanding each level on the way.</summary>
     Private Shared Function Nodo(F As Form, Ruta As String) As TreeNode
-        Dim Nodos As TreeNodeCollection = Parte(Of TreeView)(Arbol(F), "TreeView").Nodes
-        Dim Hallado As TreeNode = Nothing
-        For Each Nombre In Ruta.Split("/"c)
-            Hallado = Nodos.Cast(Of TreeNode)().FirstOrDefault(Function(N) N.Text = Nombre)
-            Assert.True(Hallado IsNot Nothing, "No está " & Nombre & " en " & String.Join(", ", Nodos.Cast(Of TreeNode)().Select(Function(N) N.Text)))
-            Hallado.Expand()
-            Nodos = Hallado.Nodes
-        Next
-        Return Hallado
+        Return Partes.Nodo(Parte(Of TreeView)(Arbol(F), "TreeView"), Ruta)
     End Function
 
     Private Shared Sub Seleccionar(F As Form, Ruta As String)
@@ -39,10 +31,7 @@ Public Class ExploradorTests
     Private Shared Sub MenuDelArbol(F As Form, Ruta As String, Item As String)
         Dim N As TreeNode = Nodo(F, Ruta)
         Fijar(Arbol(F), "Selected" & N.GetType().Name, N)
-        Dim MI As MenuItem = Parte(Of MenuItem)(Arbol(F), Item)
-        Invocar(MI.Parent, "OnPopup", EventArgs.Empty)
-        MI.PerformClick()
-        Esperar()
+        Menu(Arbol(F), Item)
     End Sub
 
     ''' <summary>A choice in the database list, as the user makes it.</summary>
@@ -113,7 +102,7 @@ Public Class ExploradorTests
                 Assert.Empty(Raices(F))
                 Assert.Empty(F.OwnedForms)
                 ' From the File menu the same dialog opens; closing it with no database open changes nothing.
-                Elegir(F, "MI_BaseDeDatos")
+                Menu(F, "MI_BaseDeDatos")
                 Assert.Null(DataBaseService.GetDataBaseSeleccionada())
             End Sub)
         Assert.Equal({"FormDataBaseConfig", "FormDataBaseConfig"}, P.Ventanas)
@@ -128,7 +117,7 @@ Public Class ExploradorTests
             End Sub)
         P.Iniciar(
             Sub(F)
-                Elegir(F, "MI_NuevaCarpeta")
+                Menu(F, "MI_NuevaCarpeta")
                 Assert.Equal({"Sur"}, Raices(F))
             End Sub)
         Assert.Equal({"FormNuevaCarpeta"}, P.Ventanas)
@@ -158,7 +147,7 @@ Public Class ExploradorTests
     Public Sub CopiarCortarYPegar_DesdeLaBarraYElMenuEdicion()
         Maquina("Norte", "Bomba")
         EnBase("Planta", Function()
-                             CarpetaService.InsertCarpeta(New Carpeta With {.Nombre = "Sur", .Padre = 1})
+                             NuevaCarpeta("Sur")
                              Return True
                          End Function)
         Dim P As New Pantalla(Responder(DialogResult.Yes))
@@ -171,12 +160,12 @@ Public Class ExploradorTests
                 Assert.Equal({"Bomba"}, Nodo(F, "Sur").Nodes.Cast(Of TreeNode)().Select(Function(N) N.Text))
                 ' "Cut" deletes, after asking, as the machine has points.
                 Seleccionar(F, "Norte/Bomba")
-                Elegir(F, "MI_Cortar")
+                Menu(F, "MI_Cortar")
                 Assert.Empty(Nodo(F, "Norte").Nodes)
                 Seleccionar(F, "Sur/Bomba")
-                Elegir(F, "MI_Copiar")
+                Menu(F, "MI_Copiar")
                 Seleccionar(F, "Norte")
-                Elegir(F, "MI_Pegar")
+                Menu(F, "MI_Pegar")
                 Assert.Equal({"Bomba"}, Nodo(F, "Norte").Nodes.Cast(Of TreeNode)().Select(Function(N) N.Text))
             End Sub)
         Assert.Equal({Texto("MaquinaNoVaciaPregEliminar", "Bomba", vbCrLf)}, P.Mensajes)
@@ -189,7 +178,7 @@ Public Class ExploradorTests
             Sub(F)
                 Dim Izquierda = Parte(Of Panel)(F, "PanelLeft")
                 Dim BotonArbol = Parte(Of ToolBarButton)(F, "TBB_ArbolMaquina")
-                Elegir(F, "MI_MaquinaTreeView")
+                Menu(F, "MI_MaquinaTreeView")
                 Assert.False(Izquierda.Visible)
                 Assert.False(BotonArbol.Pushed)
                 Assert.False(Parte(Of Splitter)(F, "SplitterVerical").Visible)
@@ -210,9 +199,9 @@ Public Class ExploradorTests
                 Assert.True(BotonMaquina.Pushed)
                 Seleccionar(F, "Norte/Bomba/1H")
                 Assert.False(Vista.PreviewMaquinaVisible OrElse BotonMaquina.Pushed)
-                Elegir(F, "MI_CtrlMaquina")
+                Menu(F, "MI_CtrlMaquina")
                 Assert.True(Vista.PreviewMaquinaVisible AndAlso Vista.PreviewPuntoVisible)
-                Elegir(F, "MI_CtrlPunto")
+                Menu(F, "MI_CtrlPunto")
                 Assert.False(Vista.PreviewPuntoVisible)
                 ' The last preview shown can't be hidden from the menu, only from the toolbar.
                 Desplegar(F, "MI_Ver")
@@ -233,23 +222,13 @@ Public Class ExploradorTests
                 Parte(Of DateTimePicker)(D, "DTP_Mediciones_Hasta").Value = Today.AddDays(1)
                 Clic(D, "B_EliminarDatos")
             End Sub
-        Dim AceptarAlTerminar As Action(Of Form) =
-            Sub(D)
-                Dim Aceptar = Parte(Of Button)(D, "B_Aceptar")
-                Dim Hasta = Now.AddSeconds(20)
-                Do Until Aceptar.Visible OrElse Now > Hasta
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(20)
-                Loop
-                Aceptar.PerformClick()
-            End Sub
-        Dim P As New Pantalla(Sub(D) D.Close(), Eliminar, Responder(DialogResult.Yes), AceptarAlTerminar)
+        Dim P As New Pantalla(Sub(D) D.Close(), Eliminar, Responder(DialogResult.Yes), AceptarAlTerminar())
         P.Iniciar(
             Sub(F)
-                CarpetaService.InsertCarpeta(New Carpeta With {.Nombre = "Sur", .Padre = 1})
-                Elegir(F, "MI_EliminarDatos")
+                NuevaCarpeta("Sur")
+                Menu(F, "MI_EliminarDatos")
                 Assert.Equal({"Norte"}, Raices(F))
-                Elegir(F, "MI_EliminarDatos")
+                Menu(F, "MI_EliminarDatos")
                 Assert.Equal({"Norte", "Sur"}, Raices(F).OrderBy(Function(N) N))
             End Sub)
         Assert.Equal({"CtrEliminarDatos", "CtrEliminarDatos", "MessageBoxForm", "FormProgreso"}, P.Ventanas)
@@ -261,11 +240,11 @@ Public Class ExploradorTests
         Dim P As New Pantalla(Responder(DialogResult.Cancel), Sub(D) Clic(D, "ButtonSalir"), Responder(DialogResult.OK), Responder(DialogResult.OK))
         P.Iniciar(
             Sub(F)
-                Elegir(F, "MI_Encabezado")
-                Elegir(F, "MI_AcercaDe")
+                Menu(F, "MI_Encabezado")
+                Menu(F, "MI_AcercaDe")
                 ' The manuals are PDF files beside the program; here there are none.
-                Elegir(F, "MI_ControlDeVersiones")
-                Elegir(F, "MI_ManualMAINTraq")
+                Menu(F, "MI_ControlDeVersiones")
+                Menu(F, "MI_ManualMAINTraq")
             End Sub)
         Assert.Equal({"FormConfigurar", "FormAcercaDe", "MessageBoxForm", "MessageBoxForm"}, P.Ventanas)
         Assert.Equal({Texto("ArchivoControlVersionesNoEncontrado"), Texto("ArchivoManualNoEncontrado")}, P.Mensajes)

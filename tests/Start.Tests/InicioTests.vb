@@ -74,7 +74,7 @@ Public Class InicioTests
     Public Sub PermisosDeLectura_DejanVerSinEditar()
         Maquina("Norte", "Bomba")
         EnBase("Planta", Function()
-                             CarpetaService.InsertCarpeta(New Carpeta With {.Nombre = "Sur", .Padre = 1})
+                             NuevaCarpeta("Sur")
                              Return True
                          End Function)
         Usuario("Eva", Tipo.Personalizado, {"Norte", "Sur"},

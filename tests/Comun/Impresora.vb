@@ -13,6 +13,7 @@ Public Module Impresora
 
     Public Function VistaPrevia(Documento As PrintDocument) As PreviewPrintController
         Const Privado = BindingFlags.NonPublic
+        Assert.Equal(0, PrinterSettings.InstalledPrinters.Count)
         Dim Servicio As Type = GetType(PrinterSettings).Assembly.GetType("System.Drawing.Printing.PrintingServicesUnix")
         Dim Instaladas = CType(Servicio.GetField("installed_printers", Privado Or BindingFlags.Static).GetValue(Nothing), Hashtable)
         Instaladas(Nombre) = Nombre
