@@ -1,10 +1,12 @@
 Imports System.IO
 Imports System.Text
+Imports System.Xml.Linq
 Imports System.Runtime.Serialization.Formatters.Binary
 
-' ResxGen: for each class of a project whose Designer code reads New ResourceManager(GetType(X))
-' and that has no committed .resx beside it, writes X.resx (the keys the code reads, typed as it
-' casts them) into an output folder; build/resources.targets embeds each as X.resources.
+' ResxGen: for each class of a project whose Designer code reads New ResourceManager(GetType(X)),
+' writes X.resx (the keys the code reads, typed as it casts them) into an output folder, with the
+' keys of a .resx committed beside the class merged over them; build/resources.targets embeds each
+' as X.resources in place of the committed file (listed in <outDir>.merged).
 '   ResxGen <outDir> <rootNamespace> <file listing the project's .vb sources> [<repo root>]
 ' The repo root lets a form size the user controls of other parts as their own layout does.
 
@@ -47,23 +49,38 @@ Module Program
         Dim sizer As New Sizer(byName)
         Directory.CreateDirectory(outDir)
         Dim written As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Dim merged As New List(Of String)
         For Each c In classes.Values
-            If Not c.HasResources OrElse c.Keys.Count = 0 OrElse HasCommittedResx(c) Then Continue For
+            If Not c.HasResources OrElse c.Keys.Count = 0 Then Continue For
             Dim target = Path.Combine(outDir, c.FullName & ".resx")
-            WriteIfChanged(target, BuildResx(c, sizer))
+            Dim content = BuildResx(c, sizer)
+            Dim committed = CommittedResx(c)
+            If committed IsNot Nothing Then content = Merge(content, committed) : merged.Add(committed)
+            WriteIfChanged(target, content)
             written.Add(Path.GetFullPath(target))
         Next
+        WriteIfChanged(outDir & ".merged", String.Join(vbLf, merged))
         For Each f In Directory.GetFiles(outDir, "*.resx")
             If Not written.Contains(Path.GetFullPath(f)) Then File.Delete(f)
         Next
         Return 0
     End Function
 
-    ''' <summary>A .resx committed beside the class's files (named after the class or a Designer file) takes precedence.</summary>
-    Function HasCommittedResx(c As DesignClass) As Boolean
-        Return CommittedResx(c) IsNot Nothing
+    ''' <summary>The generated set with each key of the committed one (and the assemblies it names) put in its place.</summary>
+    Function Merge(generated As String, committed As String) As String
+        Dim g = XDocument.Parse(generated), c = XDocument.Load(committed)
+        Dim firstData = g.Root.Element("data")
+        For Each a In c.Root.Elements("assembly")
+            firstData.AddBeforeSelf(a)
+        Next
+        For Each d In c.Root.Elements("data")
+            Dim same = g.Root.Elements("data").FirstOrDefault(Function(x) CStr(x.Attribute("name")) = CStr(d.Attribute("name")))
+            If same IsNot Nothing Then same.ReplaceWith(d) Else g.Root.Add(d)
+        Next
+        Return g.Declaration.ToString() & vbLf & g.ToString() & vbLf
     End Function
 
+    ''' <summary>A .resx committed beside the class's files, named after the class or a Designer file.</summary>
     Function CommittedResx(c As DesignClass) As String
         For Each f In c.Files
             Dim dir = Path.GetDirectoryName(f)
