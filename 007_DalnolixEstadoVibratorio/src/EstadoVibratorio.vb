@@ -171,6 +171,8 @@ Public Class EstadoVibratorio
         Actualizando = False
         Configurar()
         Me.Refresh()
+        ' Mono's Refresh repaints only the direct children: the scale column sits in P_Cont.
+        Me.PB_Orientaciones.Refresh()
     End Sub
 
 #End Region

@@ -564,7 +564,6 @@ Partial Class FormDiagnosticoPersonalizado
         Me.B_Aceptar.AccessibleName = resources.GetString("B_Aceptar.AccessibleName")
         Me.B_Aceptar.Anchor = CType(resources.GetObject("B_Aceptar.Anchor"), System.Windows.Forms.AnchorStyles)
         Me.B_Aceptar.BackgroundImage = CType(resources.GetObject("B_Aceptar.BackgroundImage"), System.Drawing.Image)
-        Me.B_Aceptar.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.B_Aceptar.Dock = CType(resources.GetObject("B_Aceptar.Dock"), System.Windows.Forms.DockStyle)
         Me.B_Aceptar.Enabled = CType(resources.GetObject("B_Aceptar.Enabled"), Boolean)
         Me.B_Aceptar.FlatStyle = CType(resources.GetObject("B_Aceptar.FlatStyle"), System.Windows.Forms.FlatStyle)

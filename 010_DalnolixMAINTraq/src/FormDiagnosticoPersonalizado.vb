@@ -89,8 +89,7 @@ Class FormDiagnosticoPersonalizado
             ' to 16 Sep fails, and 16 Sep to 17 Sep passes.
             If Me.FechaHasta <= Me.FechaDesde Then
                 MsgService.ShowMsg("DiagnosticoPersonalizada1", 0)
-                ' The designer sets this button's DialogResult to Cancel, so every branch here
-                ' must set the result. None keeps the dialog open.
+                ' None keeps the dialog open.
                 Me.DialogResult = Windows.Forms.DialogResult.None
             Else
                 Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -79,11 +79,11 @@ Inherits System.Windows.Forms.Form
                 .Linea5 = Me.TB_Linea5.Text
                 .Linea6 = Me.TB_Linea6.Text
             End With
-            If Not EncabezadoService.SetEncabezado(o, Me._NombrePrograma) Then
+            ' Only a saved header closes the dialog as OK; after a failed save it stays open.
+            If EncabezadoService.SetEncabezado(o, Me._NombrePrograma) Then
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+            Else
                 MsgService.ShowMsg("ErrorConfigurarEncabezado", MsgBoxStyle.Critical)
-                ' B_Aceptar carries DialogResult OK, so resetting to None keeps the dialog open
-                ' after a failed save.
-                Me.DialogResult = Windows.Forms.DialogResult.None
             End If
         Else
             ' Yes keeps the dialog open for more editing. No closes it as Cancel, and nothing is

@@ -86,7 +86,7 @@ Public MustInherit Class PuntoPresentacion
                     _PuntosEvents.RaiseOnUpdated(FPT.Punto)
                 End If
             Case TipoDePunto.Vibracion
-                Dim FPV As New Propiedades.FormPuntoDeVibracion(CType(P, Entity.PuntoDeVibracion), SoloLectura)
+                Dim FPV As New Propiedades.FormPuntoDeVibracion(P.Maquina, CType(P, Entity.PuntoDeVibracion), SoloLectura)
                 If FPV.ShowDialog = DialogResult.OK Then
                     _PuntosEvents.RaiseOnUpdated(FPV.Punto)
                 End If

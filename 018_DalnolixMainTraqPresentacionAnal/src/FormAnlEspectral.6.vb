@@ -459,22 +459,20 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
     End Sub
 
     ''' <summary>
-    ''' Splits the combined height of the visible panels evenly between both panels, hidden ones
-    ''' included. For example, 300 and 200 become 250 each, and a lone visible panel of 301
-    ''' makes both 150, since CInt rounds 150.5 to the even number. If neither panel is visible,
-    ''' nothing is changed.
+    ''' Splits the height the panels share (the client area below the toolbars, less the
+    ''' splitter) evenly between both panels, hidden ones included: read off the form, not off
+    ''' the panels, whose heights are not yet laid out while the form opens. For example, 561
+    ''' makes both 280, since CInt rounds 280.5 to the even number. If neither panel is visible,
+    ''' or the form has no room for them (minimized), nothing is changed.
     ''' </summary>
     Private Sub FormAnlEspectral_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim Height As Integer = 0
 
-        If P_Espectro.Visible Then
-            Height += P_Espectro.Height
-        End If
-        If P_Cascada.Visible Then
-            Height += P_Cascada.Height
+        If P_Espectro.Visible Or P_Cascada.Visible Then
+            Height = ClientSize.Height - P_Toolbars.Height - S_Horizontal.Height
         End If
 
-        If Height = 0 Then
+        If Height <= 0 Then
             Exit Sub
         End If
 
@@ -484,8 +482,7 @@ Partial Public Class FormAnlEspectral : Inherits Windows.Forms.Form
     End Sub
 
     Private Sub FormAnlEspectral_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        P_Espectro.Height = CInt((P_Cascada.Height + P_Espectro.Height) / 2)
-        P_Cascada.Height = CInt((P_Cascada.Height + P_Espectro.Height) / 2)
+        FormAnlEspectral_Resize(sender, e)
 
     End Sub
 

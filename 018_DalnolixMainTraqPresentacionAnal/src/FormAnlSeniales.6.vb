@@ -141,19 +141,18 @@ Partial Public Class FormAnlSeniales
 
         Dim Alto As Integer = 0
 
-        If P_Espectro.Visible Then
-            Alto += P_Espectro.Height
+        ' The panels share the client area below the toolbars, less the splitter: read off the
+        ' form, not off the panels, whose heights are not yet laid out while the form opens.
+        If P_Espectro.Visible Or P_FormaDeOnda.Visible Then
+            Alto = ClientSize.Height - P_Toolbars.Height - S_Horizontal.Height
         End If
 
-        If P_FormaDeOnda.Visible Then
-            Alto += P_FormaDeOnda.Height
-        End If
+        ' Alto is 0 when both panels are hidden, or below when the form has no room for them
+        ' (minimized), and then there is nothing to share.
+        If Alto <= 0 Then Exit Sub
 
-        ' Alto is 0 only when both panels are hidden, and then there is nothing to share.
-        If Alto = 0 Then Exit Sub
-
-        ' The combined height of the visible panels is split evenly. For example, 300 and 200
-        ' become 250 each.
+        ' That height is split evenly. For example, 603 becomes 302 each (CInt rounds 301.5 to
+        ' the even number).
         P_Espectro.Height = CInt(Alto / 2)
         P_FormaDeOnda.Height = CInt(Alto / 2)
 
@@ -161,8 +160,7 @@ Partial Public Class FormAnlSeniales
 
     Private Sub FormAnlSeñales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        P_Espectro.Height = CInt((P_FormaDeOnda.Height + P_Espectro.Height) / 2)
-        P_FormaDeOnda.Height = CInt((P_FormaDeOnda.Height + P_Espectro.Height) / 2)
+        FormAnlSeñales_Resize(sender, e)
 
     End Sub
 

@@ -602,7 +602,6 @@ Partial Class FormMascaraCreate
         Me.B_Finalizar.AccessibleName = resources.GetString("B_Finalizar.AccessibleName")
         Me.B_Finalizar.Anchor = CType(resources.GetObject("B_Finalizar.Anchor"), System.Windows.Forms.AnchorStyles)
         Me.B_Finalizar.BackgroundImage = CType(resources.GetObject("B_Finalizar.BackgroundImage"), System.Drawing.Image)
-        Me.B_Finalizar.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.B_Finalizar.Dock = CType(resources.GetObject("B_Finalizar.Dock"), System.Windows.Forms.DockStyle)
         Me.B_Finalizar.Enabled = CType(resources.GetObject("B_Finalizar.Enabled"), Boolean)
         Me.ErrorProvider.SetError(Me.B_Finalizar, resources.GetString("B_Finalizar.Error"))

@@ -153,9 +153,6 @@ Public Class FormMascaraCreate
             Me.DialogResult = DialogResult.OK
         Else
             MsgService.ShowMsg(msg, MsgBoxStyle.Exclamation)
-            ' B_Finalizar has DialogResult OK, so it would close the form; None keeps the dialog
-            ' open so the user can correct the value.
-            Me.DialogResult = DialogResult.None
         End If
     End Sub
 #End Region

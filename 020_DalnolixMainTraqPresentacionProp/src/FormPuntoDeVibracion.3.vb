@@ -308,7 +308,7 @@ Partial Public Class FormPuntoDeVibracion
     End Sub
 
     Private Sub B_Iso_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Iso.Click
-        ' Maquina may be Nothing; the button then does nothing.
+        ' Maquina is Nothing only for a point opened without its machine; the button then does nothing.
         If Maquina Is Nothing Then Exit Sub
 
         ' A power of -1 or Fundacion.NoDefinido means the machine is not configured; the

@@ -64,8 +64,8 @@ Partial Public Class FormPuntoDeVibracion
 #Region "Constructores"
 
     ''' <summary>
-    ''' This overload never loads a machine, so Me.Maquina stays Nothing and must not be
-    ''' dereferenced for points opened this way.
+    ''' This overload never loads a machine, so Me.Maquina stays Nothing and Iso does nothing;
+    ''' an existing point of a known machine is opened through the overload below.
     ''' </summary>
     Public Sub New(ByVal Punto As PuntoDeVibracion, ByVal SoloLectura As Boolean)
         InitializeComponent()

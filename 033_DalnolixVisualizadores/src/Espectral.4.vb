@@ -284,11 +284,15 @@ Partial Public Class Espectral
                 EscalaY = R.Height / Math.Log10(MaxVariable / MinVariable)
             End If
 
-            G.Transform = New Matrix(EscalaX, 0, 0, EscalaY, -MinFrec * EscalaX, -MinVariable * EscalaY)
+            ' Mask points come in data units (log10(level / MinVariable) in logarithmic scale): this
+            ' matrix takes them to pixels of the plot, drawn through G's own transform.
+            Dim M As New Matrix(EscalaX, 0, 0, EscalaY, -MinFrec * EscalaX, If(EscalaVertical = EnumEscala.Lineal, -MinVariable * EscalaY, 0))
             Puntos = E.Mascaras(EscalaVertical = EnumEscala.Lineal, MinVariable)
+            M.TransformPoints(Puntos)
             G.DrawLines(LapizAlarma, Puntos)
 
             Puntos = E.Mascaras.LineasPeligro(EscalaVertical = EnumEscala.Lineal, MinVariable)
+            M.TransformPoints(Puntos)
             G.DrawLines(LapizPeligro, Puntos)
         End If
 

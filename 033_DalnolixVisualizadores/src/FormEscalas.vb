@@ -57,9 +57,6 @@ Friend Class FormEscalas
 		' Equal limits are rejected too.
 		If NUD_Maximo.Value <= NUD_Minimo.Value Then
 			MsgService.ShowMsg("ReglaMinimoMayorMaximo", MessageBoxIcon.Exclamation)
-			' Clears the OK result the button would return, so the dialog stays open for
-			' correction.
-			Me.DialogResult = Windows.Forms.DialogResult.None
 			Exit Sub
 		End If
 

@@ -38,9 +38,6 @@ Friend Class FormFechas
         DTP_Desde.Value = New Date(DTP_Desde.Value.Year, DTP_Desde.Value.Month, DTP_Desde.Value.Day)
         If DTP_Hasta.Value <= DTP_Desde.Value Then
             MsgService.ShowMsg("ReglaDesdeHasta", 48)
-            ' Aceptar's designer DialogResult is OK, so None is needed to keep the form open after
-            ' the warning.
-            Me.DialogResult = DialogResult.None
         Else
             Dim _Cambio As Boolean = False
             ' Compare before _Minimo and _Maximo are overwritten below.

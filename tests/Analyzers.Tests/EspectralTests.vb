@@ -20,6 +20,14 @@ Public Class EspectralTests
         Return Parte(Of Espectral)(F, "VisEspectro")
     End Function
 
+    ''' <summary>An analyzer's two graph panels within its client area, one above the other, of even heights.</summary>
+    Friend Shared Sub AmbosPaneles(F As Form, Arriba As String, Abajo As String)
+        Esperar()
+        Dim A = Parte(Of Panel)(F, Arriba).Bounds, B = Parte(Of Panel)(F, Abajo).Bounds
+        Assert.True(F.ClientRectangle.Contains(A) And F.ClientRectangle.Contains(B) And A.Bottom <= B.Top, A.ToString() & " " & B.ToString())
+        Assert.InRange(A.Height - B.Height, -1, 1)
+    End Sub
+
     <Fact>
     Public Sub NavegarEspectrosPorFechaBaseYPuntos()
         Dim M As New Maquinaria("Compresor")
@@ -106,11 +114,15 @@ Public Class EspectralTests
             Sub()
                 Dim F = Abrir(M.Espectro1)
                 Dim V = Visor(F)
+                ' Both graphs at the size it opens with, and at another.
+                AmbosPaneles(F, "P_Cascada", "P_Espectro")
                 Menu(F, "MI_VerArbol")
                 Assert.False(Parte(Of Control)(F, "TV_Analisis").Visible)
                 Menu(F, "MI_VerEvolucion")
                 Assert.False(Parte(Of Panel)(F, "P_Cascada").Visible)
                 Menu(F, "MI_VerEvolucion")
+                F.ClientSize = New Size(900, 500)
+                AmbosPaneles(F, "P_Cascada", "P_Espectro")
                 Menu(F, "MI_VerRms")
                 Assert.Equal(Cascada.EnumFuncionalidad.RMS, Parte(Of Cascada)(F, "VisCascada").Funcion)
                 ' Characteristic frequencies of the machine: 6000 CPM is 100 Hz.

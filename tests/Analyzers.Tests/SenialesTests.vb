@@ -42,6 +42,10 @@ Public Class SenialesTests
         Pan.Correr(
             Sub()
                 Dim F = Abrir(M.FormaDeOnda1)
+                ' Both graphs at the size it opens with, and at another.
+                EspectralTests.AmbosPaneles(F, "P_FormaDeOnda", "P_Espectro")
+                F.ClientSize = New Size(900, 500)
+                EspectralTests.AmbosPaneles(F, "P_FormaDeOnda", "P_Espectro")
                 ' The last waveform, 6 g peak at 160 Hz: 4.24 g RMS in the spectrum, 801 lines up to 1000 Hz
                 ' (a window of 2047 samples padded to 2048).
                 Assert.Equal(M.Fechas(1), Actual(F).Fecha)

@@ -85,6 +85,16 @@ Public Class EspectralTests
         Dim R = Area(V)
         ' Peak 2 of a 0..5 scale reaches two fifths of the plot height.
         Assert.InRange(Cima(Imagen(), 250), CInt(R.Bottom - 0.4 * R.Height) - 3, CInt(R.Bottom - 0.4 * R.Height) + 3)
+        ' Masks shown: alarm 1.5 and danger 3 as thin lines across the plot at their levels, over the same trace.
+        E.Mascaras = New ClsMascara({1.5F}, {3}, {0, 1000})
+        Pulsar(Barra.Boton_Mascaras)
+        Dim ConMascaras = Imagen()
+        Assert.InRange(Cima(ConMascaras, 250), CInt(R.Bottom - 0.4 * R.Height) - 3, CInt(R.Bottom - 0.4 * R.Height) + 3)
+        For Each Mascara In {New With {.Color = V.Preferencia.ColorAlarma, .Nivel = 0.3}, New With {.Color = V.Preferencia.ColorPeligro, .Nivel = 0.6}}
+            Dim Y = CInt(R.Bottom - Mascara.Nivel * R.Height)
+            Assert.InRange(Contar(ConMascaras, Mascara.Color, New Rectangle(CInt(R.X), Y - 2, CInt(R.Width), 5)), 0.95 * R.Width, 1.1 * R.Width)
+        Next
+        Pulsar(Barra.Boton_Mascaras)
 
         Pulsar(Barra.Boton_ZoomMas)
         Assert.Equal(2.0F, V.MaxVariable)
@@ -239,19 +249,24 @@ Public Class EspectralTests
 
     <Fact>
     Public Sub DobleClicEnElEjeY_CambiaLaEscalaSiElMaximoSuperaAlMinimo()
-        Dim Avisos As New List(Of String)
+        Dim Avisos As New List(Of String), Tecleado As Decimal() = Nothing
         AlAbrirse("FormEscalas", Sub(F)
                                      Dim Minimo = Buscar(Of NumericUpDown)(F, "NUD_Minimo"), Maximo = Buscar(Of NumericUpDown)(F, "NUD_Maximo")
+                                     Dim Cerrado As Boolean
+                                     AddHandler F.FormClosing, Sub() Cerrado = True
                                      Assert.Equal({0D, 5D}, {Minimo.Value, Maximo.Value})
                                      Minimo.Value = 3 : Maximo.Value = 3
                                      Responder(DialogResult.OK, Avisos)
                                      Buscar(Of Button)(F, "B_Aceptar").PerformClick()
+                                     ' Refused, the dialog stays open with what was typed.
+                                     If Not Cerrado Then Tecleado = {Minimo.Value, Maximo.Value}
                                      Maximo.Value = 2.5D : Minimo.Value = 0.5D
                                      Buscar(Of Button)(F, "B_Aceptar").PerformClick()
                                  End Sub)
         Dim R = Area(V)
         DobleClic(V, CInt(R.X) - 5, CInt(R.Y + R.Height / 2))
         Assert.Equal({"El máximo debe ser mayor que el mínimo."}, Avisos)
+        Assert.Equal({3D, 3D}, Tecleado)
         Assert.Equal({0.5F, 2.5F}, {V.MinVariable, V.MaxVariable})
     End Sub
 

@@ -43,6 +43,17 @@ Public Class EstadoVibratorioTests
 
             ' Below 200 wide nothing but white is printed.
             Assert.Equal(0, Tinta(Dibujar(150, 400, Sub(G) V.Imprimir(New RectangleF(0, 0, 150, 400), G)), New Rectangle(0, 0, 150, 400)))
+
+            ' Reloaded with other readings (another variable chosen): the scale column, in its
+            ' own panel, is repainted with the new top, 3.
+            Dim Escala As Single = 0
+            AddHandler Buscar(Of PictureBox)(V, "PB_Orientaciones").Paint, Sub() Escala = CSng(V.GetType().GetField("Maximo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(V))
+            V.BeginUpdate()
+            V.Puntos.Clear()
+            V.Puntos.Add(New ClsPunto With {.Nombre = "1", .TieneHorizontal = True, .Horizontal = 2.5F, .ColorHorizontal = Color.Red})
+            V.EndUpdate()
+            Application.DoEvents()
+            Assert.Equal(3.0F, Escala)
         Finally
             F.Close()
         End Try

@@ -119,19 +119,26 @@ Public Class InformeTests
             Assert.Equal({"Talleres Norte", "Ruta 9 km 4", "www.norte.example", "Tel 555-0101", "Planta 2", "", "Mantenimiento"}, Leidos)
             Assert.Equal(New Size(32, 32), Logo.Size)
 
-            ' Without a company the dialog asks whether to keep editing; No closes it unsaved.
-            Dim Preguntas As New List(Of String)
+            ' Without a company the dialog asks whether to keep editing: Yes keeps it open with what
+            ' was typed, No closes it unsaved.
+            Dim Preguntas As New List(Of String), Cerrado As Boolean, Tecleado As String = Nothing
             AlAbrirse("FormConfigurar", Sub(F)
+                                            AddHandler F.FormClosing, Sub() Cerrado = True
                                             Leidos = Campos(F)
                                             Logo = Buscar(Of PictureBox)(F, "PB_Logo").Image
                                             Buscar(Of TextBox)(F, "TB_Empresa").Text = "   "
+                                            Buscar(Of TextBox)(F, "TB_Linea1").Text = "Ruta 9 km 5"
+                                            Responder(DialogResult.Yes, Preguntas)
+                                            Buscar(Of Button)(F, "B_Aceptar").PerformClick()
+                                            If Not Cerrado Then Tecleado = Buscar(Of TextBox)(F, "TB_Linea1").Text
                                             Responder(DialogResult.No, Preguntas)
                                             Buscar(Of Button)(F, "B_Aceptar").PerformClick()
                                         End Sub)
             Assert.Equal(DialogResult.Cancel, EncabezadoService.MostrarFormConfigurar(Programa))
+            Assert.Equal("Ruta 9 km 5", Tecleado)
             Assert.Null(Logo)
             Assert.Equal("Talleres Norte", Leidos(0))
-            Assert.Single(Preguntas)
+            Assert.Equal(2, Preguntas.Count)
             Assert.StartsWith("Falta completar el campo:", Preguntas(0))
 
             ' The header printed for this program carries the saved company block.

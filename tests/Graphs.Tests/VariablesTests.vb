@@ -76,18 +76,23 @@ Public Class VariablesTests
         Dim F = Mostrar(V, 800, 500)
         Try
             V.AgregarCurva(Curva("1H", "Velocidad", "mm/s", 1, 1))
-            Dim Avisos As New List(Of String)
+            Dim Avisos As New List(Of String), Tecleado As Date() = Nothing
             AlAbrirse("FormFechas", Sub(D)
                                         Dim Desde = Buscar(Of DateTimePicker)(D, "DTP_Desde"), Hasta = Buscar(Of DateTimePicker)(D, "DTP_Hasta")
+                                        Dim Cerrado As Boolean
+                                        AddHandler D.FormClosing, Sub() Cerrado = True
                                         Assert.Equal(Inicio, Desde.Value)
                                         Desde.Value = Inicio.AddDays(5) : Hasta.Value = Inicio.AddDays(4)
                                         Responder(DialogResult.OK, Avisos)
                                         Buscar(Of Button)(D, "B_Aceptar").PerformClick()
+                                        ' Refused, the dialog stays open with what was typed.
+                                        If Not Cerrado Then Tecleado = {Desde.Value, Hasta.Value}
                                         Desde.Value = Inicio.AddDays(1) : Hasta.Value = Inicio.AddDays(3)
                                         Buscar(Of Button)(D, "B_Aceptar").PerformClick()
                                     End Sub)
             V.CambiarFechas()
             Assert.Equal({"La fecha ""Hasta"" debe ser posterior a la fecha ""Desde""."}, Avisos)
+            Assert.Equal(Inicio.AddDays(5), Tecleado(0))
             ' Whole days: from the start of the first to the last second of the last.
             Assert.Equal({Inicio.AddDays(1), Inicio.AddDays(4).AddSeconds(-1)}, {V.FechaInicial, V.FechaFinal})
         Finally
