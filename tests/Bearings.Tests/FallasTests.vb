@@ -41,6 +41,7 @@ Public Class FallasTests
             Dim Frm = Abrir(False)
             Assert.Empty(M.Mensajes)
             Assert.Equal({"DAL/Desalineación", "DES/Desbalanceo"}, Filas(Frm))
+            Assert.False(Parte(Of Button)(Frm, "B_Eliminar").Enabled)
         End Using
     End Sub
 

@@ -133,6 +133,8 @@ Public Class RodamientosTests
     Public Sub VerRodamiento_GeometriaYFrecuenciasEnCpmYHz()
         Cargar()
         Dim Frm = Abrir(Busqueda:="6205")
+        ' CPM is checked at open, so the units say so before any toggle.
+        Assert.Equal("CPM", Parte(Of Label)(Frm, "L_UnidadBPFO").Text)
         Seleccionar(Frm, "6205/SKF")
         Assert.Equal("9", Parte(Of Label)(Frm, "L_Cantidad").Text)
         Assert.Equal(52.ToString(), Parte(Of Label)(Frm, "L_DiametroExterior").Text)
@@ -310,7 +312,9 @@ Public Class RodamientosTests
     Public Sub EliminarFabricante_SeLlevaSusRodamientos()
         Cargar()
         Dim Frm = Abrir(Busqueda:="6205")
+        Dim EliminarAlAbrir As Boolean
         Using M As New Modales(Sub(F)
+                                   EliminarAlAbrir = Parte(Of Button)(F, "B_Eliminar").Enabled
                                    Dim CB = Parte(Of ComboBox)(F, "CB_Fabricantes")
                                    CB.SelectedItem = CB.Items.Cast(Of Fabricante)().First(Function(X) X.Nombre = "SKF")
                                    Clic(F, "B_Eliminar")
@@ -319,6 +323,7 @@ Public Class RodamientosTests
             Clic(Frm, "MI_ElimiarFabricante")
             Assert.Equal({Mensaje("BorrarFabricanteNoVacio", vbCrLf)}, M.Mensajes)
         End Using
+        Assert.False(EliminarAlAbrir)
         Assert.Equal({"FAG"}, Fabricantes())
         Assert.Equal({"6205/FAG"}, Filas(Frm))
         Assert.Null(RodamientoService.GetRodamiento(SKF6205.Rodamiento))
@@ -344,13 +349,16 @@ Public Class RodamientosTests
         Dim Frm As New FormBuscarRodamiento
         Ventanas.Add(Frm)
         Dim Resultado As DialogResult
+        Dim AceptarAlAbrir As Boolean
         Using M As New Modales(Sub(F)
+                                   AceptarAlAbrir = Parte(Of Button)(F, "B_Aceptar").Enabled
                                    Parte(Of TextBox)(F, "TB_Rodamiento").Text = "6205"
                                    Seleccionar(F, "6205/SKF")
                                    Clic(F, "B_Aceptar")
                                End Sub)
             Resultado = Frm.ShowDialog()
         End Using
+        Assert.False(AceptarAlAbrir)
         Assert.Equal(DialogResult.OK, Resultado)
         ' Stored as the vibration point dialog stores it, read back as the analyzers read it.
         Dim Guardado = Frm.InfoRodamientoSeleccionado.NombreFabricante & "@" & Frm.InfoRodamientoSeleccionado.NombreRodamiento

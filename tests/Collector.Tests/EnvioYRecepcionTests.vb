@@ -221,8 +221,8 @@ Public Class EnvioYRecepcionTests
         Dim G As Guion = Recibir(Datos, Detalle, Errores)
         Assert.Equal({"Los datos del archivo se recibieron correctamente."}, G.Mensajes)
         Assert.Equal({"No grabados|0|0|0", "Existentes|0|0|0", "No medidos|1|0|0", "Grabados|1|1|1", "Total|2|1|1"}, Detalle)
-        ' The errors window opens empty.
-        Assert.Equal("", Errores)
+        ' With nothing in error the errors button stays off.
+        Assert.Null(Errores)
         Dim W As FormaDeOnda = FormaDeOndaService.GetLastFormaDeOnda(P1H.IdPunto, Enu.Variable.Aceleracion)
         Assert.Equal({8, 2560}, {W.CantidadMuestras, CInt(W.FrecuenciaMuestreo)})
         Assert.Equal(12.0F, MedicionService.GetLastMedicion(P1H.IdPunto).Velocidad)

@@ -50,14 +50,17 @@ Public Class PlanificadorTests
                     Dim SB = Parte(Of StatusBar)(F, "SB")
                     Assert.Equal({"Ruta Anual", "Ruta Norte", "Ruta Sur"}, Rutas(F).OrderBy(Function(N) N))
                     Assert.Equal("Todas las rutas", SB.Text)
-                    CB.SelectedIndex = 1
+                    ' With no route picked yet, nothing can be deleted, configured or opened.
+                    Assert.Equal({False, False, False}, {"B_Eliminar", "B_Configurar", "B_Propiedades"}.Select(Function(B) Parte(Of Button)(F, B).Enabled))
+                    ' Each filter is chosen by the text the list shows.
+                    CB.SelectedItem = "Rutas vencidas"
                     Assert.Equal({"Ruta Norte"}, Rutas(F))
                     Assert.Equal("Rutas vencidas", SB.Text)
                     Assert.Equal(Color.Yellow, Parte(Of ListView)(F, "LV_Rutas").Items(0).BackColor)
-                    CB.SelectedIndex = 2
+                    CB.SelectedItem = "Rutas a inspeccionar en los próximos 8 días"
                     Assert.Equal({"Ruta Sur"}, Rutas(F))
                     Assert.Equal("Rutas a inspeccionar en los próximos 8 días", SB.Text)
-                    CB.SelectedIndex = 3
+                    CB.SelectedItem = "Rutas de una carpeta"
                     Assert.Equal({"Ruta Anual", "Ruta Sur"}, Rutas(F))
                     Assert.Equal("Rutas de la carpeta: Área Sur", SB.Text)
                     Clic(F, "B_Cerrar")

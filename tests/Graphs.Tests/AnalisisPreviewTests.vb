@@ -67,6 +67,9 @@ Public Class AnalisisPreviewTests
     Public Sub MuestraElEspectroYDibujaUnaMascaraNueva()
         ' Autoscaled: the peak of 3 with 10% room rounds up to 5.
         Assert.Equal(5.0F, AP.EjeY.Max)
+        ' The title across the top, the X axis labels across the bottom, the plot between them.
+        Dim Titulo = Buscar(Of PictureBox)(AP, "PB_Titulo"), EjeX = Buscar(Of PictureBox)(AP, "PB_X")
+        Assert.Equal({0, PB.Top, PB.Bottom, AP.Height}, {Titulo.Top, Titulo.Bottom, EjeX.Top, EjeX.Bottom})
         Dim B = Imagen()
         B.Save(IO.Path.Combine(IO.Path.GetTempPath(), "mascara-espectro.png"))
         Assert.True(Contar(B, Color.Blue) > 300)

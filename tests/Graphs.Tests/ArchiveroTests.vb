@@ -38,6 +38,7 @@ Public Class ArchiveroTests
         Dim F = Mostrar(A, 400, 300)
         Try
             Dim Lista = A.Controls.OfType(Of ListView).Single()
+            Assert.Equal(A.ClientRectangle, Lista.Bounds)
             Dim Cambios As Integer
             AddHandler A.hasChange, Sub() Cambios += 1
             A.CrearPATH()

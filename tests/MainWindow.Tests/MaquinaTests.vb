@@ -15,7 +15,8 @@ Public Class MaquinaTests
             End Sub,
             Sub(F)
                 Parte(Of TextBox)(F, "TB_Nombre").Text = "LOA"
-                Parte(Of ComboBox)(F, "CB_Direccion").SelectedIndex = Enu.Direccion.Vertical
+                Dim Direccion = Parte(Of ComboBox)(F, "CB_Direccion")
+                Direccion.SelectedIndex = Direccion.FindStringExact("Vertical")
                 Clic(F, "B_Aceptar")
             End Sub,
             Sub(F)

@@ -25,7 +25,8 @@ Public Class AnalisisTests
         Dim Pan As New Pantalla(
             Sub(Frm)
                 Parte(Of RadioButton)(Frm, "RB_Aceleracion").Checked = True
-                Parte(Of ComboBox)(Frm, "CB_Lineas").SelectedIndex = 1
+                Elegir(Frm, "CB_Lineas", "3200")
+                Elegir(Frm, "CB_Fmin", "0 Hz")
                 Parte(Of ComboBox)(Frm, "CB_Fmax").SelectedIndex = 1
                 Parte(Of Object)(Frm, "NB_Promedios").Value = 4
                 Clic(Frm, "B_Aceptar")
@@ -33,13 +34,13 @@ Public Class AnalisisTests
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() FE.ShowDialog()))
         Dim Esp = Analisis(P, Enu.TipoDeAnalisis.Espectro)
         Assert.Equal(Enu.Variable.Aceleracion, Esp.Variable)
-        Assert.Equal({3200, 5000, 4}, {Esp.Cantidad, Esp.FrecuenciaMaxima, Esp.Promedios})
+        Assert.Equal({3200, 0, 5000, 4}, {Esp.Cantidad, Esp.FrecuenciaMinima, Esp.FrecuenciaMaxima, Esp.Promedios})
 
         Dim FF As New FormFormaDeOnda(P.IdPunto, P.Sensor)
         Pan = New Pantalla(
             Sub(Frm)
                 Parte(Of RadioButton)(Frm, "RB_Envolvente").Checked = True
-                Parte(Of ComboBox)(Frm, "CB_Muestras").SelectedIndex = 1
+                Elegir(Frm, "CB_Muestras", "8000")
                 Parte(Of ComboBox)(Frm, "CB_Fs").SelectedIndex = 2
                 Clic(Frm, "B_Aceptar")
             End Sub)
@@ -60,7 +61,8 @@ Public Class AnalisisTests
             Sub(Frm)
                 Assert.Equal(3, Parte(Of ComboBox)(Frm, "CB_Fmax").SelectedIndex)
                 Parte(Of ComboBox)(Frm, "CB_Fmax").SelectedIndex = 4
-                Parte(Of ComboBox)(Frm, "CB_Lineas").SelectedIndex = 4
+                Assert.Equal("800", Parte(Of ComboBox)(Frm, "CB_Lineas").Text)
+                Elegir(Frm, "CB_Lineas", "400")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() F.ShowDialog()))
@@ -85,7 +87,7 @@ Public Class AnalisisTests
         Dim FE As New FormEspectroCorriente(P.IdPunto)
         Dim Pan As New Pantalla(
             Sub(Frm)
-                Parte(Of ComboBox)(Frm, "CB_Lineas").SelectedIndex = 0
+                Elegir(Frm, "CB_Lineas", "6400")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() FE.ShowDialog()))
@@ -96,7 +98,7 @@ Public Class AnalisisTests
         Dim FF As New FormFormaDeOndaCorriente(P.IdPunto)
         Pan = New Pantalla(
             Sub(Frm)
-                Parte(Of ComboBox)(Frm, "CB_Muestras").SelectedIndex = 0
+                Elegir(Frm, "CB_Muestras", "16000")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() FF.ShowDialog()))

@@ -1,5 +1,6 @@
 Imports Dalnolix.MAINTraq.Rodamientos
 Imports Dalnolix.MAINTraq.Rodamientos.Service
+Imports Dalnolix.MainTraq.Presentacion
 
 ''' <summary>The point dialogs, as 017 opens them from a machine (NuevoPunto*) and from a point (ShowProperty).</summary>
 <Collection("Planta")>
@@ -25,8 +26,11 @@ Public Class PuntosTests
         Dim P As New Pantalla(
             Sub(Frm)
                 Parte(Of TextBox)(Frm, "TB_Nombre").Text = "LOA horizontal"
-                Parte(Of ComboBox)(Frm, "CB_Direccion").SelectedIndex = Enu.Direccion.Horizontal
-                Parte(Of ComboBox)(Frm, "CB_TipoApoyo").SelectedIndex = Enu.Apoyo.Rodamiento
+                Elegir(Frm, "CB_Direccion", "Horizontal")
+                Elegir(Frm, "CB_Ubicacion", "Equipo conducido")
+                Elegir(Frm, "CB_Sensor", "Aceleración")
+                Elegir(Frm, "CB_Lubricante", "Grasa")
+                Elegir(Frm, "CB_TipoApoyo", "Rodamiento")
                 Clic(Frm, "B_BuscarRodamiento")
             End Sub,
             Sub(Buscar)
@@ -57,6 +61,9 @@ Public Class PuntosTests
         Assert.Equal(M.IdMaquina, Punto.Maquina)
         Assert.Equal("LOA horizontal", Punto.Nombre)
         Assert.Equal(Enu.Direccion.Horizontal, Punto.Direccion)
+        Assert.Equal(Enu.Ubicacion.EquipoConducido, Punto.Ubicacion)
+        Assert.Equal(Enu.Sensor.Aceleracion, Punto.Sensor)
+        Assert.Equal(Enu.Lubricacion.Grasa, Punto.Lubricacion)
         Assert.Equal(New PointF(120, 45), Punto.Coordenada)
         Assert.Equal(Enu.Apoyo.Rodamiento, Punto.Apoyo)
         Assert.Equal("SKF@6205", Punto.Rodamiento)
@@ -108,34 +115,35 @@ Public Class PuntosTests
     <Fact>
     Public Sub EditarPuntoDeVibracion_YSoloLectura()
         Dim M = Planta.NuevaMaquina("Reductor")
+        M.Potencia = 90
+        MaquinaService.UpdateMaquina(M)
         Dim Nuevo As New PuntoDeVibracion With {.Maquina = M.IdMaquina, .Numero = 2, .Nombre = "Eje lento",
             .Velocidad = True, .VelocidadHigh = 4.5F, .VelocidadHighHigh = 9, .AceleracionHigh = 1, .AceleracionHighHigh = 2,
             .DesplazamientoHigh = 50, .DesplazamientoHighHigh = 100, .EnvolventeHigh = 2, .EnvolventeHighHigh = 3,
             .TiempoObservacion = 1, .Rodamiento = "SKF@6205",
             .Apoyo = Enu.Apoyo.Rodamiento, .FminPasabanda = 1000, .FmaxPasabanda = 5000, .DuracionImpacto = 2}
         PuntoService.InsertPunto(Nuevo)
-        ' PuntoPresentacion.ShowProperty
-        Dim F As New FormPuntoDeVibracion(CType(PuntoService.GetPunto(Nuevo.IdPunto), PuntoDeVibracion), False)
+        ' Point menu > Propiedades.
         Dim P As New Pantalla(
             Sub(Frm)
                 Assert.Equal("SKF-6205", Parte(Of Label)(Frm, "L_Rodamiento").Text)
                 Parte(Of NumericUpDown)(Frm, "NB_Numero").Value = 3
                 Parte(Of TextBox)(Frm, "TB_Nombre").Text = ""
-                Parte(Of ComboBox)(Frm, "CB_Direccion").SelectedIndex = Enu.Direccion.Axial
+                Elegir(Frm, "CB_Direccion", "Axial")
                 Pestaña(Frm, "TC_Punto", "TP_Variables")
-                Parte(Of NumericUpDown)(Frm, "NB_VelocidadHH").Value = 12
-                Parte(Of ComboBox)(Frm, "CB_TiempoObs").SelectedIndex = 2
+                Clic(Frm, "B_Iso")
+                Elegir(Frm, "CB_TiempoObs", "5")
                 Clic(Frm, "B_Aceptar")
             End Sub)
-        Assert.Equal(DialogResult.OK, P.Correr(Function() F.ShowDialog()))
+        P.Correr(Sub() PuntoPresentacion.ShowProperty(Nuevo.IdPunto))
         Dim Punto = CType(PuntoService.GetPunto(Nuevo.IdPunto), PuntoDeVibracion)
         ' With no name the point is named after its number and direction.
         Assert.Equal("3 - Axial", Punto.Nombre)
-        Assert.Equal(12.0F, Punto.VelocidadHighHigh)
+        ' ISO 10816 for the machine's 90 kW on a rigid foundation.
+        Assert.Equal({7.1F, 11.0F}, {Punto.VelocidadHigh, Punto.VelocidadHighHigh})
         Assert.Equal(5, Punto.TiempoObservacion)
         Assert.Equal("SKF@6205", Punto.Rodamiento)
 
-        Dim Lectura As New FormPuntoDeVibracion(Punto, True)
         P = New Pantalla(
             Sub(Frm)
                 Assert.False(Parte(Of TextBox)(Frm, "TB_Nombre").Enabled)
@@ -144,7 +152,7 @@ Public Class PuntosTests
                 Assert.False(Parte(Of Button)(Frm, "B_Aceptar").Visible)
                 Clic(Frm, "B_Cancelar")
             End Sub)
-        Assert.Equal(DialogResult.Cancel, P.Correr(Function() Lectura.ShowDialog()))
+        P.Correr(Sub() PuntoPresentacion.ShowProperty(Nuevo.IdPunto, True))
     End Sub
 
     <Fact>
@@ -155,7 +163,7 @@ Public Class PuntosTests
             Sub(Frm)
                 Parte(Of NumericUpDown)(Frm, "NB_TemperaturaH").Value = 70
                 Parte(Of NumericUpDown)(Frm, "NB_TemperaturaHH").Value = 90
-                Parte(Of ComboBox)(Frm, "CB_Ubicacion").SelectedIndex = Enu.Ubicacion.Transmision
+                Elegir(Frm, "CB_Ubicacion", "Transmisión")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, P.Correr(Function() F.ShowDialog()))

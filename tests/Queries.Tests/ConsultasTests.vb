@@ -31,26 +31,27 @@ Public Class ConsultasTests
     <Fact>
     Public Sub MaquinaPersonalizada_PorEstadoYDiagnostico_RechazaUnRangoDeFechasVacio()
         Dim F = NuevaConsulta()
-        Dim AbiertaTrasElAviso As Boolean
+        Dim Cerrada, CerradaTrasElAviso As Boolean
         Try
             Using M As New Modales(Sub(D)
+                                       AddHandler D.FormClosing, Sub() Cerrada = True
                                        Parte(Of CheckBox)(D, "CB_PorFecha").Checked = True
                                        Parte(Of DateTimePicker)(D, "DTP_Hasta").Value = Parte(Of DateTimePicker)(D, "DTP_Desde").Value
                                        Clic(D, "B_Aceptar")
-                                       AbiertaTrasElAviso = D.Visible
+                                       CerradaTrasElAviso = Cerrada
                                        Parte(Of CheckBox)(D, "CB_PorFecha").Checked = False
                                        Parte(Of CheckBox)(D, "CB_Estado").Checked = True
-                                       Parte(Of ComboBox)(D, "ComboEstado").SelectedIndex = 0
+                                       Elegir(D, "ComboEstado", "Alarma")
                                        Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
-                                       Parte(Of ComboBox)(D, "ComboDiagnostico").SelectedIndex = 1
+                                       Elegir(D, "ComboDiagnostico", "En observación")
                                        Clic(D, "B_Aceptar")
                                    End Sub, Sub(Aviso) Aviso.DialogResult = DialogResult.OK)
                 Menu(F, "MI_MaquinasPersonalizada")
                 Assert.Equal({"La fecha final debe ser posterior a la fecha inicial."}, M.Mensajes)
             End Using
-            Assert.True(AbiertaTrasElAviso)
-            Assert.Equal({"Ventilador"}, Maquinas(F))
-            Assert.Equal("Máquinas en estado normal, de funcionamiento normal", Estado(F))
+            Assert.False(CerradaTrasElAviso)
+            Assert.Equal({"Bomba"}, Maquinas(F))
+            Assert.Equal("Máquinas en estado alarma, en observación", Estado(F))
         Finally
             F.Close()
         End Try
@@ -100,19 +101,30 @@ Public Class ConsultasTests
     End Sub
 
     <Fact>
-    Public Sub DiagnosticoPersonalizado_ObservacionesCumplidas()
+    Public Sub DiagnosticoPersonalizado_ObservacionesCumplidasPorPrioridad_RechazaUnRangoDeFechasVacio()
         Dim F = NuevaConsulta()
+        Dim Cerrada, CerradaTrasElAviso As Boolean
         Try
-            Using New Modales(Sub(D)
-                                  Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
-                                  ' The second item, the observation, is the one that offers the fulfilled filter.
-                                  Parte(Of ComboBox)(D, "ComboDiagnostico").SelectedIndex = 1
-                                  Parte(Of CheckBox)(D, "CB_PorObsCumplida").Checked = True
-                                  Parte(Of CheckBox)(D, "CB_ObsCumplida").Checked = True
-                                  Clic(D, "B_Aceptar")
-                              End Sub)
+            Using M As New Modales(Sub(D)
+                                       AddHandler D.FormClosing, Sub() Cerrada = True
+                                       Dim Hasta = Parte(Of DateTimePicker)(D, "DTP_Hasta"), Fin = Hasta.Value
+                                       Hasta.Value = Parte(Of DateTimePicker)(D, "DTP_Desde").Value
+                                       Clic(D, "B_Aceptar")
+                                       CerradaTrasElAviso = Cerrada
+                                       Hasta.Value = Fin
+                                       Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
+                                       ' The observation is the one that offers the fulfilled and priority filters.
+                                       Elegir(D, "ComboDiagnostico", "En observación")
+                                       Parte(Of CheckBox)(D, "CB_PorObsCumplida").Checked = True
+                                       Parte(Of CheckBox)(D, "CB_ObsCumplida").Checked = True
+                                       Parte(Of CheckBox)(D, "CB_PorPrioridad").Checked = True
+                                       Elegir(D, "ComboPrioridad", "Baja")
+                                       Clic(D, "B_Aceptar")
+                                   End Sub, Sub(Aviso) Aviso.DialogResult = DialogResult.OK)
                 Menu(F, "MI_DiagPersonalizada")
+                Assert.Equal({"La fecha final debe ser posterior a la fecha inicial."}, M.Mensajes)
             End Using
+            Assert.False(CerradaTrasElAviso)
             Assert.Equal({"Ventilador|Ajustar correa"}, Filas(F))
             ' The dialog offers the last month, the range of the query.
             Assert.StartsWith("Diagnósticos en observación cumplida, realizados entre el " & Today.AddMonths(-1).ToShortDateString, Estado(F))
@@ -194,6 +206,12 @@ Public Class ConsultasTests
         ' The column titles on their grey band and the two rows, the second one banded.
         Assert.True(Contar(Hoja, Color.FromArgb(200, 200, 200)) > 667 * 10, "títulos")
         Assert.True(Contar(Hoja, Color.FromArgb(224, 224, 224)) > 667 * 10, "filas")
+    End Sub
+
+    ''' <summary>Chooses the item of a combo that shows Texto (none if no item does).</summary>
+    Private Sub Elegir(D As Form, Combo As String, Texto As String)
+        Dim C = Parte(Of ComboBox)(D, Combo)
+        C.SelectedIndex = C.FindStringExact(Texto)
     End Sub
 
     ''' <summary>Writes in FormTexto and accepts.</summary>

@@ -137,7 +137,7 @@ Public Module Values
             Case "ToolTip", "ToolTipText", "Error", "Filter", "Title"
                 Return Str("")
             Case "NullText"
-                Return Str("(null)")
+                Return Str(If(o.ShortType.StartsWith("DataGrid"), "(null)", ""))
             Case "Items"
                 Return Str(Words(o.Name) & " " & (k.Index + 1))
             Case "HeaderText", "Titulo", "SubTitulo"
