@@ -89,8 +89,6 @@ Class FormDiagnosticoPersonalizado
             ' to 16 Sep fails, and 16 Sep to 17 Sep passes.
             If Me.FechaHasta <= Me.FechaDesde Then
                 MsgService.ShowMsg("DiagnosticoPersonalizada1", 0)
-                ' None keeps the dialog open.
-                Me.DialogResult = Windows.Forms.DialogResult.None
             Else
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If

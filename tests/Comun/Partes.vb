@@ -129,6 +129,13 @@ Partial Public Module Partes
         Return Hallado
     End Function
 
+    ''' <summary>Chooses a list's item by the text a user reads in it.</summary>
+    Public Sub ElegirEnLista(Objeto As Object, Lista As String, Texto As String)
+        Dim CB = Parte(Of ComboBox)(Objeto, Lista)
+        CB.SelectedIndex = CB.FindStringExact(Texto)
+        Assert.Equal(Texto, CB.Text)
+    End Sub
+
     ''' <summary>Lets the message loop run what is pending (layout, posted calls, painting).</summary>
     Public Sub Esperar()
         For k As Integer = 1 To 5

@@ -76,7 +76,7 @@ Public Class VariablesTests
         Dim F = Mostrar(V, 800, 500)
         Try
             V.AgregarCurva(Curva("1H", "Velocidad", "mm/s", 1, 1))
-            Dim Avisos As New List(Of String), Tecleado As Date() = Nothing
+            Dim Avisos As New List(Of String), Tecleado As Date? = Nothing
             AlAbrirse("FormFechas", Sub(D)
                                         Dim Desde = Buscar(Of DateTimePicker)(D, "DTP_Desde"), Hasta = Buscar(Of DateTimePicker)(D, "DTP_Hasta")
                                         Dim Cerrado As Boolean
@@ -86,13 +86,13 @@ Public Class VariablesTests
                                         Responder(DialogResult.OK, Avisos)
                                         Buscar(Of Button)(D, "B_Aceptar").PerformClick()
                                         ' Refused, the dialog stays open with what was typed.
-                                        If Not Cerrado Then Tecleado = {Desde.Value, Hasta.Value}
+                                        If Not Cerrado Then Tecleado = Desde.Value
                                         Desde.Value = Inicio.AddDays(1) : Hasta.Value = Inicio.AddDays(3)
                                         Buscar(Of Button)(D, "B_Aceptar").PerformClick()
                                     End Sub)
             V.CambiarFechas()
             Assert.Equal({"La fecha ""Hasta"" debe ser posterior a la fecha ""Desde""."}, Avisos)
-            Assert.Equal(Inicio.AddDays(5), Tecleado(0))
+            Assert.Equal(Of Date?)(Inicio.AddDays(5), Tecleado)
             ' Whole days: from the start of the first to the last second of the last.
             Assert.Equal({Inicio.AddDays(1), Inicio.AddDays(4).AddSeconds(-1)}, {V.FechaInicial, V.FechaFinal})
         Finally

@@ -15,8 +15,7 @@ Public Class MaquinaTests
             End Sub,
             Sub(F)
                 Parte(Of TextBox)(F, "TB_Nombre").Text = "LOA"
-                Dim Direccion = Parte(Of ComboBox)(F, "CB_Direccion")
-                Direccion.SelectedIndex = Direccion.FindStringExact("Vertical")
+                ElegirEnLista(F, "CB_Direccion", "Vertical")
                 Clic(F, "B_Aceptar")
             End Sub,
             Sub(F)

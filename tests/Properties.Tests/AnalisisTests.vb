@@ -25,8 +25,8 @@ Public Class AnalisisTests
         Dim Pan As New Pantalla(
             Sub(Frm)
                 Parte(Of RadioButton)(Frm, "RB_Aceleracion").Checked = True
-                Elegir(Frm, "CB_Lineas", "3200")
-                Elegir(Frm, "CB_Fmin", "0 Hz")
+                ElegirEnLista(Frm, "CB_Lineas", "3200")
+                ElegirEnLista(Frm, "CB_Fmin", "0 Hz")
                 Parte(Of ComboBox)(Frm, "CB_Fmax").SelectedIndex = 1
                 Parte(Of Object)(Frm, "NB_Promedios").Value = 4
                 Clic(Frm, "B_Aceptar")
@@ -40,7 +40,7 @@ Public Class AnalisisTests
         Pan = New Pantalla(
             Sub(Frm)
                 Parte(Of RadioButton)(Frm, "RB_Envolvente").Checked = True
-                Elegir(Frm, "CB_Muestras", "8000")
+                ElegirEnLista(Frm, "CB_Muestras", "8000")
                 Parte(Of ComboBox)(Frm, "CB_Fs").SelectedIndex = 2
                 Clic(Frm, "B_Aceptar")
             End Sub)
@@ -62,7 +62,7 @@ Public Class AnalisisTests
                 Assert.Equal(3, Parte(Of ComboBox)(Frm, "CB_Fmax").SelectedIndex)
                 Parte(Of ComboBox)(Frm, "CB_Fmax").SelectedIndex = 4
                 Assert.Equal("800", Parte(Of ComboBox)(Frm, "CB_Lineas").Text)
-                Elegir(Frm, "CB_Lineas", "400")
+                ElegirEnLista(Frm, "CB_Lineas", "400")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() F.ShowDialog()))
@@ -87,7 +87,7 @@ Public Class AnalisisTests
         Dim FE As New FormEspectroCorriente(P.IdPunto)
         Dim Pan As New Pantalla(
             Sub(Frm)
-                Elegir(Frm, "CB_Lineas", "6400")
+                ElegirEnLista(Frm, "CB_Lineas", "6400")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() FE.ShowDialog()))
@@ -98,7 +98,7 @@ Public Class AnalisisTests
         Dim FF As New FormFormaDeOndaCorriente(P.IdPunto)
         Pan = New Pantalla(
             Sub(Frm)
-                Elegir(Frm, "CB_Muestras", "16000")
+                ElegirEnLista(Frm, "CB_Muestras", "16000")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, Pan.Correr(Function() FF.ShowDialog()))

@@ -43,13 +43,6 @@ Partial Module Partes
         Parte(Of TabControl)(Objeto, Pestañas).SelectedTab = Parte(Of TabPage)(Objeto, Pagina)
     End Sub
 
-    ''' <summary>Chooses a list's item by the text a user reads in it.</summary>
-    Public Sub Elegir(Objeto As Object, Lista As String, Texto As String)
-        Dim CB = Parte(Of ComboBox)(Objeto, Lista)
-        CB.SelectedIndex = CB.FindStringExact(Texto)
-        Assert.Equal(Texto, CB.Text)
-    End Sub
-
     Public Sub MoverA(C As Control, X As Integer, Y As Integer)
         Invocar(C, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, X, Y, 0))
     End Sub

@@ -34,7 +34,7 @@ Public Class HistorialTests
                 Parte(Of TextBox)(Frm, "TB_Observación").Text = "Vibración alta a 1X"
                 Dim Fallas = Parte(Of ComboBox)(Frm, "CB_Fallas")
                 Fallas.SelectedItem = Fallas.Items.Cast(Of Falla)().Single(Function(X) X.Codigo = "DES")
-                Elegir(Frm, "CB_Prioridad", "Alta")
+                ElegirEnLista(Frm, "CB_Prioridad", "Alta")
                 Parte(Of MenuItem)(Parte(Of Control)(Frm, "Archivero"), "CM_Adjuntar").PerformClick()
             End Sub,
             ElegirArchivo(Informe),
@@ -54,7 +54,7 @@ Public Class HistorialTests
             Sub(Frm)
                 Assert.Equal(1, Parte(Of ListView)(Parte(Of Control)(Frm, "Archivero"), "Lista").Items.Count)
                 Assert.Equal("DES", CType(Parte(Of ComboBox)(Frm, "CB_Fallas").SelectedItem, Falla).Codigo)
-                Elegir(Frm, "CB_Prioridad", "Baja")
+                ElegirEnLista(Frm, "CB_Prioridad", "Baja")
                 Parte(Of CheckBox)(Frm, "CB_ObservaciónCumplida").Checked = True
                 Clic(Frm, "B_Aceptar")
             End Sub)

@@ -16,8 +16,8 @@ Public Class MaquinaTests
         Dim P As New Pantalla(
             Sub(Frm)
                 Parte(Of TextBox)(Frm, "TB_Nombre").Text = "Bomba 1"
-                Elegir(Frm, "CB_Criticidad", "Alta")
-                Elegir(Frm, "CB_Fundacion", "Flexible")
+                ElegirEnLista(Frm, "CB_Criticidad", "Alta")
+                ElegirEnLista(Frm, "CB_Fundacion", "Flexible")
                 Parte(Of Object)(Frm, "NB_Potencia").Value = 75
                 Parte(Of Object)(Frm, "NB_RpmNominal").Value = 2950
                 Pestaña(Frm, "TC_Maquina", "TP_Frecuencias")

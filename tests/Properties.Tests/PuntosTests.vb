@@ -26,11 +26,11 @@ Public Class PuntosTests
         Dim P As New Pantalla(
             Sub(Frm)
                 Parte(Of TextBox)(Frm, "TB_Nombre").Text = "LOA horizontal"
-                Elegir(Frm, "CB_Direccion", "Horizontal")
-                Elegir(Frm, "CB_Ubicacion", "Equipo conducido")
-                Elegir(Frm, "CB_Sensor", "Aceleración")
-                Elegir(Frm, "CB_Lubricante", "Grasa")
-                Elegir(Frm, "CB_TipoApoyo", "Rodamiento")
+                ElegirEnLista(Frm, "CB_Direccion", "Horizontal")
+                ElegirEnLista(Frm, "CB_Ubicacion", "Equipo conducido")
+                ElegirEnLista(Frm, "CB_Sensor", "Aceleración")
+                ElegirEnLista(Frm, "CB_Lubricante", "Grasa")
+                ElegirEnLista(Frm, "CB_TipoApoyo", "Rodamiento")
                 Clic(Frm, "B_BuscarRodamiento")
             End Sub,
             Sub(Buscar)
@@ -129,10 +129,10 @@ Public Class PuntosTests
                 Assert.Equal("SKF-6205", Parte(Of Label)(Frm, "L_Rodamiento").Text)
                 Parte(Of NumericUpDown)(Frm, "NB_Numero").Value = 3
                 Parte(Of TextBox)(Frm, "TB_Nombre").Text = ""
-                Elegir(Frm, "CB_Direccion", "Axial")
+                ElegirEnLista(Frm, "CB_Direccion", "Axial")
                 Pestaña(Frm, "TC_Punto", "TP_Variables")
                 Clic(Frm, "B_Iso")
-                Elegir(Frm, "CB_TiempoObs", "5")
+                ElegirEnLista(Frm, "CB_TiempoObs", "5")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         P.Correr(Sub() PuntoPresentacion.ShowProperty(Nuevo.IdPunto))
@@ -163,7 +163,7 @@ Public Class PuntosTests
             Sub(Frm)
                 Parte(Of NumericUpDown)(Frm, "NB_TemperaturaH").Value = 70
                 Parte(Of NumericUpDown)(Frm, "NB_TemperaturaHH").Value = 90
-                Elegir(Frm, "CB_Ubicacion", "Transmisión")
+                ElegirEnLista(Frm, "CB_Ubicacion", "Transmisión")
                 Clic(Frm, "B_Aceptar")
             End Sub)
         Assert.Equal(DialogResult.OK, P.Correr(Function() F.ShowDialog()))

@@ -41,9 +41,9 @@ Public Class ConsultasTests
                                        CerradaTrasElAviso = Cerrada
                                        Parte(Of CheckBox)(D, "CB_PorFecha").Checked = False
                                        Parte(Of CheckBox)(D, "CB_Estado").Checked = True
-                                       Elegir(D, "ComboEstado", "Alarma")
+                                       ElegirEnLista(D, "ComboEstado", "Alarma")
                                        Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
-                                       Elegir(D, "ComboDiagnostico", "En observación")
+                                       ElegirEnLista(D, "ComboDiagnostico", "En observación")
                                        Clic(D, "B_Aceptar")
                                    End Sub, Sub(Aviso) Aviso.DialogResult = DialogResult.OK)
                 Menu(F, "MI_MaquinasPersonalizada")
@@ -114,11 +114,11 @@ Public Class ConsultasTests
                                        Hasta.Value = Fin
                                        Parte(Of CheckBox)(D, "CB_Diagnostico").Checked = True
                                        ' The observation is the one that offers the fulfilled and priority filters.
-                                       Elegir(D, "ComboDiagnostico", "En observación")
+                                       ElegirEnLista(D, "ComboDiagnostico", "En observación")
                                        Parte(Of CheckBox)(D, "CB_PorObsCumplida").Checked = True
                                        Parte(Of CheckBox)(D, "CB_ObsCumplida").Checked = True
                                        Parte(Of CheckBox)(D, "CB_PorPrioridad").Checked = True
-                                       Elegir(D, "ComboPrioridad", "Baja")
+                                       ElegirEnLista(D, "ComboPrioridad", "Baja")
                                        Clic(D, "B_Aceptar")
                                    End Sub, Sub(Aviso) Aviso.DialogResult = DialogResult.OK)
                 Menu(F, "MI_DiagPersonalizada")
@@ -206,12 +206,6 @@ Public Class ConsultasTests
         ' The column titles on their grey band and the two rows, the second one banded.
         Assert.True(Contar(Hoja, Color.FromArgb(200, 200, 200)) > 667 * 10, "títulos")
         Assert.True(Contar(Hoja, Color.FromArgb(224, 224, 224)) > 667 * 10, "filas")
-    End Sub
-
-    ''' <summary>Chooses the item of a combo that shows Texto (none if no item does).</summary>
-    Private Sub Elegir(D As Form, Combo As String, Texto As String)
-        Dim C = Parte(Of ComboBox)(D, Combo)
-        C.SelectedIndex = C.FindStringExact(Texto)
     End Sub
 
     ''' <summary>Writes in FormTexto and accepts.</summary>
