@@ -518,13 +518,13 @@ Partial Public Class FormAnlSeniales
 
     Private Sub MI_ZoomMenosEsp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_ZoomMenosEsp.Click
 
-        Interfase.ZoomMasEspectral()
+        Interfase.ZoomMenosEspectral()
 
     End Sub
 
     Private Sub MI_ZoomMasEsp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MI_ZoomMasEsp.Click
 
-        Interfase.ZoomMenosEspectral()
+        Interfase.ZoomMasEspectral()
 
     End Sub
 

@@ -53,6 +53,12 @@ Public Class SenialesTests
                 Assert.Equal(160.0F, Pico(F)(0))
                 Assert.Equal(6 / Math.Sqrt(2), Pico(F)(1), 2)
                 Assert.Equal(Math.Sqrt(1.5 * 2048 / 2047), Espectro(F).Constante, 3)
+                ' Zoom más lowers the spectrum's vertical maximum, zoom menos raises it back.
+                Dim Vis = Parte(Of Espectral)(F, "VisEspectral"), Tope = Vis.MaxVariable
+                Menu(F, "MI_ZoomMasEsp")
+                Assert.True(Vis.MaxVariable < Tope)
+                Menu(F, "MI_ZoomMenosEsp")
+                Assert.Equal(Tope, Vis.MaxVariable)
                 ' Five averaged windows of 1137 samples, padded to 2048: the same peak, another window factor.
                 Menu(F, "MI_Pro5")
                 Assert.Equal(6 / Math.Sqrt(2), Pico(F)(1), 2)
