@@ -55,7 +55,12 @@ Partial Public Class Pantalla
         Dim Hilo As New Thread(
             Sub()
                 ' An exception in a handler (Load, Click) ends up here, as the program would show it.
-                AddHandler Application.ThreadException, Sub(s, e) Fallar(e.Exception)
+                ' Mono's double buffer now and then fails to clip a repaint of its own (GDI+ InvalidParameter
+                ' in Region.Exclude); the program's code is not in that stack, so it is not the job's failure.
+                AddHandler Application.ThreadException,
+                    Sub(s, e)
+                        If Not (TypeOf e.Exception Is ArgumentException AndAlso e.Exception.StackTrace.Contains("DoubleBuffer.End")) Then Fallar(e.Exception)
+                    End Sub
                 Dim Limite As Date = Now.AddSeconds(Segundos)
                 Dim Reloj As New Windows.Forms.Timer With {.Interval = 50}
                 AddHandler Reloj.Tick, Sub() Vigilar(Limite)
