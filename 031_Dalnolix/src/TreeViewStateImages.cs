@@ -217,10 +217,10 @@ namespace Dalnolix
 			// TVM_HITTEST returns the handle of the item under the point, or 0 when the point is
 			// on empty space.
 			int ItemHit = SendMessage(this.Handle, TVM_HITTEST, 0, ref lParam);
-			if (ItemHit != 0) {
+			if (lParam.hItem != IntPtr.Zero) {
 				// The handle is mapped back to the managed node so handlers receive a TreeNode
 				// rather than a native handle.
-				TreeNode Nodo = TreeNode.FromHandle(this, (IntPtr)ItemHit);
+				TreeNode Nodo = TreeNode.FromHandle(this, lParam.hItem);
 				// The state icon is checked first, so a release reported on both the state icon
 				// and the image raises only MouseUpOnStateImage.
 				if ((lParam.flags & TVHT_ONITEMSTATEICON) != 0) {
