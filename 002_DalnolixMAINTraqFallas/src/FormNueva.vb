@@ -21,7 +21,7 @@ Partial Public Class FormNueva
 #End Region
 
     Private Sub FormNueva_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        TB_Codigo.Focus()
+        Me.ActiveControl = TB_Codigo
     End Sub
 
     Private Sub Cancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Cancelar.Click
