@@ -13,7 +13,7 @@ Public Class FormConfigurar
         Private F As Falla
         ''' <summary>
         ''' Shared by every row, so the colour parity carries on from the last row coloured; it is
-        ''' reset to 0 only before the whole list is recoloured after a delete.
+        ''' reset to 0 before the list is loaded and before the whole list is recoloured after a delete.
         ''' </summary>
         Public Shared i As Integer = 0
 
@@ -81,6 +81,8 @@ Public Class FormConfigurar
 
     Private Sub CargarFallas()
         Dim Falla As Falla
+
+        LVItem.i = 0
 
         For Each Falla In FallasService.GetFallas
             LV.Items.Add(New LVItem(Falla))
