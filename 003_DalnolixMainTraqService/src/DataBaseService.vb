@@ -161,7 +161,9 @@ Public Class DataBaseService
             ' A Numero of 1 is replaced by a random one, and the result then depends on storing
             ' it.
             If _Numero = 1 Then
-                Return SetActualDataBaseNumero()
+                If SetActualDataBaseNumero() Then Return True
+                CloseActualDataBase()
+                Return False
             End If
             Return True
         End If
