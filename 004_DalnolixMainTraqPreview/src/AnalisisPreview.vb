@@ -100,6 +100,7 @@ Partial Public Class AnalisisPreview
                     Dim Y2 As Single = Y + SepY * System.Math.Log10(j)
                     e.Graphics.DrawLine(LineasHLog, 0, Y2, PB_Grafico.Width, Y2)
                 Next
+                LineasHLog.Dispose()
 
             End If
 
@@ -110,11 +111,14 @@ Partial Public Class AnalisisPreview
             Dim X As Single = i * PB_Grafico.Width / Grilla.DivX
             e.Graphics.DrawLine(LineasH, X, 0, X, PB_Grafico.Height)
         Next
+        LineasH.Dispose()
 
         ' Reset before the border so the rectangle is in normal coordinates, inset one pixel to
         ' stay visible.
         e.Graphics.Transform = New Matrix(1, 0, 0, 1, 0, 0)
-        e.Graphics.DrawRectangle(New Pen(Grilla.ColorBorde), 0, 0, PB_Grafico.Width - 1, PB_Grafico.Height - 1)
+        Using Borde As New Pen(Grilla.ColorBorde)
+            e.Graphics.DrawRectangle(Borde, 0, 0, PB_Grafico.Width - 1, PB_Grafico.Height - 1)
+        End Using
 
     End Sub
 
@@ -159,6 +163,7 @@ Partial Public Class AnalisisPreview
                     End If
                     e.Graphics.DrawLine(Pluma, X1, Y1, X2, Y2)
                 Next
+                Pluma.Dispose()
             End If
 
             ' Grafico de la máscara
@@ -190,6 +195,8 @@ Partial Public Class AnalisisPreview
                     e.Graphics.DrawLine(PlumaAlarma, X1, YA1, X2, YA2)
                     e.Graphics.DrawLine(PlumaPeligro, X1, YP1, X2, YP2)
                 Next
+                PlumaAlarma.Dispose()
+                PlumaPeligro.Dispose()
 
             End If
 
@@ -262,6 +269,7 @@ Partial Public Class AnalisisPreview
 
         PB_Grafico.Cursor = Cursors.Default
         HayLinea = False
+        HayPunto = False
         UltimoPunto = False
         Dim i As Integer
         Dim Puntos As PointF() = Me.Mascaras.LineasPeligro
@@ -445,18 +453,21 @@ Partial Public Class AnalisisPreview
             Y = ValorPrevioY
         End If
 
+        ' The axis margins here are one unit, not 1%, unless the axis spans one unit or less,
+        ' where 1% of the span keeps the level inside the axis.
+        Dim Margen As Single = If(Me.EjeY.Max - Me.EjeY.Min > 1, 1, (Me.EjeY.Max - Me.EjeY.Min) / 100)
+
         If PuntoDePeligro Then
-            ' Same ordering between danger and alarm, but the axis margins here are one unit, not
-            ' 1%.
+            ' Same ordering between danger and alarm as in ModificarLineaDeMascara.
             If Y > Me.Mascaras.Alarma(Indice) Then
                 If Y > Me.EjeY.Min Then
                     If Y < Me.EjeY.Max Then
                         Me.Mascaras.Peligro(Indice) = Y
                     Else
-                        Me.Mascaras.Peligro(Indice) = Me.EjeY.Max - 1
+                        Me.Mascaras.Peligro(Indice) = Me.EjeY.Max - Margen
                     End If
                 Else
-                    Me.Mascaras.Peligro(Indice) = Me.EjeY.Min + 1
+                    Me.Mascaras.Peligro(Indice) = Me.EjeY.Min + Margen
                 End If
             Else
                 Me.Mascaras.Peligro(Indice) = Me.Mascaras.Alarma(Indice)
@@ -467,10 +478,10 @@ Partial Public Class AnalisisPreview
                     If Y < Me.EjeY.Max Then
                         Me.Mascaras.Alarma(Indice) = Y
                     Else
-                        Me.Mascaras.Alarma(Indice) = Me.EjeY.Max - 1
+                        Me.Mascaras.Alarma(Indice) = Me.EjeY.Max - Margen
                     End If
                 Else
-                    Me.Mascaras.Alarma(Indice) = Me.EjeY.Min + 1
+                    Me.Mascaras.Alarma(Indice) = Me.EjeY.Min + Margen
                 End If
             Else
                 Me.Mascaras.Alarma(Indice) = Me.Mascaras.Peligro(Indice)
@@ -660,7 +671,7 @@ Partial Public Class AnalisisPreview
         Tamaño = e.Graphics.MeasureString(frMax.ToString, EjeX.Fuente)
         escMax = Me.Width - Tamaño.Width
         ' No labels at all when min and max would overlap.
-        If escMax - escMin < Tamaño.Width Then Exit Sub
+        If escMax - escMin < Tamaño.Width Then Brocha.Dispose() : Exit Sub
 
         e.Graphics.DrawString(frMin.ToString, EjeX.Fuente, Brocha, escMin, 0)
         e.Graphics.DrawString(frMax.ToString, EjeX.Fuente, Brocha, escMax, 0)
@@ -683,6 +694,7 @@ Partial Public Class AnalisisPreview
                 e.Graphics.DrawString(System.Math.Round(EjeX.Min + j * (EjeX.Max - EjeX.Min) / i, EjeX.Exactitud).ToString, EjeX.Fuente, Brocha, escMin + j * (escMax - escMin) / i, 0)
             Next
         End If
+        Brocha.Dispose()
 
     End Sub
 
@@ -714,7 +726,7 @@ Partial Public Class AnalisisPreview
         e.Graphics.Transform = New Matrix(1, 0, 0, 1, 0, 0)
         Tamaño = e.Graphics.MeasureString("A01", EjeY.Fuente)
         ' Too short for even the min and max labels.
-        If PB_Y.Height < Tamaño.Height * 2 Then Exit Sub
+        If PB_Y.Height < Tamaño.Height * 2 Then Brocha.Dispose() : Exit Sub
         If PB_Y.Height < Tamaño.Height * (EjeY.MaxDivisiones + 1) Then It = EjeY.MaxDivisiones
 
         s = System.Math.Round(EjeY.Max, EjeY.Exactitud).ToString
@@ -749,6 +761,7 @@ Partial Public Class AnalisisPreview
             Dim Ye As Single = i * SepP - Tamaño.Height / 2
             e.Graphics.DrawString(s, EjeY.Fuente, Brocha, PB_Y.Width - Tamaño.Width, Ye)
         Next
+        Brocha.Dispose()
 
     End Sub
 
@@ -758,6 +771,7 @@ Partial Public Class AnalisisPreview
     Private Sub PB_Titulo_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PB_Titulo.Paint
         Dim Brocha As New SolidBrush(Titulo.ColorFuente)
         e.Graphics.DrawString(Titulo.Texto, Titulo.Fuente, Brocha, (Me.Width - e.Graphics.MeasureString(Titulo.Texto, Titulo.Fuente).Width) / 2, 0)
+        Brocha.Dispose()
     End Sub
 
 #End Region
@@ -1283,6 +1297,7 @@ Partial Public Class AnalisisPreview
 
         If Me.Funcionalidad = EnumFuncionalidad.CrearMascaras Then
             Me.Mascaras = Nothing
+            PuntosAgregados = 0
         Else
             Me.Mascaras = Mascaras
         End If
@@ -1393,7 +1408,8 @@ Partial Public Class AnalisisPreview
     End Function
 
     ''' <summary>
-    ''' Smallest power of ten from 10^0 to 10^8 above Valor: 7 gives 10, and 0.5 gives 1.
+    ''' Smallest power of ten from 10^0 to 10^8 above Valor: 7 gives 10, and 0.5 gives 1. From
+    ''' 10^8 upward it returns 10^8.
     ''' </summary>
     Private Function GetEscalaMax(ByVal Valor As Single) As Single
         Dim Escala As Single
@@ -1403,6 +1419,7 @@ Partial Public Class AnalisisPreview
                 Return 10 ^ i
             End If
         Next
+        Return 10 ^ 8
     End Function
 
     Private actualizando As Boolean = False
@@ -1466,8 +1483,9 @@ Partial Public Class AnalisisPreview
         ' Widest label plus one text height, which leaves room for the rotated Y title.
         PB_Y.Width = AnchoMax + Tamaño.Height + 1
 
-        Tamaño = Fuente.MeasureString(System.Math.Round(EjeX.Max, EjeX.MaxDivisiones).ToString, EjeX.Fuente)
-        Sx = Fuente.MeasureString(System.Math.Round(EjeX.Min, EjeX.MaxDivisiones).ToString, EjeX.Fuente)
+        Tamaño = Fuente.MeasureString(System.Math.Round(EjeX.Max, EjeX.Exactitud).ToString, EjeX.Fuente)
+        Sx = Fuente.MeasureString(System.Math.Round(EjeX.Min, EjeX.Exactitud).ToString, EjeX.Fuente)
+        Fuente.Dispose()
 
         ' If the Y labels are narrower than half the X minimum label, the plot shifts right so
         ' that label, centred on the left edge, fits. Half the X maximum label is kept free on the
