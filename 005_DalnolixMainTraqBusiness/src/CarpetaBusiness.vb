@@ -9,12 +9,12 @@ Public Class CarpetaBusiness
 		Dim Valid As Boolean = False
 		Dim errorMessage As String
 
-		If (entity.Nombre.Length > 50) Then
+		If (entity.Nombre IsNot Nothing AndAlso entity.Nombre.Length > 50) Then
 			Valid = True
 			errorMessage &= "El tamaño del Nombre de la Carpeta no debe ser mayor a 50 caracteres."
 		End If
 
-		If (entity.Nombre.Length = 0) Then
+		If (entity.Nombre Is Nothing OrElse entity.Nombre.Length = 0) Then
 			Valid = True
 			errorMessage &= "No se puede tener una Carpeta sin Nombre."
 		End If
