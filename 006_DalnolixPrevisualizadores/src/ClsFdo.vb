@@ -55,9 +55,8 @@ Public Class ClsFdo
     End Property
 
     Private Sub BuscarMinMax()
-        ' Without samples the previous extremes stay (1 and 0 at first). An empty array throws at
-        ' Muestras(0).
-        If Muestras Is Nothing Then Exit Sub
+        ' Without samples, or with an empty array, the previous extremes stay (1 and 0 at first).
+        If Muestras Is Nothing OrElse Muestras.Length = 0 Then Exit Sub
         Maximo = Muestras(0)
         Minimo = Muestras(0)
         For i As Integer = 1 To Muestras.Length - 1
