@@ -635,6 +635,7 @@ Friend Class ClsPreferencia
         Set(ByVal Value As Color)
             If Value.Equals(_ColorFondoInterior) Then Exit Property
             _ColorFondoInterior = Value
+            RaiseEvent OnChanges()
         End Set
     End Property
 
