@@ -63,7 +63,7 @@ Public Class ClsTendencia
         Get
             ' The scale top covers the thresholds as well as the data. With a data maximum of 40
             ' and Alarma of 55, this returns 55, so the alarm line stays inside the chart.
-            Return Math.Max(Me.Alarma, Math.Max(Me.Peligro, Me._YMax))
+            Return Math.Max(If(Me.Alarma > 0, Me.Alarma, Me._YMax), Math.Max(If(Me.Peligro > 0, Me.Peligro, Me._YMax), Me._YMax))
         End Get
         Set(ByVal Value As Single)
             If Me._YMax <> Value Then
@@ -125,7 +125,7 @@ Public Class ClsTendencia
 
         For i As Integer = 0 To Me.Puntos.Length - 1
             Me.YMin = Math.Min(Me.YMin, Me.Puntos(i).Y)
-            Me.YMax = Math.Max(Me.YMax, Me.Puntos(i).Y)
+            Me.YMax = Math.Max(Me._YMax, Me.Puntos(i).Y)
         Next
 
     End Sub
