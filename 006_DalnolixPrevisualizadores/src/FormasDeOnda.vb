@@ -106,7 +106,7 @@ Public Class FormasDeOnda
                 GF.Dibujar(G, GF.RectanguloImpresion)
             Next
         Catch ex As Exception
-            Dim S As String = ex.Message
+            Throw
         End Try
     End Sub
 
@@ -207,7 +207,9 @@ Public Class FormasDeOnda
 
         ' The gutter width is measured with a Graphics from this control, even when the layout is
         ' for printing.
-        Ancho = GetAnchoEjeVariable(Me.CreateGraphics)
+        Using Gr As Graphics = Me.CreateGraphics
+            Ancho = GetAnchoEjeVariable(Gr)
+        End Using
         ' Panels share the height equally after a 5 px top margin and 20 px gaps, e.g. 500 px and
         ' 3 panels give (500-5-40)/3 = 151.67 px each, with tops at 5, 176.67 and 348.33. With no
         ' panels the quotient is not finite, but the loop below then does nothing.
@@ -216,7 +218,7 @@ Public Class FormasDeOnda
 
         For Each GF In GraficosFdo
             GF.AnchoEje = Ancho
-            GF.RectanguloImpresion = New RectangleF(0, MargenSuperior, R.Width - 5, Alto)
+            GF.RectanguloImpresion = New RectangleF(R.X, R.Y + MargenSuperior, R.Width - 5, Alto)
             MargenSuperior += Alto + MargenInferior
         Next
     End Sub
@@ -231,7 +233,9 @@ Public Class FormasDeOnda
         Dim MargenInferior As Integer = 20
         Dim GF As GraficoFDO
 
-        Ancho = GetAnchoEjeVariable(Me.CreateGraphics)
+        Using Gr As Graphics = Me.CreateGraphics
+            Ancho = GetAnchoEjeVariable(Gr)
+        End Using
         Alto = (Me.Height - 5 - (GraficosFdo.Count - 1) * MargenInferior) / GraficosFdo.Count
         MargenSuperior = 5
 
