@@ -81,9 +81,9 @@ Partial Friend Class GraficoEspectro
             ' The frequency strip is one font line high along the bottom and the Y strip is
             ' AnchoEje wide on the left. The plot takes the rest, less a 10 px right margin.
             Dim H As Single = GetAltoEjeFrec()
-            RecEjeFrec = New RectangleF(AnchoEje, (R.Bottom - H), R.Width - AnchoEje - 10, H)
-            RecEjeY = New RectangleF(0, R.Y, AnchoEje, R.Height - H)
-            RecGrafico = New RectangleF(AnchoEje, R.Y, RecEjeFrec.Width, RecEjeY.Height)
+            RecEjeFrec = New RectangleF(R.X + AnchoEje, (R.Bottom - H), R.Width - AnchoEje - 10, H)
+            RecEjeY = New RectangleF(R.X, R.Y, AnchoEje, R.Height - H)
+            RecGrafico = New RectangleF(R.X + AnchoEje, R.Y, RecEjeFrec.Width, RecEjeY.Height)
 
             ' DibujarEjeVariable must run before DibujarGrilla because it sets DivYDibujadas,
             ' which the grid uses so its lines match the labels.
@@ -102,12 +102,14 @@ Partial Friend Class GraficoEspectro
             ' Graphics.Clip hands back a copy, so the narrowed region has to be assigned back.
             ' Reg1 keeps the original to restore after the trace and label.
             Reg2 = G.Clip
-            Dim Reg1 As Region = G.Clip.Clone
+            Dim Reg1 As Region = Reg2.Clone
             Reg2.Intersect(RecGrafico)
             G.Clip = Reg2
             DibujarEspectro(G, RecGrafico)
             DibujarDatos(G, RecGrafico)
             G.Clip = Reg1
+            Reg1.Dispose()
+            Reg2.Dispose()
 
         Catch ex As Exception
             ' Any drawing error ends this paint quietly; nothing is rethrown to the caller.
@@ -127,7 +129,7 @@ Partial Friend Class GraficoEspectro
         Dim Y0 As Single = R.Y
 
         Dim SZTexto As SizeF = G.MeasureString("A1", Preferencia.Fuente)
-        Dim Brocha As New SolidBrush(CV)
+        Using Brocha As New SolidBrush(CV)
         ' DY is the value step and HY the pixel step per division. Both are recomputed below if
         ' divisions are dropped.
         Dim DY As Single = (MaxY - MinY) / Preferencia.DivisionesY
@@ -167,7 +169,11 @@ Partial Friend Class GraficoEspectro
         'Dibujo los Numeros del eje Y en el margen izquierdo
         'Verifico que la fuente sea visualizable
 
-        If H < SZTexto.Height * 2 Then Exit Sub
+        If H < SZTexto.Height * 2 Then
+            DivYDibujadas = 1
+            G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+            Exit Sub
+        End If
         Dim Str As String = GetTextoVariable(MaxY)
         G.DrawString(Str, Preferencia.Fuente, Brocha, W - G.MeasureString(Str, Preferencia.Fuente).Width, 0)
         Str = GetTextoVariable(MinY)
@@ -202,6 +208,7 @@ Partial Friend Class GraficoEspectro
 
 
         G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+        End Using
     End Sub
 
     Private DivYDibujadas As Integer
@@ -286,6 +293,8 @@ Partial Friend Class GraficoEspectro
 
         ' If the two end labels overlap, no frequency numbers are drawn at all.
         If DescVal2 - DescVal1 < 0 Then
+            Brocha.Dispose()
+            G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
             Exit Sub
         End If
 
@@ -328,6 +337,7 @@ Partial Friend Class GraficoEspectro
                 End If
             Next
         End If
+        Brocha.Dispose()
         G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
 
     End Sub
@@ -363,14 +373,18 @@ Partial Friend Class GraficoEspectro
         'Dibujo el fondo del area del grafico
         Dim Rg As Region
         Dim Rg2 As Region
-        Rg = G.Clip.Clone
+        Rg = G.Clip
         Rg2 = Rg.Clone
         Rg.Intersect(R)
         G.Clip = Rg
 
 
-        G.FillRectangle(New SolidBrush(Preferencia.ColorFondoInterior), R)
+        Using Fondo As New SolidBrush(Preferencia.ColorFondoInterior)
+            G.FillRectangle(Fondo, R)
+        End Using
         G.Clip = Rg2
+        Rg.Dispose()
+        Rg2.Dispose()
     End Sub
 
     Private Sub DibujarGrilla(ByVal G As Graphics, ByVal R As RectangleF, Optional ByVal Impresion As Boolean = False)
@@ -418,6 +432,7 @@ Partial Friend Class GraficoEspectro
         Grillado.DashStyle = Drawing2D.DashStyle.Solid
         Grillado.Width = 1
         G.DrawRectangle(Grillado, R.X, R.Y, R.Width, R.Height)
+        Grillado.Dispose()
     End Sub
 
     ''' <summary>
@@ -435,10 +450,12 @@ Partial Friend Class GraficoEspectro
         strfmt.Alignment = StringAlignment.Center
         strfmt.LineAlignment = StringAlignment.Center
 
-        G.FillRectangle(New SolidBrush(Color.FromArgb(230, 230, 230)), RecEtiqueta)
+        Using FondoEtiqueta As New SolidBrush(Color.FromArgb(230, 230, 230))
+            G.FillRectangle(FondoEtiqueta, RecEtiqueta)
+        End Using
         G.DrawRectangle(Pens.Black, (RecEtiqueta.X), (RecEtiqueta.Y), RecEtiqueta.Width, RecEtiqueta.Height)
 
-        G.DrawString(Txt, Preferencia.Fuente, New SolidBrush(Color.Black), RecEtiqueta, strfmt)
+        G.DrawString(Txt, Preferencia.Fuente, Brushes.Black, RecEtiqueta, strfmt)
 
     End Sub
 
