@@ -119,9 +119,9 @@ Friend Class GraficoFDO
 
             ' The X axis runs along the bottom to the right of the gutter, the Y axis fills the
             ' gutter above it, and the plot takes the remaining area.
-            RecEjeX = New RectangleF(AnchoEje, R.Bottom - AltoEjeX, R.Width - AnchoEje - 10, AltoEjeX)
-            RecEjeY = New RectangleF(0, R.Y, AnchoEje, R.Height - AltoEjeX)
-            RecGrafico = New RectangleF(AnchoEje, R.Y, RecEjeX.Width, RecEjeY.Height)
+            RecEjeX = New RectangleF(R.X + AnchoEje, R.Bottom - AltoEjeX, R.Width - AnchoEje - 10, AltoEjeX)
+            RecEjeY = New RectangleF(R.X, R.Y, AnchoEje, R.Height - AltoEjeX)
+            RecGrafico = New RectangleF(R.X + AnchoEje, R.Y, RecEjeX.Width, RecEjeY.Height)
 
             DibujarEjeX(G, RecEjeX)
             ' DibujarEjeY sets DivYDibujadas, which DibujarGrilla uses for its horizontal lines,
@@ -136,15 +136,17 @@ Friend Class GraficoFDO
             DibujarGrilla(G, RecGrafico)
 
             Dim Region As Region = G.Clip
-            Dim Region2 As Region = G.Clip.Clone
+            Dim Region2 As Region = Region.Clone
 
-            R.Intersect(RecGrafico)
+            Region.Intersect(RecGrafico)
             G.Clip = Region
 
             DibujarFdo(G, RecGrafico)
             DibujarDatos(G, RecGrafico)
 
             G.Clip = Region2
+            Region.Dispose()
+            Region2.Dispose()
         Catch ex As Exception
             Dim S As String = ex.Message
         End Try
@@ -197,7 +199,11 @@ Friend Class GraficoFDO
         SF = G.MeasureString("A01", Preferencia.Fuente)
         ' If the area is shorter than two text lines, DibujarEjeY stops before setting
         ' DivYDibujadas, and the grid uses whatever value that field last had.
-        If Alto < SF.Height * 2 Then Exit Sub
+        If Alto < SF.Height * 2 Then
+            G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+            Brush.Dispose()
+            Exit Sub
+        End If
 
         StrDibujar = GetTextoY(MaxY)
         G.DrawString(StrDibujar, Preferencia.Fuente, Brush, Ancho - G.MeasureString(StrDibujar, Preferencia.Fuente).Width, 0)
@@ -219,6 +225,7 @@ Friend Class GraficoFDO
             SF = G.MeasureString(StrDibujar, Preferencia.Fuente)
             G.DrawString(StrDibujar, Preferencia.Fuente, Brush, Ancho - SF.Width, i * DeltaPix - SF.Height / 2)
         Next
+        Brush.Dispose()
         G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
     End Sub
 
@@ -267,7 +274,10 @@ Friend Class GraficoFDO
         Dim Der As Single                       'Límite derecho de impresión.
         Dim SF As SizeF
 
-        If R.Height + 5 < GetAltoEjeX() Then Exit Sub
+        If R.Height + 5 < GetAltoEjeX() Then
+            Brush.Dispose()
+            Exit Sub
+        End If
         G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, R.X, R.Y)
 
         'Escribe el tipo de unidad que estoy usando.
@@ -286,7 +296,10 @@ Friend Class GraficoFDO
         SF = G.MeasureString(StrMsMax.ToString, Preferencia.Fuente)
         Der = R.Width - SF.Width
 
-        If Der - Izq < 0 Then Exit Sub
+        If Der - Izq < 0 Then
+            Brush.Dispose()
+            Exit Sub
+        End If
 
         'Dibuja los Min y Max
         G.DrawString(StrMsMin.ToString, Preferencia.Fuente, Brush, 0, 0)
@@ -320,6 +333,7 @@ Friend Class GraficoFDO
                 If PosX > Izq And PosX + AnchoPix < Der Then G.DrawString(StrX, Preferencia.Fuente, Brush, PosX, 0)
             Next
         End If
+        Brush.Dispose()
 
         G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
     End Sub
@@ -350,13 +364,17 @@ Friend Class GraficoFDO
 #Region " Dibujar fondo y grilla "
 
     Private Sub DibujarFondo(ByVal G As Graphics, ByVal R As RectangleF)
-        Dim Region As Region = G.Clip.Clone
+        Dim Region As Region = G.Clip
         Dim OldRegion As Region = Region.Clone
 
         Region.Intersect(R)
         G.Clip = Region
-        G.FillRectangle(New SolidBrush(Preferencia.ColorFondoInterior), R)
+        Dim Brush As New SolidBrush(Preferencia.ColorFondoInterior)
+        G.FillRectangle(Brush, R)
+        Brush.Dispose()
         G.Clip = OldRegion
+        Region.Dispose()
+        OldRegion.Dispose()
     End Sub
 
     Private Sub DibujarGrilla(ByVal G As Graphics, ByVal R As RectangleF, Optional ByVal Impresion As Boolean = False)
@@ -394,6 +412,7 @@ Friend Class GraficoFDO
         Pen.DashStyle = Drawing2D.DashStyle.Solid
         Pen.Width = 1
         G.DrawRectangle(Pen, R.X, R.Y, R.Width, R.Height)
+        Pen.Dispose()
 
     End Sub
 
@@ -405,12 +424,13 @@ Friend Class GraficoFDO
     'Objetivo   Dibuja la función de onda dentro del rectangulo especificado. 
     '----------------------------------------------------------------------------------------
     Private Sub DibujarFdo(ByVal G As Graphics, ByVal R As RectangleF, Optional ByVal Impresion As Boolean = False)
-        Dim Pen As New Pen(Preferencia.ColorFdoSeleccionada)
+        Dim Pen As Pen
         Dim Puntos() As PointF
 
         If Fdo Is Nothing Then Exit Sub
         If Fdo.Muestras Is Nothing Then Exit Sub
         If MaxY - MinY = 0 Then Exit Sub
+        Pen = New Pen(Preferencia.ColorFdoSeleccionada)
 
         ' Points are plotted with the origin at the bottom-left of R and y growing upward; fewer
         ' than two points draw nothing.
@@ -422,6 +442,7 @@ Friend Class GraficoFDO
                 G.DrawLine(Pen, Puntos(i), Puntos(i + 1))
             Next
         End If
+        Pen.Dispose()
 
         G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
     End Sub
@@ -448,10 +469,15 @@ Friend Class GraficoFDO
         SFormat.Alignment = StringAlignment.Center
         SFormat.LineAlignment = StringAlignment.Center
 
-        G.FillRectangle(New SolidBrush(Color.FromArgb(230, 230, 230)), Vacio)
+        Dim BrushFondo As New SolidBrush(Color.FromArgb(230, 230, 230))
+        G.FillRectangle(BrushFondo, Vacio)
+        BrushFondo.Dispose()
         G.DrawRectangle(Pens.Black, Vacio.X, Vacio.Y, Vacio.Width, Vacio.Height)
 
-        G.DrawString(StrTexto, Preferencia.Fuente, New SolidBrush(Color.Black), Vacio, SFormat)
+        Dim BrushTexto As New SolidBrush(Color.Black)
+        G.DrawString(StrTexto, Preferencia.Fuente, BrushTexto, Vacio, SFormat)
+        BrushTexto.Dispose()
+        SFormat.Dispose()
     End Sub
 
 #End Region
