@@ -150,7 +150,11 @@ Friend Class GraficoVariable
         TamanioTexto = G.MeasureString("A01", Preferencia.Fuente)
 
         ' There must be room for at least the top and bottom labels.
-        If Alto < TamanioTexto.Height * 2 Then Exit Sub 'Falta Espacio para dibujar
+        If Alto < TamanioTexto.Height * 2 Then 'Falta Espacio para dibujar
+            G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+            Brush.Dispose()
+            Exit Sub
+        End If
 
         Texto = Me.GetTextoVariable(Me.MaxY)
         G.DrawString(Texto, Preferencia.Fuente, Brush, Ancho - G.MeasureString(Texto, Preferencia.Fuente).Width, 0)
@@ -177,6 +181,7 @@ Friend Class GraficoVariable
 
 
         G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+        Brush.Dispose()
 
     End Sub
 
@@ -230,11 +235,15 @@ Friend Class GraficoVariable
 
         'Libero Clipping
         G.Clip = RegionClip
+        Region.Dispose()
+        RegionClip.Dispose()
 
     End Sub
 
     Private Sub DibujarFondo(ByVal G As Graphics, ByVal R As RectangleF)
-        G.FillRectangle(New SolidBrush(Me.Preferencia.ColorFondoInterior), R)
+        Using BrushFondo As New SolidBrush(Me.Preferencia.ColorFondoInterior)
+            G.FillRectangle(BrushFondo, R)
+        End Using
     End Sub
 
     Private Sub DibujarGrilla(ByVal G As Graphics, ByVal R As RectangleF, Optional ByVal Impresion As Boolean = False)
@@ -268,6 +277,7 @@ Friend Class GraficoVariable
         Pen.Width = 1
 
         G.DrawRectangle(Pen, R.X, R.Y, R.Width, R.Height)
+        Pen.Dispose()
 
     End Sub
 
@@ -371,21 +381,27 @@ Friend Class GraficoVariable
         ' scale.
         If curva.Alarma > 0 Then
             Y1 = (curva.Alarma - Me.MinY) * ky
-            G.DrawLine(New Pen(Me.Preferencia.ColorAlarma, 1), 0, Y1, R.Width, Y1)
+            Using PenAlarma As New Pen(Me.Preferencia.ColorAlarma, 1)
+                G.DrawLine(PenAlarma, 0, Y1, R.Width, Y1)
+            End Using
         End If
 
         If curva.Peligro > 0 Then
             Y1 = (curva.Peligro - Me.MinY) * ky
-            G.DrawLine(New Pen(Me.Preferencia.ColorPeligro, 1), 0, Y1, R.Width, Y1)
+            Using PenPeligro As New Pen(Me.Preferencia.ColorPeligro, 1)
+                G.DrawLine(PenPeligro, 0, Y1, R.Width, Y1)
+            End Using
         End If
 
         G.Transform = New System.Drawing.Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+        Pen.Dispose()
+        Brush.Dispose()
 
     End Sub
 
     ''' <summary>
     ''' Returns the smallest 1, 2 or 5 × 10^i (i from -5 to 5) strictly above x × 1.1. For example,
-    ''' 42 gives 50. Once x × 1.1 reaches 500000, the loop ends and the function returns 0.
+    ''' 42 gives 50. Once x × 1.1 reaches 500000, the loop ends and the function returns x × 1.1.
     ''' </summary>
     Private Function GetValorSuperior(ByVal x As Single) As Single
         Dim i As Integer
@@ -397,6 +413,7 @@ Friend Class GraficoVariable
 
         Next
 
+        Return x * 1.1
 
     End Function
 
