@@ -53,10 +53,12 @@ Public Class MsgService
             msg = resources.GetString(MsgId)
             ' Placeholders are 1-based, so {"A","B"} fills "#1#" with A and "#2#" with B.
             ' FixedText must not be Nothing whenever MsgId is given.
-            For i = 1 To FixedText.Length
-                ft = FixedText(i - 1)
-                msg = msg.Replace("#" & i.ToString & "#", ft)
-            Next
+            If msg <> Nothing Then
+                For i = 1 To FixedText.Length
+                    ft = FixedText(i - 1)
+                    msg = msg.Replace("#" & i.ToString & "#", ft)
+                Next
+            End If
         End If
         Return MsgBox(msg, CType(Buttons, MsgBoxStyle), AppName)
     End Function
