@@ -304,7 +304,7 @@ Public Class Espectros
                 GE.Dibujar(G, GE.RectanguloImpresion)
             Next
         Catch ex As Exception
-            Dim aaa As String = ex.Message
+            Throw
         End Try
     End Sub
 
@@ -383,7 +383,10 @@ Public Class Espectros
     Private Sub CalcularRectangulosDeZonas(ByVal R As RectangleF)
         ' One axis width, from the text "1000.01" in the preference font plus its height plus 10,
         ' is shared by every chart so their plots line up.
-        Dim AnchoEje As Single = GetAnchoEjeVariable(Me.CreateGraphics())
+        Dim AnchoEje As Single
+        Using Gm As Graphics = Me.CreateGraphics()
+            AnchoEje = GetAnchoEjeVariable(Gm)
+        End Using
         Dim Alto As Single
         Dim Sep As Integer = 20
 
@@ -395,12 +398,15 @@ Public Class Espectros
             G.AnchoEje = AnchoEje
             ' Print rectangles are separate from screen rectangles, so printing leaves the
             ' on-screen layout alone.
-            G.RectanguloImpresion = New RectangleF(0, Y, R.Width - 5, Alto)
+            G.RectanguloImpresion = New RectangleF(R.X, R.Y + Y, R.Width - 5, Alto)
             Y += Alto + Sep
         Next
     End Sub
     Private Sub CalcularRectangulosDeZonas()
-        Dim AnchoEje As Single = GetAnchoEjeVariable(Me.CreateGraphics())
+        Dim AnchoEje As Single
+        Using Gm As Graphics = Me.CreateGraphics()
+            AnchoEje = GetAnchoEjeVariable(Gm)
+        End Using
         Dim Alto As Single
         Dim Sep As Integer = 20
 
