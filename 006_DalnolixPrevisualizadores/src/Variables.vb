@@ -106,6 +106,7 @@ Public Class Variables
     End Property
 
     Public Sub Imprimir(ByVal G As Graphics, ByVal R As RectangleF)
+        Dim RecEjeTPantalla As RectangleF = RecEjeT
         Try
             CalcularRectangulosDeZonas(R)
 
@@ -116,7 +117,9 @@ Public Class Variables
                 gv.Dibujar(G, gv.RectanguloImpresion)
             Next
         Catch Ex As Exception
-            Dim str As String = Ex.Message
+            Throw
+        Finally
+            RecEjeT = RecEjeTPantalla
         End Try
     End Sub
 
@@ -260,9 +263,12 @@ Public Class Variables
     ''' </summary>
     Private Sub CalcularRectangulosDeZonas(ByVal R As RectangleF)
         Dim AlturaEjeTemp As Single = GetAltoEjeTem()
-        Dim AnchoEje As Single = GetAnchoEjeVariable(CreateGraphics)
+        Dim AnchoEje As Single
+        Using Gr As Graphics = CreateGraphics()
+            AnchoEje = GetAnchoEjeVariable(Gr)
+        End Using
         ' The time axis is set before the empty check, so it is still drawn with no curves.
-        RecEjeT = New RectangleF(AnchoEje, R.Height - AlturaEjeTemp, R.Width - AnchoEje - 5, AlturaEjeTemp)
+        RecEjeT = New RectangleF(R.X + AnchoEje, R.Y + R.Height - AlturaEjeTemp, R.Width - AnchoEje - 5, AlturaEjeTemp)
 
         If GraficosVariable.Count = 0 Then Return
         Dim distancia As Integer = 25
@@ -274,14 +280,17 @@ Public Class Variables
         Dim iacumulado As Single = 5
         For Each Gvar As GraficoVariable In GraficosVariable
             Gvar.AnchoEje = AnchoEje
-            Gvar.RectanguloImpresion = New RectangleF(0, iacumulado, R.Width - 5, alturagr)
+            Gvar.RectanguloImpresion = New RectangleF(R.X, R.Y + iacumulado, R.Width - 5, alturagr)
             iacumulado += alturagr + distancia
         Next
     End Sub
 
     Private Sub CalcularRectangulosDeZonas()
         Dim AlturaEjeTemp As Single = GetAltoEjeTem()
-        Dim AnchoEje As Single = GetAnchoEjeVariable(CreateGraphics)
+        Dim AnchoEje As Single
+        Using Gr As Graphics = CreateGraphics()
+            AnchoEje = GetAnchoEjeVariable(Gr)
+        End Using
         RecEjeT = New RectangleF(AnchoEje, Height - AlturaEjeTemp, Width - AnchoEje - 10, AlturaEjeTemp)
 
         If GraficosVariable.Count = 0 Then Return
@@ -328,8 +337,10 @@ Public Class Variables
     End Function
 
     Private Sub DibujarEjeT(ByVal G As Graphics, ByVal R As RectangleF)
-        Dim B As New SolidBrush(Preferencia.ColorFuente)
-        G.FillRectangle(New SolidBrush(Preferencia.ColorFondoExterior), R)
+        Using B As New SolidBrush(Preferencia.ColorFuente)
+        Using BF As New SolidBrush(Preferencia.ColorFondoExterior)
+            G.FillRectangle(BF, R)
+        End Using
 
         Dim SF, SI As String
         SI = GetStrFecha(FechaInicial)
@@ -370,6 +381,7 @@ Public Class Variables
                 G.DrawString(GetStrFecha(D), Preferencia.Fuente, B, R.X + I * R.Width / ni - S.Width / 2, PosY)
             Next
         End If
+        End Using
     End Sub
 #End Region
 
