@@ -259,10 +259,11 @@ Public Class EstadoVibratorio
         M = 1.01 * M
         If M = 0 Then
             Maximo = 0.1
+            Presicion = 2
+        Else
+            'Buscar maximo y presicion
+            BuscarMaximoYPresicion(M, Maximo, Presicion)
         End If
-
-        'Buscar maximo y presicion
-        BuscarMaximoYPresicion(M, Maximo, Presicion)
 
     End Sub
 
@@ -340,7 +341,9 @@ Public Class EstadoVibratorio
     ''' </summary>
     Private Sub DibujarBarras(ByVal R As RectangleF, ByVal G As Graphics, ByVal ColorActual As Color, Optional ByVal Impresion As Boolean = False)
         If Impresion Then
-            G.FillRectangle(New SolidBrush(ColorActual), R)
+            Using Relleno As New SolidBrush(ColorActual)
+                G.FillRectangle(Relleno, R)
+            End Using
             G.DrawRectangle(Pens.Black, R.X, R.Y, R.Width, R.Height)
         Else
             'Relleno
@@ -352,9 +355,10 @@ Public Class EstadoVibratorio
                 G.CompositingMode = CompositingMode.SourceCopy
                 Dim Color2 As Color = Color.FromArgb(230, CInt(0.95F * ColorActual.R), CInt(0.95F * ColorActual.G), CInt(0.95F * ColorActual.B))
                 .Colors = {Color2, ColorActual, ColorActual, Color2}
-                Dim myLGB As New Drawing2D.LinearGradientBrush(New Point(R.X, 0), New Point(R.Right, 0), Color.LightGray, Color.LightGray)
-                myLGB.InterpolationColors = MiColorBlend
-                G.FillRectangle(myLGB, R)
+                Using myLGB As New Drawing2D.LinearGradientBrush(New Point(R.X, 0), New Point(R.Right, 0), Color.LightGray, Color.LightGray)
+                    myLGB.InterpolationColors = MiColorBlend
+                    G.FillRectangle(myLGB, R)
+                End Using
                 G.DrawRectangle(Pens.Black, R.X, R.Y, R.Width, R.Height)
                 G.CompositingMode = CompositingMode.SourceOver
             End With
@@ -374,14 +378,15 @@ Public Class EstadoVibratorio
         ' prints Max/2 and the quarter values. The fill and outline stay 1 pixel inside the top
         ' and bottom of R.
         Try
-            Dim pluma2 As New Pen(Color.Black)
-            Dim Pluma As New Pen(Color.Black)
+            Using pluma2 As New Pen(Color.Black), Pluma As New Pen(Color.Black)
             pluma2.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
             Pluma.DashStyle = System.Drawing.Drawing2D.DashStyle.Custom
             Pluma.DashPattern = New Single() {1, 3}
 
             'Relleno
-            g.FillRectangle(New SolidBrush(ColorFondoInterior), R.X, R.Y + 1, R.Width, R.Height - 2)
+            Using Relleno As New SolidBrush(ColorFondoInterior)
+                g.FillRectangle(Relleno, R.X, R.Y + 1, R.Width, R.Height - 2)
+            End Using
 
             'Lineas
             g.DrawLine(pluma2, R.X, R.Y + R.Height / 2, R.Right, R.Y + R.Height / 2)
@@ -391,6 +396,7 @@ Public Class EstadoVibratorio
             'Contorno
             g.DrawLine(Pens.Black, R.X, R.Y + 1, R.Right, R.Y + 1)
             g.DrawLine(Pens.Black, R.X, R.Bottom - 1, R.Right, R.Bottom - 1)
+            End Using
         Catch ex As Exception
 
         End Try
@@ -423,7 +429,7 @@ Public Class EstadoVibratorio
         ' Lon, the title's line height, is reused as the row height for every scale label and for
         ' the size thresholds below.
         Lon = G.MeasureString(S, Fuente).Height
-        G.DrawString(S, Fuente, New SolidBrush(Color.Black), New RectangleF(-R.X - R.Width, R.Y, R.Width, Lon), Sf)
+        G.DrawString(S, Fuente, Brushes.Black, New RectangleF(-R.X - R.Width, R.Y, R.Width, Lon), Sf)
         G.Transform = New Matrix(1, 0, 0, 1, 0, 0)
 
         Sf.Alignment = StringAlignment.Far
@@ -435,19 +441,19 @@ Public Class EstadoVibratorio
         ' Max/4 three quarters of the way down.
         If R.Width < 1.8 * Lon Then Exit Sub
         'Pintar cifra cero
-        G.DrawString("0", Fuente, New SolidBrush(Color.Black), New RectangleF(R.Y, R.X + R.Width - Lon, R.Height, Lon), Sf)
+        G.DrawString("0", Fuente, Brushes.Black, New RectangleF(R.Y, R.X + R.Width - Lon, R.Height, Lon), Sf)
 
         ' The rounded Double is converted to text implicitly, so formatting follows the current
         ' culture.
-        G.DrawString(Math.Round(Max, Presicion), Fuente, New SolidBrush(Color.Black), New RectangleF(R.Y, R.X, R.Height, Lon), Sf)
+        G.DrawString(Math.Round(Max, Presicion), Fuente, Brushes.Black, New RectangleF(R.Y, R.X, R.Height, Lon), Sf)
 
         If R.Width < 4.5 * Lon Then
             If R.Width > 2.8 * Lon Then
-                G.DrawString(Math.Round(Max / 2, Presicion), Fuente, New SolidBrush(Color.Black), New RectangleF(R.Y, R.X + R.Width / 2 - Lon / 2, R.Height, Lon), Sf)
+                G.DrawString(Math.Round(Max / 2, Presicion), Fuente, Brushes.Black, New RectangleF(R.Y, R.X + R.Width / 2 - Lon / 2, R.Height, Lon), Sf)
             End If
         Else
             For I = 1 To 3
-                G.DrawString(Math.Round(I * Max / 4, Presicion), Fuente, New SolidBrush(Color.Black), New RectangleF(R.Y, R.X + (4 - I) * R.Width / 4 - Lon / 2, R.Height, Lon), Sf)
+                G.DrawString(Math.Round(I * Max / 4, Presicion), Fuente, Brushes.Black, New RectangleF(R.Y, R.X + (4 - I) * R.Width / 4 - Lon / 2, R.Height, Lon), Sf)
             Next
         End If
     End Sub
@@ -457,7 +463,9 @@ Public Class EstadoVibratorio
     ''' for bars. With no points, TextoSinPuntos is shown instead.
     ''' </summary>
     Private Sub DibujarPuntos(ByVal G As Graphics, ByVal R As RectangleF)
-        G.FillRectangle(New SolidBrush(ColorFondoExterior), R)
+        Using Relleno As New SolidBrush(ColorFondoExterior)
+            G.FillRectangle(Relleno, R)
+        End Using
         Dim I As Integer
         Dim Sf As New StringFormat
         Sf.Alignment = StringAlignment.Center
@@ -465,13 +473,13 @@ Public Class EstadoVibratorio
         Sf.FormatFlags = StringFormatFlags.LineLimit
 
         If Puntos.Count = 0 Then
-            G.DrawString(m_TextoSinPuntos, Fuente, New SolidBrush(Color.Black), R, Sf)
+            G.DrawString(m_TextoSinPuntos, Fuente, Brushes.Black, R, Sf)
             Exit Sub
         End If
         I = 0
         Dim p As ClsPunto
         For Each p In Puntos
-            G.DrawString(p.Nombre, Fuente, New SolidBrush(Color.Black), New RectangleF(R.X + (I) * R.Width / Puntos.Count, R.Y, R.Width / Puntos.Count, R.Height), Sf)
+            G.DrawString(p.Nombre, Fuente, Brushes.Black, New RectangleF(R.X + (I) * R.Width / Puntos.Count, R.Y, R.Width / Puntos.Count, R.Height), Sf)
             I += 1
         Next
 
@@ -504,7 +512,9 @@ Public Class EstadoVibratorio
             Dim Y1 As Single = 0
             Dim Y2 As Single = 0
             Dim Y3 As Single = 0
-            G.FillRectangle(New SolidBrush(ColorFondoExterior), R)
+            Using Relleno As New SolidBrush(ColorFondoExterior)
+                G.FillRectangle(Relleno, R)
+            End Using
             If HorVisible Then Cant = Cant + 1
             If VertVisible Then Cant = Cant + 1
             If AxialVisible Then Cant = Cant + 1
@@ -577,7 +587,9 @@ Public Class EstadoVibratorio
     End Sub
 
     Private Sub DibujarOrientaciones(ByVal G As Graphics, ByVal R As RectangleF)
-        G.FillRectangle(New SolidBrush(ColorFondoExterior), R)
+        Using Relleno As New SolidBrush(ColorFondoExterior)
+            G.FillRectangle(Relleno, R)
+        End Using
 
         Dim U As Single
         Dim Cant As Integer
