@@ -15,6 +15,7 @@ Public Class SeguridadPresentacion
         Dim objDataPresentacion As DataBasePresentacion
         For Each DB As DataBaseService.DataBase In DataBaseService.GetDataBase
             If DataBaseService.OpenDataBase(DB) = True Then
+                Try
 
                 If DataBaseService.GetDataBaseVersion() = 1 Or DataBaseService.GetDataBaseVersion() = 2 Then
                     objDataPresentacion = New DataBasePresentacion
@@ -60,7 +61,9 @@ Public Class SeguridadPresentacion
                     ' kept out of the final bulk delete.
                     DataBases.Remove(objDataPresentacion.Nombre)
                 End If
-                DataBaseService.CloseActualDataBase()
+                Finally
+                    DataBaseService.CloseActualDataBase()
+                End Try
             End If
         Next
 
