@@ -22,7 +22,7 @@ Public Class EncabezadoService
         If System.IO.File.Exists(GetPath(NombrePrograma)) Then
             Try
 
-                Dim F As New System.IO.FileStream(GetPath(NombrePrograma), IO.FileMode.Open)
+                Dim F As New System.IO.FileStream(GetPath(NombrePrograma), IO.FileMode.Open, IO.FileAccess.Read)
                 Dim B As New BinaryFormatter
                 ' Only the types listed in TiposPermitidos can be rebuilt; any other type in
                 ' the file throws, and the defaults are used.
@@ -84,8 +84,9 @@ Public Class EncabezadoService
         Return False
     End Function
     Public Shared Function MostrarFormConfigurar(ByVal NombrePrograma As String) As DialogResult
-        Dim f As New FormConfigurar(NombrePrograma)
-        Return f.ShowDialog
+        Using f As New FormConfigurar(NombrePrograma)
+            Return f.ShowDialog
+        End Using
     End Function
 
     ''' <summary>
@@ -205,6 +206,7 @@ Public Class EncabezadoService
             G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
             Dim Reg As New Region(m_R)
             G.Clip = Reg
+            Reg.Dispose()
             Dim SF As New StringFormat
             SF.Alignment = StringAlignment.Center
             SF.LineAlignment = StringAlignment.Center
@@ -279,7 +281,10 @@ Public Class EncabezadoService
             End If
 
             ' Drawn with width 3 exactly on the bottom edge, so the clip cuts off part of it.
-            G.DrawLine(New Pen(Color.Black, 3), m_R.Left, m_R.Bottom, m_R.Right, m_R.Bottom)
+            Using P As New Pen(Color.Black, 3)
+                G.DrawLine(P, m_R.Left, m_R.Bottom, m_R.Right, m_R.Bottom)
+            End Using
+            SF.Dispose()
 
         End Sub
 
