@@ -114,7 +114,9 @@ Inherits System.Windows.Forms.Form
         If ofile.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
                 ' On any load error the current logo stays as it was.
-                Me.Logo = Image.FromFile(ofile.FileName)
+                Using img As Image = Image.FromFile(ofile.FileName)
+                    Me.Logo = New Bitmap(img)
+                End Using
             Catch ex As Exception
                 MsgService.ShowMsg("ErrorAbrirImagen", MsgBoxStyle.Critical)
             End Try
@@ -137,7 +139,9 @@ Inherits System.Windows.Forms.Form
         If ofile.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
                 ' Double-clicking the frame does the same as the Cambiar menu item.
-                Me.Logo = Image.FromFile(ofile.FileName)
+                Using img As Image = Image.FromFile(ofile.FileName)
+                    Me.Logo = New Bitmap(img)
+                End Using
             Catch ex As Exception
                 MsgService.ShowMsg("ErrorAbrirImagen", MsgBoxStyle.Critical)
             End Try
