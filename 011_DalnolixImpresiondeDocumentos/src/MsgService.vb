@@ -59,7 +59,7 @@ Public Class MsgService
 			' Markers are 1-based: FixedText(0) fills "#1#" and FixedText(1) fills "#2#". An empty
 			' array gives UBound -1, so nothing is replaced.
 			For i As Integer = 1 To UBound(FixedText) + 1
-				MyMsg = MyMsg.Replace("#" + i.ToString + "#", FixedText(i - 1))
+				If MyMsg <> Nothing Then MyMsg = MyMsg.Replace("#" + i.ToString + "#", FixedText(i - 1))
 			Next
 			Return MsgBox(MyMsg, Buttons, AppName)
 		End If
