@@ -41,8 +41,10 @@ Public Class RegionEncabezado
 
         'Recortamos el area de impresión
         Dim R As New Region(_R)
+        Dim ClipAnterior As Region = G.Clip
         ' Clipping keeps oversized images and long text inside the header rectangle.
         G.Clip = R
+        R.Dispose()
 
         Dim La, Anding As Integer
         If Not (TextoCentradoInferior Is Nothing And TextoCentradoSuperior Is Nothing) Then
@@ -122,6 +124,9 @@ Public Class RegionEncabezado
         If TipoRecuadro = TipoDeRecuadro.LineaInferior Then
             G.DrawLine(Lapiz, _R.Left, _R.Bottom, _R.Right, _R.Bottom)
         End If
+
+        G.Clip = ClipAnterior
+        ClipAnterior.Dispose()
 
     End Sub
 
