@@ -405,11 +405,13 @@ Public Class RegionGrafico
             G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
             Dim RE As Region = New Region(_R)
             G.Clip = RE
+            RE.Dispose()
             Dim P As New Pen(Color.Black, 0.2)
             G.DrawLine(P, _R.Left, _R.Top, _R.Left, _R.Bottom)
             G.DrawLine(P, _R.Right, _R.Top, _R.Right, _R.Bottom)
             G.DrawLine(P, _R.Left, _R.Top, _R.Right, _R.Top)
             G.DrawLine(P, _R.Left, _R.Bottom, _R.Right, _R.Bottom)
+            P.Dispose()
         End If
     End Sub
     Private Sub CalcularTamaños(ByVal g As Graphics)
@@ -454,6 +456,7 @@ Public Class RegionGrafico
         g.Transform.Reset()
         Dim Re As Region = New Region(R)
         g.Clip = Re
+        Re.Dispose()
 
         ' A zero Y range leaves the plot with only the grid, because it would make escalaY
         ' infinite.
@@ -512,6 +515,7 @@ Public Class RegionGrafico
                             PtsG(i) = New PointF(x, y)
                         Next
                         g.DrawLines(P, PtsG) 'Dibujar las líneas
+                        P.Dispose()
                     End If
                 End If
             Next
@@ -536,6 +540,7 @@ Public Class RegionGrafico
         Dim Iy As Rectangle = New Rectangle(R.X, R.Y, R.Width + 1, R.Height + 1)
         Dim Re As Region = New Region(Iy)
         g.Clip = Re
+        Re.Dispose()
         ' Clear only paints inside the current clip, so only the plot background is filled.
         g.Clear(Grilla.ColorFondo)
         Dim P As New Pen(Grilla.ColorLineas, ANCHO)
@@ -565,6 +570,7 @@ Public Class RegionGrafico
                     y2 = yy + Paso * Math.Log10(j)
                     g.DrawLine(p2, 0, y2, R.Width, y2)
                 Next
+                p2.Dispose()
             End If
         Next
 
@@ -584,10 +590,14 @@ Public Class RegionGrafico
                     y2 = yy + Paso * Math.Log10(j)
                     g.DrawLine(p2, y2, 0, y2, R.Height)
                 Next
+                p2.Dispose()
             End If
         Next
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
-        g.DrawRectangle(New Pen(Grilla.ColorBorde, ANCHO), R)
+        P.Dispose()
+        Using PB As New Pen(Grilla.ColorBorde, ANCHO)
+            g.DrawRectangle(PB, R)
+        End Using
     End Sub
 
     '******************************************************************
@@ -597,6 +607,7 @@ Public Class RegionGrafico
         Dim i As Int32
         Dim Re As Region = New Region(R)
         g.Clip = Re
+        Re.Dispose()
 
         Dim b As SolidBrush = New SolidBrush(EjeX.ColorFuente)
         g.Transform.Reset()
@@ -626,7 +637,11 @@ Public Class RegionGrafico
         Dim Mi_Max As Single = R.Width - TT.Width
         AnchoD = Mi_Max - Mi_Min
         ' If the min and max labels would overlap, no value labels are drawn at all.
-        If AnchoD < 0 Then Exit Sub 'No hay espacio suficiente
+        If AnchoD < 0 Then 'No hay espacio suficiente
+            g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+            b.Dispose()
+            Exit Sub
+        End If
         'Si hay espacio: Dibujar los extremos
         g.DrawString(minX.ToString, EjeX.Fuente, b, 0, 0)
         g.DrawString(maxX.ToString, EjeX.Fuente, b, Mi_Max, 0)
@@ -670,6 +685,7 @@ Public Class RegionGrafico
         End If
 
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+        b.Dispose()
     End Sub
 
     '******************************************************************
@@ -679,6 +695,7 @@ Public Class RegionGrafico
         Dim i As Int32
         Dim Re As Region = New Region(R)
         g.Clip = Re
+        Re.Dispose()
 
         Dim b As SolidBrush = New SolidBrush(EjeY.ColorFuente)
         Dim MinY As Single = (EjeY.Max - EjeY.Min) / EjeY.MaxDivisiones
@@ -705,7 +722,10 @@ Public Class RegionGrafico
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, R.X, R.Y)
         T = g.MeasureString("A01", EjeY.Fuente)
         'Si no cabe una sola division de eje y, salimos
-        If R.Height < T.Height * 2 Then Exit Sub
+        If R.Height < T.Height * 2 Then
+            b.Dispose()
+            Exit Sub
+        End If
         'Si sólo hay espacio para las divisiones de los extremos:
         If R.Height < T.Height * (EjeY.MaxDivisiones + 1) Then
             DiviY = EjeY.MaxDivisiones
@@ -747,6 +767,7 @@ Public Class RegionGrafico
             g.DrawString(Txt, EjeY.Fuente, b, R.Width - T.Width, yy)
         Next
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+        b.Dispose()
     End Sub
 
     '******************************************************************
@@ -755,9 +776,12 @@ Public Class RegionGrafico
     Private Sub DibujarTitulo(ByVal g As Graphics, ByVal R As Rectangle)
         Dim Re As Region = New Region(R)
         g.Clip = Re
+        Re.Dispose()
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
         Dim T As SizeF = g.MeasureString(Titulo.Texto, Titulo.Fuente)
-        g.DrawString(Titulo.Texto, Titulo.Fuente, New SolidBrush(Titulo.ColorFuente), R.X + (R.Width - T.Width) / 2, R.Y + (R.Height - T.Height) / 2)
+        Dim tb As New SolidBrush(Titulo.ColorFuente)
+        g.DrawString(Titulo.Texto, Titulo.Fuente, tb, R.X + (R.Width - T.Width) / 2, R.Y + (R.Height - T.Height) / 2)
+        tb.Dispose()
         g.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
     End Sub
 
