@@ -91,6 +91,7 @@ Public Class RegionImagen
         ' The clip is left on G after return, so later drawing on the same Graphics stays
         ' limited to _R.
         G.Clip = r
+        r.Dispose()
 
 
         ' Here the factor is not capped at 1 and AltoMaximo is not used, so the image can be
@@ -119,6 +120,7 @@ Public Class RegionImagen
             G.DrawLine(lapiz, _R.Right, _R.Top, _R.Right, _R.Bottom)
             G.DrawLine(lapiz, _R.Left, _R.Top, _R.Right, _R.Top)
             G.DrawLine(lapiz, _R.Left, _R.Bottom, _R.Right, _R.Bottom)
+            lapiz.Dispose()
         End If
 
     End Sub
