@@ -187,9 +187,17 @@ Public Class RegionImagenConLabels
 
         ' The background goes first so the text stands out over the image, and the frame is
         ' drawn last on the same rectangle.
-        G.FillRectangle(New SolidBrush(L.ColorFondo), r)
-        G.DrawString(L.Texto, Flabel, New SolidBrush(L.ColorTexto), x, y)
-        If L.DibujarMarco Then G.DrawRectangle(New Pen(L.ColorRecuadro), r)
+        Using bFondo As New SolidBrush(L.ColorFondo)
+            G.FillRectangle(bFondo, r)
+        End Using
+        Using bTexto As New SolidBrush(L.ColorTexto)
+            G.DrawString(L.Texto, Flabel, bTexto, x, y)
+        End Using
+        If L.DibujarMarco Then
+            Using pMarco As New Pen(L.ColorRecuadro)
+                G.DrawRectangle(pMarco, r)
+            End Using
+        End If
 
     End Sub
 
