@@ -314,6 +314,7 @@ Public Class RegionLista
         Dim r As New Region(_R)
         ' The clip is left on G after return.
         G.Clip = r
+        r.Dispose()
         ' Same empty-or-Nothing rule as GetSize. Without a title the header starts at the top
         ' of _R.
         If Titulo = Nothing Then
