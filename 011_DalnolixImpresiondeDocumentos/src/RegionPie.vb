@@ -52,8 +52,10 @@ Public Class RegionPie
         Dim r As New Region(_R)
         ' The clip is left on G after return.
         G.Clip = r
+        r.Dispose()
 
         G.DrawLine(lapiz, _R.Left, _R.Top + MEDIO_PIE, _R.Right, _R.Top + MEDIO_PIE)
+        lapiz.Dispose()
 
         ' The comparison with Nothing also skips empty strings.
         If TextoCentrado <> Nothing Then
