@@ -40,6 +40,7 @@ Public Class RegionTabla
         Dim R As RectangleF
         Dim Reg As New Region(_R)
         G.Clip = Reg
+        Reg.Dispose()
         For Each C As Celda In Me.Celdas
             ' Column width is the region width split evenly, e.g. 400 / 20 = 20 per column.
             ' The rectangle is relative to the table origin until it is offset below.
@@ -273,8 +274,11 @@ Public Class RegionTabla
         Friend Sub Imprimir(ByVal G As Graphics, ByVal R As RectangleF)
             Dim Reg As New Region(R)
             G.Clip = Reg
+            Reg.Dispose()
             If Me.Region Is Nothing Then
-                G.FillRectangle(New SolidBrush(_ColorFondo), R)
+                Using Fondo As New SolidBrush(_ColorFondo)
+                    G.FillRectangle(Fondo, R)
+                End Using
                 ' Comparing a string with Nothing treats an empty string as equal, so both
                 ' Nothing and "" skip text drawing.
                 If Me._Texto <> Nothing Then
@@ -292,7 +296,9 @@ Public Class RegionTabla
                         Case Alineacion.Izquierda
                             X = R.X
                     End Select
-                    G.DrawString(Texto, Me._Fuente, New SolidBrush(Me._ColorTexto), X, R.Y + (R.Height - SF.Height) / 2)
+                    Using Pincel As New SolidBrush(Me._ColorTexto)
+                        G.DrawString(Texto, Me._Fuente, Pincel, X, R.Y + (R.Height - SF.Height) / 2)
+                    End Using
                 End If
             Else
                 ' The nested region is put on page 1 and printed as page 1, so it draws
@@ -307,19 +313,27 @@ Public Class RegionTabla
             Dim B As Borde
             B = _Bordes.Derecho
             If B.Dibujar Then
-                G.DrawLine(New Pen(B.Color, B.Grosor), R.Right, R.Top, R.Right, R.Bottom)
+                Using P As New Pen(B.Color, B.Grosor)
+                    G.DrawLine(P, R.Right, R.Top, R.Right, R.Bottom)
+                End Using
             End If
             B = _Bordes.Inferior
             If B.Dibujar Then
-                G.DrawLine(New Pen(B.Color, B.Grosor), R.Left, R.Bottom, R.Right, R.Bottom)
+                Using P As New Pen(B.Color, B.Grosor)
+                    G.DrawLine(P, R.Left, R.Bottom, R.Right, R.Bottom)
+                End Using
             End If
             B = _Bordes.Izquierdo
             If B.Dibujar Then
-                G.DrawLine(New Pen(B.Color, B.Grosor), R.Left, R.Top, R.Left, R.Bottom)
+                Using P As New Pen(B.Color, B.Grosor)
+                    G.DrawLine(P, R.Left, R.Top, R.Left, R.Bottom)
+                End Using
             End If
             B = _Bordes.Superior
             If B.Dibujar Then
-                G.DrawLine(New Pen(B.Color, B.Grosor), R.Left, R.Top, R.Right, R.Top)
+                Using P As New Pen(B.Color, B.Grosor)
+                    G.DrawLine(P, R.Left, R.Top, R.Right, R.Top)
+                End Using
             End If
 
         End Sub
