@@ -48,11 +48,13 @@ Public Class RegionTexto
         With Me
             Dim TextoPreparado As String = .PrepararString(Me.Texto, RegionDeImpresion.Width, G)
             Dim PP As Pen
+            Dim Pincel As New SolidBrush(Color)
             If Centrar Then
-                G.DrawString(TextoPreparado, Fuente, New SolidBrush(Color), _R.X + (_R.Width - G.MeasureString(TextoPreparado, .Fuente).Width) / 2, _R.Y)
+                G.DrawString(TextoPreparado, Fuente, Pincel, _R.X + (_R.Width - G.MeasureString(TextoPreparado, .Fuente).Width) / 2, _R.Y)
             Else
-                G.DrawString(TextoPreparado, Fuente, New SolidBrush(Color), _R.X, _R.Y)
+                G.DrawString(TextoPreparado, Fuente, Pincel, _R.X, _R.Y)
             End If
+            Pincel.Dispose()
             If Me.DibujarMarco Then
                 ' The frame is always black; Color applies only to the text.
                 PP = New Pen(Color.Black)
@@ -60,8 +62,10 @@ Public Class RegionTexto
                 G.DrawLine(PP, _R.Right, _R.Top, _R.Right, _R.Bottom)
                 G.DrawLine(PP, _R.Left, _R.Top, _R.Right, _R.Top)
                 G.DrawLine(PP, _R.Left, _R.Bottom, _R.Right, _R.Bottom)
+                PP.Dispose()
             End If
         End With
+        Reg.Dispose()
     End Sub
 
     Public Property Pagina() As Integer Implements I_Region.Pagina
@@ -145,13 +149,13 @@ Public Class RegionTexto
             Pos = Texto.IndexOf(" "c, Pos + 1)
 
             If Pos <> -1 Then
-                A = G.MeasureString(Texto.Substring(0, Pos - 1), Me.Fuente).Width
+                A = G.MeasureString(Texto.Substring(0, Pos), Me.Fuente).Width
                 If A < Ancho Then
                     Continue While
                 End If
             End If
 
-            If Ultimo = 0 Then
+            If Ultimo = 0 AndAlso Pos <> -1 Then
                 Ultimo = Pos
             End If
 
