@@ -73,10 +73,13 @@ Partial Public Class ArchiveroControlBase
     ''' twice.
     ''' </summary>
     Private Sub SobreEscribir(ByVal FileItemViejo As FileItem, ByVal FileItemNuevo As String)
+        Dim sViejo As String = FileItemViejo.FileName
         FileItemViejo.FileName = FileItemNuevo
         If Altas.Contains(FileItemNuevo) Then Exit Sub
+        Altas.Remove(sViejo)
         Altas.Add(FileItemNuevo)
-        Bajas.Remove(FileItemViejo)
+        Bajas.Remove(sViejo)
+        HayCambiosComprobar()
         RaiseEvent hasChange()
     End Sub
     Private Sub Eliminar(ByVal Value As ListView.SelectedListViewItemCollection)
@@ -228,6 +231,7 @@ Partial Public Class ArchiveroControlBase
         For Each DefinitiveFileName As String In ArchivosADefinir
             Altas.Remove(DefinitiveFileName)
         Next
+        HayCambiosComprobar()
         Cursor.Current = Cursors.Default
     End Sub
     Private Sub HayCambiosComprobar()
