@@ -51,7 +51,7 @@ Public Class MsgService
             ' becomes a and "#2#" becomes b. A value that itself contains a later placeholder
             ' is replaced again in a later pass.
             For intInd = 1 To FixedText.Length
-                Msg = Msg.Replace("#" + intInd.ToString + "#", FixedText(intInd - 1))
+                If Msg <> Nothing Then Msg = Msg.Replace("#" + intInd.ToString + "#", FixedText(intInd - 1))
             Next
         End If
         Return [MsgBox](Msg, Buttons, AppName)
