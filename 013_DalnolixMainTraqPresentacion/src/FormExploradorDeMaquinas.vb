@@ -599,7 +599,11 @@ Public Class FormExploradorDeMaquinas
             Dim Key As Microsoft.Win32.RegistryKey
             Key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\MAINTraq Predictive\Idioma")
             If Key Is Nothing Then Exit Sub
-            Idioma = CStr(Key.GetValue("Idioma"))
+            Try
+                Idioma = CStr(Key.GetValue("Idioma"))
+            Finally
+                Key.Close()
+            End Try
         Catch Ex As Exception
         End Try
         If Idioma = "Eng" Then
