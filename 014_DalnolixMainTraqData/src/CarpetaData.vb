@@ -10,7 +10,7 @@ Public Class CarpetaData
    End Function
    Public Function GetCarpeta(ByVal carpeta As Integer) As Entity.Carpeta
        Dim Los As IList = leer_carpetas("SELECT * FROM Carpetas WHERE Carpetas.Carpeta=" & carpeta.ToString)
-       ' Returns Nothing both when the id does not exist and when the read fails.
+       ' Returns Nothing when the id does not exist; a read failure is raised to the caller.
        If (Los.Count = 0) Then Return Nothing
        Return CType(Los.Item(0), Entity.Carpeta)
    End Function
@@ -147,9 +147,9 @@ Public Class CarpetaData
                Todas.Add(Carp)
            Loop
        Catch ex As Exception
-           ' Any read error yields an empty list, so callers cannot tell a failure from a folder
-           ' with no children.
-           Todas = New ArrayList
+           ' A read error is passed on to the caller once the reader is closed.
+           If LeerCarpeta IsNot Nothing Then LeerCarpeta.Close()
+           Throw
        End Try
        Try
            LeerCarpeta.Close()
@@ -177,9 +177,9 @@ Public Class CarpetaData
        Try
            Comando.CommandText = "INSERT INTO Carpetas(Padre,Nombre) values (" & SetCampo(carpeta.Padre) & "," & SetCampo(carpeta.Nombre) & ")"
            ' Commit happens only when the insert affected exactly one row; the new id is read as
-           ' MAX(Carpeta) inside the same transaction.
+           ' the last identity generated on this connection inside the same transaction.
            If 1 = Comando.ExecuteNonQuery Then
-               Comando.CommandText = "SELECT MAX(Carpeta) FROM Carpetas"
+               Comando.CommandText = "SELECT @@IDENTITY"
                carpeta.IdCarpeta = CType(Comando.ExecuteScalar, Integer)
                Transact.Commit()
                Return True
@@ -201,10 +201,19 @@ Public Class CarpetaData
        Dim Carp As New Entity.Carpeta
        Dim EspHijos As New ArrayList
        Dim FormHijo As New ArrayList
-       For Each Carp In GetCarpetas(carpeta)
-           EspHijos.AddRange(EspDat.GetEspectrosDeCarpeta(carpeta))
-           FormHijo.AddRange(FdoDat.GetFormasDeOndaDeCarpeta(carpeta))
-       Next
+       ' The folder's own files and those of every folder below it, as the delete cascades to
+       ' all of them.
+       Dim Carpetas As New ArrayList
+       Carpetas.Add(carpeta)
+       Dim i As Integer = 0
+       Do While i < Carpetas.Count
+           EspHijos.AddRange(EspDat.GetEspectrosDeCarpeta(Carpetas(i)))
+           FormHijo.AddRange(FdoDat.GetFormasDeOndaDeCarpeta(Carpetas(i)))
+           For Each Carp In GetCarpetas(Carpetas(i))
+               If Not Carpetas.Contains(Carp.IdCarpeta) Then Carpetas.Add(Carp.IdCarpeta)
+           Next
+           i += 1
+       Loop
        ' Files are removed only after the row delete reports at least one affected row; if the
        ' delete fails, the spectrum and waveform files stay on disk.
        If 0 < querying("DELETE * FROM Carpetas WHERE carpeta=" & SetCampo(carpeta)) Then
