@@ -7,6 +7,7 @@ Public Class ConfigData
     ''' </summary>
     Function Open(ByVal StrConexion As String) As Boolean
         Try
+            If Conexion IsNot Nothing Then Conexion.Close()
             Conexion = New OleDbConnection(StrConexion)
             Conexion.Open()
             ' 12 is the length of "Data Source=". "Data Source=C:\Datos\b.mdb;" yields "C:\Datos".
@@ -15,6 +16,7 @@ Public Class ConfigData
             Dim Largo As Integer = StrConexion.LastIndexOfAny({"\"c, "/"c}, StrConexion.IndexOf(";", pos)) - pos
             SerializacionArchivos.Directorio = StrConexion.Substring(pos, Largo)
         Catch ex As Exception
+            If Conexion IsNot Nothing Then Conexion.Close()
             Return False
         End Try
         Return True
