@@ -419,7 +419,7 @@ Prioridad As Prioridad) As IList
         Catch ex As Exception
             R = New ArrayList
         End Try
-        Dr.Close()
+        If Not Dr Is Nothing Then Dr.Close()
         Return R
     End Function
     ''' <summary>
@@ -442,9 +442,8 @@ Prioridad As Prioridad) As IList
                 "," & SetCampo(D.Tipo) & "," & SetCampo(D.Falla) & "," & _
                 SetCampo(D.Prioridad) & ")"
             If Ad.ExecuteNonQuery = 1 Then
-                ' Read inside the same transaction so the row just inserted is counted. This is
-                ' the new row's id only while ids grow with each insert.
-                Ad.CommandText = "SELECT MAX(Diagnostico) FROM Diagnosticos"
+                ' The new row's id, as the last identity generated on this connection.
+                Ad.CommandText = "SELECT @@IDENTITY"
                 D.IdDiagnostico = Ad.ExecuteScalar
                 ' A new diagnosis becomes the machine's current status, whatever its date is
                 ' compared with the machine's other diagnoses.
@@ -504,7 +503,7 @@ Prioridad As Prioridad) As IList
         ' DELETE.
         Dim a As ArrayList = GetLastDiagnosticos(Maquina, 1)
         Dim UD As Entity.Diagnostico = Nothing
-        If (Not a Is Nothing) AndAlso (a.Count = 1) Then UD = a(0)
+        If (Not a Is Nothing) AndAlso (a.Count > 0) Then UD = a(0)
         Dim MD As New Data.MaquinasData
         ' Status rules: with no diagnosis left, or no measurement on record, the status becomes 0.
         ' It takes the newest diagnosis's Tipo only when that diagnosis is later than the newest
