@@ -187,9 +187,12 @@ Public Class EspectrosData
                 End If
                 If (CursorRecord.Item("Layout") IsNot DBNull.Value) Then
                     If TypeOf CursorRecord.Item("Layout") Is String Then
-                        Datos.Layout = CursorRecord.Item("Layout")
-                    Else
+                        ' Text saved from a layout object comes back as Tipo; other text, such as the
+                        ' analyzer's tool configuration, or text that is not of Tipo stays as it is.
                         Datos.Layout = SerializacionTexto.DesSerializar(CType(CursorRecord.Item("Layout"), String), Tipo)
+                        If Datos.Layout Is Nothing Then Datos.Layout = CursorRecord.Item("Layout")
+                    Else
+                        Datos.Layout = CursorRecord.Item("Layout")
                     End If
                 End If
             End If
@@ -340,9 +343,11 @@ Public Class EspectrosData
     ''' <returns>Verdadero si tiene exito, falso en caso contrario.</returns>
     ''' <remarks>NO REQUIERE CONFIRMACIÓN!, el espectro se modifica en la base de datos.</remarks>
     Public Function SetLayout(ByVal Espectro As Espectro, ByVal Layout As Object) As Boolean
-        ' The serialized text goes into the SQL as returned by Serializar, not through
-        ' SetCampo.
-        Return 1 = querying("UPDATE Espectros Set Layout=" & SerializacionTexto.Serializar(Layout) & " WHERE(Espectros.Punto =" & SetCampo(Espectro.Punto) & "  And Espectros.Fecha = " & SetCampo(Espectro.Fecha) & " AND Espectros.Variable =" & SetCampo(Espectro.Variable) & ")")
+        ' Serializar gives the text already between quotes, or null; the text inside goes
+        ' through SetCampo so that its own quotes are doubled.
+        Dim Texto As String = SerializacionTexto.Serializar(Layout)
+        If Texto <> "null" Then Texto = SetCampo(Texto.Substring(1, Texto.Length - 2))
+        Return 1 = querying("UPDATE Espectros Set Layout=" & Texto & " WHERE(Espectros.Punto =" & SetCampo(Espectro.Punto) & "  And Espectros.Fecha = " & SetCampo(Espectro.Fecha) & " AND Espectros.Variable =" & SetCampo(Espectro.Variable) & ")")
     End Function
     ''' <summary>
     ''' Modifica el layout de un espectro en la base de datos.
