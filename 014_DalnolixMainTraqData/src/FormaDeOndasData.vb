@@ -92,7 +92,7 @@ Public Class FormaDeOndasData
         Catch
             FDOMemo = Nothing
         End Try
-        Readeer.Close()
+        If Readeer IsNot Nothing Then Readeer.Close()
         Return FDOMemo
     End Function
 
@@ -200,7 +200,7 @@ Public Class FormaDeOndasData
         Catch ex As Exception
             Lista = New ArrayList
         End Try
-        readeer.Close()
+        If readeer IsNot Nothing Then readeer.Close()
         Return Lista
     End Function
 
@@ -237,8 +237,11 @@ Public Class FormaDeOndasData
 
     End Function
     Public Function SetFormaDeOnda(ByVal FDO As FormaDeOnda, ByVal Layout As Object) As Boolean
-
-        Return 1 = querying("UPDATE FormasDeOnda Set Layout=" & SerializacionTexto.Serializar(Layout) & _
+        ' Serializar gives the text already between quotes, or null; the text inside goes
+        ' through SetCampo so that its own quotes are doubled.
+        Dim Texto As String = SerializacionTexto.Serializar(Layout)
+        If Texto <> "null" Then Texto = SetCampo(Texto.Substring(1, Texto.Length - 2))
+        Return 1 = querying("UPDATE FormasDeOnda Set Layout=" & Texto & _
                  " WHERE(FormasDeOnda.Punto =" & SetCampo(FDO.Punto) & "  AND FormasDeOnda.Fecha = " & _
                  SetCampo(FDO.Fecha) & " AND FormasDeOnda.Variable =" & SetCampo(FDO.Variable) & ")")
 
