@@ -75,7 +75,7 @@ Public Class MaquinasData
         Catch ex As Exception
             l_colMaquinas = New ArrayList
         End Try
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         Return l_colMaquinas
     End Function
 
@@ -92,10 +92,11 @@ Public Class MaquinasData
         "ORDER BY (Format(Mediciones.Fecha,""yyyy/MM/dd"")) DESC))"
 
         Dim l_Spectras As ArrayList = New ArrayList
+        Dim dr As OleDbDataReader = Nothing
 
         Try
             Dim Oleco As New OleDbCommand(msstr, Me.Conexion)
-            Dim dr As OleDbDataReader = Oleco.ExecuteReader
+            dr = Oleco.ExecuteReader
             Dim Dia As Integer, Mes As Integer, Año As Integer
             While dr.Read
                 Dia = GetCampo_Int(dr("Dia"))
@@ -108,6 +109,7 @@ Public Class MaquinasData
             dr.Close()
         Catch ex As Exception
             ' Any failure returns an empty list rather than the days read so far.
+            If dr IsNot Nothing Then dr.Close()
             l_Spectras = New ArrayList
         End Try
         Return l_Spectras
@@ -217,19 +219,19 @@ Public Class MaquinasData
         "SELECT Maquinas.Maquina,Maquinas.Nombre, Max(Puntos.Fecha) AS Fecha, Maquinas.Carpeta, Maquinas.Estado, Maquinas.Diagnostico"
 
         Dim tablas As String = _
-        " FROM Maquinas INNER JOIN Puntos ON Maquinas.Maquina = Puntos.Maquina"
+        " FROM Maquinas LEFT JOIN Puntos ON Maquinas.Maquina = Puntos.Maquina"
         Dim Grupos As String = _
         " GROUP BY Maquinas.Maquina,Maquinas.Nombre, Maquinas.Carpeta, Maquinas.Estado, Maquinas.Diagnostico"
 
         Dim filtro As String
 
 
-        ' The INNER JOIN keeps only machines that have at least one point with no date. A
-        ' machine with no points at all gives no row.
+        ' The LEFT JOIN keeps machines with no points, and HAVING keeps only machines none of
+        ' whose points has a date.
         filtro = _
-            " WHERE (Puntos.Fecha Is Null)"
+            " HAVING (Max(Puntos.Fecha) Is Null)"
 
-        Dim mStr As String = campos & " " & tablas & " " & filtro & " " & Grupos
+        Dim mStr As String = campos & " " & tablas & " " & Grupos & " " & filtro
         Return Leer_Consultas(mStr)
     End Function
 
@@ -440,7 +442,7 @@ Public Class MaquinasData
             'Ejecutamos la transaccion
             If Oleco.ExecuteNonQuery = 1 Then
                 '---Actualizamos el id de la Máquina.
-                Oleco.CommandText = "SELECT MAX(Maquina) FROM Maquinas"
+                Oleco.CommandText = "SELECT @@IDENTITY"
                 ' Reached only when the insert affected exactly one row.
                 Maquina.IdMaquina = Oleco.ExecuteScalar
                 Transaction.Commit()
