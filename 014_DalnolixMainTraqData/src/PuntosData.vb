@@ -72,14 +72,14 @@ Public Class PuntosData
             Lector.Close()
             Return list
         Catch ex As Exception
-            ' On error the rows already read are dropped and an empty list is returned.
+            ' On error the reader is closed and the error is passed on to the caller.
             list = New ArrayList
             Try
                 Lector.Close()
             Catch ex2 As Exception
 
             End Try
-            Return list
+            Throw
         End Try
     End Function
 
@@ -87,8 +87,8 @@ Public Class PuntosData
     Public Function GetPunto(ByVal Punto As Integer) As Entity.Punto
         Dim list As IList
         list = Leer_Puntos("SELECT * FROM Puntos Where Puntos.Punto=" & SetCampo(Punto))
-        ' Nothing is returned when no row has this id, and also when the read failed, because
-        ' Leer_Puntos turns errors into an empty list.
+        ' Nothing is returned when no row has this id; a failed read reaches the caller as an
+        ' error from Leer_Puntos.
         If list.Count = 0 Then Return Nothing
         Return CType(list(0), Entity.Punto)
     End Function
@@ -197,9 +197,14 @@ Public Class PuntosData
                 list.Add(item)
             End While
         Catch ex As Exception
-            ' An error on any row discards the rows already read and returns an empty list, so a
-            ' failure looks the same as having no matching points.
-            list = New ArrayList
+            ' An error on any row closes the reader and is passed on to the caller, so a
+            ' failure is not mistaken for having no matching points.
+            Try
+                Lector.Close()
+            Catch ex2 As Exception
+
+            End Try
+            Throw
 
         End Try
         ' This is a separate Try because Lector is still Nothing when the command itself failed.
@@ -247,7 +252,12 @@ Public Class PuntosData
                 list.Add(item)
             End While
         Catch ex As Exception
-            list = New ArrayList
+            Try
+                Lector.Close()
+            Catch ex2 As Exception
+
+            End Try
+            Throw
         End Try
         Try
             Lector.Close()
@@ -339,11 +349,11 @@ Public Class PuntosData
                     SetCampo(Punto.Coordenada.X) & "," & SetCampo(Punto.Coordenada.Y) & "," & SetCampo(Punto.Nombre) & "," & SetCampo(Punto.Fecha) & ")"
 
             End Select
-            ' Only when exactly one row went in, the new id is read as the highest Punto, on the
-            ' same transaction and before Commit. It is written back into the caller's object
+            ' Only when exactly one row went in, the new id is read as the last identity generated
+            ' on this connection, on the same transaction and before Commit. It is written back into the caller's object
             ' through ByRef, so after a True result Punto.Punto holds the stored id.
             If cmd.ExecuteNonQuery = 1 Then
-                cmd.CommandText = "SELECT MAX(Punto) FROM puntos"
+                cmd.CommandText = "SELECT @@IDENTITY"
                 Punto.IdPunto = cmd.ExecuteScalar
                 tran.Commit()
                 Return True
