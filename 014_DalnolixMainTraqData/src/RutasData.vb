@@ -138,10 +138,10 @@ Public Class RutasData
             ' Only a single inserted row leads to reading the key and committing.
             If Cmd.ExecuteNonQuery = 1 Then
                 Cmd.CommandText = _
-                    "SELECT MAX(Ruta) FROM Rutas"
-                ' The new key is read as the highest Ruta in the table inside the same
-                ' transaction, before commit, and written back to the caller's object through
-                ' ByRef.
+                    "SELECT @@IDENTITY"
+                ' The new key is read as the last identity generated on this connection inside
+                ' the same transaction, before commit, and written back to the caller's object
+                ' through ByRef.
                 Ruta.IdRuta = CInt(Cmd.ExecuteScalar())
                 Tns.Commit()
                 Return True
