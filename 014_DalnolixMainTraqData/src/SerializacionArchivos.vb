@@ -43,8 +43,11 @@ Public Class SerializacionArchivos
             Archivo = GenerarFile(Espectro)
             If File.Exists(Carpeta & Archivo) Then
                 FS = New FileStream(Carpeta & Archivo, FileMode.Open, FileAccess.Read)
-                ObjFile = CType(BF.Deserialize(FS), File_Info)
-                FS.Close()
+                Try
+                    ObjFile = CType(BF.Deserialize(FS), File_Info)
+                Finally
+                    FS.Close()
+                End Try
                 If ObjFile.Archivo = Archivo Then
                     Return ObjFile.Datos
                 End If
@@ -61,8 +64,11 @@ Public Class SerializacionArchivos
             Archivo = GenerarFile(FDO)
             If File.Exists(Carpeta & Archivo) Then
                 FS = New FileStream(Carpeta & Archivo, FileMode.Open, FileAccess.Read)
-                ObjFile = CType(BF.Deserialize(FS), File_Info)
-                FS.Close()
+                Try
+                    ObjFile = CType(BF.Deserialize(FS), File_Info)
+                Finally
+                    FS.Close()
+                End Try
                 If ObjFile.Archivo = Archivo Then
                     Return ObjFile.Datos
                 End If
@@ -78,9 +84,11 @@ Public Class SerializacionArchivos
             Archivo = GenerarFile(Maquina)
             If File.Exists(Carpeta & Archivo) Then
                 FS = New FileStream(Carpeta & Archivo, FileMode.Open, FileAccess.Read)
-                Dim Imagen As Image = CType(BF.Deserialize(FS), Image)
-                FS.Close()
-                Return Imagen
+                Try
+                    Return CType(BF.Deserialize(FS), Image)
+                Finally
+                    FS.Close()
+                End Try
             End If
             Return Nothing
         Catch
@@ -105,8 +113,14 @@ Public Class SerializacionArchivos
                 Return True
             End If
             FS = New FileStream(Carpeta & Archivo, FileMode.CreateNew)
-            BF.Serialize(FS, New File_Info(Archivo, Lineas))
-            FS.Close()
+            Try
+                BF.Serialize(FS, New File_Info(Archivo, Lineas))
+                FS.Close()
+            Catch
+                FS.Close()
+                File.Delete(Carpeta & Archivo)
+                Throw
+            End Try
             File.SetAttributes(Carpeta & Archivo, FileAttributes.Normal)
             Return True
         Catch ex As Exception
@@ -130,8 +144,14 @@ Public Class SerializacionArchivos
                 Return True
             End If
             FS = New FileStream(Carpeta & Archivo, FileMode.CreateNew)
-            BF.Serialize(FS, New File_Info(Archivo, Muestras))
-            FS.Close()
+            Try
+                BF.Serialize(FS, New File_Info(Archivo, Muestras))
+                FS.Close()
+            Catch
+                FS.Close()
+                File.Delete(Carpeta & Archivo)
+                Throw
+            End Try
             File.SetAttributes(Carpeta & Archivo, FileAttributes.Normal)
             Return True
         Catch ex As Exception
@@ -150,8 +170,11 @@ Public Class SerializacionArchivos
             Else
                 FS = New FileStream(Carpeta & Archivo, FileMode.CreateNew, FileAccess.Write)
             End If
-            BF.Serialize(FS, Imagen)
-            FS.Close()
+            Try
+                BF.Serialize(FS, Imagen)
+            Finally
+                FS.Close()
+            End Try
             File.SetAttributes(Carpeta & Archivo, FileAttributes.Normal)
             Return True
         Catch ex As Exception
