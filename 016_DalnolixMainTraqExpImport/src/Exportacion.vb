@@ -274,6 +274,8 @@ Public Class Exportacion
                 BW.Write(Bt)
                 BW.Flush()
                 PMat.Close()
+                If bm2 IsNot Imagen Then bm2.Dispose()
+                Imagen.Dispose()
             End If
         Else
             BW.Write(0)
