@@ -23,6 +23,7 @@ Public Class FormProgress
     Private Img As ProgressImage = ProgressImage.Ninguna
     Private ImageCounter As Integer
     Private Ready As Boolean = False
+    Private Cancelado As Boolean = False
     Private ErrorImportacion As String
 
 #End Region
@@ -68,16 +69,17 @@ Public Class FormProgress
 
     Private Sub B_Cancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Cancelar.Click
         RaiseEvent OnUpLoadCancel()
+        Cancelado = True
         ' On a modal dialog this closes the form, so Closing also runs while Ready is False.
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     ''' <summary>
-    ''' Closing before UpLoadFinish counts as a cancel and raises OnUpLoadCancel.
+    ''' Closing before UpLoadFinish counts as a cancel and raises OnUpLoadCancel, unless the cancel button already raised it.
     ''' </summary>
     Private Sub FormUpLoadProgress_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If Not Ready Then
-            RaiseEvent OnUpLoadCancel()
+            If Not Cancelado Then RaiseEvent OnUpLoadCancel()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Else
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -123,8 +125,9 @@ Public Class FormProgress
     End Sub
 
     Private Sub B_Detalle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Detalle.Click
-        Dim _FormDetalleErrores As New FormDetalleErrores(ErrorImportacion)
-        _FormDetalleErrores.ShowDialog()
+        Using _FormDetalleErrores As New FormDetalleErrores(ErrorImportacion)
+            _FormDetalleErrores.ShowDialog()
+        End Using
     End Sub
 
 #End Region
