@@ -90,12 +90,12 @@ Public Class Importacion
         Catch ex As Exception
             Dim error1 As String = ex.Message
             ErrorLectura = True
-        End Try
-
-        Try
-            BR.Close()
-            FS.Close()
-        Catch
+        Finally
+            Try
+                BR.Close()
+                FS.Close()
+            Catch
+            End Try
         End Try
 
         FinalizarImportacion(ErrorLectura, ErrorArchivo)
@@ -513,16 +513,17 @@ Public Class Importacion
 
         'Obtengo el tamaño del tipo requerido (pasado por parametro)
         Temp = Marshal.AllocHGlobal(Marshal.SizeOf(Tipo))
+        Try
+            'Copio los bytes necesarios
+            TempBytes = BR.ReadBytes(Marshal.SizeOf(Tipo))
+            Marshal.Copy(TempBytes, 0, Temp, TempBytes.Length)
 
-        'Copio los bytes necesarios
-        TempBytes = BR.ReadBytes(Marshal.SizeOf(Tipo))
-        Marshal.Copy(TempBytes, 0, Temp, TempBytes.Length)
-
-        'Vuelco al tipo indicado
-        Retorno = Convertir.A_ClaseMT(Marshal.PtrToStructure(Temp, Tipo))
-
-        'libero
-        Marshal.FreeHGlobal(Temp)
+            'Vuelco al tipo indicado
+            Retorno = Convertir.A_ClaseMT(Marshal.PtrToStructure(Temp, Tipo))
+        Finally
+            'libero
+            Marshal.FreeHGlobal(Temp)
+        End Try
 
         Return Retorno
     End Function
