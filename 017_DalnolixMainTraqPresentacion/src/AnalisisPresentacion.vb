@@ -53,13 +53,14 @@ Public Class AnalisisPresentacion
         Dim FM As New FormMascarasConfig(Analisis, False)
         If FM.ShowDialog = DialogResult.OK Then
             Try
-                ' The clone carries the new masks. If saving throws, nothing is shown, no
-                ' event is raised and the caller's object stays as it was.
+                ' The clone carries the new masks. If saving throws, an error message is shown,
+                ' no event is raised and the caller's object stays as it was.
                 Dim AA As Entity.Analisis = Analisis.Clone
                 AA.Mascara = FM.GetMascaras
                 AnalisisService.UpdateAnalisis(AA)
                 _AnalisisEvents.RaiseOnMascarasUpdated(AA)
             Catch ex As Exception
+                MsgService.ShowMsg("Error", MsgBoxStyle.Critical)
             End Try
         End If
     End Sub
