@@ -35,12 +35,13 @@ Public Class DiagnosticoPresentacion
 
     Public Shared Sub ShowProperty(ByVal Diagnostico As Integer, _
                                 Optional ByVal SoloLectura As Boolean = False)
-        Dim ofrm As New FormDiagnostico(DiagnosticoService.GetDiagnostico(Diagnostico), SoloLectura)
-        ' Only an OK result raises OnUpdated, with the form's edited entity; cancelling or closing
-        ' raises nothing.
-        If ofrm.ShowDialog() = DialogResult.OK Then
-            DiagnosticoPresentacion._DiagnosticosEvents.RaiseOnUpdated(ofrm.Diagnostico)
-        End If
+        Using ofrm As New FormDiagnostico(DiagnosticoService.GetDiagnostico(Diagnostico), SoloLectura)
+            ' Only an OK result raises OnUpdated, with the form's edited entity; cancelling or closing
+            ' raises nothing.
+            If ofrm.ShowDialog() = DialogResult.OK Then
+                DiagnosticoPresentacion._DiagnosticosEvents.RaiseOnUpdated(ofrm.Diagnostico)
+            End If
+        End Using
     End Sub
 
     Public Shared Sub Eliminar(ByVal Diagnostico As Integer, ByVal MaquinaPadre As Integer)
