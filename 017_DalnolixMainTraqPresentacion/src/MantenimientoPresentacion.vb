@@ -34,11 +34,12 @@ Public Class MantenimientoPresentacion
 
 #Region "Ventanas"
     Public Shared Overloads Sub ShowProperty(ByVal Mantenimiento As Integer, Optional ByVal SoloLectura As Boolean = False)
-        Dim Datos As New MainTraq.Presentacion.Propiedades.FormMantenimiento(MantenimientoService.GetMantenimiento(Mantenimiento), SoloLectura)
-        ' Only an OK result announces the update; cancelling raises nothing.
-        If Datos.ShowDialog() = DialogResult.OK Then
-            _MantenimientosEvents.RaiseOnUpdated(Datos.Mantenimiento)
-        End If
+        Using Datos As New MainTraq.Presentacion.Propiedades.FormMantenimiento(MantenimientoService.GetMantenimiento(Mantenimiento), SoloLectura)
+            ' Only an OK result announces the update; cancelling raises nothing.
+            If Datos.ShowDialog() = DialogResult.OK Then
+                _MantenimientosEvents.RaiseOnUpdated(Datos.Mantenimiento)
+            End If
+        End Using
     End Sub
 #End Region
 
