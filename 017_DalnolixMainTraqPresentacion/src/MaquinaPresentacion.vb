@@ -544,7 +544,7 @@ Public Class MaquinaPresentacion
             For Each P As PuntoLiviano In PuntoService.GetPuntosLivianos(Maquina)
                 ' The / operator divides in floating point, so a PorcentajeAlarma of 25 gives 1 +
                 ' 25 / 100 = 1.25, not 1.
-                PuntoPresentacion.ConfigurarAlarmasAceleracionConMedicion(P.Punto, 1 + frm.PorcentajeAlarma / 100, 1 + frm.PorcentajePeligro / 100)
+                OK = OK And PuntoPresentacion.ConfigurarAlarmasAceleracionConMedicion(P.Punto, 1 + frm.PorcentajeAlarma / 100, 1 + frm.PorcentajePeligro / 100)
             Next
             If OK Then MsgService.ShowMsg("AlarmasGlobalesConfiguradasCorrectamente", MsgBoxStyle.Information) Else MsgService.ShowMsg("AlgunasAlarmasGlobalesNoFueronConfiguradas", MsgBoxStyle.Critical)
         End If
@@ -830,13 +830,31 @@ Public Class MaquinaPresentacion
     End Sub
     Private Shared MaquinaABorrarDatos As Integer
 
+    Private Delegate Sub AvanceDelegate(ByVal Texto As String, ByVal Progreso As Integer, ByVal Fin As Boolean)
+    ' Updates the progress form on its own thread. A Nothing text leaves the label as it is.
+    Private Shared Sub Avance(ByVal Texto As String, ByVal Progreso As Integer, ByVal Fin As Boolean)
+        If Fpro.InvokeRequired Then
+            Fpro.Invoke(New AvanceDelegate(AddressOf Avance), New Object() {Texto, Progreso, Fin})
+            Return
+        End If
+        If Texto IsNot Nothing Then Fpro.Label.Text = Texto
+        Fpro.SetearProgreso(Progreso)
+        If Fin Then
+            Fpro.MostrarBotonAceptar()
+            Fpro.Cursor = Cursors.Default
+        Else
+            Fpro.Cursor = Cursors.WaitCursor
+        End If
+    End Sub
+
     Private Shared Sub EliminarDeMaquina()
         Dim Cont As Integer
         Dim Puntos As IList
 
-        Fpro.Cursor = Cursors.WaitCursor
-        Fpro.Label.Text = MsgService.GetMsg("EliminandoEspyFdo")
-        Fpro.SetearProgreso(0)
+        Do While Not Fpro.IsHandleCreated
+            Threading.Thread.Sleep(10)
+        Loop
+        Avance(MsgService.GetMsg("EliminandoEspyFdo"), 0, False)
         Cont = 0
 
         Puntos = PuntoService.GetPuntosLivianos(MaquinaABorrarDatos)
@@ -848,7 +866,7 @@ Public Class MaquinaPresentacion
                 Try
                     EspectroService.DeleteEspectro(Esp)
                     Cont += 1
-                    Fpro.SetearProgreso(Cont)
+                    Avance(Nothing, Cont, False)
                     ' Cont wraps back to 0 at PORCENTAJE_PELIGRO (100), so the bar cycles as a
                     ' busy indicator instead of showing a share of the total work.
                     If Cont = PORCENTAJE_PELIGRO Then Cont = 0
@@ -860,7 +878,7 @@ Public Class MaquinaPresentacion
                 Try
                     FormaDeOndaService.DeleteFormaDeOnda(Fdo)
                     Cont += 1
-                    Fpro.SetearProgreso(Cont)
+                    Avance(Nothing, Cont, False)
                     If Cont = PORCENTAJE_PELIGRO Then Cont = 0
                 Catch
                 End Try
@@ -868,24 +886,20 @@ Public Class MaquinaPresentacion
         Next
 
         Cont = 0
-        Fpro.Label.Text = MsgService.GetMsg("EliminandoMediciones")
-        Fpro.SetearProgreso(0)
+        Avance(MsgService.GetMsg("EliminandoMediciones"), 0, False)
         ' Measurements are deleted with one call per point, after all spectra and waveforms.
         For Each P As PuntoLiviano In Puntos
             Try
                 MedicionService.DeleteMedicion(P.Punto, Desde, Hasta)
                 Cont += 1
-                Fpro.SetearProgreso(Cont)
+                Avance(Nothing, Cont, False)
                 If Cont = PORCENTAJE_PELIGRO Then Cont = 0
             Catch ex As Exception
             End Try
         Next
 
         ' Fills the bar before the accept button is offered.
-        Fpro.SetearProgreso(PORCENTAJE_PELIGRO)
-        Fpro.Label.Text = MsgService.GetMsg("DatosEliminadosSatisfactoriamente")
-        Fpro.MostrarBotonAceptar()
-        Fpro.Cursor = Cursors.Default
+        Avance(MsgService.GetMsg("DatosEliminadosSatisfactoriamente"), PORCENTAJE_PELIGRO, True)
     End Sub
 
     Public Shared Function CanPasteFromClipboard() As Boolean
