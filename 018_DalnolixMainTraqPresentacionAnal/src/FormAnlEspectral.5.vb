@@ -87,7 +87,7 @@ Partial Public Class FormAnlEspectral
             ListaEsp = AnalisisPresentacion.GetPreviusEspectros(Anl, Esp.Fecha.AddSeconds(-1), 1)
             Do While ListaEsp.Count > 0
                 Memo = EspectroService.GetEspectroMemo(CType(ListaEsp(0), Espectro), GetType(EspLayOut))
-                If Memo IsNot Nothing AndAlso Memo.Lineas.Length > 0 Then Exit Do
+                If Memo IsNot Nothing AndAlso Memo.Lineas.Length > 0 Then Esp = CType(ListaEsp(0), Espectro) : Exit Do
                 Memo = Nothing
                 ListaEsp = AnalisisPresentacion.GetPreviusEspectros(Anl, CType(ListaEsp(0), Espectro).Fecha.AddSeconds(-1), 1)
             Loop
