@@ -215,6 +215,7 @@ Public Class FormTerciosdeOctavas
             Try
                 Me.PrintDocument.Print()
             Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
@@ -231,6 +232,7 @@ Public Class FormTerciosdeOctavas
         Try
             Me.PrintPreviewDialog.ShowDialog()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -245,7 +247,7 @@ Public Class FormTerciosdeOctavas
         Try
             Me.AxChartSpace.ExportPicture("TdO.gif", "gif", Width, Height)
         Catch ex As Exception
-
+            Throw
         End Try
         ' The file read here is the one ExportPicture just wrote under a relative name, so it sits
         ' in the current working directory and is overwritten on every call.
@@ -301,6 +303,7 @@ Public Class FormTerciosdeOctavas
             img = Me.GetFormImage(Espacio.Width - 100, Espacio.Height - 250)
             ' The source rectangle trims 2 pixels from each edge of the exported picture.
             g.DrawImage(img, Espacio.Left + 30, Espacio.Top + 180, New Rectangle(2, 2, img.Width - 4, img.Height - 4), GraphicsUnit.Pixel)
+            img.Dispose()
         Else
             Dim img As Bitmap
             ' Y ends at 250 after the note box, or 270 with a name row. The chart then starts at
@@ -319,8 +322,13 @@ Public Class FormTerciosdeOctavas
             Y = Y + 100
             img = Me.GetFormImage(Espacio.Width - 100, Espacio.Height - Y - 120)
             g.DrawImage(img, Espacio.Left + 30, Espacio.Top + Y + 30, New Rectangle(2, 2, img.Width - 4, img.Height - 4), GraphicsUnit.Pixel)
+            img.Dispose()
         End If
         g.DrawLine(pen, Espacio.Left, Espacio.Bottom - 20, Espacio.Right, Espacio.Bottom - 20)
+        drawFont.Dispose()
+        pen.Dispose()
+        drawBrush.Dispose()
+        drawFormat.Dispose()
 
     End Function
 
