@@ -66,9 +66,11 @@ Public Class MsgService
             Msg = resources.GetString(MsgId)
             ' Placeholders are 1-based: "#1#" takes FixedText(0) and "#2#" takes FixedText(1),
             ' replaced in that order.
-            For i As Integer = 1 To FixedText.Length
-                Msg = Msg.Replace("#" + i.ToString() + "#", FixedText(i - 1))
-            Next
+            If Msg <> Nothing Then
+                For i As Integer = 1 To FixedText.Length
+                    Msg = Msg.Replace("#" + i.ToString() + "#", FixedText(i - 1))
+                Next
+            End If
         End If
 
         Return MsgBox(Msg, Buttons, AppName)
