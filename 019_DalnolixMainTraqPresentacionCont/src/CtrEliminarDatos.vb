@@ -129,23 +129,24 @@ Public Class CtrEliminarDatos
     ''' diagnoses, maintenance jobs, measurements), and each one runs only if its box is checked.
     ''' </summary>
     Private Sub EliminarDeBaseDeDatos()
-        Me.Cursor = Cursors.WaitCursor
+        EnUI(Sub() Me.Cursor = Cursors.WaitCursor)
+        Try
         '--------------------------------------------------------------------------------------
         '                                  ESPECTROS Y FORMAS DE ONDA
         '--------------------------------------------------------------------------------------
         If CB_Esp_FdO.Checked Then
-            F.Label.Text = MsgService.GetMsg("EliminandoEspectros")
-            F.SetearProgreso(0)
-            Service.EspFdo.Delete(DTP_EspFdO_Desde.Value, DTP_EspFdO_Hasta.Value)
-            F.SetearProgreso(100)
+            EnUI(Sub() F.Label.Text = MsgService.GetMsg("EliminandoEspectros"))
+            EnUI(Sub() F.SetearProgreso(0))
+            Service.EspFdo.Delete(LeerFecha(DTP_EspFdO_Desde), LeerFecha(DTP_EspFdO_Hasta))
+            EnUI(Sub() F.SetearProgreso(100))
         End If
         '--------------------------------------------------------------------------------------
         Dim Diagnosticos As ArrayList
         Dim cantD, TotD As Integer
         If CB_Diagnosticos.Checked Then
-            F.Label.Text = MsgService.GetMsg("EliminandoDiagnosticos")
+            EnUI(Sub() F.Label.Text = MsgService.GetMsg("EliminandoDiagnosticos"))
 
-            Diagnosticos = Service.DiagnosticoService.GetDiagnosticos(DTP_Diagnosticos_Desde.Value, DTP_Diagnosticos_Hasta.Value)
+            Diagnosticos = Service.DiagnosticoService.GetDiagnosticos(LeerFecha(DTP_Diagnosticos_Desde), LeerFecha(DTP_Diagnosticos_Hasta))
             Dim Diagnostico As Entity.Diagnostico
 
             cantD = 0
@@ -174,7 +175,7 @@ Public Class CtrEliminarDatos
                 cantD = cantD + 1
                 ' Example: after 3 of 8 items, 100 * 3 / 8 = 37.5. An empty list never enters the
                 ' loop, so TotD is never a zero divisor.
-                F.SetearProgreso(100 * cantD / TotD)
+                EnUI(Sub() F.SetearProgreso(100 * cantD / TotD))
             Next
 
         End If
@@ -183,9 +184,9 @@ Public Class CtrEliminarDatos
         '                                    MANTENIMIENTOS 
         '--------------------------------------------------------------------------------------
         If CB_Mantenimientos.Checked Then
-            F.Label.Text = MsgService.GetMsg("EliminandoMantenimientos")
+            EnUI(Sub() F.Label.Text = MsgService.GetMsg("EliminandoMantenimientos"))
             Dim Mantenimientos As ArrayList
-            Mantenimientos = Service.MantenimientoService.GetMantenimientos(DTP_Mantenimientos_Desde.Value, DTP_Mantenimientos_Hasta.Value)
+            Mantenimientos = Service.MantenimientoService.GetMantenimientos(LeerFecha(DTP_Mantenimientos_Desde), LeerFecha(DTP_Mantenimientos_Hasta))
 
             Dim cantM, totM As Integer
             cantM = 0
@@ -211,7 +212,7 @@ Public Class CtrEliminarDatos
                 '------------------------------------------------------------------------------------
 
                 cantM = cantM + 1
-                F.SetearProgreso(100 * cantM / totM)
+                EnUI(Sub() F.SetearProgreso(100 * cantM / totM))
 
             Next
         End If
@@ -221,19 +222,23 @@ Public Class CtrEliminarDatos
         '                                        MEDICIONES
         '--------------------------------------------------------------------------------------
         If CB_Mediciones.Checked Then
-            F.Label.Text = MsgService.GetMsg("EliminandoMediciones")
-            F.SetearProgreso(0)
-            Service.MedicionService.DeleteMediciones(DTP_Mediciones_Desde.Value, DTP_Mediciones_Hasta.Value)
-            F.SetearProgreso(100)
+            EnUI(Sub() F.Label.Text = MsgService.GetMsg("EliminandoMediciones"))
+            EnUI(Sub() F.SetearProgreso(0))
+            Service.MedicionService.DeleteMediciones(LeerFecha(DTP_Mediciones_Desde), LeerFecha(DTP_Mediciones_Hasta))
+            EnUI(Sub() F.SetearProgreso(100))
         End If
         '--------------------------------------------------------------------------------------
 
-        F.Label.Text = MsgService.GetMsg("DatosEliminadosCorrectamente")
+        EnUI(Sub() F.Label.Text = MsgService.GetMsg("DatosEliminadosCorrectamente"))
         ' Reaches 100 even when no category produced progress, then the accept button lets the
         ' user close the progress form.
-        F.SetearProgreso(100)
-        F.MostrarBotonAceptar()
-        Me.Cursor = Cursors.Default
+        EnUI(Sub() F.SetearProgreso(100))
+        Catch ex As Exception
+            EnUI(Sub() F.Label.Text = ex.Message)
+        Finally
+            EnUI(Sub() Me.Cursor = Cursors.Default)
+            EnUI(Sub() F.MostrarBotonAceptar())
+        End Try
     End Sub
 
     ''' <summary>
@@ -244,11 +249,19 @@ Public Class CtrEliminarDatos
 
         Dim Rango As TimeSpan
         Dim ElRango As Integer
-        Rango = DTP_EspFdO_Hasta.Value.Subtract(DTP_EspFdO_Desde.Value)
+        Rango = LeerFecha(DTP_EspFdO_Hasta).Subtract(LeerFecha(DTP_EspFdO_Desde))
         ElRango = Rango.Days
 
-        F.SetearProgreso(Porcentaje)
+        EnUI(Sub() F.SetearProgreso(Porcentaje))
     End Sub
+
+    Private Sub EnUI(ByVal Accion As MethodInvoker)
+        Me.Invoke(Accion)
+    End Sub
+
+    Private Function LeerFecha(ByVal D As DateTimePicker) As Date
+        Return CDate(Me.Invoke(New Func(Of Date)(Function() D.Value)))
+    End Function
 
 #End Region
 
