@@ -160,6 +160,7 @@ Partial Public Class CtrlDataBase
 
         'muestra el formulario de edicion de base
         frm_DataBaseConfig.ShowDialog()
+        frm_DataBaseConfig.Dispose()
 
         'limpia la lista
         ComboBox.Items.Clear()
