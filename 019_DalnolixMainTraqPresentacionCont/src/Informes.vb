@@ -464,12 +464,15 @@ Public Class Informes
                     Case PuntoPresentacion.VariablePresentacion.Aceleracion
                         Alarma = P.AceleracionHigh
                         Peligro = P.AceleracionHighHigh
+                        Aceptado = P.Aceleracion
                     Case PuntoPresentacion.VariablePresentacion.Velocidad
                         Alarma = P.VelocidadHigh
                         Peligro = P.VelocidadHighHigh
+                        Aceptado = P.Velocidad
                     Case PuntoPresentacion.VariablePresentacion.Envolvente
                         Alarma = P.EnvolventeHigh
                         Peligro = P.EnvolventeHighHigh
+                        Aceptado = P.Envolvente
                 End Select
 
                 ' Limits are rounded to the variable's number of decimals.
@@ -495,11 +498,13 @@ Public Class Informes
                 ' Se formatean las filas de numeros de punto
                 Celda3.ColorFondo = Color.LightGray
 
-                RegActual.Celdas.Add(Celda3)
+                If Aceptado Then
+                    RegActual.Celdas.Add(Celda3)
 
-                ' Fila 2
-                RegActual.Celdas.Add(Celda4)
-                RegActual.Celdas.Add(Celda7)
+                    ' Fila 2
+                    RegActual.Celdas.Add(Celda4)
+                    RegActual.Celdas.Add(Celda7)
+                End If
 
                 ' Se carga la Medicion del punto
                 Med = Nothing
@@ -594,10 +599,12 @@ Public Class Informes
                     Celda4.FilaInicial = 1
                 End If
 
-                RegActual.Celdas.Add(Celda1)
-                RegActual.Celdas.Add(Celda2)
-                RegActual.Celdas.Add(Celda3)
-                RegActual.Celdas.Add(Celda4)
+                If Aceptado Then
+                    RegActual.Celdas.Add(Celda1)
+                    RegActual.Celdas.Add(Celda2)
+                    RegActual.Celdas.Add(Celda3)
+                    RegActual.Celdas.Add(Celda4)
+                End If
 
             End If
 
@@ -1701,9 +1708,9 @@ Public Class Informes
                 Fmin = Valores(1.5 * I)
                 Fmax = Valores(3 * (1 + I / 2))
                 ' Mask frequencies get the same ×60 as the curve when the spectrum maximum is
-                ' below 1500.
-                If E.FrecuenciaMaxima < 1500 Then
-                    'Si la frecuencia maxima < 1500 se pasan a CPM
+                ' 1500 or below.
+                If E.FrecuenciaMaxima <= 1500 Then
+                    'Si la frecuencia maxima <= 1500 se pasan a CPM
                     Fmin = Fmin * 60
                     Fmax = Fmax * 60
                 End If
@@ -2496,7 +2503,7 @@ Public Class Informes
         ' Counts pages once per job, on the first page, by laying rows out as PrintLista does. The
         ' first page offers AltoHoja1 and later pages offer AltoResto, each less one header row. A
         ' row that doesn't fit starts a new page and is tried again there. The exception is when
-        ' the free height still equals AltoHoja1 or AltoResto exactly; then the row is counted as
+        ' the free height still equals that of an empty page exactly; then the row is counted as
         ' taking the rest of that page.
         If CantidadDePaginas = 0 Then
             CantidadDePaginas = 1
@@ -2514,7 +2521,7 @@ Public Class Informes
                     I = I + 1
                 Else
                     ' Se paso el espacio disponible
-                    If AltoDisp = AltoHoja1 Or AltoDisp = AltoResto Then
+                    If AltoDisp = AltoHoja1 - ALTO_FILA Or AltoDisp = AltoResto - ALTO_FILA Then
                         ' Se mantuvo el puntero, se rechaza el elemento
                         AltoDisp = 0
                         ' The row is consumed and the page is marked full.
@@ -2728,7 +2735,7 @@ Public Class Informes
             R = New Rectangle(e.MarginBounds.X, 10 + Encab.Bottom, e.MarginBounds.Width, RPie.Top - 10 - Encab.Bottom)
         End If
         ' Se setea la cantidad de paginas
-        SetCantidadDePaginas(e.Graphics, R.Width, e.MarginBounds.Height - Encab.Height - RData.Height - 20 - 20, e.MarginBounds.Height - Encab.Height - 20 - 20)
+        SetCantidadDePaginas(e.Graphics, R.Width, e.MarginBounds.Height - Encab.Height - RData.Height - 20 - 20 - 20, e.MarginBounds.Height - Encab.Height - 20 - 20 - 10)
         ' SetCantidadDePaginas runs before the footer so the total is known on page 1. It only
         ' counts while CantidadDePaginas is still 0.
         PrintEncabezado(e.Graphics, Encab)
