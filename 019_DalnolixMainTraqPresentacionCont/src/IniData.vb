@@ -202,7 +202,7 @@ Public Class IniData
             Return Single.NaN
         End If
         If sRes = "Infinity" Then
-            Return ValorPorDefecto
+            Return Single.PositiveInfinity
         End If
         Try
             Return Convert.ToSingle(sRes, NumberFormatInfo.InvariantInfo)
