@@ -80,6 +80,7 @@ Public Class ListaDePuntos
                 ' Exit For has to follow Remove, because an ArrayList enumerator throws on its
                 ' next step once the list has changed. Only the first matching point is removed.
                 ItemsEnLista.Remove(Pto)
+                If Pto Is PuntoSeleccionado Then PuntoSeleccionado = Nothing
                 Alto -= Pto.Height
                 Lista.Height = Alto
                 Lista.Refresh()
@@ -113,6 +114,7 @@ Public Class ListaDePuntos
     ''' </summary>
     Public Sub LimpiarLista()
         ItemsEnLista = New ArrayList
+        PuntoSeleccionado = Nothing
         Alto = 20
         Lista.Height = Alto
         Lista.Refresh()
@@ -243,7 +245,9 @@ Public Class ListaDePuntos
         G.FillRectangle(Brushes.WhiteSmoke, 0, 0 - P_Fondo.AutoScrollPosition.Y - 1, Lista.Width, 20)
 
         G.DrawLine(c, 0, 0 - P_Fondo.AutoScrollPosition.Y + 20, Lista.Width, 0 - P_Fondo.AutoScrollPosition.Y + 20)
-        G.DrawLine(New Pen(Color.FromArgb(209, 210, 222)), 0, 0 - P_Fondo.AutoScrollPosition.Y + 19, Lista.Width, 0 - P_Fondo.AutoScrollPosition.Y + 19)
+        Using p As New Pen(Color.FromArgb(209, 210, 222))
+            G.DrawLine(p, 0, 0 - P_Fondo.AutoScrollPosition.Y + 19, Lista.Width, 0 - P_Fondo.AutoScrollPosition.Y + 19)
+        End Using
         m_Anchos(0) = 20
         Xo = AnchoFuente
         G.DrawString(MsgService.GetMsg("m_Punto"), F, Brushes.Black, Xo, 0 - P_Fondo.AutoScrollPosition.Y + 3)
@@ -311,6 +315,8 @@ Public Class ListaDePuntos
         Xo += m_Anchos(8)
         m_Anchos(8) += AnchoFuente
         G.DrawLine(c, Xo, 0 - P_Fondo.AutoScrollPosition.Y + 3, Xo, 0 - P_Fondo.AutoScrollPosition.Y + 15)
+        F.Dispose()
+        c.Dispose()
 
     End Sub
     Private Sub P_Fondo_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles P_Fondo.Resize
@@ -611,8 +617,8 @@ Public Class ListaDePuntos
                     PorDesp = "--- %"
                     IndicePorDesp = -1
                 End If
-                AlarmaDesp = Math.Round(Punto.DesplazamientoHigh, PuntoPresentacion.VariableToExactitud(PuntoPresentacion.VariablePresentacion.Envolvente)) & " [µm]"
-                PelDesp = Math.Round(Punto.DesplazamientoHighHigh, PuntoPresentacion.VariableToExactitud(PuntoPresentacion.VariablePresentacion.Envolvente)) & " [µm]"
+                AlarmaDesp = Math.Round(Punto.DesplazamientoHigh, PuntoPresentacion.VariableToExactitud(PuntoPresentacion.VariablePresentacion.Desplazamiento)) & " [µm]"
+                PelDesp = Math.Round(Punto.DesplazamientoHighHigh, PuntoPresentacion.VariableToExactitud(PuntoPresentacion.VariablePresentacion.Desplazamiento)) & " [µm]"
             End If
         End Sub
         Private Sub CargarDatos(ByVal Punto As PuntoDeCorriente)
@@ -771,11 +777,15 @@ Public Class ListaDePuntos
             DibujarMediciones(G, Xo + 5, Yo, ImagenesDeEstado)
             DibujarString(G, Xo + 5, Yo, 8, Fecha)
             If Seleccionado Then
-                G.FillRectangle(New SolidBrush(Color.FromArgb(64, 0, 0, 0)), Xo, Yo, Ancho, Height)
+                Using B As New SolidBrush(Color.FromArgb(64, 0, 0, 0))
+                    G.FillRectangle(B, Xo, Yo, Ancho, Height)
+                End Using
             End If
         End Sub
         Private Sub DibujarFondo(ByVal G As Graphics, ByVal Xo As Integer, ByVal Yo As Integer, ByVal ColorFondo As Color, ByVal Ancho As Integer)
-            G.FillRectangle(New SolidBrush(ColorFondo), Xo, Yo, Ancho, Height)
+            Using B As New SolidBrush(ColorFondo)
+                G.FillRectangle(B, Xo, Yo, Ancho, Height)
+            End Using
         End Sub
         Private Sub DibujarImagen(ByVal G As Graphics, ByVal Xo As Integer, ByVal Yo As Integer, ByVal ImagenesDePunto As ImageList)
             If IndiceImagen = -1 Then Exit Sub
@@ -856,7 +866,9 @@ Public Class ListaDePuntos
             ' in its cell.
             If Texto Is Nothing Then Texto = "     -"
             If Texto = "" Then Texto = "     -"
-            G.DrawString(Texto, Font, New SolidBrush(CFuente), R, SF)
+            Using B As New SolidBrush(CFuente)
+                G.DrawString(Texto, Font, B, R, SF)
+            End Using
         End Sub
         ''' <summary>
         ''' The status icon sits at the cell start, centred in its row. The text starts 20 pixels to
@@ -899,6 +911,10 @@ Public Class ListaDePuntos
             Me.SetStyle(ControlStyles.UserPaint, True)
             Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
             Application.AddMessageFilter(FiltroDeMensajes)
+        End Sub
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then Application.RemoveMessageFilter(FiltroDeMensajes)
+            MyBase.Dispose(disposing)
         End Sub
         Private ConFoco As Boolean
         ''' <summary>
@@ -944,6 +960,7 @@ Public Class ListaDePuntos
             Private Const WM_KEYDOWN As Integer = &H100
             Private Const WM_KEYUP As Integer = &H101
             Private ArregloTeclas As New ArrayList
+            Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
 
             ''' <summary>
             ''' This filter is application-wide: it sees every WM_KEYDOWN and WM_KEYUP of the
@@ -955,6 +972,13 @@ Public Class ListaDePuntos
                     Case WM_KEYDOWN
                         ' Auto-repeat sends WM_KEYDOWN again while a key is held. The Contains
                         ' check keeps each code in the list once, so the sum stays stable.
+                        ' A key released while another window was active sends no key up here, so
+                        ' keys that are no longer held are dropped from the list.
+                        For i As Integer = ArregloTeclas.Count - 1 To 0 Step -1
+                            If CInt(ArregloTeclas(i)) <> m.WParam.ToInt32 AndAlso (GetAsyncKeyState(CInt(ArregloTeclas(i))) And &H8000) = 0 Then
+                                ArregloTeclas.RemoveAt(i)
+                            End If
+                        Next
                         If Not ArregloTeclas.Contains(m.WParam.ToInt32) Then
                             ArregloTeclas.Add(m.WParam.ToInt32)
                         End If
