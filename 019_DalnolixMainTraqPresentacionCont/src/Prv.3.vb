@@ -73,10 +73,11 @@ Partial Public Class Prv
     End Sub
 
     Public Sub MostrarPreviewAnalisis(ByVal Anl As Analisis)
-        PuntoActual = PuntoService.GetPunto(Anl.Punto)
+        Dim PuntoEncontrado As Dalnolix.MainTraq.Entity.Punto = PuntoService.GetPunto(Anl.Punto)
         ' If the point is not found, the call returns before touching any state, so the previous
         ' preview stays as it was.
-        If PuntoActual Is Nothing Then Return
+        If PuntoEncontrado Is Nothing Then Return
+        PuntoActual = PuntoEncontrado
         MaquinaActual = MaquinaService.GetMaquina(PuntoActual.Maquina)
         AnalisisActual = Anl
 
