@@ -21,7 +21,12 @@ Partial Public Class Prv
             RemoveHandler BtnP.MouseUp, AddressOf ButtonPoint_MouseUp
         Next
 
+        Dim Botones(PB_Maquina.Controls.Count - 1) As Control
+        PB_Maquina.Controls.CopyTo(Botones, 0)
         PB_Maquina.Controls.Clear()
+        For Each Btn As Control In Botones
+            Btn.Dispose()
+        Next
         PB_Maquina.Image = Img
         If Img Is Nothing Then Exit Sub
         ' Each scale is image size over the room left after a 20 px margin; the larger one is
