@@ -64,7 +64,7 @@ Partial Public Class TreeViewMaquina
     Private Sub TreeView_ItemDrag(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles TreeView.ItemDrag
 
         ' DoDragDrop blocks until the drag ends, so DDenCurso stays True for the whole drag.
-        ' While it is set, TV_Filtrado_AfterSelect raises no selection events.
+        ' While it is set, neither tree's AfterSelect raises selection events.
         DDenCurso = True
 
         ' Only folders and machines can be moved, each subject to its own read-only flag.
@@ -107,8 +107,8 @@ Partial Public Class TreeViewMaquina
         ' Select the node.
         TreeView.SelectedNode = TargetNode
 
-        ' Setting SelectedNode during the drag fires AfterSelect on TreeView. Selection events
-        ' are therefore raised as the mouse passes over nodes.
+        ' Setting SelectedNode during the drag fires AfterSelect on TreeView, which raises no
+        ' selection events while DDenCurso is set.
         If e.Data.GetDataPresent(GetType(CarpetaNodo)) Then
             If DragOverEnable(CType(e.Data.GetData(GetType(CarpetaNodo)), CarpetaNodo), TargetNode) Then
                 e.Effect = DragDropEffects.Move
@@ -231,6 +231,15 @@ Partial Public Class TreeViewMaquina
         Dim NodoDestino As CarpetaNodo = BuscarCarpetaNodo(PadreNuevo, TreeView.Nodes)
         Dim NodoPadreViejo As CarpetaNodo = BuscarCarpetaNodo(PadreViejo, TreeView.Nodes)
 
+        If NodoAMover Is Nothing Then Exit Sub
+
+        ' Root folders share the root as their Padre, which tells the root apart from a
+        ' destination folder that is not loaded.
+        Dim DestinoEsRaiz As Boolean = False
+        For Each Nodo As MTNodo In TreeView.Nodes
+            If TypeOf Nodo Is CarpetaNodo AndAlso CType(Nodo, CarpetaNodo).Carpeta.Padre = PadreNuevo Then DestinoEsRaiz = True
+        Next
+
         ' Padre is updated before the node is relocated, so the node carries its new parent
         ' wherever it ends up.
         NodoAMover.Carpeta.Padre = PadreNuevo
@@ -243,11 +252,13 @@ Partial Public Class TreeViewMaquina
             NodoPadreViejo.Nodes.Remove(NodoAMover)
         End If
 
-        ' No destination node means the new parent is the root, so the folder becomes a root
-        ' node.
+        ' No destination node with the root as new parent makes the folder a root node. A
+        ' destination that is not loaded receives the folder when it loads.
         If NodoDestino Is Nothing Then
-            TreeView.Nodes.Add(NodoAMover)
-            NodoAMover.MostrarStateImage()
+            If DestinoEsRaiz Then
+                TreeView.Nodes.Add(NodoAMover)
+                NodoAMover.MostrarStateImage()
+            End If
         ElseIf NodoDestino.NodoCargado Then
             NodoDestino.Nodes.Add(NodoAMover)
             NodoAMover.MostrarStateImage()
@@ -266,17 +277,24 @@ Partial Public Class TreeViewMaquina
         Dim NCarpetaVieja As CarpetaNodo = BuscarCarpetaNodo(CarpetaVieja, TreeView.Nodes)
         ' Only the direct children of the old folder are searched, so the machine node must
         ' sit right under that folder.
-        Dim NodoAMover As MaquinaNodo = BuscarMaquinaNodo(Maquina, NCarpetaVieja.Nodes)
+        Dim NodoAMover As MaquinaNodo = Nothing
+        If Not NCarpetaVieja Is Nothing Then NodoAMover = BuscarMaquinaNodo(Maquina, NCarpetaVieja.Nodes)
 
-        NodoAMover.Maquina.Carpeta = CarpetaNueva
+        If Not NodoAMover Is Nothing Then
+            NodoAMover.Maquina.Carpeta = CarpetaNueva
 
-        NCarpetaVieja.Nodes.Remove(NodoAMover)
+            NCarpetaVieja.Nodes.Remove(NodoAMover)
+        End If
+
+        If NodoDestino Is Nothing Then Exit Sub
 
         ' Same rule as for folders: the node is inserted only into a destination whose
         ' children are loaded.
         If NodoDestino.NodoCargado Then
-            NodoDestino.Nodes.Add(NodoAMover)
-            NodoAMover.MostrarStateImage()
+            If Not NodoAMover Is Nothing Then
+                NodoDestino.Nodes.Add(NodoAMover)
+                NodoAMover.MostrarStateImage()
+            End If
         Else
             NodoDestino.Nodes.Add(New FantasmaNodo)
         End If
@@ -374,6 +392,8 @@ Partial Public Class TreeViewMaquina
     Private Sub TreeView_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView.AfterSelect
 
         Dim NodoElegido As System.Windows.Forms.TreeNode = TreeView.SelectedNode
+
+        If DDenCurso Then Exit Sub
 
         If Not NodoElegido Is Nothing Then
 
