@@ -259,12 +259,13 @@ Partial Public Class TreeViewMaquina
 			Dim M As MaquinaLiviana
 			' Actualizamos las maquinas
 			If Me.NodoCargado Then
-				' Eliminamos los manejadores de eventos de los nodos Maquina
-				For Each n In Nodes
-					n.EliminarManejadorEventos()
+				' Eliminamos los manejadores de eventos de los nodos Maquina y los borramos
+				For i As Integer = Nodes.Count - 1 To 0 Step -1
+					If TypeOf (Nodes(i)) Is MaquinaNodo Then
+						CType(Nodes(i), MTNodo).EliminarManejadorEventos()
+						Nodes.RemoveAt(i)
+					End If
 				Next
-				' Borramos los nodos Maquina
-				Nodes.Clear()
 				' Cargamos todas las maquinas livianas
 				For Each M In MaquinaService.GetMaquinasLivianas(Me.Carpeta.Carpeta)
 					Nodes.Add(New MaquinaNodo(M))
