@@ -172,6 +172,7 @@ Partial Public Class TreeViewMaquina
         Dim expor As New Exportacion(SelectedCarpetaNodo.Carpeta.Nombre)
         expor.Carpeta = SelectedCarpetaNodo.Carpeta.Carpeta
         expor.ShowDialog()
+        expor.Dispose()
 
     End Sub
 
@@ -371,6 +372,7 @@ Partial Public Class TreeViewMaquina
         Dim expor As New Exportacion(SelectedMaquinaNodo.Maquina.Nombre)
         expor.Maquina = SelectedMaquinaNodo.Maquina.Maquina
         expor.ShowDialog()
+        expor.Dispose()
 
 
     End Sub
