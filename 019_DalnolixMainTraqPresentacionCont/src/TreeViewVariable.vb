@@ -121,6 +121,8 @@ Public Class TreeViewVariable
                 ' MostrarStateImage has no effect until the node belongs to a TreeView, so it runs
                 ' after Add.
                 CN.MostrarStateImage()
+            Else
+                CN.Dispose()
             End If
         Else
             If PN.NodoCargado = True Then
@@ -130,6 +132,7 @@ Public Class TreeViewVariable
                 ' The new parent is unloaded. A placeholder makes it expandable, and the real node
                 ' comes from CargarHijos on expand.
                 PN.Nodes.Add(New FantasmaNodo)
+                CN.Dispose()
             End If
         End If
     End Sub
@@ -191,7 +194,10 @@ Public Class TreeViewVariable
             Else
                 ' Se expandió al principio y luego se cerró - agrego un fantasma
                 CN.Nodes.Add(New FantasmaNodo)
+                MN.Dispose()
             End If
+        Else
+            MN.Dispose()
         End If
     End Sub
 
@@ -838,6 +844,9 @@ Public Class TreeViewVariable
         End Sub
 
         Friend Overloads Overrides Sub EliminarManejadorEventos()
+            For Each n As MTNodo In Me.Nodes
+                n.EliminarManejadorEventos()
+            Next
             Events = Nothing
         End Sub
 
@@ -1245,11 +1254,15 @@ Public Class TreeViewVariable
             Else
                 RaiseEvent VerFormaDeOnda(CType(e.Node, AnalisisNodo).Analisis)
             End If
+            Dim FuenteAnterior As System.Drawing.Font = e.Node.NodeFont
             e.Node.NodeFont = New System.Drawing.Font(TreeView.Font, FontStyle.Underline)
+            If Not FuenteAnterior Is Nothing AndAlso Not FuenteAnterior Is TreeView.Font Then FuenteAnterior.Dispose()
         End If
 
         If Not TreeView.SelectedNode Is Nothing Then
+            Dim FuenteSaliente As System.Drawing.Font = TreeView.SelectedNode.NodeFont
             TreeView.SelectedNode.NodeFont = New System.Drawing.Font(TreeView.Font, FontStyle.Regular)
+            If Not FuenteSaliente Is Nothing AndAlso Not FuenteSaliente Is TreeView.Font Then FuenteSaliente.Dispose()
         End If
     End Sub
 
