@@ -195,6 +195,8 @@ Public Class FormEspectro
             Case 4
                 Return 400
         End Select
+        ' With no selection the stored line count is kept.
+        Return Me.E.Cantidad
     End Function
 
     Private Function FmaxToIndex(ByVal Fmax As Integer) As Integer
@@ -343,6 +345,7 @@ Public Class FormEspectro
         If f.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.E.Mascara = f.GetMascaras()
         End If
+        f.Dispose()
     End Sub
 
 #End Region
