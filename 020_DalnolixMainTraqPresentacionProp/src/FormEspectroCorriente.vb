@@ -181,6 +181,8 @@ Public Class FormEspectroCorriente
             Case 4
                 Return 400
         End Select
+        ' With no selection the stored line count is kept.
+        Return Me.E.Cantidad
 
     End Function
 
@@ -313,6 +315,7 @@ Public Class FormEspectroCorriente
         If F.ShowDialog = DialogResult.OK Then
             Me.E.Mascara = F.GetMascaras
         End If
+        F.Dispose()
 
     End Sub
 
