@@ -32,7 +32,7 @@ Public Class FormMantenimiento
             .Descripcion = ""
             .Fecha = Today
             .Maquina = Maquina
-            .Titulo = ""
+            .Titulo = Titulo
         End With
         Archivero.CarpetaRaiz = DataBaseService.GetDataBaseSeleccionada.Path
         Archivero.Cajon = MsgService.GetMsg("Mantenimientos")
@@ -86,6 +86,7 @@ Public Class FormMantenimiento
         If Nueva Then
             Try
                 MantenimientoService.InsertMantenimiento(M)
+                Nueva = False
                 ' Carpeta is named from M.Mantenimiento, so it is set only after
                 ' InsertMantenimiento. A new record gets no attachment folder before then.
                 Archivero.Carpeta = M.IdMantenimiento.ToString
