@@ -11,6 +11,8 @@ Public Class FormMaquina
     Private SoloLectura As Boolean
     Private IndColor As Integer = 0
     Private ItemSeleccionado As ListViewItem
+    Private MaquinaInsertada As Boolean = False
+    Private FrecuenciasInsertadas As New System.Collections.Generic.List(Of ListViewItem)
 
     Public Sub New(ByVal Maquina As Maquina, ByVal SoloLectura As Boolean)
         MyBase.New()
@@ -153,15 +155,22 @@ Public Class FormMaquina
         If Nueva Then
             Try
                 ' Must run before the loop, which reads M.IdMaquina to link each frequency.
-                MaquinaService.InsertMaquina(M)
+                If MaquinaInsertada Then
+                    MaquinaService.UpdateMaquina(M)
+                Else
+                    MaquinaService.InsertMaquina(M)
+                    MaquinaInsertada = True
+                End If
 
                 ' Inserto las frecuencias, checkeando que se puedan insertar.
                 For Each LVI As ListViewItem In LV_Frecuencias.Items
+                    If FrecuenciasInsertadas.Contains(LVI) Then Continue For
                     Dim F As Entity.Frecuencia = DirectCast(LVI.Tag, Entity.Frecuencia)
                     F.Maquina = M.IdMaquina
 
                     Try
                         FrecuenciaService.InsertFrecuencia(F)
+                        FrecuenciasInsertadas.Add(LVI)
                     Catch ex As Exception
                         ' Yes leaves the dialog open, No closes it with Cancel. In both cases the
                         ' remaining frequencies and the image step are skipped.
@@ -247,6 +256,9 @@ Public Class FormMaquina
 
             PB_Imagen.Image = Img
             B_QuitarImagen.Enabled = True
+        End If
+        If _Imagen IsNot Nothing AndAlso _Imagen IsNot _ImagenOriginal AndAlso _Imagen IsNot Img Then
+            _Imagen.Dispose()
         End If
         ' Updated here so B_Aceptar_Click can detect the change against _ImagenOriginal.
         _Imagen = Img
