@@ -418,6 +418,7 @@ Public Class FormMascarasConfig
     ''' </summary>
     Private Sub CambiarEscalaVertical()
         AnalisisPreview.BeginEdit()
+        Dim MascaraActual As ClsMascara = AnalisisPreview.GetMascaras
         If AnalisisPreview.EjeY.Logaritmico Then
             With AnalisisPreview.EjeY
                 .Min = 0
@@ -439,6 +440,7 @@ Public Class FormMascarasConfig
             AnalisisPreview.Grilla.DivY = 4
             MostrarEspectro()
         End If
+        AnalisisPreview.MostrarAnalisis(Lineas, MascaraActual, FrecuenciaMinima, FrecuenciaMaxima, False)
         AnalisisPreview.EndEdit()
         TBB_ZoomMas.Enabled = True
         TBB_ZoomMenos.Enabled = True
