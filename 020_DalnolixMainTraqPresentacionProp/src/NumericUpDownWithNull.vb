@@ -279,6 +279,7 @@ Public Class NumericUpDownWithNull
                 Me.Text = ""
             End If
         End If
+        MyBase.OnTextBoxKeyPress(source, e)
     End Sub
 
     ''' <summary>
@@ -291,5 +292,6 @@ Public Class NumericUpDownWithNull
         If e.KeyCode = Keys.Delete And String.Compare(Me.Text, _NullText) = 0 Then
             Me.Text = ""
         End If
+        MyBase.OnTextBoxKeyDown(source, e)
     End Sub
 End Class
