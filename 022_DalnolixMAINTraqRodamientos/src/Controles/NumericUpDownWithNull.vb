@@ -184,12 +184,14 @@ Public Class NumericUpDownWithNull
                 MyBase.Text = ""
             End If
         End If
+        MyBase.OnTextBoxKeyPress(source, e)
     End Sub
 
     Protected Overrides Sub OnTextBoxKeyDown(ByVal source As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Delete And MyBase.Text = Me._NullText Then
             MyBase.Text = ""
         End If
+        MyBase.OnTextBoxKeyDown(source, e)
     End Sub
 
 
