@@ -272,7 +272,7 @@ Partial Public Class FormPropiedades
         ' Example with 9 balls, an 8 mm ball, 52 and 25 mm diameters and 0 degrees: D / Dm =
         ' 0.2078, FTF = 0.3961, BSP = 2.302, BPFI = 5.435, BPFO = 3.565.
         Me.FTF = FTF_factor * (1 - Cos_Gamma) / 2
-        Me.BSP = Me.FTF * (Dm + D) / D
+        Me.BSP = Dm / (2 * D) * (1 - Cos_Gamma * Cos_Gamma)
         Me.BPFI = N * FTF_factor * (1 + Cos_Gamma) / 2
         Me.BPFO = N * FTF_factor * (1 - Cos_Gamma) / 2
 
