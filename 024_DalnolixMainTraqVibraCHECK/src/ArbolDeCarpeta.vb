@@ -211,9 +211,12 @@ Public Class ArbolDeCarpeta
             Me.Cursor = Windows.Forms.Cursors.WaitCursor
             ' This needs the control to sit inside a parent, or it throws.
             Me.Parent.Cursor = Windows.Forms.Cursors.WaitCursor
-            CType(e.Node, MTNodo).CargarNodo()
-            Me.Cursor = Windows.Forms.Cursors.Default
-            Me.Parent.Cursor = Windows.Forms.Cursors.Default
+            Try
+                CType(e.Node, MTNodo).CargarNodo()
+            Finally
+                Me.Cursor = Windows.Forms.Cursors.Default
+                Me.Parent.Cursor = Windows.Forms.Cursors.Default
+            End Try
         End If
     End Sub
 
@@ -236,7 +239,9 @@ Public Class ArbolDeCarpeta
 
     Private Sub TreeView_BeforeSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles TreeView.BeforeSelect
         If Me.TreeView.SelectedNode IsNot Nothing Then
-            Me.TreeView.SelectedNode.NodeFont = New System.Drawing.Font(Me.TreeView.Font, System.Drawing.FontStyle.Regular)
+            Dim FuenteAnterior As System.Drawing.Font = Me.TreeView.SelectedNode.NodeFont
+            Me.TreeView.SelectedNode.NodeFont = Nothing
+            If FuenteAnterior IsNot Nothing AndAlso FuenteAnterior IsNot Me.TreeView.Font Then FuenteAnterior.Dispose()
         End If
     End Sub
 
