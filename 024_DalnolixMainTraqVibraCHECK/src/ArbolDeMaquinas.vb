@@ -108,9 +108,13 @@ Public Class ArbolDeMaquinas
 #Region " CargarArbol() "
 
     Public Sub CargarArbol()
-        ' The reload happens through CB_Filtro_SelectedIndexChanged, and this line also resets
-        ' the filter to all machines.
-        CB_Filtro.SelectedIndex = 0
+        ' The reload happens through CB_Filtro_SelectedIndexChanged, or directly when the filter
+        ' already shows all machines; otherwise this line also resets the filter to all machines.
+        If CB_Filtro.SelectedIndex = 0 Then
+            ReCargarArbol()
+        Else
+            CB_Filtro.SelectedIndex = 0
+        End If
     End Sub
     ''' <summary>
     ''' Rebuilds everything from the root folders, so expansion state and selection are lost.
@@ -418,13 +422,16 @@ Public Class ArbolDeMaquinas
                 ' below, so the source removes them anyway.
                 If ArbolDeMaquinas.MTNodo.Todas = True Or (ML.Estado = Peligro Or ML.Estado = Alarma) And ArbolDeMaquinas.MTNodo.EnAlarma Then
                     ' The drop point is ignored; each machine goes under the folder whose id
-                    ' equals M.Carpeta. That folder must already be a loaded node of this
-                    ' tree, or BuscarCarpeta returns Nothing and Nodes.Add throws. If that
+                    ' equals M.Carpeta. If that folder is not a loaded node of this tree,
+                    ' the machine is not added here. If that
                     ' folder was never expanded, its first CargarNodo clears Nodes and reloads
                     ' from the service, so this node does not survive.
-                    BuscarCarpeta(M.Carpeta).Nodes.Add(MN)
-                    MN.MostrarStateImage()
-                    TreeView.SetTreeNodeState(MN, MN.StateImageIndex)
+                    Dim CN As ArbolDeMaquinas.CarpetaNodo = BuscarCarpeta(M.Carpeta)
+                    If Not CN Is Nothing Then
+                        CN.Nodes.Add(MN)
+                        MN.MostrarStateImage()
+                        TreeView.SetTreeNodeState(MN, MN.StateImageIndex)
+                    End If
                 End If
             Next
 
@@ -470,9 +477,12 @@ Public Class ArbolDeMaquinas
             ML.TieneHijos = GetPuntosLivianos(M.IdMaquina).Count > 0
             Dim MN As New MaquinaNodo(ML)
             If ArbolDeMaquinas.MTNodo.Todas = True Or (ML.Estado = Peligro Or ML.Estado = Alarma) And ArbolDeMaquinas.MTNodo.EnAlarma Then
-                BuscarCarpeta(M.Carpeta).Nodes.Add(MN)
-                MN.MostrarStateImage()
-                TreeView.SetTreeNodeState(MN, MN.StateImageIndex)
+                Dim CN As ArbolDeMaquinas.CarpetaNodo = BuscarCarpeta(M.Carpeta)
+                If Not CN Is Nothing Then
+                    CN.Nodes.Add(MN)
+                    MN.MostrarStateImage()
+                    TreeView.SetTreeNodeState(MN, MN.StateImageIndex)
+                End If
             End If
         Next
     End Sub
