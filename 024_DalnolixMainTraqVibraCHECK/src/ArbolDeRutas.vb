@@ -151,8 +151,12 @@ Partial Public Class ArbolDeRutas
     ''' </summary>
     Public Sub CargarArbol()
         ' Loading happens through the SelectedIndexChanged handler, which sets the filters and
-        ' rebuilds the tree.
-        Me.CB_Filtro.SelectedIndex = 0
+        ' rebuilds the tree, or directly when the filter already shows all routes.
+        If Me.CB_Filtro.SelectedIndex = 0 Then
+            ReCargarArbol()
+        Else
+            Me.CB_Filtro.SelectedIndex = 0
+        End If
     End Sub
 
     ''' <summary>
@@ -531,10 +535,11 @@ Partial Public Class ArbolDeRutas
                 ' filters.
                 If (MTNodo.Todas Or (RutaN.ProximaInspeccion <= Today And MTNodo.Vencidas)) Or (MTNodo.ProxSemana And RutaN.ProximaInspeccion >= Today And RutaN.ProximaInspeccion < Today.AddDays(7)) Then
                     ' BuscarCarpeta returns Nothing when the route's folder node is not in
-                    ' this tree, so the destination folder must already be loaded. When the
+                    ' this tree, and the route is then not added here. When the
                     ' filter excludes a route it is not added here, yet the source still
                     ' removes it because Effect is set to Move below.
-                    BuscarCarpeta(RutaN.Carpeta).Nodes.Add(RN)
+                    Dim Destino As CarpetaNodo = BuscarCarpeta(RutaN.Carpeta)
+                    If Destino IsNot Nothing Then Destino.Nodes.Add(RN)
                 End If
             Next
             e.Effect = DragDropEffects.Move
@@ -585,10 +590,11 @@ Partial Public Class ArbolDeRutas
         Dim RN As RutaNodo
         For Each RutaN In RP.GetRutas
             RN = New RutaNodo(RutaN)
-            ' BuscarCarpeta returns Nothing when the route's folder is not loaded here, so the
-            ' folder must already be in the tree.
+            ' BuscarCarpeta returns Nothing when the route's folder is not loaded here, and the
+            ' route is then not added to the tree.
             If (MTNodo.Todas Or (RutaN.ProximaInspeccion <= Today And MTNodo.Vencidas)) Or (MTNodo.ProxSemana And RutaN.ProximaInspeccion >= Today And RutaN.ProximaInspeccion < Today.AddDays(7)) Then
-                BuscarCarpeta(RutaN.Carpeta).Nodes.Add(RN)
+                Dim Destino As CarpetaNodo = BuscarCarpeta(RutaN.Carpeta)
+                If Destino IsNot Nothing Then Destino.Nodes.Add(RN)
             End If
         Next
     End Sub
