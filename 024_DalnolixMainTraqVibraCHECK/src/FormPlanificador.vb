@@ -114,8 +114,13 @@ Public Class FormPlanificador
             Else
                 Me.SubItems(2).Text = "--"
             End If
-            Me.SubItems(4).Text = R.ProximaInspeccion.ToShortDateString
-            SetearColor()
+            If R.ProximaInspeccion <> CDate(Nothing) Then
+                Me.SubItems(4).Text = R.ProximaInspeccion.ToShortDateString
+                SetearColor()
+            Else
+                Me.SubItems(4).Text = "--"
+                Me.BackColor = Color.Empty
+            End If
         End Sub
     End Class
 
