@@ -68,9 +68,9 @@ Public Class FormUpLoad
             Exit Sub
         End If
 
-        With New FormUpLoadProgress
-            .ShowDialog()
-        End With
+        Using dlg As New FormUpLoadProgress
+            dlg.ShowDialog()
+        End Using
 
     End Sub
 
@@ -84,9 +84,9 @@ Public Class FormUpLoad
         OpenFileDialog.RestoreDirectory = True
 
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
-            With New FormUpLoadProgress(OpenFileDialog.FileName)
-                .ShowDialog()
-            End With
+            Using dlg As New FormUpLoadProgress(OpenFileDialog.FileName)
+                dlg.ShowDialog()
+            End Using
         End If
     End Sub
 
