@@ -115,8 +115,9 @@ Public Class FormUpLoadDetalle
 
     Private Sub B_Errores_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Errores.Click
 
-        Dim PopUp As New FormUpLoadErrores(m_TextoError)
-        PopUp.ShowDialog()
+        Using PopUp As New FormUpLoadErrores(m_TextoError)
+            PopUp.ShowDialog()
+        End Using
 
     End Sub
 
