@@ -47,6 +47,7 @@ Public Class MsgService
             Msg = ""
         Else
             Msg = resources.GetString(MsgId)
+            If Msg Is Nothing Then Msg = ""
             For i As Integer = 1 To FixedText.Length
                 Msg = Msg.Replace("#" & i.ToString & "#", FixedText(i - 1))
             Next
