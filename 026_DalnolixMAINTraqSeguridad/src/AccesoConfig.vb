@@ -93,6 +93,8 @@ Public Class AccesoConfig
             Me.Size = New System.Drawing.Size(352, 21)
         End If
 
+        MyBase.OnResize(e)
+
     End Sub
 
 #End Region
