@@ -180,6 +180,7 @@ Public Class ClsLogin
                     End If
 
                 Else
+                    SeguridadPresentacion.CloseDataBase()
                     Return Nothing
                 End If
             Else
