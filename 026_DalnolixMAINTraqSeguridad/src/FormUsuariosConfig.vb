@@ -45,7 +45,7 @@ Public Class FormUsuariosConfig
             Lvi.Tag = U
             Lvi.ImageIndex = U.Tipo
             Lvi.SubItems.Add(U.NombreCompleto)
-            Lvi.SubItems.Add(U.Password)
+            Lvi.SubItems.Add(New String("*"c, 8))
             Lvi.SubItems.Add(U.Tipo.ToString)
             LV_Usuarios.Items.Add(Lvi)
         Next
@@ -120,7 +120,7 @@ Public Class FormUsuariosConfig
         If F.ShowDialog = DialogResult.OK Then
             Lvi = New ListViewItem(F.Usuario.Nombre)
             Lvi.SubItems.Add(F.Usuario.NombreCompleto)
-            Lvi.SubItems.Add(F.Usuario.Password)
+            Lvi.SubItems.Add(New String("*"c, 8))
             Lvi.SubItems.Add(F.Usuario.Tipo.ToString)
             Lvi.Tag = F.Usuario
             Lvi.ImageIndex = F.Usuario.Tipo
@@ -168,7 +168,7 @@ Public Class FormUsuariosConfig
                 Lvi.Tag = U
                 Lvi.ImageIndex = U.Tipo
                 Lvi.SubItems.Add(U.NombreCompleto)
-                Lvi.SubItems.Add(U.Password)
+                Lvi.SubItems.Add(New String("*"c, 8))
                 Lvi.SubItems.Add(U.Tipo.ToString)
                 LV_Usuarios.Items.Add(Lvi)
             Catch Err As Exception
@@ -189,7 +189,7 @@ Public Class FormUsuariosConfig
                 .ImageIndex = U.Tipo
                 .Text = U.Nombre
                 .SubItems(1).Text = U.NombreCompleto
-                .SubItems(2).Text = U.Password
+                .SubItems(2).Text = New String("*"c, 8)
                 .SubItems(3).Text = U.Tipo.ToString
             End With
         End If
