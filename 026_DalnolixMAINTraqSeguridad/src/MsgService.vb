@@ -88,7 +88,7 @@ Public Class MsgService
             ' Placeholders count from 1, so FixedText(0) fills #1# and FixedText(2) fills #3#.
             For i As Integer = 1 To FixedText.Length
 
-                sMsg = sMsg.Replace("#" & i.ToString & "#", FixedText(i - 1))
+                If sMsg IsNot Nothing Then sMsg = sMsg.Replace("#" & i.ToString & "#", FixedText(i - 1))
 
             Next
 
