@@ -63,9 +63,9 @@ Partial Class TVSeguridad
                 Exit For
             End If
         Next
-        ' A parent is checked only when all its children are; climbing continues only while
-        ' parents become checked.
+        ' A parent is checked only when all its children are; climbing continues up to
+        ' the root.
         NodoPadre.Checked = Ban
-        If Ban Then TildarPadre(NodoPadre)
+        TildarPadre(NodoPadre)
     End Sub
 End Class
