@@ -120,7 +120,7 @@ Public Class UsuariosData : Inherits DB
             Dim Select_Comand As New OleDb.OleDbCommand("SELECT Count(Usuario) FROM Usuarios", DB.Conexion)
             Return 0 < Select_Comand.ExecuteScalar()
         Catch
-            Return False
+            Throw
         End Try
     End Function
     Private Function LeerUsuarios(ByVal StrComando As String) As IList
@@ -139,7 +139,8 @@ Public Class UsuariosData : Inherits DB
                 U.Add(NewUsuario)
             End While
         Catch ex As Exception
-            U = New ArrayList
+            If DataReader IsNot Nothing Then DataReader.Close()
+            Throw
         End Try
         If DataReader IsNot Nothing Then DataReader.Close()
         Return U
@@ -153,7 +154,7 @@ Public Class UsuariosData : Inherits DB
             comand.CommandText = "INSERT INTO Usuarios (Nombre, NombreCompleto,[Password],Tipo) values (" & _
                                   SetCampo(U.Nombre) & "," & Me.SetCampo(U.NombreCompleto) & "," & Me.SetCampo(U.Password) & "," & Me.SetCampo(U.Tipo) & ")"
             If comand.ExecuteNonQuery() = 1 Then
-                comand.CommandText = "SELECT MAX(Usuario) FROM Usuarios"
+                comand.CommandText = "SELECT @@IDENTITY"
 
                 U.IdUsuario = comand.ExecuteScalar()
                 Transaction.Commit()
@@ -350,7 +351,7 @@ Public Class CarpetasData : Inherits DB
             comand.CommandText = "INSERT INTO Carpetas ([DataBase], Codigo) values (" & _
                                     Me.SetCampo(C.DataBase) & "," & Me.SetCampo(C.Codigo) & ")"
             If comand.ExecuteNonQuery() = 1 Then
-                comand.CommandText = "SELECT MAX(Carpeta) FROM Carpetas"
+                comand.CommandText = "SELECT @@IDENTITY"
                 C.IdCarpeta = comand.ExecuteScalar()
                 Transaction.Commit()
                 Return True
