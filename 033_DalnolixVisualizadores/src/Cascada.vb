@@ -1416,6 +1416,7 @@ IL:     'Buscar ancho del eje y
             EndUpdate()
         End If
         Me.FocoOnMe = True
+        V.Dispose()
     End Sub
 
     Public Function GetMousePlace(ByVal X As Integer, ByVal Y As Integer) As EMousePlace
@@ -2359,7 +2360,7 @@ IL:     'Buscar ancho del eje y
                         ' xaux is the spectrum index at that depth, 0 at the rear baseline and n-1
                         ' at the front.
                         xaux = ((Espectros.Count - 1) * (e.Y - Me.PosInicial.Y)) / (Me.PosFinal.Y - Me.PosInicial.Y)
-                        If xaux - Math.Round(xaux) < 0.1 Then
+                        If Math.Abs(xaux - Math.Round(xaux)) < 0.1 Then
                             RaiseEvent OnClickEnEspectro(Espectros(CType(Math.Round(xaux), Integer)))
                             Exit Sub
                         End If
@@ -2418,6 +2419,7 @@ IL:     'Buscar ancho del eje y
             If Espectros.Count < 1 Then Exit Sub
             G = Me.CreateGraphics
             cell = G.MeasureString("A1", Preferencia.Fuente)
+            G.Dispose()
 
             ejeY = New RectangleF(0, 10, AnchoEjeY, Me.Height - 10 - AnchoMaxRef)
 
@@ -2562,7 +2564,7 @@ IL:     'Buscar ancho del eje y
                     Dim xaux As Single
 
                     xaux = ((Espectros.Count - 1) * (e.Y - PosInicial.Y)) / (PosFinal.Y - PosInicial.Y)
-                    If xaux - Math.Round(xaux) < 0.1 Then
+                    If Math.Abs(xaux - Math.Round(xaux)) < 0.1 Then
                         Me.Cursor = Cursors.Hand
                         Exit Sub
                     End If
@@ -2590,7 +2592,7 @@ IL:     'Buscar ancho del eje y
             'Ver si pertenece a algun espectros
             If Espectros.Count > 1 Then
                 Dim xaux As Single = ((Espectros.Count - 1) * (e.Y - PosInicial.Y)) / (PosFinal.Y - PosInicial.Y)
-                If xaux - Math.Round(xaux) < 0.1 Then
+                If Math.Abs(xaux - Math.Round(xaux)) < 0.1 Then
                     Me.Cursor = Cursors.Hand
                     Exit Sub
                 End If
@@ -2637,6 +2639,7 @@ IL:     'Buscar ancho del eje y
             CursorEnEje = GetZonaCursor(Pmouse.X, Pmouse.Y) = Cascada.EnumZona.EjeY
 
         End If
+        If Not CursorEnEje Then Exit Sub
 
         Dim V As FormEscalas
         If EspectroSeleccionado Is Nothing Then
@@ -2652,6 +2655,7 @@ IL:     'Buscar ancho del eje y
             EndUpdate()
         End If
         Me.FocoOnMe = True
+        V.Dispose()
     End Sub
 
 #End Region
