@@ -105,7 +105,7 @@ Public Class ClsFdo
 
                 _DigitosSignificativos = Value
 
-                If Not Me.Muestras Is Nothing Then
+                If Not Me.Muestras Is Nothing AndAlso Me.Muestras.Length > 0 Then
                     ' Rounding digits change text length, so the widest formatted sample (plus
                     ' unit) is searched again.
                     _StrMaximoDeValor = Me.GetTexto(Muestras(0))
@@ -165,7 +165,7 @@ Public Class ClsFdo
     End Property
 
     Private Sub BuscarMinMax()
-        If Not Me.Muestras Is Nothing Then
+        If Not Me.Muestras Is Nothing AndAlso Me.Muestras.Length > 0 Then
             Maximo = Muestras(0)
             Minimo = Muestras(0)
 
@@ -349,6 +349,7 @@ Public Class ClsFdo
 
         Dim ind_inf As Integer = Me.BuscarIndInf(Tmin)
         Dim ind_sup As Integer = Me.BuscarIndSup(Tmax)
+        If ind_sup < ind_inf Then Return -1
 
         Dim rms As Single = 0
         For n As Integer = ind_inf To ind_sup
