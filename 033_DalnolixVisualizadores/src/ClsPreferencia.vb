@@ -860,6 +860,7 @@ Public Class ClsPreferencia
                 Exit Property
             End If
             _ColorFondoInterior = Value
+            RaiseEvent OnChanges()
         End Set
     End Property
 
