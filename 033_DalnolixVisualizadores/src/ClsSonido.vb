@@ -8,6 +8,9 @@ Friend Class ClsSonido
     Private Declare Function waveOutPrepareHeader Lib "winmm.dll" (ByVal hWaveOut As Integer, ByRef lpWaveOutHdr As WaveHeader, ByVal uSize As Integer) As Integer
     Private Declare Function waveOutUnprepareHeader Lib "winmm.dll" (ByVal hWaveOut As Integer, ByRef lpWaveOutHdr As WaveHeader, ByVal uSize As Integer) As Integer
     Private Declare Function waveOutWrite Lib "winmm.dll" (ByVal hWaveOut As Integer, ByRef lpWaveOutHdr As WaveHeader, ByVal uSize As Integer) As Integer
+    Private Declare Function waveOutPrepareHeader Lib "winmm.dll" (ByVal hWaveOut As Integer, ByVal lpWaveOutHdr As IntPtr, ByVal uSize As Integer) As Integer
+    Private Declare Function waveOutUnprepareHeader Lib "winmm.dll" (ByVal hWaveOut As Integer, ByVal lpWaveOutHdr As IntPtr, ByVal uSize As Integer) As Integer
+    Private Declare Function waveOutWrite Lib "winmm.dll" (ByVal hWaveOut As Integer, ByVal lpWaveOutHdr As IntPtr, ByVal uSize As Integer) As Integer
     Private Declare Function waveOutPause Lib "winmm.dll" (ByVal hwo As Integer) As Integer
     Private Declare Function waveOutReset Lib "winmm.dll" (ByVal hwo As Integer) As Integer
     Private Declare Function waveOutGetErrorTextA Lib "winmm.dll" (ByVal mmrError As Integer, ByVal Text As String, ByVal cchText As Integer) As Integer
@@ -104,6 +107,7 @@ Friend Class ClsSonido
     Private Shared Id As Integer = 0
     Private Shared hdr As WaveHeader
     Private Shared p As IntPtr = IntPtr.Zero
+    Private Shared ph As IntPtr = IntPtr.Zero
     Private Shared IsPlaying As Boolean = False
 
     ''' <summary>
@@ -113,14 +117,18 @@ Friend Class ClsSonido
 
         If Id = 0 Then Exit Sub
 
-        waveOutPause(Id)
-        waveOutUnprepareHeader(Id, hdr, Runtime.InteropServices.Marshal.SizeOf(hdr))
+        waveOutReset(Id)
+        If Not ph.Equals(IntPtr.Zero) Then waveOutUnprepareHeader(Id, ph, Runtime.InteropServices.Marshal.SizeOf(hdr))
 
         waveOutClose(Id)
 
         If Not p.Equals(IntPtr.Zero) Then
             Runtime.InteropServices.Marshal.FreeHGlobal(p)
             p = IntPtr.Zero
+        End If
+        If Not ph.Equals(IntPtr.Zero) Then
+            Runtime.InteropServices.Marshal.FreeHGlobal(ph)
+            ph = IntPtr.Zero
         End If
         Id = 0
 
@@ -149,7 +157,7 @@ Friend Class ClsSonido
 
     Sub StartSound(ByVal Datos() As Single, ByVal Fs As Integer, ByVal AutoVolumen As Boolean)
         CerrarOnda()
-        If Not AbrirOnda(Fs) Then Exit Sub
+        If Datos.Length = 0 OrElse Not AbrirOnda(Fs) Then Exit Sub
 
         Dim n As Integer = Datos.Length
         Dim A As Single = 1
@@ -183,8 +191,10 @@ Friend Class ClsSonido
         ' 80 loops of 0.125 s.
         hdr.dwLoops = Math.Ceiling((10 * Fs) / n)
 
-        waveOutPrepareHeader(Id, hdr, Runtime.InteropServices.Marshal.SizeOf(hdr))
-        waveOutWrite(Id, hdr, Runtime.InteropServices.Marshal.SizeOf(hdr))
+        ph = Runtime.InteropServices.Marshal.AllocHGlobal(Runtime.InteropServices.Marshal.SizeOf(hdr))
+        Runtime.InteropServices.Marshal.StructureToPtr(hdr, ph, False)
+        waveOutPrepareHeader(Id, ph, Runtime.InteropServices.Marshal.SizeOf(hdr))
+        waveOutWrite(Id, ph, Runtime.InteropServices.Marshal.SizeOf(hdr))
 
         RaiseEvent On_SoundStart()
 
