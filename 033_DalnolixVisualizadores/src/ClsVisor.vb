@@ -19,6 +19,7 @@ Public Class ClsVisor
         AddHandler visor.BotonSaveAs, AddressOf tablero.Exportar
         AddHandler visor.Cambio2D, AddressOf tablero.Visualizador2DCambio
         AddHandler visor.Cambio3D, AddressOf tablero.Visualizador3DCambio
+        AddHandler visor.Closed, AddressOf CerrarVisor
         visor.MaximizeBox = True
         visor.MinimizeBox = True
     End Sub
