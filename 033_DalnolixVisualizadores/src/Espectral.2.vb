@@ -436,6 +436,7 @@ Partial Public Class Espectral
 
         Dim str As New System.IO.MemoryStream
         bm.Save(str, System.Drawing.Imaging.ImageFormat.Jpeg)
+        bm.Dispose()
 
         Dim bmi As Bitmap
         ' The stream is left open because Image.FromStream needs it for as long as the image
@@ -714,7 +715,7 @@ Partial Public Class Espectral
     Private Function GetValorSuperior(ByVal x As Single) As Single
 
         ' Returns the first value of the 1-2-5 series above x * 1.1. For example, x = 40 gives 44,
-        ' so the result is 50. If x * 1.1 reaches 5e5, no branch returns and the function gives 0.
+        ' so the result is 50. If x * 1.1 reaches 5e5, no branch returns and the function gives x * 1.1.
         For i = -5 To 5
             If ((1 * (10 ^ i) > x * 1.1)) Then
                 Return 1 * (10 ^ i)
@@ -728,16 +729,18 @@ Partial Public Class Espectral
                 Return 5 * (10 ^ i)
             End If
         Next
+
+        Return x * 1.1
     End Function
 
     Private Function GetValorInferior(ByVal x As Single) As Single
         'busco el valor inferior
         For i = 5 To -5 Step -1
-            If (1 * (10 ^ i) < x * 1.1) Then
+            If (1 * (10 ^ i) < x) Then
                 Return 1 * (10 ^ i)
-            ElseIf (2 * (10 ^ i) < x * 1.1) Then
+            ElseIf (2 * (10 ^ i) < x) Then
                 Return 2 * (10 ^ i)
-            ElseIf (5 * (10 ^ i) < x * 1.1) Then
+            ElseIf (5 * (10 ^ i) < x) Then
                 Return 5 * (10 ^ i)
             End If
         Next
@@ -769,6 +772,7 @@ Partial Public Class Espectral
             reg.Union(newsel)
             Me.Actualizar(reg)
         End If
+        reg.Dispose()
 
     End Sub
 
@@ -849,6 +853,7 @@ Partial Public Class Espectral
 
         End If
         Me.FocoOnMe = True
+        f.Dispose()
     End Sub
 
 #End Region
@@ -888,6 +893,8 @@ Partial Public Class Espectral
 
             'defino el tamaño del string
             Dim Tam As SizeF = Gr.MeasureString(Et.Texto, ftemp)
+            Gr.Dispose()
+            ftemp.Dispose()
 
             If (Lin = -1) Then
                 Pos = ((Et.Frecuencia - MinFrec) * RecGrafico.Width / (MaxFrec - MinFrec))
