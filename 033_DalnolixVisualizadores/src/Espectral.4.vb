@@ -439,7 +439,7 @@ Partial Public Class Espectral
             Lapiz.DashStyle = Preferencia.EstiloCursor
 
             Desp = (FrecuenciaCursorPrincipal - MinFrec) * R.Width / (MaxFrec - MinFrec)
-            If Desp >= 0 Or Desp <= R.Width Then
+            If Desp >= 0 And Desp <= R.Width Then
 
                 G.DrawLine(Lapiz, Desp, 0, Desp, R.Height)
 
@@ -454,7 +454,7 @@ Partial Public Class Espectral
             LapizArmonicas.DashStyle = Preferencia.EstiloCursorarmonicas
 
             Desp = (FrecuenciaCursorArmonicas - MinFrec) * R.Width / (MaxFrec - MinFrec)
-            If Desp >= 0 Or Desp <= R.Width Then
+            If Desp >= 0 And Desp <= R.Width Then
 
                 G.DrawLine(LapizArmonicas, Desp, 0, Desp, R.Height)
 
@@ -470,7 +470,7 @@ Partial Public Class Espectral
 
                 'cursor de armonicas
                 Desp = (I * FrecuenciaCursorArmonicas - MinFrec) * R.Width / (MaxFrec - MinFrec)
-                If Desp >= 0 Or Desp <= R.Width Then
+                If Desp >= 0 And Desp <= R.Width Then
 
                     G.DrawLine(LapizArmonicas, Desp, 0, Desp, R.Height)
 
@@ -486,7 +486,7 @@ Partial Public Class Espectral
             LapizBandas.DashStyle = Preferencia.EstiloCursorBandas
 
             Desp = (FrecuenciaCursorBandas - MinFrec) * R.Width / (MaxFrec - MinFrec)
-            If Desp >= 0 Or Desp <= R.Width Then
+            If Desp >= 0 And Desp <= R.Width Then
 
                 G.DrawLine(LapizBandas, Desp, 0, Desp, R.Height)
 
@@ -502,7 +502,7 @@ Partial Public Class Espectral
 
                 'cursor de bandas
                 Desp = (FrecuenciaCursorBandas + I * FrecuenciaModulanteCursorBandas - MinFrec) * R.Width / (MaxFrec - MinFrec)
-                If Desp >= 0 Or Desp <= R.Width Then
+                If Desp >= 0 And Desp <= R.Width Then
 
                     G.DrawLine(LapizBandas, Desp, 0, Desp, R.Height)
 
@@ -510,7 +510,7 @@ Partial Public Class Espectral
 
                 'cursor de bandas
                 Desp = (FrecuenciaCursorBandas - I * FrecuenciaModulanteCursorBandas - MinFrec) * R.Width / (MaxFrec - MinFrec)
-                If Desp >= 0 Or Desp <= R.Width Then
+                If Desp >= 0 And Desp <= R.Width Then
 
                     G.DrawLine(LapizBandas, Desp, 0, Desp, R.Height)
 
@@ -736,7 +736,8 @@ Partial Public Class Espectral
             Dim Rect As New Rectangle(CInt(R.X + X - Punto.Height / 2), R.Y, CInt(Punto.Height), CInt(Math.Min(R.Height, Punto.Width)))
             Dim RegionAnterior As Region = G.Clip
             Dim RegionNueva As New Region(Rect)
-            G.Clip.Intersect(RegionNueva)
+            RegionNueva.Intersect(RegionAnterior)
+            G.Clip = RegionNueva
 
             G.FillRectangle(New SolidBrush(CF), Rect)
 
@@ -756,6 +757,10 @@ Partial Public Class Espectral
 
             G.DrawString(Eti.Texto, Fuente, New SolidBrush(CL), 0, 0.5!)
 
+            ' Only the box and its text are held to the box; the leader line and cross below it
+            ' are drawn with the previous clip.
+            G.Transform = New Matrix(1, 0, 0, 1, 0, 0)
+            G.Clip = RegionAnterior
             G.Transform = New Matrix(1, 0, 0, -1, R.X, R.Y + R.Height - 1)
 
             ' A leader line and cross are drawn only when the point lies below the label box.
@@ -784,6 +789,8 @@ Partial Public Class Espectral
             G.Clip = RegionAnterior
 
         End If
+
+        Fuente.Dispose()
 
     End Sub
 
