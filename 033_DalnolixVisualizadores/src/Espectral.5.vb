@@ -222,6 +222,8 @@ Partial Public Class Espectral : Inherits GraficadorBase
                     Dim indice As Integer = EspectroSeleccionado.BuscarFrecuenciaCercana(Et.Frecuencia)
                     Dim g As Graphics = CreateGraphics()
                     Dim S As SizeF = g.MeasureString(Et.Texto, f)
+                    g.Dispose()
+                    f.Dispose()
 
                     If indice = -1 Then
                         F1 = (Et.Frecuencia - MinFrec) * RecGrafico.Width / (MaxFrec - MinFrec)
@@ -254,6 +256,8 @@ Partial Public Class Espectral : Inherits GraficadorBase
                     Dim indice As Integer = EspectroSeleccionado.BuscarFrecuenciaCercana(Et.Frecuencia)
                     Dim g As Graphics = CreateGraphics()
                     Dim S As SizeF = g.MeasureString(Et.Texto, f)
+                    g.Dispose()
+                    f.Dispose()
 
                     If indice = -1 Then
                         F1 = (Et.Frecuencia - MinFrec) * RecGrafico.Width / (MaxFrec - MinFrec)
@@ -437,6 +441,8 @@ Partial Public Class Espectral : Inherits GraficadorBase
                         Dim Indice As Integer = EspectroSeleccionado.BuscarFrecuenciaCercana(Et.Frecuencia)
                         Dim g As Graphics = CreateGraphics()
                         Dim S As SizeF = g.MeasureString(Et.Texto, f)
+                        g.Dispose()
+                        f.Dispose()
 
                         If Indice = -1 Then
                             F1 = (Et.Frecuencia - MinFrec) * RecGrafico.Width / (MaxFrec - MinFrec)
@@ -467,6 +473,8 @@ Partial Public Class Espectral : Inherits GraficadorBase
                         Dim Indice As Integer = EspectroSeleccionado.BuscarFrecuenciaCercana(Et.Frecuencia)
                         Dim g As Graphics = CreateGraphics()
                         Dim S As SizeF = g.MeasureString(Et.Texto, f)
+                        g.Dispose()
+                        f.Dispose()
 
                         If Indice = -1 Then
                             F1 = (Et.Frecuencia - MinFrec) * RecGrafico.Width / (MaxFrec - MinFrec)
@@ -518,10 +526,10 @@ Partial Public Class Espectral : Inherits GraficadorBase
 
         Dim ScrollX, ScrollY, DifF, DifV As Single
         ' Step sizes are as follows. Left/Right move 1/50 of the visible span. 6/8 move DifV, the
-        ' span over the line count, so 1000 Hz over 400 lines gives 2.5 Hz. F/H move 1/100 of
+        ' span over the line count minus one, so 1000 Hz over 401 lines gives 2.5 Hz. F/H move 1/100 of
         ' DifV. Up/Down move 1/20 of the level range, and 7/9 move 1/200 of it.
         DifF = (MaxFrec - MinFrec) / 50
-        DifV = (EspectroSeleccionado.Fmax - EspectroSeleccionado.Fmin) / EspectroSeleccionado.Lineas.Length
+        DifV = (EspectroSeleccionado.Fmax - EspectroSeleccionado.Fmin) / (EspectroSeleccionado.Lineas.Length - 1)
         Dim DiferenciaIndice, ScrollRapido As Single
         DiferenciaIndice = (MaxVariable - MinVariable) / 20
         ScrollRapido = DifV / 100
