@@ -452,7 +452,7 @@ Partial Public Class Espectral
         If Not Me.FrecuenciasCaracteristicasVisibles Or EspectroSeleccionado Is Nothing Then TablaFc.Rec = New Rectangle(0, 0, 0, 0) : Exit Sub
 
         TablaFc.Titulo = _LeyendaFRECUENCIASCARACTERISTICAS
-        TablaFc.Textos.Add(New String() {_LeyendaEtiqueta, _LeyendaFrec & " - " & Unidad.ToString & "]", _LeyendaOrden})
+        TablaFc.Textos.Add(New String() {_LeyendaEtiqueta, _LeyendaFrec & " - " & Unidad.ToString, _LeyendaOrden})
         TablaFc.Visibles = New Boolean() {True, True, False}
         If EspectroSeleccionado.Rpm > 0 And OrdenesVisibles Then TablaFc.Visibles = New Boolean() {True, True, True}
 
