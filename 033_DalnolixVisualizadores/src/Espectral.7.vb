@@ -146,13 +146,15 @@ Partial Public Class Espectral
 
         'Antes de asignar la posición relativa de las tablas, necesito el tamaño de las mismas
         'de modo de que no se superpongan, en particular la TablaRef y la TablaSel
-        TablaRef.AutoEscalar(Me.CreateGraphics)
-        TablaSel.AutoEscalar(Me.CreateGraphics)
-        TablaArm.AutoEscalar(Me.CreateGraphics)
-        TablaBandas.AutoEscalar(Me.CreateGraphics)
-        TablaEt.AutoEscalar(Me.CreateGraphics)
-        TablaFc.AutoEscalar(Me.CreateGraphics)
-        TablaPicos.AutoEscalar(Me.CreateGraphics)
+        Using G As Graphics = Me.CreateGraphics
+            TablaRef.AutoEscalar(G)
+            TablaSel.AutoEscalar(G)
+            TablaArm.AutoEscalar(G)
+            TablaBandas.AutoEscalar(G)
+            TablaEt.AutoEscalar(G)
+            TablaFc.AutoEscalar(G)
+            TablaPicos.AutoEscalar(G)
+        End Using
         TablaRef.Titulo = LeyendaRef
         TablaArm.Titulo = LeyendaArm
         TablaBandas.Titulo = LeyendaBandas
@@ -664,7 +666,7 @@ Partial Public Class Espectral
             FreTres = EspectroSeleccionado.GetFrecuenciaDeIndice(N + 1)
 
             'Devuelvo solo los valores aceptables
-            If BetaCero < 0 And M < FreTres And FreUno < FreTres Then
+            If BetaCero < 0 And M < FreTres And FreUno < M Then
                 K = M
                 Exit Function
             End If
@@ -863,9 +865,10 @@ Partial Public Class Espectral
                         Dim hRes As IntPtr = SetClipboardData(14, hEMF2)
                         ' 14 = CF_ENHMETAFILE, 2 = CF_METAFILEPICT
                         PutEnhMetafileOnClipboard = hRes.Equals(hEMF2)
-                        CloseClipboard()
                     End If
+                    CloseClipboard()
                 End If
+                If Not PutEnhMetafileOnClipboard Then DeleteEnhMetaFile(hEMF2)
             End If
             DeleteEnhMetaFile(hEMF)
 
