@@ -580,10 +580,10 @@ Partial Public Class Espectral
         AddHandler _Preferencia.OnChanges, AddressOf _Preferencia_OnChanges
     End Sub
 
-    Private Declare Function SetClipboardData Lib "user32" (ByVal wFormat As Long, ByVal hMem As IntPtr) As Long
-    Private Declare Function EmptyClipboard Lib "user32" () As Long
-    Private Declare Function CloseClipboard Lib "user32" () As Long
-    Private Declare Function OpenClipboard Lib "user32" (ByVal hwnd As IntPtr) As Long
+    Private Declare Function SetClipboardData Lib "user32" (ByVal wFormat As Integer, ByVal hMem As IntPtr) As IntPtr
+    Private Declare Function EmptyClipboard Lib "user32" () As Integer
+    Private Declare Function CloseClipboard Lib "user32" () As Integer
+    Private Declare Function OpenClipboard Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     ''' <summary>
     ''' Bounds of -1 create empty arrays rather than Nothing, so Clone and iteration work before any
