@@ -47,9 +47,9 @@ Partial Public Class Espectral
                 If (_FrecuenciaModulanteCursorBL = -1) Then
 
                     If (EspectroSeleccionado Is Nothing) Then
-                        ' This is the sum of the limits divided by 100, not their span. For
+                        ' This is the span of the limits divided by 100. For
                         ' example, 0 and 10000 give 100.
-                        _FrecuenciaModulanteCursorBL = (MinFrec + MaxFrec) / 100
+                        _FrecuenciaModulanteCursorBL = (MaxFrec - MinFrec) / 100
                     Else
                         ' One fiftieth of the spectrum span. For example, Fmin 0 and Fmax 5000
                         ' give 100.
