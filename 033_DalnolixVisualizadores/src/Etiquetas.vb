@@ -38,7 +38,7 @@ Public Class ClsEtiqueta
         End Get
         Set(ByVal Value As Single)
             ' Assigning the same frequency raises no event.
-            If CDbl(_Frecuencia) <> Value Then
+            If CSng(_Frecuencia) <> Value Then
                 _Frecuencia = CStr(Value)
                 RaiseEvent OnChanges()
             End If
@@ -84,7 +84,10 @@ Public Class ClsColeccionDeEtiquetas : Inherits CollectionBase
             Return CType(List(index), ClsEtiqueta)
         End Get
         Set(ByVal value As ClsEtiqueta)
+            RemoveHandler CType(List(index), ClsEtiqueta).OnChanges, AddressOf CambioEnEtiqueta
+            AddHandler value.OnChanges, AddressOf CambioEnEtiqueta
             List(index) = value
+            Sort()
             RaiseEvent OnChanges()
         End Set
     End Property
