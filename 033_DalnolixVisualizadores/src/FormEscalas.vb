@@ -76,6 +76,7 @@ Friend Class FormEscalas
 
 	    If _Maximo - _Minimo < 0.01 Then
 	        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+	        Exit Sub
 	    End If
 
 		If Cambio Then
