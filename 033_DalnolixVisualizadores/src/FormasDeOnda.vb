@@ -454,8 +454,8 @@ Public Class FormasDeOnda
             If Value = _CursorPeriodicoVisible Then Return
             If Value Then
                 ' Example: with MinX 0 and MaxX 2, the base goes to 0.2 and the period to 0.2.
-                If _CursorPeriodico = -1 Or _CursorPeriodico > MaxX Or _CursorPeriodico < MinX Then _CursorPeriodico = MinX + (MinX + MaxX) / 10
-                If _PeriodoCursorPeriodico = -1 Then _PeriodoCursorPeriodico = (MinX + MaxX) / 10
+                If _CursorPeriodico = -1 Or _CursorPeriodico > MaxX Or _CursorPeriodico < MinX Then _CursorPeriodico = MinX + (MaxX - MinX) / 10
+                If _PeriodoCursorPeriodico = -1 Then _PeriodoCursorPeriodico = (MaxX - MinX) / 10
                 ' When the first repeat would fall past MaxX, the period becomes a quarter of the
                 ' span between the base and MaxX.
                 If _CursorPeriodico + _PeriodoCursorPeriodico > Me.MaxX Then
@@ -504,8 +504,8 @@ Public Class FormasDeOnda
             Return _PeriodoCursorPeriodico
         End Get
         Set(ByVal Value As Single)
-            ' Negative values are ignored; zero is accepted.
-            If Value < 0 Then Return
+            ' Zero and negative values are ignored.
+            If Value <= 0 Then Return
             If Value = _PeriodoCursorPeriodico Then Return
             Dim ValorAnterior As Single = _PeriodoCursorPeriodico
             _PeriodoCursorPeriodico = Value
@@ -652,6 +652,7 @@ Public Class FormasDeOnda
     Private TablaPer As New Tabla
 
     Public Sub ImprimirGrafico(ByVal G As Graphics, ByVal Rec As RectangleF, Optional ByVal IncluirTablas As Boolean = False)
+        Dim Clip As Region = Nothing
         Try
             Dim AltoEjeX As Single = GetAltoEjeX()
             Dim AnchoEjeY As Single = GetAnchoEjeY(G)
@@ -669,7 +670,7 @@ Public Class FormasDeOnda
             DibujarGrilla(G, RecGraficoLocal, True)
             ' The clip is saved, narrowed to the plot for the waveform, cursors and tables, and
             ' then restored at the end.
-            Dim Clip As Region = G.Clip.Clone
+            Clip = G.Clip.Clone
             Dim ClipINT As Region = G.Clip.Clone
             ClipINT.Intersect(RecGraficoLocal)
             G.Clip = ClipINT
@@ -694,6 +695,9 @@ Public Class FormasDeOnda
             G.Clip = Clip
         Catch ex As Exception
             Dim Mensaje As String = ex.Message
+            Throw
+        Finally
+            If Not Clip Is Nothing Then G.Clip = Clip
         End Try
     End Sub
     Public Sub CopiarGraficoJpeg(ByVal IncluirTablas As Boolean)
@@ -712,6 +716,9 @@ Public Class FormasDeOnda
         bm.Save(MS, System.Drawing.Imaging.ImageFormat.Jpeg)
         Dim bmp As Bitmap = Bitmap.FromStream(MS)
         Clipboard.SetDataObject(bmp, True)
+        bmp.Dispose()
+        MS.Dispose()
+        bm.Dispose()
     End Sub
     Private Class ClipboardMetafileHelper
         <System.Runtime.InteropServices.DllImport("user32.dll", EntryPoint:="OpenClipboard", ExactSpelling:=True, SetLastError:=True, CallingConvention:=System.Runtime.InteropServices.CallingConvention.StdCall)> _
@@ -1062,7 +1069,10 @@ Public Class FormasDeOnda
     ''' </summary>
     Private Sub CalcularRectangulosDeZonas()
         Dim AltoEjeX As Single = GetAltoEjeX()
-        Dim AnchoEjeY As Single = GetAnchoEjeY(CreateGraphics())
+        Dim AnchoEjeY As Single
+        Using gr As Graphics = CreateGraphics()
+            AnchoEjeY = GetAnchoEjeY(gr)
+        End Using
         RecEjeX = New RectangleF(AnchoEjeY, Height - AltoEjeX, Width - AnchoEjeY - 10, AltoEjeX)
         RecEjeY = New RectangleF(0, 10, AnchoEjeY, Height - AltoEjeX - 10)
         RecGrafico = New RectangleF(AnchoEjeY, 10, Width - AnchoEjeY - 10, RecEjeY.Height)
@@ -1102,7 +1112,10 @@ Public Class FormasDeOnda
         StrtoMeasure = G.MeasureString("A01", Preferencia.Fuente)
         ' Returning here leaves DivYDibujadas at its value from the previous call, and the grid
         ' then uses that value.
-        If H < StrtoMeasure.Height * 2 Then Return
+        If H < StrtoMeasure.Height * 2 Then
+            G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+            Return
+        End If
         Dim Msg As String = GetTextoY(CType(MaxY, Decimal))
         G.DrawString(Msg, Preferencia.Fuente, Brush, W - G.MeasureString(Msg, Preferencia.Fuente).Width, 0)
         Msg = GetTextoY(CType(MinY, Decimal))
@@ -1347,9 +1360,11 @@ Public Class FormasDeOnda
                 'Cuando hay pocos puntos, dibujo puntos gruesos donde debería estar cada punto del trazo
                 If Puntos.Length * 5 < RecGrafico.Width Then
                     G.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+                    Dim BrochaPunto As New SolidBrush(Dibujador1.Color)
                     For n = 0 To Puntos.Length - 1
-                        G.FillEllipse(New SolidBrush(Dibujador1.Color), Puntos(n).X - 2, Puntos(n).Y - 2, 4, 4)
+                        G.FillEllipse(BrochaPunto, Puntos(n).X - 2, Puntos(n).Y - 2, 4, 4)
                     Next
+                    BrochaPunto.Dispose()
                     G.SmoothingMode = Drawing2D.SmoothingMode.Default
                 End If
             End If
@@ -1386,7 +1401,7 @@ Public Class FormasDeOnda
         ' Example: the value 0.5 in a 0..2 view on a 400 px plot lands at 100 px.
         Dim PosicionEnPantalla As Single = (Valor - MinX) * R.Width / (MaxX - MinX)
         Dim x As Boolean
-        If (PosicionEnPantalla >= 0 Or PosicionEnPantalla <= R.Width) Then
+        If (PosicionEnPantalla >= 0 And PosicionEnPantalla <= R.Width) Then
 
             G.DrawLine(Lapiz, PosicionEnPantalla, 0, PosicionEnPantalla, R.Height)
             If FormaDeOnda Is Nothing Then Return
@@ -1804,10 +1819,12 @@ Public Class FormasDeOnda
             TablaSel.Titulo = _LeyendaRMSSELECTOR + " = " + (Math.Round(FormaDeOnda.GetRmsTotal) + 0.0001).ToString
             TablaSel.Textos.Item(0) = New String() {(Math.Round(CType(MaxX, Single)) + 0.0001).ToString + " Hz", (Math.Round(CType(MaxX, Single)) + 0.0001).ToString + " Hz"}
         End If
-        TablaRef.AutoEscalar(CreateGraphics)
-        TablaCur.AutoEscalar(CreateGraphics)
-        TablaPer.AutoEscalar(CreateGraphics)
-        TablaSel.AutoEscalar(CreateGraphics)
+        Using gr As Graphics = CreateGraphics()
+            TablaRef.AutoEscalar(gr)
+            TablaCur.AutoEscalar(gr)
+            TablaPer.AutoEscalar(gr)
+            TablaSel.AutoEscalar(gr)
+        End Using
         ' Restoring must come after all four AutoEscalar calls. Done earlier, the columns would be
         ' sized from the real text.
         TablaCur.Textos = TextosAnterioresCur
@@ -2213,7 +2230,7 @@ Public Class FormasDeOnda
                         End If
                     Next
                     For x As Integer = 0 To V.Length - 1
-                        If V(x) Then RTF += "\pard\intbl\qc " + T(y)(x) + "\cell"
+                        If V(x) Then RTF += "\pard\intbl\qc " + EscaparRTF(CStr(T(y)(x))) + "\cell"
                     Next
                     RTF += "\pard\intbl\row"
                 End If
@@ -2230,6 +2247,10 @@ Public Class FormasDeOnda
             RTF += ";"
             RTF += "}  "
             Return RTF
+        End Function
+        Private Shared Function EscaparRTF(ByVal s As String) As String
+            If s Is Nothing Then Return s
+            Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
         End Function
 #End Region
 
