@@ -135,6 +135,7 @@ Public Class GraficadorBase
         Private Const WM_KEYDOWN As Integer = &H100
         Private Const WM_KEYUP As Integer = &H101
         Private ArregloTeclas As New ArrayList
+        Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
         Public Event OnKeyDown(ByVal letra As System.Windows.Forms.Keys)
 
         Public Function PreFilterMessage(ByRef m As System.Windows.Forms.Message) As Boolean Implements System.Windows.Forms.IMessageFilter.PreFilterMessage
@@ -144,6 +145,13 @@ Public Class GraficadorBase
                 Case WM_KEYDOWN
                     ' Auto-repeat key downs are not added twice, but each one still raises
                     ' OnKeyDown.
+                    ' A key released while another window was active sends no key up here, so
+                    ' keys that are no longer held are dropped from the list.
+                    For i As Integer = ArregloTeclas.Count - 1 To 0 Step -1
+                        If CInt(ArregloTeclas(i)) <> CType(m.WParam, IntPtr).ToInt32 AndAlso (GetAsyncKeyState(CInt(ArregloTeclas(i))) And &H8000) = 0 Then
+                            ArregloTeclas.RemoveAt(i)
+                        End If
+                    Next
                     If ArregloTeclas.Contains(CType(m.WParam, IntPtr).ToInt32) = False Then
                         ArregloTeclas.Add(CType(m.WParam, IntPtr).ToInt32)
                     End If
