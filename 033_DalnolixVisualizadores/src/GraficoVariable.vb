@@ -151,8 +151,8 @@ Friend Class GraficoVariable
         Dim rectEje As New RectangleF(R.X, R.Y, RectanguloEje.Width, R.Height)
         Dim rectGrafico As New RectangleF(rectEje.Right, R.Y, R.Width - RectanguloEje.Width, R.Height)
 
-        DibujarEjeVariable(G, RectanguloEje)
-        DibujarGrafico(G, RectanguloGrafico)
+        DibujarEjeVariable(G, rectEje)
+        DibujarGrafico(G, rectGrafico)
     End Sub
 
     Public Sub CambiarFechas(ByVal Min As Date, ByVal Max As Date)
@@ -280,7 +280,10 @@ Friend Class GraficoVariable
         G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, PX, PY)
 
         T = G.MeasureString("A01", Preferencia.Fuente)
-        If Height < (T.Height * 2) Then Exit Sub
+        If Height < (T.Height * 2) Then
+            G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
+            Exit Sub
+        End If
 
         'Ponemos el MaxY
         Dim S As String
@@ -339,7 +342,7 @@ Friend Class GraficoVariable
 
     Private Sub DibujarGrafico(ByVal G As Graphics, ByVal R As RectangleF)
         'Dibujamos recuadro, y curvas
-        Dim ClipTodo As Region = G.Clip.Clone
+        Dim ClipTodo As Region = G.Clip
         Dim ClipGrafico As Region = ClipTodo.Clone
 
         DibujarFondo(G, R)
@@ -356,10 +359,14 @@ Friend Class GraficoVariable
         DibujarTabla(G, R)
 
         G.Clip = ClipTodo
+        ClipGrafico.Dispose()
+        ClipTodo.Dispose()
     End Sub
 
     Private Sub DibujarFondo(ByVal G As Graphics, ByVal R As RectangleF)
-        G.FillRectangle(New SolidBrush(Preferencia.ColorFondoInterior), R)
+        Using B As New SolidBrush(Preferencia.ColorFondoInterior)
+            G.FillRectangle(B, R)
+        End Using
     End Sub
 
     Private Sub DibujarGrilla(ByVal G As Graphics, ByVal R As RectangleF, Optional ByVal Impresion As Boolean = False)
@@ -471,6 +478,8 @@ Friend Class GraficoVariable
                 End Try
             Next
         End If
+        Pluma.Dispose()
+        Pincel.Dispose()
 
         'Cambiamos la matriz
         G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
@@ -488,7 +497,7 @@ Friend Class GraficoVariable
         ' Example: range 10:00 to 12:00, cursor at 10:30, width 400 gives 1800 / 7200 * 400 = 100.
         x = CSng(Cursor.Subtract(FechaInicial).TotalSeconds * R.Width / FechaFinal.Subtract(FechaInicial).TotalSeconds)
 
-        If x >= 0 Or x <= R.Width Then G.DrawLine(Pluma, x, 0, x, R.Height)
+        If x >= 0 And x <= R.Width Then G.DrawLine(Pluma, x, 0, x, R.Height)
 
         'Cambiamos la matriz
         G.Transform = New Drawing2D.Matrix(1, 0, 0, 1, 0, 0)
@@ -627,7 +636,7 @@ Friend Class GraficoVariable
 
 
     Private Function GetValorSuperior(ByVal x As Single) As Single
-        For I As Integer = -5 To 5
+        For I As Integer = -5 To 38
             If 1 * 10 ^ I > x * 1.1 Then Return CSng(1 * 10 ^ I)
             If 2 * 10 ^ I > x * 1.1 Then Return CSng(2 * 10 ^ I)
             If 5 * 10 ^ I > x * 1.1 Then Return CSng(5 * 10 ^ I)
@@ -774,6 +783,7 @@ Friend Class GraficoVariable
             Dim X0 As Integer = 0
             Dim R As New RectangleF
 
+            Dim Fuente As New Font("arial", 8)
             Dim Alto As Integer = CInt(wsize.Height / T.Count())
             For I As Integer = 0 To V.Length - 1
                 If V(I) Then
@@ -781,14 +791,17 @@ Friend Class GraficoVariable
                         R = New RectangleF(X0, J * Alto, Anchos(I), Alto)
                         Dim s As String = CStr(T(J)(I))
                         If C Is Nothing Then
-                            g.DrawString(s, New Font("arial", 8), New SolidBrush(Color.Black), R, SF)
+                            g.DrawString(s, Fuente, Brushes.Black, R, SF)
                         Else
-                            g.DrawString(s, New Font("arial", 8), New SolidBrush(C(J)), R, SF)
+                            Using B As New SolidBrush(C(J))
+                                g.DrawString(s, Fuente, B, R, SF)
+                            End Using
                         End If
                     Next
                     X0 = CInt(X0 + R.Width)
                 End If
             Next
+            Fuente.Dispose()
         End Sub
 
         Property Colores() As Color()
