@@ -429,9 +429,9 @@ Public Class InterfaseFdoEspectro
             Me.ToolBarEsp.Boton_CursorPicos.Pushed = Me.VisEsp.CursorPicosVisible
             Me.ToolBarEsp.Boton_CursorPrincipal.Pushed = Me.VisEsp.CursorPrincipalVisible
 
-            ' This enabling rule covers only the principal and harmonics cursors, although
-            ' BuscarMaximoEspectral also moves a visible bands cursor.
-            Me.ToolBarEsp.Boton_BuscarMaximo.Enabled = Me.VisEsp.CursorPrincipalVisible Or Me.VisEsp.CursorArmonicasVisible
+            ' This enabling rule covers the principal, harmonics and bands cursors, the ones
+            ' BuscarMaximoEspectral moves.
+            Me.ToolBarEsp.Boton_BuscarMaximo.Enabled = Me.VisEsp.CursorPrincipalVisible Or Me.VisEsp.CursorArmonicasVisible Or Me.VisEsp.CursorBandasVisible
             Me.ToolBarEsp.Boton_AjustarRPM.Enabled = Me.VisEsp.CursorPrincipalVisible
             ' The button is enabled only when the selected spectrum has at least one
             ' characteristic frequency.
