@@ -41,9 +41,11 @@ Public Class MsgService
             Dim i As Integer
             ' Placeholders count from 1, so FixedText(0) fills "#1#". Example: {"A", "B"} turns
             ' "#2# of #1#" into "B of A".
-            For i = 1 To FixedText.Length
-                strMessage = strMessage.Replace("#" + i.ToString + "#", FixedText(i - 1))
-            Next
+            If strMessage <> Nothing Then
+                For i = 1 To FixedText.Length
+                    strMessage = strMessage.Replace("#" + i.ToString + "#", FixedText(i - 1))
+                Next
+            End If
         End If
         ShowMsg = MsgBox(strMessage, Buttons, AppName)
     End Function
