@@ -121,7 +121,7 @@ Public Class Variables
                 GV.CursorVisible = Value
                 ' Cursor and CursorVisible are set before PosicionarTabla so the table is
                 ' positioned with the new cursor state.
-                GV.PosicionarTabla(Me.CreateGraphics)
+                PosicionarTablaDe(GV)
             Next
             Actualizar()
         End Set
@@ -162,10 +162,13 @@ Public Class Variables
         G.Dispose()
         Mem = New MemoryStream
         ImagenJpg.Save(Mem, System.Drawing.Imaging.ImageFormat.Jpeg)
+        ImagenJpg.Dispose()
         ' The bitmap is encoded as JPEG and decoded again, so the clipboard image carries
         ' JPEG-compressed pixels. The True argument keeps the data after the application exits.
         Imagen = CType(Image.FromStream(Mem), Bitmap)
         Clipboard.SetDataObject(Imagen, True)
+        Imagen.Dispose()
+        Mem.Dispose()
     End Sub
     Private Class ClipboardMetafileHelper                
 
@@ -352,7 +355,7 @@ Public Class Variables
         Next
         ' A span shorter than a day is widened by moving the start back one day.
         If Dmin.Subtract(Dmax).TotalDays < 1 Then Dmax = Dmax.AddDays(-1)
-        Dmin = Dmin.AddSeconds(Dmin.Subtract(Dmax).TotalSeconds / 20)
+        If Dmin <> Date.MinValue Then Dmin = Dmin.AddSeconds(Dmin.Subtract(Dmax).TotalSeconds / 20)
 
         Actualizando = OldAct
         If Dmax <> Date.MaxValue And Dmin <> Date.MinValue Then
@@ -366,7 +369,7 @@ Public Class Variables
         For Each GV In GraficosVariable
             If GV.NombreVariable = C.NombreVariable Then
                 GV.RemoverCurva(C)
-                GV.PosicionarTabla(Me.CreateGraphics)
+                PosicionarTablaDe(GV)
                 If GV.CantidadDeCurvas = 0 Then
                     ' Exit Sub follows right after Remove, so the For Each never advances over the
                     ' modified ArrayList, which would throw.
@@ -390,7 +393,7 @@ Public Class Variables
         _FechaFinal = Fmax
         For Each Gv In GraficosVariable
             Gv.CambiarFechas(Fmin, Fmax)
-            Gv.PosicionarTabla(Me.CreateGraphics)
+            PosicionarTablaDe(Gv)
         Next
         Actualizar()
     End Sub
@@ -435,7 +438,7 @@ Public Class Variables
             ' Curves are grouped by NombreVariable, so each variable name gets one panel.
             If G.NombreVariable = C.NombreVariable Then
                 AgregarCurva = G.AgregarCurva(C)
-                G.PosicionarTabla(Me.CreateGraphics)
+                PosicionarTablaDe(G)
                 AutoEscalar()
                 Exit Function
             End If
@@ -451,7 +454,7 @@ Public Class Variables
         G.CursorVisible = CursorVisible
         AgregarCurva = G.AgregarCurva(C)
         G.AutoescalarEjeY()
-        G.PosicionarTabla(Me.CreateGraphics)
+        PosicionarTablaDe(G)
         GraficosVariable.Add(G)
         ' The layout is recomputed after the panel is added so AutoEscalar and the next paint see
         ' a rectangle for it.
@@ -561,6 +564,7 @@ Public Class Variables
                         Gr.CambiarExtremosVariable(Fe.Minimo, Fe.Maximo)
                         Me.Actualizar()
                     End If
+                    Fe.Dispose()
                     Exit Sub
                 End If
             Next
@@ -574,8 +578,13 @@ Public Class Variables
         Dim AltoEjeT As Single, AnchoEjeV As Single, GV As GraficoVariable
         Dim Alto As Single, jy As Single
         AltoEjeT = GetAltoEjeTem()
-        AnchoEjeV = GetAnchoEjeVariable(Me.CreateGraphics)
+        Using Gm As Graphics = Me.CreateGraphics
+            AnchoEjeV = GetAnchoEjeVariable(Gm)
+        End Using
         RecEjeT = New RectangleF(AnchoEjeV, Me.Height - AltoEjeT, Me.Width - AnchoEjeV - 10, AltoEjeT)
+        ' The mouse-to-date conversions and the placeholder panel read these values.
+        OffsetX = AnchoEjeV
+        AnchoGrafico = Me.Width - AnchoEjeV - 10
         If GraficosVariable.Count = 0 Then Exit Sub
         CType(GraficosVariable(0), GraficoVariable).RectanguloEje = New RectangleF(0, 0, AnchoEjeV, Me.Height - AltoEjeT)
         CType(GraficosVariable(0), GraficoVariable).RectanguloGrafico = New RectangleF(AnchoEjeV, 0, Me.Width - AnchoEjeV - 10, Me.Height - AltoEjeT)
@@ -586,10 +595,6 @@ Public Class Variables
             GV.RectanguloGrafico = New RectangleF(AnchoEjeV, jy, Me.Width - AnchoEjeV - 10, Alto)
             jy += Alto + 10
         Next
-        ' The mouse-to-date conversions read these values. They are updated only when at least one
-        ' panel exists.
-        OffsetX = AnchoEjeV
-        AnchoGrafico = Me.Width - AnchoEjeV - 10
     End Sub
     Private Function GetAnchoEjeVariable(ByVal G As Graphics) As Single
         'Parámetros: Valor promedio mas largo, 3 caracteres hacia arriba y hacia abajo
@@ -603,6 +608,11 @@ Public Class Variables
     Private Function GetAltoEjeTem() As Single
         Return Preferencia.Fuente.Height + 5
     End Function
+    Private Sub PosicionarTablaDe(ByVal GV As GraficoVariable)
+        Using Gc As Graphics = Me.CreateGraphics
+            GV.PosicionarTabla(Gc)
+        End Using
+    End Sub
     Private Function GetStrFecha(ByVal F As Date) As String
         ' With DivisionesX = 5, a 30-day range shows dates only, a 3-day range adds the hour as in
         ' "14hs.", and a range of a few hours adds the short time.
@@ -617,7 +627,6 @@ Public Class Variables
     Private Sub DibujarEjeT(ByVal G As Graphics, ByVal R As RectangleF)
         Dim StrIzq As String, StrDer As String
         Dim X1 As Single, X2 As Single, Y1 As Single
-        Dim Sb As New System.Drawing.SolidBrush(Preferencia.ColorFuente)
         StrIzq = GetStrFecha(FechaInicial)
         StrDer = GetStrFecha(FechaFinal)
 
@@ -633,6 +642,7 @@ Public Class Variables
         'En casos muy extraños no grafico nada
         If X1 < 0 Or X2 - X1 < Sf.Width Then Exit Sub
 
+        Dim Sb As New System.Drawing.SolidBrush(Preferencia.ColorFuente)
         G.DrawString(StrIzq, Preferencia.Fuente, Sb, X1, Y1)
         G.DrawString(StrDer, Preferencia.Fuente, Sb, X2, Y1)
         'Ahora dibujo las demás marcas
@@ -652,6 +662,7 @@ Public Class Variables
                 G.DrawString(GetStrFecha(F), Preferencia.Fuente, Sb, R.X + i * R.Width / DivX - Sf.Width / 2, Y1)
             Next
         End If
+        Sb.Dispose()
     End Sub
 
     Private Sub _Preferencia_OnChanges()
