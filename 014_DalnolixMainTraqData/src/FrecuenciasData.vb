@@ -110,7 +110,7 @@ Public Class FrecuenciasData
                                 "," & SetCampo(Frecuencia.RpmDependiente) & ")"
 
             If cmd.ExecuteNonQuery = 1 Then
-                cmd.CommandText = "SELECT MAX(Frecuencia) FROM Frecuencias"
+                cmd.CommandText = "SELECT @@IDENTITY"
                 Frecuencia.IdFrecuencia = CInt(cmd.ExecuteScalar)
                 trans.Commit()
                 Return True

@@ -191,7 +191,7 @@ Public Class MantenimientosData
 
 
             If comando.ExecuteNonQuery = 1 Then
-                comando.CommandText = "SELECT MAX(Mantenimiento) FROM Mantenimientos"
+                comando.CommandText = "SELECT @@IDENTITY"
                 M.IdMantenimiento = CType(comando.ExecuteScalar, Integer)
                 Tran.Commit()
                 Return True

@@ -73,9 +73,9 @@ Public Class FabricantesData
             ' Only exactly one affected row counts as success.
             If 1 = Command.ExecuteNonQuery Then
 
-                ' The new key is read back as the table's largest key inside the same transaction,
-                ' before commit.
-                Command.CommandText = "SELECT MAX(Fabricante) FROM Fabricantes"
+                ' The new key is read back as the last identity generated on this connection,
+                ' inside the same transaction, before commit.
+                Command.CommandText = "SELECT @@IDENTITY"
 
                 Fab.Fabricante = Command.ExecuteScalar
                 Fab.Nombre = Nombre

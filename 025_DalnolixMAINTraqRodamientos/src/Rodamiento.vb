@@ -239,9 +239,9 @@ Public Class RodamientosData
             If 1 = Command.ExecuteNonQuery Then
 
 
-                ' The new key is read as the table's largest key inside the same transaction,
-                ' before commit.
-                Command.CommandText = "SELECT MAX(Rodamiento) FROM Rodamientos"
+                ' The new key is read as the last identity generated on this connection, inside
+                ' the same transaction, before commit.
+                Command.CommandText = "SELECT @@IDENTITY"
 
                 R.Rodamiento = Command.ExecuteScalar
                 Transaction.Commit()

@@ -26,6 +26,7 @@ Namespace Global.System.Data.OleDb
             texto = Regex.Replace(texto, "\bDELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase)
             texto = Regex.Replace(texto, "\bTrue\b", "1", RegexOptions.IgnoreCase)
             texto = Regex.Replace(texto, "\bFalse\b", "0", RegexOptions.IgnoreCase)
+            texto = Regex.Replace(texto, "@@IDENTITY\b", "last_insert_rowid()", RegexOptions.IgnoreCase)
             ' Jet reads a number run into the next word (5AND) as two tokens; SQLite does not.
             texto = Regex.Replace(texto, "(?<![\w.])(\d+(?:\.\d+)?)(?=[A-Za-z])(?![eE][-+]?\d)", "$1 ")
             texto = MoverTop(texto)
