@@ -507,10 +507,27 @@ Public MustInherit Class PuntoPresentacion
     ''' Spectra and waveforms are removed before the measurements. Each failed delete is skipped
     ''' so the rest of the range is still processed.
     ''' </summary>
+    Private Delegate Sub AvanceDelegate(ByVal Texto As String, ByVal Progreso As Integer, ByVal Fin As Boolean)
+    ' Updates the progress form on its own thread. A Nothing text leaves the label as it is.
+    Private Shared Sub Avance(ByVal Texto As String, ByVal Progreso As Integer, ByVal Fin As Boolean)
+        If Fpro.InvokeRequired Then
+            Fpro.Invoke(New AvanceDelegate(AddressOf Avance), New Object() {Texto, Progreso, Fin})
+            Return
+        End If
+        If Texto IsNot Nothing Then Fpro.Label.Text = Texto
+        Fpro.SetearProgreso(Progreso)
+        If Fin Then
+            Fpro.MostrarBotonAceptar()
+        Else
+            Fpro.Cursor = Cursors.WaitCursor
+        End If
+    End Sub
+
     Private Shared Sub EliminarDePunto()
-        Fpro.Cursor = Cursors.WaitCursor
-        Fpro.Label.Text = MsgService.GetMsg("EliminandoEspyFdo")
-        Fpro.SetearProgreso(0)
+        Do While Not Fpro.IsHandleCreated
+            Threading.Thread.Sleep(10)
+        Loop
+        Avance(MsgService.GetMsg("EliminandoEspyFdo"), 0, False)
 
         Dim i As Integer = 0
 
@@ -519,7 +536,7 @@ Public MustInherit Class PuntoPresentacion
             Try
                 Service.EspectroService.DeleteEspectro(E)
                 i += 1
-                Fpro.SetearProgreso(i)
+                Avance(Nothing, i, False)
                 ' The counter wraps at 100, so the bar cycles instead of showing a share of
                 ' the total. For example, after 250 items it shows 50.
                 If i = 100 Then i = 0
@@ -532,14 +549,13 @@ Public MustInherit Class PuntoPresentacion
             Try
                 Service.FormaDeOndaService.DeleteFormaDeOnda(FO)
                 i += 1
-                Fpro.SetearProgreso(i)
+                Avance(Nothing, i, False)
                 If i = 100 Then i = 0
             Catch
             End Try
         Next FO
 
-        Fpro.Label.Text = MsgService.GetMsg("EliminandoMediciones")
-        Fpro.SetearProgreso(0)
+        Avance(MsgService.GetMsg("EliminandoMediciones"), 0, False)
 
         ' A failure here is ignored, and the form still reports success.
         Try
@@ -547,9 +563,7 @@ Public MustInherit Class PuntoPresentacion
         Catch ex As Exception
         End Try
 
-        Fpro.SetearProgreso(100)
-        Fpro.Label.Text = MsgService.GetMsg("DatosEliminadosSatisfactoriamente")
-        Fpro.MostrarBotonAceptar()
+        Avance(MsgService.GetMsg("DatosEliminadosSatisfactoriamente"), 100, True)
     End Sub
 #End Region
 
