@@ -9,6 +9,8 @@
  *   TreeView.HitTest, whose locations are the TVHT_ flags) for the item under the point and
  *   returns its handle, 0 when the point is on no item. Other messages return 0.
  * - DestroyIcon (012): no icons are handed out (see shell32.c); fails for NULL as Windows does.
+ * - GetAsyncKeyState (006, 019 key filters): the desktop's keyboard is not read; every key is
+ *   reported held, so a key leaves the filters' lists with its own key-up message.
  */
 #include <dlfcn.h>
 #include <stdint.h>
@@ -117,4 +119,10 @@ intptr_t SendMessage(void *hwnd, int msg, intptr_t wParam, void *lParam)
 int DestroyIcon(void *icon)
 {
     return icon != NULL;
+}
+
+short GetAsyncKeyState(int key)
+{
+    (void)key;
+    return (short)0x8000;
 }

@@ -4,7 +4,8 @@
  * waveOutOpen accepts a PCM format (and only answers for WAVE_FORMAT_QUERY), waveOutWrite takes a
  * prepared buffer and, once the time it would take to play (loops included) has passed, reports
  * it done (MM_WOM_DONE) through the callback function given to waveOutOpen, from another thread
- * as Windows does. waveOutPause stops the clock (the program never restarts a paused buffer),
+ * as Windows does. waveOutPause and waveOutReset stop the clock (the program never restarts a
+ * paused buffer),
  * waveOutPrepareHeader / waveOutUnprepareHeader mark the header, and waveOutClose ends any
  * playing buffer and reports MM_WOM_CLOSE. Headers are read in the 32-bit layout the callers
  * declare (eight 32-bit fields).
@@ -150,6 +151,11 @@ int waveOutPause(int hwo)
     pthread_cond_broadcast(&changed);
     pthread_mutex_unlock(&lock);
     return 0;
+}
+
+int waveOutReset(int hwo)
+{
+    return waveOutPause(hwo);
 }
 
 int waveOutClose(int hwo)
