@@ -77,6 +77,21 @@ Public Class EspectralTests
     End Sub
 
     <Fact>
+    Public Sub AlAbrir_UnUltimoEspectroSinLineas_MuestraElAnteriorConSuFecha()
+        Dim M As New Maquinaria("Secador")
+        ' A later measurement whose reading holds no lines: the one before it is shown, with its own date.
+        EspectroService.InsertEspectro(New Espectro With {.Punto = M.Punto1.IdPunto, .Fecha = M.Fechas(2).AddDays(5), .Variable = Enu.Variable.Velocidad,
+            .CantidadLineas = 401, .FrecuenciaMaxima = 1200}, New Single() {})
+        Dim Pan As New Pantalla()
+        Pan.Correr(
+            Sub()
+                Dim F = Abrir(M.Espectro1)
+                Assert.Equal(M.Fechas(2), Actual(F).Fecha)
+                Assert.Equal(4.0F, Visor(F).EspectroSeleccionado.Lineas(32))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CompararConPrimeroBaseAnteriorYMemorizado()
         Dim M As New Maquinaria("Bomba")
         Dim Pan As New Pantalla()

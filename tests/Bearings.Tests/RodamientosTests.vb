@@ -186,6 +186,27 @@ Public Class RodamientosTests
     End Sub
 
     <Fact>
+    Public Sub NuevoRodamiento_ConAnguloDeContacto_FactorDeGiroDeBola()
+        Cargar()
+        Dim Frm = Abrir(Busqueda:="72")
+        Using M As New Modales(Sub(F)
+                                   ' Angular contact: 9 balls of 8 mm between 52 and 25 mm, at 40 degrees.
+                                   Llenar(F, "FAG", "7205", {9, 8, 52, 25, 40})
+                                   Clic(F, "B_CalcularFrecCarac")
+                                   Clic(F, "B_Aceptar")
+                               End Sub)
+            Clic(Frm, "MI_NuevoRodamiento")
+            Assert.Empty(M.Mensajes)
+        End Using
+        ' BSF = Dm / 2D * (1 - (D / Dm * cos 40)^2).
+        Dim R = RodamientoService.GetRodamiento("FAG", "7205")
+        Assert.Equal(0.4204, R.FactorFtf, 3)
+        Assert.Equal(2.345, R.FactorBsf, 3)
+        Assert.Equal(5.216, R.FactorBpfi, 3)
+        Assert.Equal(3.784, R.FactorBpfo, 3)
+    End Sub
+
+    <Fact>
     Public Sub CalcularFactores_GeometriaImposible_Avisa()
         Cargar()
         Dim Frm = Abrir()

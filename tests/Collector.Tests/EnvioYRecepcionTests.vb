@@ -172,6 +172,44 @@ Public Class EnvioYRecepcionTests
     End Sub
 
     <Fact>
+    Public Sub DevolverAlArbol_LaMaquinaDeUnaCarpetaAunCerrada()
+        Dim Linea = NuevaCarpeta("Línea 1", NuevaCarpeta("Sector A", Area.IdCarpeta).IdCarpeta)
+        NuevaMaquina("Ventilador 3", Linea)
+        ColectorLibre()
+        Dim Enviadas As String() = Nothing, EnElArbol As Boolean
+        Dim G As New Guion(
+            Sub(F, Texto)
+                If TypeOf F Is FormDownLoad Then
+                    Esperar(Function() Parte(Of Button)(F, "B_CargarAEquipo").Enabled, "el colector no se conectó")
+                    Parte(Of TabControl)(F, "TC_Arboles").SelectedIndex = 1
+                    Dim A = Parte(Of Control)(F, "ArbolDeMaquinas")
+                    Elegir(A, "TreeView", "Área Norte").Expand()
+                    Elegir(A, "TreeView", "Sector A").Expand()
+                    Elegir(A, "TreeView", "Línea 1").Expand()
+                    Elegir(A, "TreeView", "Ventilador 3")
+                    Clic(F, "B_Derecha")
+                    Enviadas = Filas(F, "LV_Maquina")
+                    ' The filter changed and back reloads the tree, with Sector A not yet opened.
+                    Parte(Of ComboBox)(A, "CB_Filtro").SelectedIndex = 1
+                    Parte(Of ComboBox)(A, "CB_Filtro").SelectedIndex = 0
+                    Parte(Of ListView)(F, "LV_Maquina").Items(0).Selected = True
+                    Clic(F, "B_Izquierda")
+                    Assert.Empty(Filas(F, "LV_Maquina"))
+                    Elegir(A, "TreeView", "Área Norte").Expand()
+                    Elegir(A, "TreeView", "Sector A").Expand()
+                    Elegir(A, "TreeView", "Línea 1").Expand()
+                    EnElArbol = Nodos(Parte(Of TreeView)(A, "TreeView").Nodes).Any(Function(N) N.Text = "Ventilador 3")
+                    Clic(F, "B_Cerrar")
+                Else
+                    F.DialogResult = DialogResult.OK
+                End If
+            End Sub)
+        G.Correr(Function() New FormDownLoad().ShowDialog())
+        Assert.Single(Enviadas)
+        Assert.True(EnElArbol)
+    End Sub
+
+    <Fact>
     Public Sub EscribirArchivoDeRutas()
         Dim Archivo As String = Path.Combine(Carpeta, "norte.VCR")
         Dim G As Guion = EscribirRuta(Archivo)

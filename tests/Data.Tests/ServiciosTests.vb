@@ -87,6 +87,7 @@ Public Class ServiciosTests
     <Fact>
     Public Sub Carpetas_ReglasDeNombreYUbicacion()
         Assert.Contains("50 caracteres", Assert.Throws(Of Exception)(Sub() NuevaCarpeta(New String("x"c, 51))).Message)
+        Assert.Contains("sin Nombre", Assert.Throws(Of Exception)(Sub() NuevaCarpeta(Nothing)).Message)
         Dim C As Carpeta = NuevaCarpeta("Propia")
         C.Padre = C.IdCarpeta
         Assert.Contains("ubicación erronea", Assert.Throws(Of Exception)(Sub() CarpetaService.UpdateCarpeta(C)).Message)

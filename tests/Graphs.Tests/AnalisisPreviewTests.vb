@@ -143,4 +143,63 @@ Public Class AnalisisPreviewTests
         Assert.Single(M.Peligro)
     End Sub
 
+    <Fact>
+    Public Sub OtroEspectroMostradoMientrasSeCreaLaMascara_LaCreacionEmpiezaDeNuevo()
+        Dim L(400) As Single
+        For i = 0 To 400 : L(i) = 0.1F : Next
+        L(200) = 3
+        AP.Funcionalidad = AnalisisPreview.EnumFuncionalidad.CrearMascaras
+        Clic(PB, X(100), Y(2))
+        AP.MostrarAnalisis(L, Nothing, 0, 1000)
+        Mover(PB, X(700), Y(2))
+        Assert.Null(AP.GetMascaras())
+        ' The next click starts a new mask.
+        Clic(PB, X(200), Y(2))
+        Mover(PB, X(600), Y(2))
+        Clic(PB, X(600), Y(2))
+        Tecla(AP, Keys.Escape)
+        Dim M = AP.GetMascaras()
+        Assert.Equal(2, M.Frecuencias.Length)
+        Assert.InRange(M.Frecuencias(0), 197.0F, 203.0F)
+        Assert.InRange(M.Frecuencias(1), 597.0F, 603.0F)
+    End Sub
+
+    <Fact>
+    Public Sub EscalaLogaritmica_ConUnPicoDeCienMillones()
+        Dim L(400) As Single
+        For i = 0 To 400 : L(i) = 0.1F : Next
+        L(100) = 200000000.0F
+        AP.EjeY.Logaritmico = True
+        AP.MostrarAnalisis(L, Nothing, 0, 1000)
+        PB.Refresh()
+        ' The top stops at 10^8, the highest decade offered.
+        Assert.Equal(100000000.0F, AP.EjeY.Max)
+        Assert.True(Contar(Imagen(), Color.Blue) > 300)
+    End Sub
+
+    <Fact>
+    Public Sub EjeDeMenosDeUnaUnidad_ElPuntoArrastradoFueraDelEjeQuedaDentro()
+        Dim L(400) As Single
+        For i = 0 To 400 : L(i) = 0.1F : Next
+        L(100) = 0.3F
+        AP.MostrarAnalisis(L, New ClsMascara({0.2F}, {0.3F}, {100.0F, 900.0F}), 0, 1000)
+        PB.Refresh()
+        Assert.Equal(0.5F, AP.EjeY.Max)
+        AP.Funcionalidad = AnalisisPreview.EnumFuncionalidad.ConfigDeMascaras
+
+        ' The danger level dragged by its first point above the top stays just under the top.
+        Mover(PB, X(100), Y(0.3F))
+        Presionar(PB, X(100), Y(0.3F))
+        Mover(PB, X(100), -20)
+        Soltar(PB, X(100), -20)
+        Assert.InRange(AP.GetMascaras().Peligro(0), 0.49F, 0.5F)
+
+        ' The alarm level dragged by its first point below the bottom stays just over it.
+        Mover(PB, X(100), Y(0.2F))
+        Presionar(PB, X(100), Y(0.2F))
+        Mover(PB, X(100), PB.Height + 20)
+        Soltar(PB, X(100), PB.Height + 20)
+        Assert.InRange(AP.GetMascaras().Alarma(0), 0.0F, 0.01F)
+    End Sub
+
 End Class

@@ -86,6 +86,45 @@ Public Class ArchiveroTests
     End Sub
 
     <Fact>
+    Public Sub ReemplazarUnAdjuntoPorOtroDelMismoNombre_SoloElUltimoCuentaYSeAvisaHastaGuardar()
+        Dim A As New ArchiveroControl With {.CarpetaRaiz = Raiz, .Cajon = "Mantenimientos", .Carpeta = "7"}
+        Dim F = Mostrar(A, 400, 300)
+        Try
+            Dim Lista = A.Controls.OfType(Of ListView).Single()
+            A.CrearPATH()
+            A.Cargar()
+            Dim Carpeta = Path.Combine(Raiz, "Mantenimientos", "7")
+            ' Only the saved photo is replaced by a newer one: that is a change to save.
+            Clipboard.SetDataObject(New DataObject(DataFormats.FileDrop, {Path.Combine(Fuera, "foto.jpg")}), True)
+            Responder(DialogResult.Yes)
+            Tecla(Lista, Keys.Control Or Keys.V)
+            Assert.True(A.HayCambios)
+            A.Commit()
+            Assert.False(A.HayCambios)
+            Assert.Equal("foto nueva", File.ReadAllText(Path.Combine(Carpeta, "foto.jpg")))
+
+            ' An order attached, replaced by another of the same name and then deleted: nothing is
+            ' saved.
+            Dim Otra = Path.Combine(Fuera, "otra")
+            Directory.CreateDirectory(Otra)
+            File.WriteAllText(Path.Combine(Otra, "orden.pdf"), "otra orden")
+            Clipboard.SetDataObject(New DataObject(DataFormats.FileDrop, {Path.Combine(Fuera, "orden.pdf")}), True)
+            Tecla(Lista, Keys.Control Or Keys.V)
+            Clipboard.SetDataObject(New DataObject(DataFormats.FileDrop, {Path.Combine(Otra, "orden.pdf")}), True)
+            Responder(DialogResult.Yes)
+            Tecla(Lista, Keys.Control Or Keys.V)
+            Assert.Equal({"foto.jpg", "informe.txt", "orden.pdf"}, Nombres(Lista))
+            Lista.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "orden.pdf").Selected = True
+            Responder(DialogResult.Yes)
+            Tecla(Lista, Keys.Delete)
+            A.Commit()
+            Assert.Equal({"foto.jpg", "informe.txt"}, EnDisco(Carpeta))
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UnRegistroNuevoCreaSuCarpetaSoloAlGuardarAdjuntos()
         Dim A As New ArchiveroControl With {.CarpetaRaiz = Raiz, .Cajon = "Diagnosticos", .Carpeta = "12"}
         Dim F = Mostrar(A, 400, 300)

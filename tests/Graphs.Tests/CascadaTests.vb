@@ -80,4 +80,44 @@ Public Class CascadaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Piso_UnaFilaSeEligeSoloCercaDeElla_YElDobleClicFueraDelEjeNoCambiaLaEscala()
+        Dim Cas As New Cascada
+        Dim F = Mostrar(Cas, 800, 450)
+        Try
+            Dim Lista As New List(Of ClsEspectro)
+            For K = 1 To 5
+                Lista.Add(Espectro(K))
+                Cas.Espectros.Add(Lista(K - 1))
+            Next
+            Application.DoEvents()
+            ' Down the floor, the rows of Y that select a spectrum are fewer than the empty rows
+            ' between two spectra: a press midway between them selects neither.
+            Dim Elegido As ClsEspectro = Nothing
+            AddHandler Cas.OnClickEnEspectro, Sub(S) Elegido = S
+            Dim Filas As New List(Of Integer)
+            For Y = 0 To Cas.Height - 1
+                Elegido = Nothing
+                Clic(Cas, Cas.Width \ 2, Y)
+                Filas.Add(Lista.IndexOf(Elegido))
+            Next
+            Dim Banda = Filas.LastIndexOf(2) - Filas.IndexOf(2) + 1, Hueco = Filas.IndexOf(2) - Filas.LastIndexOf(1) - 1
+            Assert.True(Banda > 0 And Hueco > Banda, "Band " & Banda & ", gap " & Hueco)
+
+            ' Only a double click on the Y axis opens the scale dialog.
+            Cas.Funcion = Cascada.EnumFuncionalidad.RMS
+            Dim Abierta As Boolean
+            AlAbrirse("FormEscalas", Sub(D)
+                                         Abierta = True
+                                         D.Close()
+                                     End Sub)
+            DobleClic(Cas, Cas.Width \ 2, Cas.Height \ 2)
+            Assert.False(Abierta)
+            DobleClic(Cas, 5, Cas.Height \ 2)
+            Assert.True(Abierta)
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
 End Class

@@ -205,6 +205,59 @@ Public Class EspectralTests
     End Sub
 
     <Fact>
+    Public Sub Etiqueta_SuLineaBajaDesdeElRecuadroHastaLaLinea()
+        E.Etiquetas.Add(New ClsEtiqueta("Desbalanceo", 500))
+        ' The text stands in its box at the top of the plot; below the box a line goes down to
+        ' the line of 1 at 500 Hz, a fifth of the plot height.
+        Dim R = Area(V)
+        Dim Linea As New Rectangle(XDe(500) - 2, CInt(R.Top + 100), 5, CInt(R.Height * 0.8 - 110))
+        Assert.True(Contar(Imagen(), AddressOf Azulado, Linea) > Linea.Height \ 2)
+    End Sub
+
+    <Fact>
+    Public Sub Etiquetas_LaMismaFrecuenciaNoEsCambio_YLaReemplazadaDejaDeAvisar()
+        Dim L As New ClsColeccionDeEtiquetas, Avisos As Integer
+        AddHandler L.OnChanges, Sub() Avisos += 1
+        Dim A As New ClsEtiqueta("A", 0.1F), B As New ClsEtiqueta("B", 300), C As New ClsEtiqueta("C", 500)
+        L.Add(A) : L.Add(B)
+        Avisos = 0
+        A.Frecuencia = 0.1F
+        Assert.Equal(0, Avisos)
+        ' C takes A's place and the list stays in frequency order; C's changes are passed on,
+        ' A's no longer.
+        L(0) = C
+        Assert.Equal({"B", "C"}, L.Cast(Of ClsEtiqueta).Select(Function(Et) Et.Texto).ToArray())
+        Avisos = 0
+        A.Texto = "X"
+        Assert.Equal(0, Avisos)
+        C.Texto = "Y"
+        Assert.Equal(1, Avisos)
+    End Sub
+
+    <Fact>
+    Public Sub AutoEscala_PicoMuyAltoYEscalaLogaritmicaDesdeUnMinimoBajoUnPaso()
+        ' Lines of 0.95 with a peak of a million.
+        Dim L(400) As Single
+        For i = 0 To 400 : L(i) = 0.95F : Next
+        L(100) = 1000000
+        Dim O As New Espectral
+        O.Espectros.Add(New ClsEspectro(0, 1000, L, "mm/s", "Velocidad"))
+        O.AutoEscalar()
+        Assert.True(O.MaxVariable >= 1000000, "Max " & O.MaxVariable)
+        O.EscalaVertical = Espectral.EnumEscala.Logaritmica
+        Assert.InRange(O.MinVariable, 0.000001F, 0.95F)
+    End Sub
+
+    <Fact>
+    Public Sub CursorDeBandas_SinEspectroEnUnEjeAmpliado_SusBandasEntranEnElEje()
+        Dim O As New Espectral
+        O.MaxFrec = 10000 : O.MinFrec = 9000
+        O.CursorBandasVisible = True
+        ' The side bands are a hundredth of the span apart: 10 Hz.
+        Assert.Equal(10.0F, O.FrecuenciaModulanteCursorBandas)
+    End Sub
+
+    <Fact>
     Public Sub EstadoDeLaHerramienta_SeGuardaEnSuTextoYSeRestaura()
         Pulsar(Barra.Boton_CursorPrincipal)
         Pulsar(Barra.Boton_CursorArmónicas)

@@ -59,4 +59,15 @@ Public Class EstadoVibratorioTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LecturasEnCero_LaEscalaLlegaAUnDecimo()
+        Dim V As New EstadoVibratorio
+        V.BeginUpdate()
+        V.Puntos.Add(New ClsPunto With {.Nombre = "1", .TieneHorizontal = True, .Horizontal = 0, .ColorHorizontal = Color.Red})
+        V.EndUpdate()
+        Dim Campo = Function(Nombre As String) V.GetType().GetField(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(V)
+        Assert.Equal(0.1F, CSng(Campo("Maximo")))
+        Assert.Equal(2, CInt(Campo("Presicion")))
+    End Sub
+
 End Class

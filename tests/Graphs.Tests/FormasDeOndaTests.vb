@@ -107,6 +107,41 @@ Public Class FormasDeOndaTests
     End Sub
 
     <Fact>
+    Public Sub Escuchar_OtraVezTrasDetenerse()
+        Pulsar(BarraFdo.Boton_Escuchar)
+        Pulsar(BarraFdo.Boton_Escuchar)
+        Pulsar(BarraFdo.Boton_Escuchar)
+        Assert.True(V.GenerandoSonido)
+        Pulsar(BarraFdo.Boton_Escuchar)
+        Assert.False(V.GenerandoSonido)
+    End Sub
+
+    <Fact>
+    Public Sub CursorPeriodico_EnUnaVistaQueNoEmpiezaEnCero()
+        V.MinX = 0.8F : V.MaxX = 0.9F
+        Pulsar(BarraFdo.Boton_CursorPeriodico)
+        Assert.InRange(V.CursorPeriodico, 0.8F, 0.9F)
+        Assert.InRange(V.CursorPeriodico + V.PeriodoCursorPeriodico, 0.8F, 0.9F)
+    End Sub
+
+    <Fact>
+    Public Sub Rms_SinMuestrasOEntreDosMuestras_SeMuestraUnGuion()
+        Dim Vacia As New ClsFdo(New Single() {}, "mm/s", "Velocidad", 0.001F) With {.DigitosSignificativos = 2}
+        Assert.Equal("-", Vacia.GetStrRmsTotal())
+        ' From 10.2 to 10.8 ms lies no sample of one every millisecond.
+        Assert.Equal("-", V.FormaDeOnda.GetStrRms(0.0102F, 0.0108F))
+    End Sub
+
+    <Fact>
+    Public Sub CopiarTablas_LaRutaDelArchivoSePegaTalCual()
+        V.FormaDeOnda = New ClsFdo(V.FormaDeOnda.Muestras, "mm/s", "Velocidad", 0.001F) With {.Nombre = "1H", .Path = "C:\Medidas\Bomba {1}\tendencia.fdo"}
+        V.CopiarTablas()
+        Using Caja As New RichTextBox With {.Rtf = RtfDelPortapapeles()}
+            Assert.Contains("C:\Medidas\Bomba {1}\tendencia.fdo", Caja.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImpresaEnUnaRegionDeInforme()
         Dim Doc As New Documento
         Doc.Encabezado = EncabezadoService.GetEncabezado("Prueba", "Forma de onda")

@@ -83,6 +83,36 @@ Public Class InformeTests
         Assert.Equal("Página 1 de 3", Pies(0))
     End Sub
 
+    <Fact>
+    Public Sub TextoConDosEspaciosDondeSeCortaLaLinea_SeImprimeUnaPalabraPorLinea()
+        ' Notes on a page too narrow for a single word: each word goes on a line of its own, also
+        ' where the words are typed two spaces apart.
+        Dim Doc As New Documento
+        Doc.Encabezado = EncabezadoService.GetEncabezadoDalnolix()
+        Dim Simple As New RegionTexto With {.Texto = "Rodamiento dañado", .DibujarMarco = False}
+        Dim Doble As New RegionTexto With {.Texto = "Rodamiento  dañado", .DibujarMarco = False}
+        Doc.Regiones.Add(Simple)
+        Doc.Regiones.Add(Doble)
+        Dim Pagina = Dibujar(850, 1100, Sub(G) Doc.ImprimirProximaPagina(G, New Rectangle(50, 50, 40, 1000)))
+        Assert.True(Doble.RegionDeImpresion.Height >= Simple.RegionDeImpresion.Height)
+        Assert.True(Tinta(Pagina, Rectangle.Round(Doble.RegionDeImpresion)) >= Tinta(Pagina, Rectangle.Round(Simple.RegionDeImpresion)) / 2)
+    End Sub
+
+    <Fact>
+    Public Sub GraficoAngostoSinLugarParaLosValoresDeX_ConservaLosValoresDelEjeY()
+        ' X values too long for the narrow X axis are left out; the Y axis still shows its values.
+        Dim Grafico As New RegionGrafico With {.Pagina = 1, .RegionDeImpresion = New RectangleF(50, 50, 90, 120)}
+        Grafico.EjeX.Min = 123456.8 : Grafico.EjeX.Max = 987654.3
+        Grafico.EjeY.Min = 0 : Grafico.EjeY.Max = 5
+        Dim Angosto = Dibujar(300, 300, Sub(G) Grafico.Imprimir(G, 1))
+        Grafico.EjeX.Min = 0 : Grafico.EjeX.Max = 2
+        Dim Ancho = Dibujar(300, 300, Sub(G) Grafico.Imprimir(G, 1))
+        ' The Y values stand between the frame and the plot.
+        Dim EjeY As New Rectangle(52, 52, 20, 116)
+        Assert.True(Tinta(Ancho, EjeY) > 20)
+        Assert.Equal(Tinta(Ancho, EjeY), Tinta(Angosto, EjeY))
+    End Sub
+
     Private Shared Function Campos(ByVal F As Form) As String()
         Return {"TB_Empresa", "TB_Linea1", "TB_Linea2", "TB_Linea3", "TB_Linea4", "TB_Linea5", "TB_Linea6"}.Select(Function(n) Buscar(Of TextBox)(F, n).Text).ToArray()
     End Function

@@ -83,6 +83,26 @@ Public Class PrevisualizadoresTests
     End Sub
 
     <Fact>
+    Public Sub FormaDeOndaSinMuestras_QuedaSuFranjaSinTrazo()
+        Dim V As New P.FormasDeOnda
+        Dim F = Mostrar(V, 600, 400)
+        Try
+            Dim M(499) As Single
+            For i = 0 To 499 : M(i) = CSng(Math.Sin(2 * Math.PI * i / 100)) : Next
+            V.FdOAceleracion = New P.ClsFdo(M) With {.Ts = 0.001F, .Nombre = "F1", .Unidad = "g", .Variable = "Aceleración"}
+            ' A waveform stored with no samples still gets its panel, without a trace.
+            V.FdOVelocidad = New P.ClsFdo(New Single() {}) With {.Ts = 0.001F, .Nombre = "F2", .Unidad = "mm/s", .Variable = "Velocidad"}
+            Assert.Equal(2, V.FdoVisibles)
+            Dim B = Dibujar(600, 400, Sub(G) V.Imprimir(G, New RectangleF(0, 0, 600, 400)))
+            Dim Trazo = Franjas(B, 2, Function(C) C.ToArgb = Color.Blue.ToArgb)
+            Assert.True(Trazo(0) > 100, "trace " & Trazo(0))
+            Assert.Equal(0, Trazo(1))
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Tendencias_ConAlarmaYPeligro_SeAutoescalanALaUltimaFecha()
         Dim V As New P.Variables
         Dim F = Mostrar(V, 600, 400)
@@ -115,6 +135,52 @@ Public Class PrevisualizadoresTests
         Finally
             F.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Tendencia_DeValoresGrandes_SeDibujaEnSuEscala()
+        Dim V As New P.Variables
+        Dim F = Mostrar(V, 600, 400)
+        Try
+            Dim Hoy As New Date(2024, 3, 1)
+            Dim Pts(5) As P.ClsPoint_YT
+            For i = 0 To 5 : Pts(i) = New P.ClsPoint_YT With {.T = Hoy.AddDays(i), .Y = 500000 + 100000 * i} : Next
+            V.TendenciaVelocidad = New P.ClsTendencia With {.NombreVariable = "V", .UnidadVariable = "mm/s", .Puntos = Pts}
+            Dim B = Dibujar(600, 400, Sub(G) V.Imprimir(G, New RectangleF(0, 0, 600, 400)))
+            Dim Trazo = Contar(B, Color.Blue)
+            Assert.True(Trazo > 300, "trace " & Trazo)
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Tendencia_ElTopeDeEscalaSigueALosDatosYALosUmbralesVigentes()
+        Dim Pts = Enumerable.Range(1, 5).Select(Function(i) New P.ClsPoint_YT With {.T = New Date(2024, 3, i), .Y = i}).ToArray()
+        Dim T As New P.ClsTendencia With {.Alarma = 50, .Puntos = Pts}
+        Assert.Equal(50.0F, T.YMax)
+        ' Once the alarm is lowered below the readings, the top is the largest reading again.
+        T.Alarma = 4
+        Assert.Equal(5.0F, T.YMax)
+        ' Readings all below -1 and no thresholds: the largest reading.
+        Dim Negativos As New P.ClsTendencia With {.Puntos = Pts.Select(Function(Pt) New P.ClsPoint_YT With {.T = Pt.T, .Y = -1 - Pt.Y}).ToArray()}
+        Assert.Equal(-2.0F, Negativos.YMax)
+    End Sub
+
+    <Fact>
+    Public Sub FiltroDeTeclas_InformaLaSumaDeLasTeclasApretadas()
+        Dim Filtro As New P.GraficadorBase.MyAppFilter
+        Dim Abajo As New List(Of Integer), Arriba As New List(Of Integer)
+        AddHandler Filtro.OnKeyDown, Sub(K) Abajo.Add(K)
+        AddHandler Filtro.OnKeyUp, Sub(K) Arriba.Add(K)
+        Dim Enviar = Sub(Msg As Integer, K As Keys)
+                         Dim M = Message.Create(IntPtr.Zero, Msg, New IntPtr(K), IntPtr.Zero)
+                         Filtro.PreFilterMessage(M)
+                     End Sub
+        ' Shift held while Left is pressed and released: 16 + 37.
+        Enviar(&H100, Keys.ShiftKey) : Enviar(&H100, Keys.Left) : Enviar(&H101, Keys.Left) : Enviar(&H101, Keys.ShiftKey)
+        Assert.Equal({16, 53}, Abajo)
+        Assert.Equal({53, 16}, Arriba)
     End Sub
 
 End Class

@@ -71,6 +71,20 @@ Public Class VariablesTests
     End Sub
 
     <Fact>
+    Public Sub SinCurvasAutoescalaSinFallar_YLecturasDeUnMillonSeGrafican()
+        Dim V As New Variables
+        Dim F = Mostrar(V, 800, 500)
+        Try
+            V.AutoEscalar()
+            Assert.True(V.AgregarCurva(Curva("1H", "Velocidad", "mm/s", 1000000, 10000)))
+            Dim B = Dibujar(V.Width, V.Height, Sub(G) V.ImprimirGrafico(G, New RectangleF(0, 0, V.Width, V.Height)))
+            Assert.True(Contar(B, V.Preferencia.ColorVariables(0)) > 50)
+        Finally
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RangoDeFechasPorElDialogo_ElFinalDebeSeguirAlInicio()
         Dim V As New Variables
         Dim F = Mostrar(V, 800, 500)

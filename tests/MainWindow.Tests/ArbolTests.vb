@@ -211,4 +211,26 @@ Public Class ArbolTests
         Assert.Equal(B.IdCarpeta, CarpetaService.GetCarpeta(A.IdCarpeta).Padre)
     End Sub
 
+    <Fact>
+    Public Sub MoverDesdeYHaciaCarpetasNoCargadas()
+        Dim Norte = NuevaCarpeta("Norte"), Sur = NuevaCarpeta("Sur")
+        Dim Almacen = NuevaCarpeta("Almacén", Norte.IdCarpeta)
+        Dim Estante = NuevaCarpeta("Estante", Almacen.IdCarpeta)
+        Dim Grua = NuevaMaquina(Estante.IdCarpeta, "Grúa")
+        Call New Pantalla().Correr(
+            Sub()
+                Dim E = Explorador.Abrir()
+                ' Norte is never expanded, so neither Almacén nor Estante is loaded in the tree.
+                Assert.True(CarpetaPresentacion.MoverCarpeta(Estante, Sur.IdCarpeta))
+                Assert.True(MaquinaPresentacion.CambiarDeCarpeta(Grua.IdMaquina, Almacen.IdCarpeta, Estante.IdCarpeta))
+                ' A root folder moved into one that is not loaded leaves the root.
+                Assert.True(CarpetaPresentacion.MoverCarpeta(Sur, Almacen.IdCarpeta))
+                Assert.DoesNotContain("Sur", E.Nodos.Nodes.Cast(Of TreeNode)().Select(Function(N) N.Text))
+                Assert.Equal({"Sur", "Grúa"}, E.Hijos("Norte/Almacén"))
+                Assert.Equal({"Estante"}, E.Hijos("Norte/Almacén/Sur"))
+            End Sub)
+        Assert.Equal(Almacen.IdCarpeta, MaquinaService.GetMaquina(Grua.IdMaquina).Carpeta)
+        Assert.Equal(Sur.IdCarpeta, CarpetaService.GetCarpeta(Estante.IdCarpeta).Padre)
+    End Sub
+
 End Class

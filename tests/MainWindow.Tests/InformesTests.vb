@@ -70,4 +70,57 @@ Public Class InformesTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ImprimirMantenimientos_CadaFilaSaleEnLasPaginasContadas()
+        If PrinterSettings.InstalledPrinters.Count > 0 Then Return
+        Dim C = NuevaCarpeta("Taller")
+        Dim M = NuevaMaquina(C.IdCarpeta, "Fresadora")
+        MantenimientoService.InsertMantenimiento(New Mantenimiento With {.Maquina = M.IdMaquina, .Fecha = Now.AddDays(-1), .Titulo = "Engrase", .Descripcion = "Guías"})
+        ' A row taller than a whole page.
+        MantenimientoService.InsertMantenimiento(New Mantenimiento With {.Maquina = M.IdMaquina, .Fecha = Now.AddDays(-2),
+            .Titulo = "Revisión", .Descripcion = String.Join(vbCrLf, Enumerable.Repeat("Rotor", 150))})
+        Call New Pantalla(Responder(DialogResult.OK)).Correr(
+            Sub() Assert.Throws(Of InvalidPrinterException)(Sub() Informes.ImprimirMantenimientos(M.IdMaquina)))
+        Dim Campo = Function(Nombre As String) GetType(Informes).GetField(Nombre, BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim Filas = CType(Campo("Tabla").GetValue(Nothing), ArrayList).Cast(Of String())().ToList()
+        Dim Corta = Filas.Single(Function(F) F(1) = "Engrase"), Larga = Filas.Single(Function(F) F(1) = "Revisión")
+        Dim Metodo = GetType(Informes).GetMethod("PD_MantDiag_PrintPage", BindingFlags.NonPublic Or BindingFlags.Static)
+        ' Prints the rows on pages of the given height and gives the row index reached at the end
+        ' of each page.
+        Dim Imprimir = Function(Tabla As IEnumerable(Of String()), Alto As Integer) As List(Of Integer)
+                           Campo("Tabla").SetValue(Nothing, New ArrayList(Tabla.ToList()))
+                           For Each Contador In {"CantidadDePaginas", "NumeroDePagina", "Index"}
+                               Campo(Contador).SetValue(Nothing, 0)
+                           Next
+                           Dim Impresion = Threading.Tasks.Task.Run(
+                               Function()
+                                   Dim Avance As New List(Of Integer)
+                                   Dim Ev As PrintPageEventArgs
+                                   Do
+                                       Using Hoja As New Bitmap(100, 100), G = Graphics.FromImage(Hoja)
+                                           Ev = New PrintPageEventArgs(G, New Rectangle(100, 60, 690, Alto), New Rectangle(0, 0, 850, 1100), Nothing)
+                                           Metodo.Invoke(Nothing, {Nothing, Ev})
+                                       End Using
+                                       Avance.Add(CInt(Campo("Index").GetValue(Nothing)))
+                                   Loop While Ev.HasMorePages AndAlso Avance.Count < 20
+                                   Return Avance
+                               End Function)
+                           Assert.True(Impresion.Wait(TimeSpan.FromSeconds(30)), Alto & ": no termina de contar las páginas")
+                           Dim Paginas = Impresion.Result
+                           ' Every row is printed, and every page counted prints some.
+                           Assert.Equal(Tabla.Count(), Paginas.Last())
+                           For P As Integer = 1 To Paginas.Count - 1
+                               Assert.True(Paginas(P) > Paginas(P - 1), Alto & ": página " & (P + 1) & " sin filas")
+                           Next
+                           Return Paginas
+                       End Function
+        ' Sixteen page heights, so that the rows meet every leftover height at a page end.
+        For Alto As Integer = 900 To 915
+            Dim Paginas = Imprimir(Enumerable.Repeat(Corta, 150).Concat({Larga, Corta, Corta}), Alto)
+            ' Just the rows that fill the first two pages, and one more.
+            Imprimir(Enumerable.Repeat(Corta, Paginas(1)), Alto)
+            Imprimir(Enumerable.Repeat(Corta, Paginas(1) + 1), Alto)
+        Next
+    End Sub
+
 End Class

@@ -37,11 +37,15 @@ Public Class SustitutosNativosTests
             AddHandler Arbol.MouseUpOnImage, Sub(e, n) Avisos.Add("imagen " & n.Text)
             AddHandler Arbol.MouseUpOnStateImage, Sub(e, n) Avisos.Add("estado " & n.Text)
             AddHandler Arbol.MouseUpNothing, Sub(e) Avisos.Add("nada")
+            ' The standard MouseUp is raised once per release as well.
+            Dim Soltadas As Integer = 0
+            AddHandler Arbol.MouseUp, Sub(o, e) Soltadas += 1
             Dim Texto As Rectangle = Maquina.Bounds
             SoltarBotonDerecho(Arbol, Texto.X + 2, Texto.Y + Texto.Height \ 2)
             SoltarBotonDerecho(Arbol, Texto.X - 8, Texto.Y + Texto.Height \ 2)
             SoltarBotonDerecho(Arbol, 150, 290)
             Assert.Equal({"nodo Bomba", "imagen Bomba", "nada"}, Avisos.ToArray())
+            Assert.Equal(3, Soltadas)
 
             ' A left click on a node selects it (Mono selects on the release the tree passes on).
             Dim Clic As New MouseEventArgs(MouseButtons.Left, 1, Texto.X + 2, Texto.Y + Texto.Height \ 2, 0)

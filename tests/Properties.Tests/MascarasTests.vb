@@ -7,17 +7,17 @@ Public Class MascarasTests
 
     ''' <summary>A velocity spectrum analysis with one measured spectrum: 1250 Hz in 400 lines,
     ''' peaks of 2 mm/s at 312.5 Hz and 1 mm/s at 937.5 Hz.</summary>
-    Private Shared Function AnalisisMedido(Maquina As String) As Analisis
+    Private Shared Function AnalisisMedido(Maquina As String, Optional Variable As Enu.Variable = Enu.Variable.Velocidad) As Analisis
         Dim M = Planta.NuevaMaquina(Maquina)
         Dim P As New PuntoDeVibracion With {.Maquina = M.IdMaquina, .Numero = 1, .Nombre = "LA", .Velocidad = True}
         PuntoService.InsertPunto(P)
-        Dim A As New Analisis With {.Punto = P.IdPunto, .Tipo = Enu.TipoDeAnalisis.Espectro, .Variable = Enu.Variable.Velocidad,
+        Dim A As New Analisis With {.Punto = P.IdPunto, .Tipo = Enu.TipoDeAnalisis.Espectro, .Variable = Variable,
             .Cantidad = 400, .FrecuenciaMaxima = 1200, .Promedios = 1, .FrecuenciaMuestreo = 3000, .Mascara = {0.0F}}
         AnalisisService.InsertAnalisis(A)
         Dim Lineas(400) As Single
         For i = 0 To 400 : Lineas(i) = 0.1F : Next
         Lineas(100) = 2 : Lineas(300) = 1
-        EspectroService.InsertEspectro(New Espectro With {.Punto = P.IdPunto, .Fecha = Now.AddHours(-1), .Variable = Enu.Variable.Velocidad,
+        EspectroService.InsertEspectro(New Espectro With {.Punto = P.IdPunto, .Fecha = Now.AddHours(-1), .Variable = Variable,
             .CantidadLineas = 401, .FrecuenciaMaxima = 1200}, Lineas)
         Return A
     End Function
@@ -76,6 +76,30 @@ Public Class MascarasTests
         Assert.Equal(Esperada, Generada, New Aproximado())
         Assert.True(File.Exists(Archivo))
         Assert.Equal(Esperada, Guardada(A), New Aproximado())
+    End Sub
+
+    <Fact>
+    Public Sub CambiarLaEscalaDeCorriente_ConservaLaMascaraSinGuardar()
+        Dim A = AnalisisMedido("Motor con máscara", Enu.Variable.Corriente)
+        Dim Generada As Single() = Nothing
+        Dim P As New Pantalla(
+            Sub(FM) Pulsar(FM, "TBB_GenerarMascara"),
+            Sub(FC)
+                Parte(Of NumericUpDown)(FC, "NB_CantidadBandas").Value = 2
+                Parte(Of NumericUpDown)(FC, "NB_FecuenciaInferior").Value = 0
+                Clic(FC, "B_Finalizar")
+            End Sub,
+            Sub(FM)
+                Generada = CType(FM, FormMascarasConfig).GetMascaras()
+                ' From the logarithmic axis to the linear one, the generated mask stays.
+                Pulsar(FM, "TBB_Escala")
+                Clic(FM, "B_Aceptar")
+            End Sub)
+
+        Assert.Equal(DialogResult.OK, Configurar(A, P))
+
+        Assert.Equal(7, Generada.Length)
+        Assert.Equal(Generada, Guardada(A), New Aproximado())
     End Sub
 
     <Fact>

@@ -57,7 +57,7 @@ Public Class UsuariosConfigTests
                   Next
                   Cerrar(f)
               End Sub)
-        Assert.Equal({"Admin|Admin Pérez|clave|Administrador", "Ana|Ana Pérez|clave|Inspector"}, Filas)
+        Assert.Equal({"Admin|Admin Pérez|********|Administrador", "Ana|Ana Pérez|********|Inspector"}, Filas)
         Assert.Equal(New View() {View.Details, View.List, View.SmallIcon, View.LargeIcon}, Vistas.ToArray())
         Dim Guardadas = EnSeguridad(Function() Service.CarpetaService.GetCarpetasDeDataBase("Planta").Cast(Of Carpeta).ToList())
         Assert.Equal({2, 3}, Guardadas.Select(Function(c) c.Codigo))
