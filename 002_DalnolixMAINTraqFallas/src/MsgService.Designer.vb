@@ -74,7 +74,7 @@ Public Class MsgService
         Else
             Msg = resources.GetString(MsgId)
             For i = 1 To FixedText.Length
-                Msg = Msg.Replace("#" + i.ToString() + "#", FixedText(i - 1))
+                If Msg <> Nothing Then Msg = Msg.Replace("#" + i.ToString() + "#", FixedText(i - 1))
             Next
         End If
 

@@ -48,10 +48,14 @@ Partial Friend Class GraficoEspectro
             Dim M As New Drawing2D.Matrix(EscalaX, 0, 0, EscalaY, -MinFrec * EscalaX, DesplazamientoY)
             Dim Puntos() As PointF = Espectro.Mascaras(Lineal, MinY)
             M.TransformPoints(Puntos)
-            G.DrawLines(New Pen(Preferencia.ColorAlarma, 1), Puntos)
+            Using Pluma As New Pen(Preferencia.ColorAlarma, 1)
+                G.DrawLines(Pluma, Puntos)
+            End Using
             Puntos = Espectro.Mascaras.LineasPeligro(Lineal, MinY)
             M.TransformPoints(Puntos)
-            G.DrawLines(New Pen(Preferencia.ColorPeligro, 1), Puntos)
+            Using Pluma As New Pen(Preferencia.ColorPeligro, 1)
+                G.DrawLines(Pluma, Puntos)
+            End Using
         End If
 
         Dim P() As PointF = Espectro.GetPuntos(MinFrec, MaxFrec, R, Lineal, MinY, MaxY)
@@ -65,6 +69,7 @@ Partial Friend Class GraficoEspectro
             Else
                 G.DrawLines(Lapiz, P)
             End If
+            Lapiz.Dispose()
             G.SmoothingMode = Drawing2D.SmoothingMode.None
         End If
 

@@ -64,10 +64,13 @@ Maquina As Integer, ByVal Cantidad As Integer) As IList
         "SELECT Diagnostico FROM Diagnosticos Where Maquina=" & SetCampo(Maquina), _
            Conexion)
         Dim Dr As OleDb.OleDbDataReader = Adot.ExecuteReader()
-        Do While Dr.Read = True
-            a.Add(Dr("Diagnostico"))
-        Loop
-        Dr.Close()
+        Try
+            Do While Dr.Read = True
+                a.Add(Dr("Diagnostico"))
+            Loop
+        Finally
+            Dr.Close()
+        End Try
         Return a
     End Function
     ''' <summary>

@@ -56,10 +56,13 @@ Public Class MantenimientosData
         Dim lst As New ArrayList
         Dim comReader As OleDbCommand = New OleDbCommand("SELECT Mantenimiento FROM Mantenimientos Where Maquina=" & SetCampo(Maquina), Conexion)
         Dim dr As OleDbDataReader = comReader.ExecuteReader()
-        While dr.Read()
-            lst.Add(dr("Mantenimiento"))
-        End While
-        dr.Close()
+        Try
+            While dr.Read()
+                lst.Add(dr("Mantenimiento"))
+            End While
+        Finally
+            dr.Close()
+        End Try
         Return lst
     End Function
     Public Function ExisteMantenimiento(ByVal Maquina As Integer, ByVal Fecha As Date, ByVal Titulo As String) As Boolean

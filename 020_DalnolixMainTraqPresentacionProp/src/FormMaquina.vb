@@ -272,8 +272,10 @@ Public Class FormMaquina
 
         If (OpenFileDialog.ShowDialog() = DialogResult.OK) Then
             Try
-                ' Image.FromFile keeps the file locked while the image is alive.
-                SetImagen(Image.FromFile(OpenFileDialog.FileName))
+                ' A copy is kept, so that the file is not locked while the image is alive.
+                Using Img As Image = Image.FromFile(OpenFileDialog.FileName)
+                    SetImagen(New Bitmap(Img))
+                End Using
             Catch ex As Exception
                 MsgService.ShowMsg("ErrorArchivoImagenNoValido", New String() {OpenFileDialog.FileName & vbCrLf, vbCrLf}, MsgBoxStyle.Exclamation)
             End Try

@@ -305,6 +305,7 @@ Partial Public Class FormPuntoDeVibracion
                 .FminPasabanda = Fil.FminPasabanda
             End With
         End If
+        F.Dispose()
     End Sub
 
     Private Sub B_Iso_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Iso.Click

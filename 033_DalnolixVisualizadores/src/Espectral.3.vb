@@ -515,6 +515,7 @@ Partial Public Class Espectral
                 MaxVariable = Frm.Maximo
                 Me.EndUpdate()
             End If
+            Frm.Dispose()
 
             Me.FocoOnMe = True
         End If
