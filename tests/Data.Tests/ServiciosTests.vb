@@ -85,6 +85,29 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
+    Public Sub Carpetas_AlBorrarSeBorranLosArchivosDeTodasSusSubcarpetas()
+        ' Three nested folders, each with a machine holding a spectrum and a waveform of a day
+        ' only this test uses.
+        Dim Fecha As New Date(2013, 2, 11, 8, 0, 0)
+        Dim Analisis As String = Path.Combine(Base.Carpeta, "Planta", "Analisis", "2013")
+        Dim Padre As Integer = 1
+        Dim Superior As Carpeta = Nothing
+        For Each Nombre As String In {"Nivel 1", "Nivel 2", "Nivel 3"}
+            Dim C As Carpeta = NuevaCarpeta(Nombre, Padre)
+            If Superior Is Nothing Then Superior = C
+            Padre = C.IdCarpeta
+            Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(BaseDeDatosTemporal.NuevaMaquina(C.IdCarpeta, "Maquina de " & Nombre).IdMaquina, "1H")
+            EspectroService.InsertEspectro(New Espectro With {.Punto = P.IdPunto, .Fecha = Fecha, .Variable = Enu.Variable.Velocidad, _
+                .CantidadLineas = 2, .FrecuenciaMaxima = 1200, .Rpm = 1480}, New Single() {1, 2})
+            FormaDeOndaService.InsertFormaDeOnda(New FormaDeOnda With {.Punto = P.IdPunto, .Fecha = Fecha, .Variable = Enu.Variable.Aceleracion, _
+                .CantidadMuestras = 2, .FrecuenciaMuestreo = 3000, .Rpm = 1480}, New Single() {-1, 1})
+        Next
+        Assert.Equal(6, Directory.GetFiles(Analisis, "*", SearchOption.AllDirectories).Length)
+        CarpetaService.DeleteCarpeta(Superior.IdCarpeta)
+        Assert.Empty(Directory.GetFiles(Analisis, "*", SearchOption.AllDirectories))
+    End Sub
+
+    <Fact>
     Public Sub Carpetas_ReglasDeNombreYUbicacion()
         Assert.Contains("50 caracteres", Assert.Throws(Of Exception)(Sub() NuevaCarpeta(New String("x"c, 51))).Message)
         Assert.Contains("sin Nombre", Assert.Throws(Of Exception)(Sub() NuevaCarpeta(Nothing)).Message)
@@ -265,6 +288,40 @@ Public Class ServiciosTests
         Assert.False(EspectroService.ExistsEspectro(P.IdPunto, Enu.Variable.Velocidad, Fecha))
         Assert.Null(FormaDeOndaService.GetLastFormaDeOnda(P.IdPunto, Enu.Variable.Aceleracion))
         Assert.False(Directory.Exists(Path.Combine(Base.Carpeta, "Planta", "Analisis", "2019")))
+    End Sub
+
+    <Fact>
+    Public Sub Layout_GuardadoComoObjetoConApostrofo_SeLeeComoEseObjeto()
+        Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(BaseDeDatosTemporal.NuevaMaquina(NuevaCarpeta("Layouts").IdCarpeta, "Molino").IdMaquina, "1V")
+        Dim Fecha As New Date(2020, 1, 15, 9, 0, 0)
+        Dim Layout As String() = {"1X", "Motor's"}
+        Dim Esp As New Espectro With {.Punto = P.IdPunto, .Fecha = Fecha, .Variable = Enu.Variable.Velocidad, .CantidadLineas = 2, .FrecuenciaMaxima = 1200}
+        EspectroService.InsertEspectro(Esp, New Single() {1, 2})
+        EspectroService.InsertEspectro(Esp, CObj(Layout))
+        Assert.Equal(Layout, EspectroService.GetEspectroMemo(Esp, GetType(String())).Layout)
+        ' Text that is not of the asked type comes back as it was saved.
+        EspectroService.InsertLayout(Esp, "zoom=2")
+        Assert.Equal("zoom=2", EspectroService.GetEspectroMemo(Esp, GetType(String())).Layout)
+
+        Dim Fdo As New FormaDeOnda With {.Punto = P.IdPunto, .Fecha = Fecha, .Variable = Enu.Variable.Aceleracion, .CantidadMuestras = 2, .FrecuenciaMuestreo = 3000}
+        FormaDeOndaService.InsertFormaDeOnda(Fdo, New Single() {-1, 1})
+        FormaDeOndaService.InsertFormaDeOnda(Fdo, CObj(New String() {"Pico", "Motor's"}))
+        Assert.Equal(New String() {"Pico", "Motor's"}, FormaDeOndaService.GetFormaDeOndaMemo(Fdo, GetType(String())).Layout)
+    End Sub
+
+    <Fact>
+    Public Sub Consultas_NuncaMedidas_SinPuntosSiYConUnPuntoMedidoNo()
+        Dim C As Carpeta = NuevaCarpeta("Nunca medidas")
+        Dim Medida As Maquina = BaseDeDatosTemporal.NuevaMaquina(C.IdCarpeta, "Medida")
+        Dim P As PuntoDeVibracion = BaseDeDatosTemporal.NuevoPunto(Medida.IdMaquina, "1H")
+        MedicionService.InsertMedicion(New Medicion With {.Punto = P.IdPunto, .Fecha = New Date(2024, 2, 1), .Velocidad = 1})
+        ' A second point added after the reading leaves the machine measured.
+        BaseDeDatosTemporal.NuevoPunto(Medida.IdMaquina, "2H")
+        BaseDeDatosTemporal.NuevoPunto(BaseDeDatosTemporal.NuevaMaquina(C.IdCarpeta, "Sin medir").IdMaquina, "1H")
+        BaseDeDatosTemporal.NuevaMaquina(C.IdCarpeta, "Sin puntos")
+        Dim Nombres As String() = MaquinaService.GetConsultaDeMaquinasNuncaMedidas().Cast(Of Maquina.InfoParaConsulta) _
+            .Where(Function(x) x.Carpeta = C.IdCarpeta).Select(Function(x) x.Nombre).OrderBy(Function(x) x).ToArray()
+        Assert.Equal({"Sin medir", "Sin puntos"}, Nombres)
     End Sub
 
     <Fact>

@@ -53,6 +53,25 @@ Public Class MedicionesTests
     End Sub
 
     <Fact>
+    Public Sub AlarmasDeAceleracionPorUltimaMedicion_UnPuntoSinMedicionSeAvisa()
+        Dim M = NuevaMaquina(NuevaCarpeta("Sin lectura").IdCarpeta, "Bomba nueva")
+        Dim P = NuevoPunto(M.IdMaquina, "1H")
+        Medir(P.IdPunto, Now.AddDays(-1), 4)
+        NuevoPunto(M.IdMaquina, "2H", 2)
+        Dim Pant As New Pantalla(
+            Sub(F)
+                Parte(Of NumericUpDown)(F, "NUD_Alarma").Value = 25
+                Parte(Of NumericUpDown)(F, "NUD_Peligro").Value = 50
+                Clic(F, "B_Aceptar")
+            End Sub,
+            Responder(DialogResult.OK))
+        Pant.Correr(Sub() Explorador.Abrir().Menu("Sin lectura/Bomba nueva", "MI_AlarAce_UltiMedi"))
+        ' The measured point takes its alarms from its reading of 1; the other has none to take.
+        Assert.Equal(1.25F, Vib(P.IdPunto).AceleracionHigh)
+        Assert.Equal({"Algunas alarmas globales no pudieron configurarse."}, Pant.Mensajes)
+    End Sub
+
+    <Fact>
     Public Sub TodasLasAlarmasYMascaras_DesdeLaUltimaMedicion()
         Dim C = NuevaCarpeta("Mascaras")
         Dim M = NuevaMaquina(C.IdCarpeta, "Ventilador")

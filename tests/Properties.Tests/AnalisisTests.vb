@@ -82,6 +82,17 @@ Public Class AnalisisTests
     End Sub
 
     <Fact>
+    Public Sub EditarEspectro_LineasFueraDeLaLista_SeConservan()
+        Dim P = Punto(False)
+        AnalisisService.InsertAnalisis(New Analisis With {.Punto = P.IdPunto, .Tipo = Enu.TipoDeAnalisis.Espectro, .Variable = Enu.Variable.Velocidad,
+            .Cantidad = 200, .FrecuenciaMaxima = 1200, .Promedios = 1, .FrecuenciaMuestreo = 3000, .Mascara = {0.0F}})
+        Dim F As New FormEspectro(Analisis(P, Enu.TipoDeAnalisis.Espectro), P.Sensor, False)
+        Dim Pan As New Pantalla(Sub(Frm) Clic(Frm, "B_Aceptar"))
+        Assert.Equal(DialogResult.OK, Pan.Correr(Function() F.ShowDialog()))
+        Assert.Equal(200, Analisis(P, Enu.TipoDeAnalisis.Espectro).Cantidad)
+    End Sub
+
+    <Fact>
     Public Sub CrearEspectroYFormaDeOnda_DeUnPuntoDeCorriente()
         Dim P = Punto(True)
         Dim FE As New FormEspectroCorriente(P.IdPunto)
