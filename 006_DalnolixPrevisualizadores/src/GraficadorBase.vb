@@ -148,12 +148,12 @@ Public Class GraficadorBase
                     ' A key released while another window was active sends no key up here, so
                     ' keys that are no longer held are dropped from the list.
                     For i As Integer = ArregloTeclas.Count - 1 To 0 Step -1
-                        If CInt(ArregloTeclas(i)) <> CType(m.WParam, IntPtr).ToInt32 AndAlso (GetAsyncKeyState(CInt(ArregloTeclas(i))) And &H8000) = 0 Then
+                        If CInt(ArregloTeclas(i)) <> m.WParam.ToInt32 AndAlso (GetAsyncKeyState(CInt(ArregloTeclas(i))) And &H8000) = 0 Then
                             ArregloTeclas.RemoveAt(i)
                         End If
                     Next
-                    If ArregloTeclas.Contains(CType(m.WParam, IntPtr).ToInt32) = False Then
-                        ArregloTeclas.Add(CType(m.WParam, IntPtr).ToInt32)
+                    If ArregloTeclas.Contains(m.WParam.ToInt32) = False Then
+                        ArregloTeclas.Add(m.WParam.ToInt32)
                     End If
                     ' The reported value is the sum of the held key codes, e.g. Shift (16)
                     ' plus A (65) gives 81.
@@ -170,8 +170,8 @@ Public Class GraficadorBase
                         suma_teclas += new_key
                     Next
                     RaiseEvent OnKeyUp(suma_teclas)
-                    If ArregloTeclas.Contains(CType(m.WParam, IntPtr).ToInt32) Then
-                        ArregloTeclas.Remove(CType(m.WParam, IntPtr).ToInt32)
+                    If ArregloTeclas.Contains(m.WParam.ToInt32) Then
+                        ArregloTeclas.Remove(m.WParam.ToInt32)
                     End If
             End Select
         End Function
