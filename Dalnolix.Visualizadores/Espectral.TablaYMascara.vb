@@ -324,7 +324,7 @@ Partial Public Class Espectral
                     Next
                     For ColTexto = 0 To V.Length - 1
                         If V(ColTexto) Then
-                            S += "\pard\intbl\qc " + EscaparRTF(CStr(T(Fila)(ColTexto))) + "\cell"
+                            S += "\pard\intbl\qc " + FormasDeOnda.Tabla.EscaparRTF(CStr(T(Fila)(ColTexto))) + "\cell"
                         End If
                     Next
                     S += "\pard\intbl\row"
@@ -377,17 +377,13 @@ Partial Public Class Espectral
                 Next
                 For ColTexto = 0 To V.Length - 1
                     If V(ColTexto) Then
-                        S += "\pard\intbl\qc " + EscaparRTF(CStr(T(Fila)(ColTexto))) + "\cell"
+                        S += "\pard\intbl\qc " + FormasDeOnda.Tabla.EscaparRTF(CStr(T(Fila)(ColTexto))) + "\cell"
                     End If
                 Next
                 S += "\pard\intbl\row"
             Next
             S += "\cf0 "
             Return S
-        End Function
-        Private Shared Function EscaparRTF(ByVal s As String) As String
-            If s Is Nothing Then Return s
-            Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
         End Function
 
         Public Function GetStringCeldas() As String(,)

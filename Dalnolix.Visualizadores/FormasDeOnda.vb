@@ -2248,7 +2248,7 @@ Public Class FormasDeOnda
             RTF += "}  "
             Return RTF
         End Function
-        Private Shared Function EscaparRTF(ByVal s As String) As String
+        Friend Shared Function EscaparRTF(ByVal s As String) As String
             If s Is Nothing Then Return s
             Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
         End Function
