@@ -400,6 +400,7 @@ Partial Public Class FormAnlEspectral
             ' Setetamos que estamos en modo Comparacion con
             ComparandoConPrimero = True
             ComparandoConReferencia = False
+            ComparandoConMemorizado = False
         End If
     End Sub
 
@@ -442,6 +443,7 @@ Partial Public Class FormAnlEspectral
         ' Setetamos que estamos en modo Comparacion con Referencia
         ComparandoConReferencia = True
         ComparandoConPrimero = False
+        ComparandoConMemorizado = False
     End Sub
 
     Private Sub MI_CompAnterior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_CompAnterior.Click

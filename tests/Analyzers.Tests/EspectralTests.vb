@@ -121,6 +121,26 @@ Public Class EspectralTests
     End Sub
 
     <Fact>
+    Public Sub MostrarMemorizado_TrasCompararConPrimero_SeVuelveAMostrar()
+        Dim M As New Maquinaria("Caldera")
+        Dim Pan As New Pantalla()
+        Pan.Correr(
+            Sub()
+                Dim F = Abrir(M.Espectro1)
+                Dim Comparado = Function() Visor(F).Espectros.Cast(Of ClsEspectro)().Skip(1).Single()
+                ' The last spectrum memorised and shown, then compared with the first on and off.
+                Menu(F, "MI_Memorizar")
+                Menu(F, "MI_MostrarMemorizado")
+                Menu(F, "MI_CompPrimero")
+                Assert.Equal(2.0F, Comparado().Lineas(32))
+                Menu(F, "MI_CompPrimero")
+                Assert.Equal(1, Visor(F).Espectros.Count)
+                Menu(F, "MI_MostrarMemorizado")
+                Assert.Equal(4.0F, Comparado().Lineas(32))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub VerCursoresEscalasYZoom()
         Dim M As New Maquinaria("Ventilador")
         FrecuenciaService.InsertFrecuencia(New Frecuencia With {.Maquina = M.Maquina.IdMaquina, .Nombre = "Paso de álabes", .Constante = 6000, .Orden = 1})
