@@ -971,7 +971,7 @@ Public Class ListaDePuntos
                 Select Case m.Msg
                     Case WM_KEYDOWN
                         ' Auto-repeat sends WM_KEYDOWN again while a key is held. The Contains
-                        ' check keeps each code in the list once, so the sum stays stable.
+                        ' check keeps each code in the list once.
                         ' A key released while another window was active sends no key up here, so
                         ' keys that are no longer held are dropped from the list.
                         For i As Integer = ArregloTeclas.Count - 1 To 0 Step -1
@@ -982,22 +982,25 @@ Public Class ListaDePuntos
                         If Not ArregloTeclas.Contains(m.WParam.ToInt32) Then
                             ArregloTeclas.Add(m.WParam.ToInt32)
                         End If
-                        ' The raised value is the sum of all held key codes, not a flag
-                        ' combination. Up alone gives 38 and matches Keys.Up. Shift plus Down
-                        ' gives 16 + 40 = 56, which matches neither arrow, so chorded arrows move
-                        ' nothing.
-                        Dim TeclasAbajo As Integer = 0
+                        ' The raised value is the key of the message with the held modifier keys
+                        ' as flags. Up alone matches Keys.Up. Shift plus Down gives Keys.Down Or
+                        ' Keys.Shift, which matches neither arrow, so chorded arrows move nothing.
+                        Dim TeclasAbajo As Integer = m.WParam.ToInt32
                         For Each Tecla As Integer In ArregloTeclas
-                            TeclasAbajo += Tecla
+                            If Tecla = System.Windows.Forms.Keys.ShiftKey Then TeclasAbajo = TeclasAbajo Or System.Windows.Forms.Keys.Shift
+                            If Tecla = System.Windows.Forms.Keys.ControlKey Then TeclasAbajo = TeclasAbajo Or System.Windows.Forms.Keys.Control
+                            If Tecla = System.Windows.Forms.Keys.Menu Then TeclasAbajo = TeclasAbajo Or System.Windows.Forms.Keys.Alt
                         Next
                         RaiseEvent OnKeyDown(CType(TeclasAbajo, System.Windows.Forms.Keys))
                     Case WM_KEYUP
-                        Dim TeclasArriba As Integer = 0
+                        Dim TeclasArriba As Integer = m.WParam.ToInt32
                         For Each Tecla As Integer In ArregloTeclas
-                            TeclasArriba += Tecla
+                            If Tecla = System.Windows.Forms.Keys.ShiftKey Then TeclasArriba = TeclasArriba Or System.Windows.Forms.Keys.Shift
+                            If Tecla = System.Windows.Forms.Keys.ControlKey Then TeclasArriba = TeclasArriba Or System.Windows.Forms.Keys.Control
+                            If Tecla = System.Windows.Forms.Keys.Menu Then TeclasArriba = TeclasArriba Or System.Windows.Forms.Keys.Alt
                         Next
-                        ' The sum is raised before the released key is removed, so it still
-                        ' includes that key.
+                        ' The value is raised before the released key is removed, so a released
+                        ' modifier key still has its flag.
                         RaiseEvent OnKeyUp(CType(TeclasArriba, System.Windows.Forms.Keys))
                         If ArregloTeclas.Contains(m.WParam.ToInt32) Then
                             ArregloTeclas.Remove(m.WParam.ToInt32)

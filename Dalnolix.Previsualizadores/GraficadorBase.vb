@@ -155,19 +155,23 @@ Public Class GraficadorBase
                     If ArregloTeclas.Contains(m.WParam.ToInt32) = False Then
                         ArregloTeclas.Add(m.WParam.ToInt32)
                     End If
-                    ' The reported value is the sum of the held key codes, e.g. Shift (16)
-                    ' plus A (65) gives 81.
-                    suma_teclas = 0
+                    ' The reported value is the key of the message with the held modifier keys
+                    ' as flags, e.g. Shift plus A gives Keys.A Or Keys.Shift.
+                    suma_teclas = m.WParam.ToInt32
                     For Each new_key In ArregloTeclas
-                        suma_teclas += new_key
+                        If new_key = Keys.ShiftKey Then suma_teclas = suma_teclas Or Keys.Shift
+                        If new_key = Keys.ControlKey Then suma_teclas = suma_teclas Or Keys.Control
+                        If new_key = Keys.Menu Then suma_teclas = suma_teclas Or Keys.Alt
                     Next
                     RaiseEvent OnKeyDown(suma_teclas)
                 Case WM_KEYUP
-                    ' The sum is raised before the released key is removed, so it still
-                    ' includes that key.
-                    suma_teclas = 0
+                    ' The value is raised before the released key is removed, so a released
+                    ' modifier key still has its flag.
+                    suma_teclas = m.WParam.ToInt32
                     For Each new_key In ArregloTeclas
-                        suma_teclas += new_key
+                        If new_key = Keys.ShiftKey Then suma_teclas = suma_teclas Or Keys.Shift
+                        If new_key = Keys.ControlKey Then suma_teclas = suma_teclas Or Keys.Control
+                        If new_key = Keys.Menu Then suma_teclas = suma_teclas Or Keys.Alt
                     Next
                     RaiseEvent OnKeyUp(suma_teclas)
                     If ArregloTeclas.Contains(m.WParam.ToInt32) Then

@@ -168,7 +168,7 @@ Public Class PrevisualizadoresTests
     End Sub
 
     <Fact>
-    Public Sub FiltroDeTeclas_InformaLaSumaDeLasTeclasApretadas()
+    Public Sub FiltroDeTeclas_InformaLaTeclaConSusModificadores()
         Dim Filtro As New P.GraficadorBase.MyAppFilter
         Dim Abajo As New List(Of Integer), Arriba As New List(Of Integer)
         AddHandler Filtro.OnKeyDown, Sub(K) Abajo.Add(K)
@@ -177,10 +177,12 @@ Public Class PrevisualizadoresTests
                          Dim M = Message.Create(IntPtr.Zero, Msg, New IntPtr(K), IntPtr.Zero)
                          Filtro.PreFilterMessage(M)
                      End Sub
-        ' Shift held while Left is pressed and released: 16 + 37.
-        Enviar(&H100, Keys.ShiftKey) : Enviar(&H100, Keys.Left) : Enviar(&H101, Keys.Left) : Enviar(&H101, Keys.ShiftKey)
-        Assert.Equal({16, 53}, Abajo)
-        Assert.Equal({53, 16}, Arriba)
+        ' Shift held while Left and then A are pressed and released: each key carries the Shift
+        ' flag, and Shift plus A is not Q (16 + 65).
+        Enviar(&H100, Keys.ShiftKey) : Enviar(&H100, Keys.Left) : Enviar(&H101, Keys.Left)
+        Enviar(&H100, Keys.A) : Enviar(&H101, Keys.A) : Enviar(&H101, Keys.ShiftKey)
+        Assert.Equal({CInt(Keys.ShiftKey Or Keys.Shift), CInt(Keys.Left Or Keys.Shift), CInt(Keys.A Or Keys.Shift)}, Abajo)
+        Assert.Equal({CInt(Keys.Left Or Keys.Shift), CInt(Keys.A Or Keys.Shift), CInt(Keys.ShiftKey Or Keys.Shift)}, Arriba)
     End Sub
 
 End Class
