@@ -497,6 +497,7 @@ Public Class Importacion
         ReDim data(Cantidad - 1)
         data = BR.ReadBytes(Cantidad)
         Formatter = New BinaryFormatter
+        Formatter.Binder = New LayOutBinder
         FS = New MemoryStream(data)
 
         Temp = Formatter.Deserialize(FS)
@@ -505,6 +506,21 @@ Public Class Importacion
         Return Temp
 
     End Function
+    'A layout holds only the analyzers' EspLayOut or FdoLayOut, strings and primitives (or arrays of them); any other type is refused
+    Private Class LayOutBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim Tipo As Type
+            If assemblyName.Split(","c)(0) = "DalnolixMainTraqPresentacionAnal" AndAlso _
+               (typeName = "Dalnolix.MainTraq.Presentacion.Analizadores.FormAnlEspectral+EspLayOut" OrElse typeName = "Dalnolix.MainTraq.Presentacion.Analizadores.FormAnlSeniales+FdoLayOut") Then Return Nothing
+            If assemblyName.Split(","c)(0) = "mscorlib" Then
+                Tipo = GetType(String).Assembly.GetType(typeName)
+                If Tipo IsNot Nothing AndAlso Tipo.IsArray Then Tipo = Tipo.GetElementType
+                If Tipo IsNot Nothing AndAlso (Tipo.IsPrimitive OrElse Tipo Is GetType(String)) Then Return Nothing
+            End If
+            Throw New System.Runtime.Serialization.SerializationException(typeName)
+        End Function
+    End Class
 
     Private Function LeerBytesyConvertirAClaseMT(ByVal Tipo As Type) As Object
         Dim Temp As IntPtr

@@ -138,6 +138,36 @@ Public Class ExpImportTests
         Assert.Equal("Alinear", DiagnosticoService.GetDiagnosticosDeMaquina(Maquina.IdMaquina).Cast(Of Diagnostico).Single().Observacion)
     End Sub
 
+    ''' <summary>
+    ''' A file whose spectrum layout holds an object of another serializable type (a date) where
+    ''' the export wrote the analyzer's text: the import refuses it and says so.
+    ''' </summary>
+    <Fact>
+    Public Sub UnLayoutDeOtroTipoSeRechaza()
+        P.Abrir("Origen")
+        Dim Sala = NuevaCarpeta("Calderas")
+        Dim Caldera = NuevaMaquina(Sala.IdCarpeta, "Caldera", Nothing)
+        Espectro(NuevoPunto(Caldera.IdMaquina, "1H", 1).IdPunto, Hoy.AddDays(-1).AddHours(8), "Revisión", {1, 2, 3})
+        Dim Archivo As String = P.Archivo("caldera.mtq")
+        Dim Expor As Exportacion = Nothing
+        Dim Final As String = Nothing
+        Assert.Equal(DialogResult.OK, New Pantalla(Clic("B_GuardarComo"), ElegirArchivo(Archivo),
+            AlTerminar(Function() Parte(Of Thread)(Expor, "TExportar"), "B_Aceptar", Sub(T) Final = T)) _
+            .Correr(Function()
+                        Expor = New Exportacion(Caldera.Nombre)
+                        Expor.Maquina = Caldera.IdMaquina
+                        Return Expor.ShowDialog()
+                    End Function))
+        Dim Contenido As String = Latin1.GetString(File.ReadAllBytes(Archivo))
+        Assert.Contains(LayoutEscrito("Cursor=2;Escala=Log"), Contenido)
+        File.WriteAllBytes(Archivo, Latin1.GetBytes(Contenido.Replace(LayoutEscrito("Cursor=2;Escala=Log"), LayoutEscrito(Hoy))))
+
+        P.Abrir("Destino")
+        Dim Recibidas = NuevaCarpeta("Recibidas")
+        Assert.True(Importar(Recibidas.IdCarpeta, Archivo, Final))
+        Assert.Equal(MsgService.GetMsg("ErrorImportacionVerDetalle"), Final)
+    End Sub
+
     <Fact>
     Public Sub UnArchivoQueNoEsUnaExportacionSeRechaza()
         P.Abrir("Destino")
@@ -176,6 +206,16 @@ Public Class ExpImportTests
             .Correr(Function() Impor.Importar(Carpeta))
         Final = Texto
         Return Ok
+    End Function
+
+    Private Shared ReadOnly Latin1 As Text.Encoding = Text.Encoding.GetEncoding(28591)
+
+    ''' <summary>A layout as the export writes it, its length and then the formatter's bytes, one character a byte.</summary>
+    Private Shared Function LayoutEscrito(Layout As Object) As String
+        Dim MS As New MemoryStream
+        Dim BF As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        BF.Serialize(MS, Layout)
+        Return Latin1.GetString(BitConverter.GetBytes(CInt(MS.Length)).Concat(MS.ToArray()).ToArray())
     End Function
 
     Private Shared Function NuevaMaquina(Carpeta As Integer, Nombre As String, Datos As String) As Maquina
