@@ -83,7 +83,7 @@ Partial Public Class FormDownLoad
 
         ' Must run before AchDownLoadCheck, because the check reads the collections this call
         ' fills.
-        CargarVibraCHECK()
+        If Not CargarVibraCHECK() Then Exit Sub
         If AchDownLoadCheck() = False Then Exit Sub
 
         SaveFileDialog.DefaultExt = "VCR"
@@ -148,9 +148,10 @@ Partial Public Class FormDownLoad
 
     ''' <summary>
     ''' Rebuilds every collection from scratch, so repeated clicks do not append to earlier
-    ''' results. The data counter and the sensor flags are reset for the same reason.
+    ''' results. The data counter and the sensor flags are reset for the same reason. Returns
+    ''' False, after showing the consistency error, if loading fails halfway.
     ''' </summary>
-    Private Sub CargarVibraCHECK()
+    Private Function CargarVibraCHECK() As Boolean
 
         VckService.Rutas.Clear()
         VckService.Maquinas.Clear()
@@ -169,20 +170,24 @@ Partial Public Class FormDownLoad
             ' the other one.
             If PuntosCorrNoCargados And PuntosProxNoCargados Then
                 MsgService.ShowMsg("VCKNoPermiteSensoresCorrProx", vbCrLf, MsgBoxStyle.Critical)
-                Exit Sub
+                Return True
             End If
             If PuntosCorrNoCargados Then
                 MsgService.ShowMsg("VCKNoPermiteSensoresCorr", vbCrLf, MsgBoxStyle.Critical)
-                Exit Sub
+                Return True
             End If
             If PuntosProxNoCargados Then
                 MsgService.ShowMsg("VCKNoPermiteSensoresProx", vbCrLf, MsgBoxStyle.Critical)
-                Exit Sub
+                Return True
             End If
         Catch ex As Exception
+            MsgService.ShowMsg("ErrorConsistenciaDatos", MsgBoxStyle.Exclamation)
+            Return False
         End Try
 
-    End Sub
+        Return True
+
+    End Function
 
     ''' <summary>
     ''' The VCK collections are flat lists linked by index. Each route is added before its

@@ -768,7 +768,7 @@ Partial Public Class FormDownLoad
         Me.SensorPrxEnable = Dalnolix.VibraCHECK.Service.VCKService.SensorPrxEnable
         Me.SensorCorrEnable = Dalnolix.VibraCHECK.Service.VCKService.SensorCorEnable
 
-        CargarVibraCHECK()
+        If Not CargarVibraCHECK() Then Exit Sub
 
         ' The upload dialog opens only if the check passes and the user then confirms with Yes.
         If Not VckDownLoadCheck() Then Exit Sub
