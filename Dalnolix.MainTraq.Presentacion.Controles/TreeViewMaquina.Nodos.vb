@@ -524,7 +524,7 @@ Partial Public Class TreeViewMaquina
 			End Select
 			' This redraws only this node's own icon. The children's icons are left as they
 			' are.
-			CType(Me.TreeView, TreeViewStateImages).SetTreeNodeState(Me, Me.StateImageIndex)
+			If Not Me.TreeView Is Nothing Then CType(Me.TreeView, TreeViewStateImages).SetTreeNodeState(Me, Me.StateImageIndex)
 		End Sub
 
 #End Region

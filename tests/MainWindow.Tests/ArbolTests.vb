@@ -217,6 +217,9 @@ Public Class ArbolTests
         Dim Almacen = NuevaCarpeta("Almacén", Norte.IdCarpeta)
         Dim Estante = NuevaCarpeta("Estante", Almacen.IdCarpeta)
         Dim Grua = NuevaMaquina(Estante.IdCarpeta, "Grúa")
+        Dim Torno = NuevaMaquina(Norte.IdCarpeta, "Torno")
+        Dim Patio = NuevaCarpeta("Patio", NuevaCarpeta("Oeste").IdCarpeta)
+        Medir(NuevoPunto(Torno.IdMaquina, "1H").IdPunto, Now.AddDays(-1), 12)
         Call New Pantalla().Correr(
             Sub()
                 Dim E = Explorador.Abrir()
@@ -228,6 +231,12 @@ Public Class ArbolTests
                 Assert.DoesNotContain("Sur", E.Nodos.Nodes.Cast(Of TreeNode)().Select(Function(N) N.Text))
                 Assert.Equal({"Sur", "Grúa"}, E.Hijos("Norte/Almacén"))
                 Assert.Equal({"Estante"}, E.Hijos("Norte/Almacén/Sur"))
+                ' A machine moved out of a loaded folder into one not loaded, then its state
+                ' changes: the node shown later in the new folder takes the new state.
+                Assert.True(MaquinaPresentacion.CambiarDeCarpeta(Torno.IdMaquina, Patio.IdCarpeta, Norte.IdCarpeta))
+                Dim Nuevo = E.Nodo("Oeste/Patio/Torno")
+                MaquinaPresentacion.Evaluar(Torno.IdMaquina)
+                Assert.Equal(5, Parte(Of Integer)(Nuevo, "StateImageIndex"))
             End Sub)
         Assert.Equal(Almacen.IdCarpeta, MaquinaService.GetMaquina(Grua.IdMaquina).Carpeta)
         Assert.Equal(Sur.IdCarpeta, CarpetaService.GetCarpeta(Estante.IdCarpeta).Padre)
