@@ -163,7 +163,7 @@ Public Class FormDiagnostico
             Return
         End If
 
-        Me.D.Falla = CType(Me.CB_Fallas.SelectedItem, Falla).Codigo
+        If Not Me.CB_Fallas.SelectedItem Is Nothing Then Me.D.Falla = CType(Me.CB_Fallas.SelectedItem, Falla).Codigo
         Me.D.ObservacionCumplida = Me.CB_ObservaciónCumplida.Checked
 
         Select Case Me.CB_Prioridad.SelectedIndex

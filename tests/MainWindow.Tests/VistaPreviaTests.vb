@@ -63,7 +63,7 @@ Public Class VistaPreviaTests
         Dim C = NuevaCarpeta("Historial")
         Dim M = NuevaMaquina(C.IdCarpeta, "Caldera")
         DiagnosticoService.InsertDiagnostico(New Diagnostico With {.Maquina = M.IdMaquina, .Fecha = Now.AddDays(-2), .Responsable = "Jefe",
-            .Tipo = Enu.DiagnosticoDeMaquina.Observada, .Observacion = "Soltura", .Falla = "", .Prioridad = Enu.Prioridad.Baja})
+            .Tipo = Enu.DiagnosticoDeMaquina.Observada, .Observacion = "Soltura", .Falla = "XYZ", .Prioridad = Enu.Prioridad.Baja})
         MantenimientoService.InsertMantenimiento(New Mantenimiento With {.Maquina = M.IdMaquina, .Fecha = Now.AddDays(-1), .Titulo = "Ajuste", .Descripcion = "Bulones"})
         Dim P As New Pantalla(
             Sub(F)
@@ -87,6 +87,8 @@ Public Class VistaPreviaTests
                 Elegir(Diagnosticos, "LV_Diagnosticos_MouseUp")
                 Parte(Of MenuItem)(E.Vista, "MI_Diag_Propiedades").PerformClick()
                 Assert.Equal("Soltura de bulones", Diagnosticos.Items(0).SubItems(1).Text)
+                ' A fault code missing from the faults list is kept.
+                Assert.Equal("XYZ", DiagnosticoService.GetDiagnosticosDeMaquina(M.IdMaquina).Cast(Of Diagnostico)().Single().Falla)
                 Elegir(Mantenimientos, "LV_Mantenimientos_MouseUp")
                 Parte(Of MenuItem)(E.Vista, "MI_Mant_Propiedades").PerformClick()
                 Assert.Equal("Ajuste de bulones", Mantenimientos.Items(0).SubItems(1).Text)
