@@ -338,11 +338,11 @@ Public MustInherit Class PuntoPresentacion
         Dim DiametroExterior As Single
         Dim r As Rodamientos.Rodamiento = GetRodamiento(Punto)
 
-        If r Is Nothing Then
+        If r Is Nothing OrElse r.DiametroExterior <= 0 Then
             result = False
             DiametroExterior = 50
-        ElseIf r.DiametroInterior > 0 Then
-            DiametroExterior = r.DiametroInterior
+        Else
+            DiametroExterior = r.DiametroExterior
         End If
 
         With CType(P, Entity.PuntoDeVibracion)
@@ -409,8 +409,8 @@ Public MustInherit Class PuntoPresentacion
         If M.Corriente = -1 Then M.Corriente = 1
 
         With CType(P, Entity.PuntoDeCorriente)
-            .CorrienteHigh = Math.Min(200, M.Corriente * PorcentajeAlarma)
-            .CorrienteHighHigh = Math.Min(200, M.Corriente * PorcentajePeligro)
+            .CorrienteHigh = Math.Min(2000, M.Corriente * PorcentajeAlarma)
+            .CorrienteHighHigh = Math.Min(2000, M.Corriente * PorcentajePeligro)
 
             Try
                 Service.PuntoService.UpdatePunto(P)

@@ -72,6 +72,21 @@ Public Class MedicionesTests
     End Sub
 
     <Fact>
+    Public Sub AlarmasDeCorrientePorUltimaMedicion()
+        Dim M = NuevaMaquina(NuevaCarpeta("Corrientes").IdCarpeta, "Molino")
+        Dim P As New PuntoDeCorriente With {.Maquina = M.IdMaquina, .Numero = 1, .Nombre = "Fase R", .Rodamiento = "-1",
+            .Eje = -1, .Ruta = -1, .Secuencia = -1, .CorrienteHigh = 35, .CorrienteHighHigh = 45}
+        PuntoService.InsertPunto(P)
+        MedicionService.InsertMedicion(New Medicion With {.Punto = P.IdPunto, .Fecha = Now.AddDays(-1), .Corriente = 400})
+        Dim Pant As New Pantalla(Sub(F) Clic(F, "B_Aceptar"), Responder(DialogResult.OK))
+        Pant.Correr(Sub() Explorador.Abrir().Menu("Corrientes/Molino", "MI_AlarCorr_UltiMed"))
+        Assert.Equal({"Las alarmas globales se configuraron correctamente."}, Pant.Mensajes)
+        ' 150 % and 200 % of a 400 A reading, below the 2000 A cap.
+        Dim C = CType(PuntoService.GetPunto(P.IdPunto), PuntoDeCorriente)
+        Assert.Equal({600.0F, 800.0F}, {C.CorrienteHigh, C.CorrienteHighHigh})
+    End Sub
+
+    <Fact>
     Public Sub TodasLasAlarmasYMascaras_DesdeLaUltimaMedicion()
         Dim C = NuevaCarpeta("Mascaras")
         Dim M = NuevaMaquina(C.IdCarpeta, "Ventilador")
@@ -124,6 +139,17 @@ Public Class MedicionesTests
         Assert.DoesNotContain("Secador", Alarma)
         Assert.Equal(3, Copiado.Split({vbCrLf}, StringSplitOptions.None).Length)
         Assert.Contains("LA 2 H" & vbTab, Copiado)
+
+        ' A path whose folder is a file: the error is shown, for the machine and for the folder.
+        Dim SinCarpeta = Path.Combine(Archivo, "ultimas.txt")
+        Pant = New Pantalla(ElegirArchivo(SinCarpeta), Responder(DialogResult.OK), ElegirArchivo(SinCarpeta), Responder(DialogResult.OK))
+        Pant.Correr(
+            Sub()
+                Dim E = Explorador.Abrir()
+                E.Menu("Informe/Compresor", "MIMaquina_UltimasMediciones")
+                E.Menu("Informe", "MICarpetaM_UltimasMedicionesTodas")
+            End Sub)
+        Assert.Equal({"No se pudo generar el archivo.", "No se pudo generar el archivo."}, Pant.Mensajes)
     End Sub
 
     <Fact>

@@ -75,6 +75,25 @@ Public Class PuntosTests
     End Sub
 
     <Fact>
+    Public Sub AlarmasDeEnvolventePorConfiguracion_ConElRodamientoDelPunto()
+        Catalogo()
+        Dim M = Planta.NuevaMaquina("Ventilador de tiro")
+        Dim Pto = NuevoPunto(M.IdMaquina, "LOA")
+        Pto.Envolvente = True
+        Pto.Apoyo = Enu.Apoyo.Rodamiento
+        Pto.Rodamiento = "SKF@6205"
+        Pto.FmaxPasabanda = 10000
+        PuntoService.UpdatePunto(Pto)
+        Dim P As New Pantalla(Responder(DialogResult.OK))
+        P.Correr(Sub() MaquinaPresentacion.ConfigurarAlarmasEnvolventeConConfiguracion(M.IdMaquina))
+        Assert.Equal({"Las alarmas globales se configuraron correctamente."}, P.Mensajes)
+        ' 9^0.43 * 0.000326 * 1500 rpm * 52^0.55, from the bearing's 52 mm outer diameter.
+        Dim Punto = CType(PuntoService.GetPunto(Pto.IdPunto), PuntoDeVibracion)
+        Assert.Equal(11.05, Punto.EnvolventeHighHigh, 2)
+        Assert.Equal(3.68, Punto.EnvolventeHigh, 2)
+    End Sub
+
+    <Fact>
     Public Sub PuntoDeVibracion_ReglasDeIsoRecomendadosYFiltro()
         Dim M = Planta.NuevaMaquina("Sin configurar")
         M.Potencia = -1
