@@ -166,15 +166,14 @@ Public Class CarpetaPresentacion
 
             MsgService.ShowMsg("ArchivoGeneradoSatisfactoriamente", MsgBoxStyle.Information)
         Catch ex As Exception
-            ' If the stream was never opened, SW or FS is Nothing. The resulting error is
-            ' swallowed here so that the partial file can still be deleted and the error message
-            ' shown.
+            ' If the stream was never opened, SW or FS is Nothing and nothing is deleted. The
+            ' resulting error is swallowed here so that the error message is still shown.
             Try
                 SW.Close()
                 FS.Close()
+                File.Delete(FileName)
             Catch ex2 As Exception
             End Try
-            File.Delete(FileName)
             MsgService.ShowMsg("ErrorGenerarArchivo", MsgBoxStyle.Critical)
 
         End Try

@@ -141,14 +141,14 @@ Public Class MaquinaPresentacion
 
             MsgService.ShowMsg("ArchivoGeneradoSatisfactoriamente", MsgBoxStyle.Information)
         Catch ex As Exception
-            ' Close errors are ignored so the partial file is still deleted and the error still
-            ' shown.
+            ' A file that was never opened is not deleted. Close and delete errors are ignored
+            ' so the error is still shown.
             Try
                 SW.Close()
                 Fs.Close()
+                System.IO.File.Delete(FileName)
             Catch w As Exception
             End Try
-            System.IO.File.Delete(FileName)
             MsgService.ShowMsg("ErrorGenerarArchivo", MsgBoxStyle.Critical)
         End Try
     End Sub
