@@ -12,8 +12,9 @@ Partial Friend Class FormLogin
     Private BaseAbierta As Boolean
     Private UsuarioEntity As Usuario
 
-    Private Const USUARIOEMERGENCIA As String = "EMERGENCIA"
-    Private Const PASSWORDEMERGENCIA As String = "EMERGENCIA"
+    ' The emergency login comes from the INI file; with no user name set there is none.
+    Private ReadOnly USUARIOEMERGENCIA As String = ArchivoIni1.UsuarioEmergencia
+    Private ReadOnly PASSWORDEMERGENCIA As String = ArchivoIni1.PasswordEmergencia
 
     Sub New()
 
@@ -47,8 +48,8 @@ Partial Friend Class FormLogin
         Dim UsuarioEncontrado As Boolean = False
         Dim PasswordCorrecto As Boolean = False
 
-        If USUARIOEMERGENCIA = TB_Usuario.Text.ToUpper And _
-        PASSWORDEMERGENCIA = TB_Contraseña.Text.ToUpper Then
+        If USUARIOEMERGENCIA <> "" And USUARIOEMERGENCIA.ToUpper = TB_Usuario.Text.ToUpper And _
+        PASSWORDEMERGENCIA = TB_Contraseña.Text Then
             UsuarioEntity = New Usuario
             UsuarioEntity.Nombre = USUARIOEMERGENCIA
             UsuarioEntity.NombreCompleto = USUARIOEMERGENCIA
@@ -63,7 +64,9 @@ Partial Friend Class FormLogin
         Dim UserEntity As Usuario = SeguridadPresentacion.GetUsuario(TB_Usuario.Text)
         UsuarioEncontrado = UserEntity Is Nothing
         If Not UsuarioEncontrado Then
-            PasswordCorrecto = UserEntity.Password.ToUpper = TB_Contraseña.Text.ToUpper
+            ' Exact comparison. Passwords stay stored in plaintext: existing security databases hold
+            ' them so and the users dialog loads them back into its box.
+            PasswordCorrecto = UserEntity.Password = TB_Contraseña.Text
         End If
         If Not UsuarioEncontrado And PasswordCorrecto Then
 

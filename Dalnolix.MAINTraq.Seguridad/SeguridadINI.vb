@@ -54,4 +54,17 @@ Friend Class SeguridadINI
         End Set
     End Property
 
+    ' The emergency login of FormLogin; empty (no entry) means none.
+    Friend ReadOnly Property UsuarioEmergencia As String
+        Get
+            Return GetProp("UsuarioEmergencia", String.Empty)
+        End Get
+    End Property
+
+    Friend ReadOnly Property PasswordEmergencia As String
+        Get
+            Return GetProp("PasswordEmergencia", String.Empty)
+        End Get
+    End Property
+
 End Class

@@ -38,9 +38,10 @@ Public Class LoginTests
     Public Sub UsuarioYClaveCorrectos_DanSuPerfilYSeRecuerdaElUsuario()
         Dim Ana = AgregarUsuario("Ana", Tipo.Inspector, "Clave")
         DarCarpetas(Ana, "Bombas")
-        Dim P As New Pantalla(Entrar("ANA", "clave"))
+        ' The password must match exactly, letter case too.
+        Dim P As New Pantalla(Entrar("ANA", "clave"), Responder(DialogResult.OK), Entrar("ANA", "Clave"))
         Dim R = P.Correr(Function() ClsLogin.GetPerfilUsuario())
-        Assert.Empty(P.Mensajes)
+        Assert.Equal({Texto("ErrorIniciarSesion")}, P.Mensajes)
         Assert.False(R.UsuarioUnico)
         Assert.Equal(Ana.IdUsuario, R.Entity.IdUsuario)
         Assert.Equal(New ArrayList From {2}, R.DByCarpetasHabilitadas("Planta"))
@@ -76,12 +77,11 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub Emergencia_EntraComoAdministradorSinRecordarse()
+    Public Sub Emergencia_SinEntradaEnElIniSeRechaza()
         AgregarUsuario("Ana", Tipo.Invitado)
-        Dim R = Perfil(Entrar("emergencia", "Emergencia"))
-        Assert.Equal(Tipo.Administrador, R.Entity.Tipo)
-        Assert.Null(R.DByCarpetasHabilitadas)
-        Assert.False(File.Exists(Entorno.Ini))
+        Dim P As New Pantalla(Entrar("EMERGENCIA", "EMERGENCIA"), Responder(DialogResult.OK), Sub(f) Clic(f, "B_Salir"))
+        Assert.Null(P.Correr(Function() ClsLogin.GetPerfilUsuario()))
+        Assert.Equal({Texto("ErrorIniciarSesion")}, P.Mensajes)
     End Sub
 
     ''' <summary>Module permissions by user type (custom users: ModulosDeUsuarios) and folders.</summary>
