@@ -21,7 +21,7 @@ Public Class FormPropUsuario
     Private ModulosDeUsuario As New ArrayList
     Private CambiosModulos As Boolean = False
     ''' <summary>
-    ''' These are folder Ids granted at load. Saving removes the ones still checked.
+    ''' These are the folder Ids stored for the user, read at load and kept up to date by saving.
     ''' </summary>
     Private CarpetasDeUsuario As New ArrayList
     Private CambiosCarpetas As Boolean = False
@@ -339,20 +339,22 @@ Public Class FormPropUsuario
         TV_Seguridad.CargarNodos()
     End Sub
     ''' <summary>
-    ''' This saves the folder changes as a difference against the Ids granted at load. Checked Ids
-    ''' already granted are struck from that list, new ones are inserted, and whatever stays in the
-    ''' list was unchecked and is deleted. For example, granted {3,5} and checked {5,7} inserts 7
-    ''' and deletes 3. Only child nodes are read.
+    ''' This saves the folder changes as a difference against the stored Ids. Checked Ids already
+    ''' stored are struck from a copy of that list, new ones are inserted, and whatever stays in the
+    ''' copy was unchecked and is deleted. For example, stored {3,5} and checked {5,7} inserts 7 and
+    ''' deletes 3. The stored list follows each insert and delete, so a retry after an error writes
+    ''' only what is still missing. Only child nodes are read.
     ''' </summary>
     Private Sub ActualizarCarpetasDeUsuario()
         Dim IdNuevos As New ArrayList
+        Dim Quitados As ArrayList = CType(CarpetasDeUsuario.Clone, ArrayList)
         Dim Nodo As TreeNode
         For Each Padre As TreeNode In TV_Seguridad.ArregloNodos
             For Each Nodo In Padre.Nodes
                 If Nodo.Checked Then
                     Dim Id As Integer = CInt(Nodo.Tag)
-                    If CarpetasDeUsuario.Contains(Id) Then
-                        CarpetasDeUsuario.Remove(Id)
+                    If Quitados.Contains(Id) Then
+                        Quitados.Remove(Id)
                     Else
                         IdNuevos.Add(Id)
                     End If
@@ -362,10 +364,12 @@ Public Class FormPropUsuario
 
         For Each Id As Integer In IdNuevos
             SeguridadPresentacion.InsertPermisoCarpeta(Usuario.IdUsuario, Id)
+            CarpetasDeUsuario.Add(Id)
         Next
 
-        For Each Id As Integer In CarpetasDeUsuario
+        For Each Id As Integer In Quitados
             SeguridadPresentacion.DeletePermisoCarpeta(Usuario.IdUsuario, Id)
+            CarpetasDeUsuario.Remove(Id)
         Next
     End Sub
 #End Region

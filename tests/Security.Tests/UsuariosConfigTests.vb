@@ -144,6 +144,45 @@ Public Class UsuariosConfigTests
         Assert.Equal(New ArrayList From {3}, Carpetas(Ana)("Planta"))
     End Sub
 
+    ''' <summary>Runs SQL on the security database the program has open.</summary>
+    Private Shared Sub Sql(Texto As String)
+        Dim Conexion As Object = GetType(Global.Dalnolix.MAINTraq.Seguridad.Data.DB).GetField("Conexion", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim Comando As Object = Conexion.CreateCommand()
+        Comando.CommandText = Texto
+        Comando.ExecuteNonQuery()
+    End Sub
+
+    <Fact>
+    Public Sub Propiedades_ReintentoTrasUnErrorGuardaCadaCarpetaUnaVez()
+        Dim Eva = AgregarUsuario("Eva", Tipo.Personalizado)
+        DarCarpetas(Eva, "Bombas")
+        ' The first save fails at the modules, after the folders were written.
+        EnSeguridad(Function()
+                        Sql("CREATE TRIGGER Falla BEFORE INSERT ON ModulosDeUsuarios BEGIN SELECT RAISE(ABORT, 'Falla'); END")
+                        Return True
+                    End Function)
+        Abrir(Sub(f)
+                  Seleccionar(f, "Eva")
+                  Clic(f, "MI_Propiedades")
+              End Sub,
+              Sub(f)
+                  Dim Arbol = Parte(Of Object)(f, "TV_Seguridad")
+                  Dim Compresores As TreeNode = Parte(Of ArrayList)(Arbol, "ArregloNodos")(0).Nodes(1)
+                  Compresores.Checked = True
+                  Invocar(Arbol, "TV_AfterCheck", Arbol, New TreeViewEventArgs(Compresores, TreeViewAction.ByMouse))
+                  Parte(Of ComboBox)(Parte(Of AccesoConfig)(f, "AC_Rutas"), "ComboBox").SelectedIndex = Permiso.Lectura
+                  Clic(f, "B_Aceptar")
+              End Sub,
+              Sub(f)
+                  Sql("DROP TRIGGER Falla")
+                  f.DialogResult = DialogResult.Yes
+              End Sub,
+              Sub(f) Clic(f, "B_Aceptar"),
+              AddressOf Cerrar)
+        Assert.Equal(New ArrayList From {2, 3}, Carpetas(Eva)("Planta"))
+        Assert.Equal({"Rutas=Lectura"}, Modulos(Eva))
+    End Sub
+
     <Fact>
     Public Sub Modulos_DeUnUsuarioPersonalizadoSeGuardanComoDiferencia()
         Dim Eva = AgregarUsuario("Eva", Tipo.Personalizado)
