@@ -985,20 +985,10 @@ Public Class ListaDePuntos
                         ' The raised value is the key of the message with the held modifier keys
                         ' as flags. Up alone matches Keys.Up. Shift plus Down gives Keys.Down Or
                         ' Keys.Shift, which matches neither arrow, so chorded arrows move nothing.
-                        Dim TeclasAbajo As Integer = m.WParam.ToInt32
-                        For Each Tecla As Integer In ArregloTeclas
-                            If Tecla = System.Windows.Forms.Keys.ShiftKey Then TeclasAbajo = TeclasAbajo Or System.Windows.Forms.Keys.Shift
-                            If Tecla = System.Windows.Forms.Keys.ControlKey Then TeclasAbajo = TeclasAbajo Or System.Windows.Forms.Keys.Control
-                            If Tecla = System.Windows.Forms.Keys.Menu Then TeclasAbajo = TeclasAbajo Or System.Windows.Forms.Keys.Alt
-                        Next
+                        Dim TeclasAbajo As Integer = ConModificadores(m.WParam.ToInt32)
                         RaiseEvent OnKeyDown(CType(TeclasAbajo, System.Windows.Forms.Keys))
                     Case WM_KEYUP
-                        Dim TeclasArriba As Integer = m.WParam.ToInt32
-                        For Each Tecla As Integer In ArregloTeclas
-                            If Tecla = System.Windows.Forms.Keys.ShiftKey Then TeclasArriba = TeclasArriba Or System.Windows.Forms.Keys.Shift
-                            If Tecla = System.Windows.Forms.Keys.ControlKey Then TeclasArriba = TeclasArriba Or System.Windows.Forms.Keys.Control
-                            If Tecla = System.Windows.Forms.Keys.Menu Then TeclasArriba = TeclasArriba Or System.Windows.Forms.Keys.Alt
-                        Next
+                        Dim TeclasArriba As Integer = ConModificadores(m.WParam.ToInt32)
                         ' The value is raised before the released key is removed, so a released
                         ' modifier key still has its flag.
                         RaiseEvent OnKeyUp(CType(TeclasArriba, System.Windows.Forms.Keys))
@@ -1007,6 +997,18 @@ Public Class ListaDePuntos
                         End If
                 End Select
                 Return False
+            End Function
+
+            ''' <summary>
+            ''' The key with each held modifier key (Shift, Control, Alt) added as its flag.
+            ''' </summary>
+            Private Function ConModificadores(ByVal Codigo As Integer) As Integer
+                For Each Tecla As Integer In ArregloTeclas
+                    If Tecla = System.Windows.Forms.Keys.ShiftKey Then Codigo = Codigo Or System.Windows.Forms.Keys.Shift
+                    If Tecla = System.Windows.Forms.Keys.ControlKey Then Codigo = Codigo Or System.Windows.Forms.Keys.Control
+                    If Tecla = System.Windows.Forms.Keys.Menu Then Codigo = Codigo Or System.Windows.Forms.Keys.Alt
+                Next
+                Return Codigo
             End Function
         End Class
 

@@ -139,7 +139,6 @@ Public Class GraficadorBase
         Public Event OnKeyDown(ByVal letra As System.Windows.Forms.Keys)
 
         Public Function PreFilterMessage(ByRef m As System.Windows.Forms.Message) As Boolean Implements System.Windows.Forms.IMessageFilter.PreFilterMessage
-            Dim new_key As Integer
             Dim suma_teclas As Integer
             Select Case m.Msg
                 Case WM_KEYDOWN
@@ -157,27 +156,26 @@ Public Class GraficadorBase
                     End If
                     ' The reported value is the key of the message with the held modifier keys
                     ' as flags, e.g. Shift plus A gives Keys.A Or Keys.Shift.
-                    suma_teclas = m.WParam.ToInt32
-                    For Each new_key In ArregloTeclas
-                        If new_key = Keys.ShiftKey Then suma_teclas = suma_teclas Or Keys.Shift
-                        If new_key = Keys.ControlKey Then suma_teclas = suma_teclas Or Keys.Control
-                        If new_key = Keys.Menu Then suma_teclas = suma_teclas Or Keys.Alt
-                    Next
+                    suma_teclas = ConModificadores(m.WParam.ToInt32)
                     RaiseEvent OnKeyDown(suma_teclas)
                 Case WM_KEYUP
                     ' The value is raised before the released key is removed, so a released
                     ' modifier key still has its flag.
-                    suma_teclas = m.WParam.ToInt32
-                    For Each new_key In ArregloTeclas
-                        If new_key = Keys.ShiftKey Then suma_teclas = suma_teclas Or Keys.Shift
-                        If new_key = Keys.ControlKey Then suma_teclas = suma_teclas Or Keys.Control
-                        If new_key = Keys.Menu Then suma_teclas = suma_teclas Or Keys.Alt
-                    Next
+                    suma_teclas = ConModificadores(m.WParam.ToInt32)
                     RaiseEvent OnKeyUp(suma_teclas)
                     If ArregloTeclas.Contains(m.WParam.ToInt32) Then
                         ArregloTeclas.Remove(m.WParam.ToInt32)
                     End If
             End Select
+        End Function
+        ' The key with each held modifier key (Shift, Control, Alt) added as its flag.
+        Private Function ConModificadores(ByVal Tecla As Integer) As Integer
+            For Each new_key As Integer In ArregloTeclas
+                If new_key = Keys.ShiftKey Then Tecla = Tecla Or Keys.Shift
+                If new_key = Keys.ControlKey Then Tecla = Tecla Or Keys.Control
+                If new_key = Keys.Menu Then Tecla = Tecla Or Keys.Alt
+            Next
+            Return Tecla
         End Function
     End Class
 
