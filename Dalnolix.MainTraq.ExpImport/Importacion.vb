@@ -511,9 +511,10 @@ Public Class Importacion
         Inherits System.Runtime.Serialization.SerializationBinder
         Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
             Dim Tipo As Type
-            If assemblyName.Split(","c)(0) = "DalnolixMainTraqPresentacionAnal" AndAlso _
+            Dim Ensamblado As String = assemblyName.Split(","c)(0)
+            If Ensamblado = "DalnolixMainTraqPresentacionAnal" AndAlso _
                (typeName = "Dalnolix.MainTraq.Presentacion.Analizadores.FormAnlEspectral+EspLayOut" OrElse typeName = "Dalnolix.MainTraq.Presentacion.Analizadores.FormAnlSeniales+FdoLayOut") Then Return Nothing
-            If assemblyName.Split(","c)(0) = "mscorlib" Then
+            If Ensamblado = "mscorlib" Then
                 Tipo = GetType(String).Assembly.GetType(typeName)
                 If Tipo IsNot Nothing AndAlso Tipo.IsArray Then Tipo = Tipo.GetElementType
                 If Tipo IsNot Nothing AndAlso (Tipo.IsPrimitive OrElse Tipo Is GetType(String)) Then Return Nothing
