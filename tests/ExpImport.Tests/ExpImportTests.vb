@@ -91,15 +91,8 @@ Public Class ExpImportTests
         FormaDeOnda(Vib.IdPunto, Segundo, Nothing, {7, 8})
         DiagnosticoService.InsertDiagnostico(New Diagnostico With {.Maquina = Compresor.IdMaquina, .Fecha = Segundo, .Responsable = "A. Gómez", .Observacion = "Alinear", .Tipo = Enu.DiagnosticoDeMaquina.Observada})
         Dim Archivo As String = P.Archivo("compresor.mtq")
-        Dim Expor As Exportacion = Nothing
         Dim Final As String = Nothing
-        Assert.Equal(DialogResult.OK, New Pantalla(Clic("B_GuardarComo"), ElegirArchivo(Archivo),
-            AlTerminar(Function() Parte(Of Thread)(Expor, "TExportar"), "B_Aceptar", Sub(T) Final = T)) _
-            .Correr(Function()
-                        Expor = New Exportacion(Compresor.Nombre)
-                        Expor.Maquina = Compresor.IdMaquina
-                        Return Expor.ShowDialog()
-                    End Function))
+        Assert.Equal(DialogResult.OK, ExportarMaquina(Compresor, Archivo))
 
         P.Abrir("Destino")
         Dim Local = NuevaCarpeta("Taller")
@@ -149,21 +142,14 @@ Public Class ExpImportTests
         Dim Caldera = NuevaMaquina(Sala.IdCarpeta, "Caldera", Nothing)
         Espectro(NuevoPunto(Caldera.IdMaquina, "1H", 1).IdPunto, Hoy.AddDays(-1).AddHours(8), "Revisión", {1, 2, 3})
         Dim Archivo As String = P.Archivo("caldera.mtq")
-        Dim Expor As Exportacion = Nothing
-        Dim Final As String = Nothing
-        Assert.Equal(DialogResult.OK, New Pantalla(Clic("B_GuardarComo"), ElegirArchivo(Archivo),
-            AlTerminar(Function() Parte(Of Thread)(Expor, "TExportar"), "B_Aceptar", Sub(T) Final = T)) _
-            .Correr(Function()
-                        Expor = New Exportacion(Caldera.Nombre)
-                        Expor.Maquina = Caldera.IdMaquina
-                        Return Expor.ShowDialog()
-                    End Function))
+        Assert.Equal(DialogResult.OK, ExportarMaquina(Caldera, Archivo))
         Dim Contenido As String = Latin1.GetString(File.ReadAllBytes(Archivo))
         Assert.Contains(LayoutEscrito("Cursor=2;Escala=Log"), Contenido)
         File.WriteAllBytes(Archivo, Latin1.GetBytes(Contenido.Replace(LayoutEscrito("Cursor=2;Escala=Log"), LayoutEscrito(Hoy))))
 
         P.Abrir("Destino")
         Dim Recibidas = NuevaCarpeta("Recibidas")
+        Dim Final As String = Nothing
         Assert.True(Importar(Recibidas.IdCarpeta, Archivo, Final))
         Assert.Equal(MsgService.GetMsg("ErrorImportacionVerDetalle"), Final)
     End Sub
@@ -196,6 +182,18 @@ Public Class ExpImportTests
         Assert.Equal(DialogResult.Cancel, Vista.Correr(Function() New Exportacion("Bomba 1") With {.Maquina = 1}.ShowDialog()))
         Assert.Equal(MsgService.GetMsg("ErrorConfiguarFechas") & vbCrLf & MsgService.GetMsg("FechaHastaPosteriorADesdeEnEsp"), Vista.Mensajes.Single())
     End Sub
+
+    ''' <summary>Exports one machine to a file as MIMaquina_Exportar does, and accepts the progress window.</summary>
+    Private Function ExportarMaquina(M As Maquina, Archivo As String) As DialogResult
+        Dim Expor As Exportacion = Nothing
+        Return New Pantalla(Clic("B_GuardarComo"), ElegirArchivo(Archivo),
+            AlTerminar(Function() Parte(Of Thread)(Expor, "TExportar"), "B_Aceptar", Sub(T) Return)) _
+            .Correr(Function()
+                        Expor = New Exportacion(M.Nombre)
+                        Expor.Maquina = M.IdMaquina
+                        Return Expor.ShowDialog()
+                    End Function)
+    End Function
 
     ''' <summary>Imports a file into a folder as MICarpeta_ImportarMaquinas does, and accepts the progress window.</summary>
     Private Function Importar(Carpeta As Integer, Archivo As String, ByRef Final As String) As Boolean
